@@ -1,0 +1,130 @@
+Imports System.ComponentModel
+
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
+Partial Class LSR010F050
+    Inherits LSR000F030
+
+    'フォームがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Windows フォーム デザイナーで必要です。
+    Private components As IContainer
+
+    'メモ: 以下のプロシージャは Windows フォーム デザイナーで必要です。
+    'Windows フォーム デザイナーを使用して変更できます。  
+    'コード エディターを使って変更しないでください。
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(LSR010F050))
+        Me.rdo001LSR010F050 = New System.Windows.Forms.RadioButton()
+        Me.rdo002LSR010F050 = New System.Windows.Forms.RadioButton()
+        Me.pnl001LSR000F030.SuspendLayout()
+        CType(Me.pct003LSR000F030, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.grp009LSR000F030.SuspendLayout()
+        Me.grp016LSR000F030.SuspendLayout()
+        Me.grp005LSR000F030.SuspendLayout()
+        Me.grp024LSR000F030.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'btn008LSR000F030
+        '
+        Me.btn008LSR000F030.TabStop = False
+        '
+        'lbl002LSR000F030
+        '
+        Me.lbl002LSR000F030.Margin = New System.Windows.Forms.Padding(8, 0, 8, 0)
+        Me.lbl002LSR000F030.Size = New System.Drawing.Size(288, 26)
+        Me.lbl002LSR000F030.Text = "検 索 処 理 結 果 出 力"
+        '
+        'pct003LSR000F030
+        '
+        Me.pct003LSR000F030.Size = New System.Drawing.Size(288, 26)
+        '
+        'grp009LSR000F030
+        '
+        Me.grp009LSR000F030.Controls.Add(Me.rdo001LSR010F050)
+        Me.grp009LSR000F030.Controls.SetChildIndex(Me.rdo001LSR010F050, 0)
+        Me.grp009LSR000F030.Controls.SetChildIndex(Me.lbl010LSR000F030, 0)
+        Me.grp009LSR000F030.Controls.SetChildIndex(Me.btn014LSR000F030, 0)
+        Me.grp009LSR000F030.Controls.SetChildIndex(Me.btn015LSR000F030, 0)
+        Me.grp009LSR000F030.Controls.SetChildIndex(Me.lbl011LSR000F030, 0)
+        Me.grp009LSR000F030.Controls.SetChildIndex(Me.cmb012LSR000F030, 0)
+        Me.grp009LSR000F030.Controls.SetChildIndex(Me.btn013LSR000F030, 0)
+        '
+        'grp005LSR000F030
+        '
+        Me.grp005LSR000F030.TabIndex = 5
+        '
+        'rdo007LSR000F030
+        '
+        Me.rdo007LSR000F030.TabIndex = 7
+        '
+        'rdo006LSR000F030
+        '
+        Me.rdo006LSR000F030.TabIndex = 6
+        '
+        'grp024LSR000F030
+        '
+        Me.grp024LSR000F030.Controls.Add(Me.rdo002LSR010F050)
+        Me.grp024LSR000F030.Controls.SetChildIndex(Me.rdo002LSR010F050, 0)
+        Me.grp024LSR000F030.Controls.SetChildIndex(Me.btn026LSR000F030, 0)
+        Me.grp024LSR000F030.Controls.SetChildIndex(Me.lbl025LSR000F030, 0)
+        '
+        'btn022LSR000F030
+        '
+        Me.btn022LSR000F030.Image = CType(resources.GetObject("btn022LSR000F030.Image"), System.Drawing.Image)
+        '
+        'rdo001LSR010F050
+        '
+        Me.rdo001LSR010F050.AutoSize = True
+        Me.rdo001LSR010F050.Checked = True
+        Me.rdo001LSR010F050.Location = New System.Drawing.Point(43, 87)
+        Me.rdo001LSR010F050.Name = "rdo001LSR010F050"
+        Me.rdo001LSR010F050.Size = New System.Drawing.Size(169, 19)
+        Me.rdo001LSR010F050.TabIndex = 2
+        Me.rdo001LSR010F050.TabStop = True
+        Me.rdo001LSR010F050.Text = "患者基本情報一覧表"
+        Me.rdo001LSR010F050.UseVisualStyleBackColor = True
+        '
+        'rdo002LSR010F050
+        '
+        Me.rdo002LSR010F050.AutoSize = True
+        Me.rdo002LSR010F050.Checked = True
+        Me.rdo002LSR010F050.Location = New System.Drawing.Point(43, 51)
+        Me.rdo002LSR010F050.Name = "rdo002LSR010F050"
+        Me.rdo002LSR010F050.Size = New System.Drawing.Size(89, 19)
+        Me.rdo002LSR010F050.TabIndex = 4
+        Me.rdo002LSR010F050.TabStop = True
+        Me.rdo002LSR010F050.Text = "基本情報"
+        Me.rdo002LSR010F050.UseVisualStyleBackColor = True
+        '
+        'LSR010F050
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 15.0!)
+        Me.ClientSize = New System.Drawing.Size(791, 558)
+        Me.Name = "LSR010F050"
+        Me.Text = "検索処理結果出力"
+        Me.Title = "検 索 処 理 結 果 出 力"
+        Me.pnl001LSR000F030.ResumeLayout(False)
+        Me.pnl001LSR000F030.PerformLayout()
+        CType(Me.pct003LSR000F030, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.grp009LSR000F030.ResumeLayout(False)
+        Me.grp009LSR000F030.PerformLayout()
+        Me.grp016LSR000F030.ResumeLayout(False)
+        Me.grp016LSR000F030.PerformLayout()
+        Me.grp005LSR000F030.ResumeLayout(False)
+        Me.grp024LSR000F030.ResumeLayout(False)
+        Me.grp024LSR000F030.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents rdo001LSR010F050 As System.Windows.Forms.RadioButton
+    Friend WithEvents rdo002LSR010F050 As System.Windows.Forms.RadioButton
+End Class

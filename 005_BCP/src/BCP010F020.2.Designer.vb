@@ -1,0 +1,83 @@
+Imports XCM
+
+Partial Class BCP010F020
+    Inherits BCP000F010
+
+    Friend WithEvents btn001BCP010F020 As System.Windows.Forms.Button
+    Friend WithEvents tab002BCP010F020 As System.Windows.Forms.TabControl
+    Friend WithEvents tpg003BCP010F020 As System.Windows.Forms.TabPage
+    Friend WithEvents chk004BCP010F020 As BT_CheckBox
+    Friend WithEvents tpg014BCP010F020 As System.Windows.Forms.TabPage
+    Friend WithEvents tpg041BCP010F020 As System.Windows.Forms.TabPage
+    Friend WithEvents tpg064BCP010F020 As System.Windows.Forms.TabPage
+    Friend WithEvents tpg085BCP010F020 As System.Windows.Forms.TabPage
+    Friend WithEvents tpg106BCP010F020 As System.Windows.Forms.TabPage
+    Friend WithEvents tpg119BCP010F020 As System.Windows.Forms.TabPage
+    Friend WithEvents tpg132BCP010F020 As System.Windows.Forms.TabPage
+    Public WithEvents msk007BCP010F020 As BT_Mask
+    Friend WithEvents lbl006BCP010F020 As System.Windows.Forms.Label
+    Public WithEvents msk005BCP010F020 As BT_Mask
+    Friend WithEvents txt009BCP010F020 As BT_TextBox
+    Friend WithEvents chk008BCP010F020 As BT_CheckBox
+    Friend WithEvents lbl013BCP010F020 As System.Windows.Forms.Label
+    Friend WithEvents cmb012BCP010F020 As BT_MultiComboBox
+    Friend WithEvents chk011BCP010F020 As BT_CheckBox
+    Friend WithEvents chk027BCP010F020 As BT_CheckBox
+    Friend WithEvents chk023BCP010F020 As BT_CheckBox
+    Friend WithEvents chk019BCP010F020 As BT_CheckBox
+    Friend WithEvents chk015BCP010F020 As BT_CheckBox
+    Friend WithEvents chk037BCP010F020 As BT_CheckBox
+    Friend WithEvents chk034BCP010F020 As BT_CheckBox
+    Friend WithEvents chk031BCP010F020 As BT_CheckBox
+    Friend WithEvents dte024BCP010F020 As BT_Date
+    Friend WithEvents lbl021BCP010F020 As System.Windows.Forms.Label
+    Friend WithEvents msk022BCP010F020 As BT_Mask
+    Friend WithEvents msk020BCP010F020 As BT_Mask
+    Friend WithEvents lbl017BCP010F020 As System.Windows.Forms.Label
+    Friend WithEvents num018BCP010F020 As BT_Number
+    Friend WithEvents num016BCP010F020 As BT_Number
+    Friend WithEvents dte030BCP010F020 As BT_Date
+    Friend WithEvents lbl029BCP010F020 As System.Windows.Forms.Label
+    Friend WithEvents dte028BCP010F020 As BT_Date
+    Friend WithEvents dte026BCP010F020 As BT_Date
+    Friend WithEvents lbl025BCP010F020 As System.Windows.Forms.Label
+    Friend WithEvents lbl036BCP010F020 As System.Windows.Forms.Label
+    Friend WithEvents cmb035BCP010F020 As BT_MultiComboBox
+    Friend WithEvents lbl033BCP010F020 As System.Windows.Forms.Label
+    Friend WithEvents cmb032BCP010F020 As BT_MultiComboBox
+    Friend WithEvents lbl040BCP010F020 As System.Windows.Forms.Label
+    Friend WithEvents cmb039BCP010F020 As BT_MultiComboBox
+    Friend WithEvents btn038BCP010F020 As System.Windows.Forms.Button
+    Friend WithEvents lbl063BCP010F020 As System.Windows.Forms.Label
+    Friend WithEvents cmb062BCP010F020 As BT_MultiComboBox
+    Friend WithEvents btn061BCP010F020 As System.Windows.Forms.Button
+    Friend WithEvents lbl059BCP010F020 As System.Windows.Forms.Label
+    Friend WithEvents cmb058BCP010F020 As BT_MultiComboBox
+    Friend WithEvents lbl056BCP010F020 As System.Windows.Forms.Label
+    Friend WithEvents cmb055BCP010F020 As BT_MultiComboBox
+    Friend WithEvents dte053BCP010F020 As BT_Date
+    Friend WithEvents lbl052BCP010F020 As System.Windows.Forms.Label
+    Friend WithEvents dte051BCP010F020 As BT_Date
+    Friend WithEvents dte049BCP010F020 As BT_Date
+    Friend WithEvents lbl048BCP010F020 As System.Windows.Forms.Label
+    Friend WithEvents dte047BCP010F020 As BT_Date
+    Friend WithEvents lbl044BCP010F020 As System.Windows.Forms.Label
+    Friend WithEvents msk045BCP010F020 As BT_Mask
+    Friend WithEvents msk043BCP010F020 As BT_Mask
+    Friend WithEvents chk060BCP010F020 As BT_CheckBox
+    Friend WithEvents chk057BCP010F020 As BT_CheckBox
+    Friend WithEvents chk054BCP010F020 As BT_CheckBox
+    Friend WithEvents chk050BCP010F020 As BT_CheckBox
+    Friend WithEvents chk046BCP010F020 As BT_CheckBox
+    Friend WithEvents chk042BCP010F020 As BT_CheckBox
+    Friend WithEvents lbl075BCP010F020 As System.Windows.Forms.Label
+    Friend WithEvents cmb074BCP010F020 As BT_MultiComboBox
+    Friend WithEvents lbl071BCP010F020 As System.Windows.Forms.Label
+    Friend WithEvents cmb070BCP010F020 As BT_MultiComboBox
+    Friend WithEvents chk073BCP010F020 As BT_CheckBox
+    Friend WithEvents chk069BCP010F020 As BT_CheckBox
+    Friend WithEvents dte068BCP010F020 As BT_Date
+    Friend WithEvents lbl067BCP010F020 As System.Windows.Forms.Label
+    Friend WithEvents dte066BCP010F020 As BT_Date
+
+End Class

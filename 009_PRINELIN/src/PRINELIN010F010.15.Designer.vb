@@ -1,0 +1,64 @@
+Partial Class PRINELIN010F010
+    Inherits PRINELIN000F010
+
+    Friend WithEvents txt320PRINELIN010F010 As XCM.BT_TextBox
+    Friend WithEvents lbl330PRINELIN010F010 As System.Windows.Forms.Label
+    Friend WithEvents btn328PRINELIN010F010 As System.Windows.Forms.Button
+    Friend WithEvents btn321PRINELIN010F010 As System.Windows.Forms.Button
+    Friend WithEvents btn318PRINELIN010F010 As System.Windows.Forms.Button
+    Friend WithEvents btn234PRINELIN010F010 As System.Windows.Forms.Button
+    Friend WithEvents btn241PRINELIN010F010 As System.Windows.Forms.Button
+    Friend WithEvents tab001PRINELIN010F010 As System.Windows.Forms.TabControl
+    Friend WithEvents grp350PRINELIN010F010 As System.Windows.Forms.GroupBox
+    Friend WithEvents cmb086PRINELIN010F010 As XCM.BT_MultiComboBox
+    Friend WithEvents cmb082PRINELIN010F010 As XCM.BT_MultiComboBox
+    Friend WithEvents lbl087PRINELIN010F010 As System.Windows.Forms.Label
+    Friend WithEvents lbl083PRINELIN010F010 As System.Windows.Forms.Label
+    Friend WithEvents cmb079PRINELIN010F010 As XCM.BT_MultiComboBox
+    Friend WithEvents lbl080PRINELIN010F010 As System.Windows.Forms.Label
+    Friend WithEvents chk085PRINELIN010F010 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk081PRINELIN010F010 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk078PRINELIN010F010 As System.Windows.Forms.CheckBox
+    Friend WithEvents txt088PRINELIN010F010 As XCM.BT_TextBox
+    Friend WithEvents txt084PRINELIN010F010 As XCM.BT_TextBox
+    Friend WithEvents btn092PRINELIN010F010 As System.Windows.Forms.Button
+    Friend WithEvents btn167PRINELIN010F010 As System.Windows.Forms.Button
+    Friend WithEvents btn209PRINELIN010F010 As System.Windows.Forms.Button
+    Friend WithEvents btn352PRINELIN010F010 As System.Windows.Forms.Button
+    Friend WithEvents btn351PRINELIN010F010 As System.Windows.Forms.Button
+    Friend WithEvents chk350PRINELIN010F010 As System.Windows.Forms.CheckBox
+    Friend WithEvents btn354PRINELIN010F010 As System.Windows.Forms.Button
+    Friend WithEvents btn353PRINELIN010F010 As System.Windows.Forms.Button
+    Friend WithEvents pnl355PRINELIN010F010 As System.Windows.Forms.Panel
+    Friend WithEvents pnl356PRINELIN010F010 As System.Windows.Forms.Panel
+    Friend WithEvents pnl358PRINELIN010F010 As System.Windows.Forms.Panel
+    Friend WithEvents pnl357PRINELIN010F010 As System.Windows.Forms.Panel
+    Friend WithEvents pnl361PRINELIN010F010 As System.Windows.Forms.Panel
+    Friend WithEvents pnl359PRINELIN010F010 As System.Windows.Forms.Panel
+    Friend WithEvents pnl362PRINELIN010F010 As System.Windows.Forms.Panel
+    Friend WithEvents pnl360PRINELIN010F010 As System.Windows.Forms.Panel
+    Friend WithEvents pnl365PRINELIN010F010 As System.Windows.Forms.Panel
+    Friend WithEvents pnl364PRINELIN010F010 As System.Windows.Forms.Panel
+    Friend WithEvents pnl368PRINELIN010F010 As System.Windows.Forms.Panel
+    Friend WithEvents pnl367PRINELIN010F010 As System.Windows.Forms.Panel
+    Friend WithEvents pnl374PRINELIN010F010 As System.Windows.Forms.Panel
+    Friend WithEvents pnl373PRINELIN010F010 As System.Windows.Forms.Panel
+    Friend WithEvents pnl375PRINELIN010F010 As System.Windows.Forms.Panel
+    Friend WithEvents pnl372PRINELIN010F010 As System.Windows.Forms.Panel
+    Friend WithEvents pnl371PRINELIN010F010 As System.Windows.Forms.Panel
+    Friend WithEvents pnl370PRINELIN010F010 As System.Windows.Forms.Panel
+    Friend WithEvents btn363PRINELIN010F010 As System.Windows.Forms.Button
+    Friend WithEvents btn369PRINELIN010F010 As System.Windows.Forms.Button
+    Friend WithEvents lbl052PRINELIN010F010 As System.Windows.Forms.Label
+    Friend WithEvents dte378PRINELIN010F010 As XCM.BT_Date
+    Friend WithEvents dte377PRINELIN010F010 As XCM.BT_Date
+    Friend WithEvents dte380PRINELIN010F010 As XCM.BT_Date
+    Friend WithEvents dte379PRINELIN010F010 As XCM.BT_Date
+    Friend WithEvents msk058PRINELIN010F010 As XCM.BT_Mask
+    Friend WithEvents msk090PRINELIN010F010 As XCM.BT_Mask
+    Friend WithEvents msk163PRINELIN010F010 As XCM.BT_Mask
+    Friend WithEvents msk207PRINELIN010F010 As XCM.BT_Mask
+    Friend WithEvents msk282PRINELIN010F010 As XCM.BT_Mask
+    Friend WithEvents spl381PRINELIN010F010 As System.Windows.Forms.SplitContainer
+
+End Class

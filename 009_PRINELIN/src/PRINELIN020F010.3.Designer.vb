@@ -1,0 +1,4 @@
+Partial Class PRINELIN020F010
+    Inherits PRINELIN000F010
+
+End Class

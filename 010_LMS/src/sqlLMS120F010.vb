@@ -1,0 +1,54 @@
+''' <summary>
+''' 貸出先マスタ用SQL
+''' </summary>
+Public Class sqlLMS120F010
+
+    ''' <summary>
+    ''' Replaced as text before running, since a SQL parameter cannot name a table. The INSERT lists
+    ''' no columns, so the table must hold item, lending destination, storage location, user and
+    ''' date in that order.
+    ''' </summary>
+    Public Const prmTABLENAME As String = "@TABLE_NAME"
+    ''' <summary>
+    ''' Items with a NULL MNGITEM_COPY_CD are never matched.
+    ''' </summary>
+    Public Const prmMNGITEM_CD As String = "@MNGITEM_CD"
+    ''' <summary>
+    ''' Run sqlDel before sqlIns with the same code, or each copy gets a second row.
+    ''' </summary>
+    Public Const prmLENDAIM_CD As String = "@LENDAIM_CD"
+    Public Const prmKEEPLCT_CD As String = "@KEEPLCT_CD"
+    Public Const prmLASTUPDUSER_CD As String = "@LASTUPDUSER_CD"
+    Public Const prmLASTUPD_DT As String = "@LASTUPD_DT"
+
+    ''' <summary>保管選択用のDELETE文</summary>
+    Public Const sqlDel As String = _
+         " DELETE FROM @TABLE_NAME" & _
+         " WHERE " & _
+         " ( (SELECT" & " MNGITEM_COPY_CD" & " FROM LTM_MNGITEM" & _
+         " WHERE @TABLE_NAME.MNGITEM_CD=LTM_MNGITEM.MNGITEM_CD)=@MNGITEM_CD )" & _
+         " AND @TABLE_NAME.LENDAIM_CD=@LENDAIM_CD"
+
+    ''' <summary>保管選択用のINSERT文</summary>
+    Public Const sqlIns As String = _
+           " INSERT INTO @TABLE_NAME" & _
+           " SELECT " & _
+           " LTM_MNGITEM.MNGITEM_CD ," & _
+           " @LENDAIM_CD, " & _
+           " @KEEPLCT_CD, " & _
+           " @LASTUPDUSER_CD, " & _
+           " @LASTUPD_DT" & _
+           " FROM LTM_MNGITEM" & _
+           " LEFT JOIN" & _
+           " (" & _
+           "            SELECT @TABLE_NAME.MNGITEM_CD" & _
+           "            FROM @TABLE_NAME" & _
+           "            WHERE @TABLE_NAME.MNGITEM_CD=@MNGITEM_CD) AS @TABLE_NAME" & _
+           " ON " & _
+           "  LTM_MNGITEM.MNGITEM_CD=@TABLE_NAME.MNGITEM_CD" & _
+           " WHERE ( (SELECT SUB.MNGITEM_COPY_CD" & _
+           " FROM LTM_MNGITEM SUB" & _
+           " WHERE LTM_MNGITEM.MNGITEM_CD=SUB.MNGITEM_CD)=@MNGITEM_CD )" & _
+           " AND @TABLE_NAME.MNGITEM_CD IS NULL"
+
+End Class
