@@ -1,0 +1,28 @@
+#!/usr/bin/env bash
+# 必要なパッケージの導入、BT4.sln のビルド、データベース サービス（SQL Server 代替）の起動とテストの実行
+set -euo pipefail
+cd "$(dirname "$0")"
+
+pkgs="mono-complete xvfb xauth fonts-ipafont postgresql unixodbc odbc-postgresql"
+missing=""
+for p in $pkgs; do
+    dpkg -s "$p" >/dev/null 2>&1 || missing="$missing $p"
+done
+if [ -n "$missing" ]; then
+    apt-get update
+    DEBIAN_FRONTEND=noninteractive apt-get install -y --no-install-recommends $missing
+fi
+
+dotnet build BT4.sln -nologo -v q
+
+started=""
+if ! stubs/SqlServer/service.sh status >/dev/null 2>&1; then
+    stubs/SqlServer/service.sh start
+    started=1
+fi
+rc=0
+MONO_IOMAP=all xvfb-run -a dotnet test tests/BT4.Tests/BT4.Tests.vbproj --no-build -nologo || rc=$?
+if [ -n "$started" ]; then
+    stubs/SqlServer/service.sh stop
+fi
+exit $rc
