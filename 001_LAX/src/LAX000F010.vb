@@ -34,7 +34,7 @@ Public Class LAX000F010
     End Property
 
     Private Sub LAX000F010_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        log(XCM.clsSysMst.logLevel.Info, "LAX000F010_FormClosing", "フォームクローズ START")
+        log(XCM.clsSysMst.logLevel.logNML, "LAX000F010_FormClosing", "フォームクローズ START")
 
         Try
 

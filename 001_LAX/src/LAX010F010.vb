@@ -11,7 +11,7 @@ Public Class LAX010F010
     ''' フォームロード
     ''' </summary>
     Private Sub LAX010F010_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        log(logLevel.trace, "LAX010F010_Load", "フォームロード START")
+        log(logLevel.logDBG, "LAX010F010_Load", "フォームロード START")
         Try
 
             ' 二重起動チェック処理
@@ -35,7 +35,7 @@ Public Class LAX010F010
     ''' フォームクローズ
     ''' </summary>
     Private Sub LAX010F010_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        log(logLevel.trace, "LAX010F010_FormClosing", "フォームクローズ START")
+        log(logLevel.logDBG, "LAX010F010_FormClosing", "フォームクローズ START")
         Try
             ' pbExclusive is set only after setStartStatus succeeds, so a copy refused at load
             ' never deletes the start status held by the copy already running.
@@ -53,7 +53,7 @@ Public Class LAX010F010
     ''' 貸出履歴削除ボタンクリック
     ''' </summary>
     Private Sub btn001LAX010F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn001LAX010F010.Click
-        log(logLevel.trace, "btn001LAX010F010_Click", "貸出履歴削除ボタンクリック START")
+        log(logLevel.logDBG, "btn001LAX010F010_Click", "貸出履歴削除ボタンクリック START")
         Dim FormObj As LAX020F010 = Nothing
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -75,7 +75,7 @@ Public Class LAX010F010
     ''' 終了クリック
     ''' </summary>
     Private Sub btn004LAX000F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn004LAX000F010.Click
-        log(logLevel.trace, "btn004LAX000F010_Click", "閉じるボタンクリック START")
+        log(logLevel.logDBG, "btn004LAX000F010_Click", "閉じるボタンクリック START")
         Try
             ' 終了処理
             EndProc()
@@ -92,7 +92,7 @@ Public Class LAX010F010
     ''' 終了処理
     ''' </summary>
     Private Sub EndProc()
-        log(logLevel.debug, "EndProc", "終了処理 START")
+        log(logLevel.logDBG, "EndProc", "終了処理 START")
 
         Try
             Me.Close()
@@ -111,7 +111,7 @@ Public Class LAX010F010
     ''' F12キークリック処理
     ''' </summary>
     Public Overrides Function F12KeyProc() As Boolean
-        log(logLevel.trace, "F12KeyProc", "F12キークリック START")
+        log(logLevel.logDBG, "F12KeyProc", "F12キークリック START")
         Try
             ' This form is closed before the base class handles F12; the base result is returned
             ' unchanged.

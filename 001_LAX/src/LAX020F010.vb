@@ -33,7 +33,7 @@ Public Class LAX020F010
     '   戻値：なし
     '----------------------------------------------------------------------------
     Private Sub LAX020F010_Load(sender As Object, e As EventArgs) Handles Me.Load
-        Call log(logLevel.Info, "LAX020F010_Load", "フォームロード START")
+        Call log(logLevel.logNML, "LAX020F010_Load", "フォームロード START")
 
         Try
             ' The owner is required when closing, because FormClosing calls it to return to the
@@ -61,7 +61,7 @@ Public Class LAX020F010
     '   戻値：なし
     '----------------------------------------------------------------------------
     Private Sub LAX020F010_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        Call log(logLevel.Info, "LAX020F010_FormClosing", "フォームクローズ START")
+        Call log(logLevel.logNML, "LAX020F010_FormClosing", "フォームクローズ START")
 
         Try
             ' 前の画面を検索可能にする
@@ -81,7 +81,7 @@ Public Class LAX020F010
     '   戻値：なし
     '----------------------------------------------------------------------------
     Private Sub btn001LAX020F010_Click(sender As Object, e As System.EventArgs) Handles btn001LAX020F010.Click
-        Call log(logLevel.Info, "btn001LAX020F010_Click", "実行ボタンクリック START")
+        Call log(logLevel.logNML, "btn001LAX020F010_Click", "実行ボタンクリック START")
 
         Try
 
@@ -115,7 +115,7 @@ Public Class LAX020F010
     '   戻値：なし
     '----------------------------------------------------------------------------
     Private Sub btn004LAX000F010_Click(sender As Object, e As System.EventArgs) Handles btn004LAX000F010.Click
-        Call log(logLevel.Info, "btn004LAX000F010_Click", "閉じるボタンクリック START")
+        Call log(logLevel.logNML, "btn004LAX000F010_Click", "閉じるボタンクリック START")
 
         Try
             '終了処理
@@ -136,9 +136,9 @@ Public Class LAX020F010
         ' Logs at Info only when the user changes the option. During Load the control cannot take
         ' focus yet, so that change logs at Debug.
         If Not sender Is Nothing AndAlso TypeOf sender Is Control AndAlso CType(sender, Control).CanFocus Then
-            log(logLevel.Info, "btn004LAX000F010_Click", "閉じるボタンクリック START")
+            log(logLevel.logNML, "btn004LAX000F010_Click", "閉じるボタンクリック START")
         Else
-            log(logLevel.Debug, "btn004LAX000F010_Click", "閉じるボタンクリック START")
+            log(logLevel.logDBG, "btn004LAX000F010_Click", "閉じるボタンクリック START")
         End If
 
         Try
@@ -155,7 +155,7 @@ Public Class LAX020F010
     '   戻値：入力チェック結果  - True:正常、False:エラー
     '----------------------------------------------------------------------------
     Private Function chkData() As Boolean
-        Call log(logLevel.Debug, "chkData", "入力チェック START")
+        Call log(logLevel.logDBG, "chkData", "入力チェック START")
 
         Try
             '*********************************************************************
@@ -196,7 +196,7 @@ Public Class LAX020F010
     '   戻値：なし
     '----------------------------------------------------------------------------
     Private Sub EndProc()
-        Call log(logLevel.Debug, "EndProc", "終了処理 START")
+        Call log(logLevel.logDBG, "EndProc", "終了処理 START")
 
         Try
 
@@ -216,7 +216,7 @@ Public Class LAX020F010
     '   戻値：なし
     '----------------------------------------------------------------------------
     Private Sub exeProc()
-        Call log(logLevel.Debug, "exeProc", "実行メソッド START")
+        Call log(logLevel.logDBG, "exeProc", "実行メソッド START")
 
         Dim dtLendInfoLock As System.Data.DataTable = Nothing
         Dim lngGetCnt As Long = 0L
@@ -372,7 +372,7 @@ Public Class LAX020F010
     Private Function exeLendDel(ByVal db As clsDB, ByVal pPatient As String, ByVal pMngCd As String, ByVal pSerial As Integer, ByVal pLendSerial As Integer) As Boolean
         ' Locks one loan row and deletes it within the caller's transaction. Returns False only
         ' when the lock cannot be taken at once; other errors propagate so the caller rolls back.
-        Call log(logLevel.Debug, "exeLendDel", "貸出情報削除（レコードロック→削除） START")
+        Call log(logLevel.logDBG, "exeLendDel", "貸出情報削除（レコードロック→削除） START")
 
         Dim arlLendInfoLock As System.Collections.ArrayList = Nothing
 
@@ -417,10 +417,10 @@ Public Class LAX020F010
                         " AND SERIAL_NO =@SERIAL_NO" & _
                         " AND LENDSERIAL_NO =@LENDSERIAL_NO")
 
-                .setParam("@PATIENTNO", SqlDbType.Decimal, 5)
-                .setParam("@MNGITEM_CD", SqlDbType.Char, 5)
-                .setParam("@SERIAL_NO", SqlDbType.Decimal, 0)
-                .setParam("@LENDSERIAL_NO", SqlDbType.Decimal, 0)
+                .setParam("@PATIENTNO", clsDB.Enum_dbType.STRING)
+                .setParam("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
+                .setParam("@SERIAL_NO", clsDB.Enum_dbType.INTEGER)
+                .setParam("@LENDSERIAL_NO", clsDB.Enum_dbType.INTEGER)
 
                 .setVal("@PATIENTNO", pPatient)
                 .setVal("@MNGITEM_CD", pMngCd)
@@ -452,10 +452,10 @@ Public Class LAX020F010
                             " AND SERIAL_NO =@SERIAL_NO" & _
                             " AND LENDSERIAL_NO =@LENDSERIAL_NO")
 
-                    .setParam("@PATIENTNO", SqlDbType.Decimal, 5)
-                    .setParam("@MNGITEM_CD", SqlDbType.Char, 5)
-                    .setParam("@SERIAL_NO", SqlDbType.Decimal, 0)
-                    .setParam("@LENDSERIAL_NO", SqlDbType.Decimal, 0)
+                    .setParam("@PATIENTNO", clsDB.Enum_dbType.STRING)
+                    .setParam("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
+                    .setParam("@SERIAL_NO", clsDB.Enum_dbType.INTEGER)
+                    .setParam("@LENDSERIAL_NO", clsDB.Enum_dbType.INTEGER)
 
                     .setVal("@PATIENTNO", pPatient)
                     .setVal("@MNGITEM_CD", pMngCd)
@@ -484,7 +484,7 @@ Public Class LAX020F010
     '   戻値：なし
     '----------------------------------------------------------------------------
     Private Sub setCtlStatus(ByVal pStatus As Boolean)
-        Call log(logLevel.Debug, "setCtlStatus", "チェックボックス変更時のコントロールのEnabled設定 START")
+        Call log(logLevel.logDBG, "setCtlStatus", "チェックボックス変更時のコントロールのEnabled設定 START")
 
         Try
 
@@ -512,7 +512,7 @@ Public Class LAX020F010
     '   戻値：True:成功、False:失敗
     '----------------------------------------------------------------------------
     Public Overrides Function F12KeyProc() As Boolean
-        Call log(logLevel.Info, "F12KeyProc", "F12キークリック START")
+        Call log(logLevel.logNML, "F12KeyProc", "F12キークリック START")
 
         Try
             ' 閉じるFunction実行
@@ -532,7 +532,7 @@ Public Class LAX020F010
     '   戻値：True:成功、False:失敗
     '----------------------------------------------------------------------------
     Public Overrides Function F7KeyProc() As Boolean
-        Call log(logLevel.Info, "F7KeyProc", "F7キークリック START")
+        Call log(logLevel.logNML, "F7KeyProc", "F7キークリック START")
 
         Try
             '入力チェック

@@ -108,7 +108,7 @@ Public MustInherit Class BasePatientInfoClient
     ''' </remarks>
     Private Function getXMLurl() As datODBCConfig
         '2012/04/05 ODBC設定方法変更に伴う修正　変更　START
-        logEx(logLevel.FINE, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, System.Reflection.MethodBase.GetCurrentMethod.Name, "医事システム連携", "継承元", "初期値ファイルのURL読み込み Start")
+        logEx(logLevel.logDBG, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, System.Reflection.MethodBase.GetCurrentMethod.Name, "医事システム連携", "継承元", "初期値ファイルのURL読み込み Start")
         '2012/04/05 ODBC設定方法変更に伴う修正　変更　END
         Dim config As System.Configuration.Configuration
         Dim filePath As String

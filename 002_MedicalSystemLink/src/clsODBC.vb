@@ -1132,7 +1132,7 @@ Public Class clsODBC
             End If
             Do While outstr.Length > 0
                 buf = clsMisc.fMidB(outstr, 0, 1024)
-                clsSysMst.logEx(clsSysMst.logLevel.Exceptions, strAssemblyName, sourceName, "-", "-", "-", buf)
+                clsSysMst.logEx(clsSysMst.logLevel.logERR, strAssemblyName, sourceName, "-", "-", "-", buf)
                 outstr = outstr.Substring(buf.Length)
             Loop
 
@@ -1146,7 +1146,7 @@ Public Class clsODBC
                 outstr = sbBuild.ToString()
                 Do While outstr.Length > 0
                     buf = clsMisc.fMidB(outstr, 0, 1024)
-                    clsSysMst.logEx(clsSysMst.logLevel.Exceptions, strAssemblyName, sourceName, "-", "-", "-", buf)
+                    clsSysMst.logEx(clsSysMst.logLevel.logERR, strAssemblyName, sourceName, "-", "-", "-", buf)
                     outstr = outstr.Substring(buf.Length)
                 Loop
             End If
@@ -1183,7 +1183,7 @@ Public Class clsODBC
 
             Do While outstr.Length > 0
                 buf = clsMisc.fMidB(outstr, 0, 1000)
-                clsSysMst.logEx(clsSysMst.logLevel.Exceptions, strAssemblyName, sourceName, "-", "-", "-", buf)
+                clsSysMst.logEx(clsSysMst.logLevel.logERR, strAssemblyName, sourceName, "-", "-", "-", buf)
                 outstr = outstr.Substring(buf.Length)
             Loop
 
@@ -1196,7 +1196,7 @@ Public Class clsODBC
                 outstr = sbBuild.ToString()
                 Do While outstr.Length > 0
                     buf = clsMisc.fMidB(outstr, 0, 1000)
-                    clsSysMst.logEx(clsSysMst.logLevel.Exceptions, strAssemblyName, sourceName, "-", "-", "-", buf)
+                    clsSysMst.logEx(clsSysMst.logLevel.logERR, strAssemblyName, sourceName, "-", "-", "-", buf)
                     outstr = outstr.Substring(buf.Length)
                 Loop
             End If

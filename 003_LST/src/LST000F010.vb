@@ -52,7 +52,7 @@ Public Class LST000F010
 
     Private Sub btn008LST000F010_Click(sender As System.Object, e As System.EventArgs) Handles btn008LST000F010.Click
 
-        log(logLevel.INFO, "btn008LST000F010_Click", "終了ボタンクリック Start")
+        log(logLevel.logNML, "btn008LST000F010_Click", "終了ボタンクリック Start")
 
         Try
             EndProc()
@@ -66,7 +66,7 @@ Public Class LST000F010
     '===============================================================================
     Protected Sub EndProc()
 
-        log(logLevel.WARNING, "EndProc", "終了処理 Start")
+        log(logLevel.logERR, "EndProc", "終了処理 Start")
 
         Try
             ' Auto-validation is turned off so a control that fails validation cannot block
@@ -88,7 +88,7 @@ Public Class LST000F010
     '戻り値   : True  -  処理成功
     '===============================================================================
     Public Overrides Function F12KeyProc() As Boolean
-        log(logLevel.INFO, "F12KeyProc", "Ｆ１２キー押下処理 Start")
+        log(logLevel.logNML, "F12KeyProc", "Ｆ１２キー押下処理 Start")
 
         Try
             EndProc()

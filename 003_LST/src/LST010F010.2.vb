@@ -65,7 +65,7 @@ Partial Public Class LST010F010
     ''' </summary>
     Private Sub LST010F010_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        log(XCM.clsSysMst.logLevel.TRC, "LST010F010_Load", "画面ロード Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "LST010F010_Load", "画面ロード Start")
 
         Try
             Dim lastYear As Integer
@@ -161,7 +161,7 @@ Partial Public Class LST010F010
 #Region "Shownイベント"
     Private Sub LST010F010_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
 
-        log(XCM.clsSysMst.logLevel.TRC, "LST010F010_Shown", "フォームが開いた時 Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "LST010F010_Shown", "フォームが開いた時 Start")
 
         Try
             '保持された前回の値を呼ぶ
@@ -184,7 +184,7 @@ Partial Public Class LST010F010
 #Region "FormClosingイベント"
     Private Sub LST010F010_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 
-        log(XCM.clsSysMst.logLevel.TRC, "LST010F010_FormClosing", "フォームを閉じる時 Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "LST010F010_FormClosing", "フォームを閉じる時 Start")
 
         Try
             '終了処理
@@ -241,9 +241,9 @@ Partial Public Class LST010F010
         ' A focused button means the user clicked it, so it is logged at trace level. Changes made
         ' in code are logged at debug level only.
         If rdo.Focused Then
-            log(XCM.clsSysMst.logLevel.TRC, "rdo021LST010F010_CheckedChanged", "帳票選択変更時（貸出件数:借用者部門×貸出目的） Start")
+            log(XCM.clsSysMst.logLevel.logDBG, "rdo021LST010F010_CheckedChanged", "帳票選択変更時（貸出件数:借用者部門×貸出目的） Start")
         Else
-            log(XCM.clsSysMst.logLevel.DBG, "rdo021LST010F010_CheckedChanged", "帳票選択変更時（貸出件数:借用者部門×貸出目的） Start")
+            log(XCM.clsSysMst.logLevel.logDBG, "rdo021LST010F010_CheckedChanged", "帳票選択変更時（貸出件数:借用者部門×貸出目的） Start")
         End If
         Try
             ' pEvent is updated even for the button being unchecked; the following call on the
@@ -266,9 +266,9 @@ Partial Public Class LST010F010
         Dim rdo As XCM.BT_RadioButton = DirectCast(sender, XCM.BT_RadioButton)
 
         If rdo.Focused Then
-            log(XCM.clsSysMst.logLevel.TRC, "rdo023LST010F010_CheckedChanged", "帳票選択変更時（貸出件数:貸出目的×貸出月） Start")
+            log(XCM.clsSysMst.logLevel.logDBG, "rdo023LST010F010_CheckedChanged", "帳票選択変更時（貸出件数:貸出目的×貸出月） Start")
         Else
-            log(XCM.clsSysMst.logLevel.DBG, "rdo023LST010F010_CheckedChanged", "帳票選択変更時（貸出件数:貸出目的×貸出月） Start")
+            log(XCM.clsSysMst.logLevel.logDBG, "rdo023LST010F010_CheckedChanged", "帳票選択変更時（貸出件数:貸出目的×貸出月） Start")
         End If
         Try
             pEvent = Enum_Event.PrintModeSelect
@@ -289,9 +289,9 @@ Partial Public Class LST010F010
         Dim rdo As XCM.BT_RadioButton = DirectCast(sender, XCM.BT_RadioButton)
 
         If rdo.Focused Then
-            log(XCM.clsSysMst.logLevel.TRC, "rdo033LST010F010_CheckedChanged", "帳票選択変更時（未返却件数:借用者部門×貸出月） Start")
+            log(XCM.clsSysMst.logLevel.logDBG, "rdo033LST010F010_CheckedChanged", "帳票選択変更時（未返却件数:借用者部門×貸出月） Start")
         Else
-            log(XCM.clsSysMst.logLevel.DBG, "rdo033LST010F010_CheckedChanged", "帳票選択変更時（未返却件数:借用者部門×貸出月） Start")
+            log(XCM.clsSysMst.logLevel.logDBG, "rdo033LST010F010_CheckedChanged", "帳票選択変更時（未返却件数:借用者部門×貸出月） Start")
         End If
         Try
             pEvent = Enum_Event.PrintModeSelect
@@ -312,9 +312,9 @@ Partial Public Class LST010F010
         Dim rdo As XCM.BT_RadioButton = DirectCast(sender, XCM.BT_RadioButton)
 
         If rdo.Focused Then
-            log(XCM.clsSysMst.logLevel.TRC, "rdo035LST010F010_CheckedChanged", "帳票選択変更時（未返却件数:貸出目的×貸出月） Start")
+            log(XCM.clsSysMst.logLevel.logDBG, "rdo035LST010F010_CheckedChanged", "帳票選択変更時（未返却件数:貸出目的×貸出月） Start")
         Else
-            log(XCM.clsSysMst.logLevel.DBG, "rdo035LST010F010_CheckedChanged", "帳票選択変更時（未返却件数:貸出目的×貸出月） Start")
+            log(XCM.clsSysMst.logLevel.logDBG, "rdo035LST010F010_CheckedChanged", "帳票選択変更時（未返却件数:貸出目的×貸出月） Start")
         End If
         Try
 
@@ -336,9 +336,9 @@ Partial Public Class LST010F010
         Dim rdo As XCM.BT_RadioButton = DirectCast(sender, XCM.BT_RadioButton)
 
         If rdo.Focused Then
-            log(XCM.clsSysMst.logLevel.TRC, "rdo042LST010F010_CheckedChanged", "帳票選択変更時（業務量統計） Start")
+            log(XCM.clsSysMst.logLevel.logDBG, "rdo042LST010F010_CheckedChanged", "帳票選択変更時（業務量統計） Start")
         Else
-            log(XCM.clsSysMst.logLevel.DBG, "rdo042LST010F010_CheckedChanged", "帳票選択変更時（業務量統計） Start")
+            log(XCM.clsSysMst.logLevel.logDBG, "rdo042LST010F010_CheckedChanged", "帳票選択変更時（業務量統計） Start")
         End If
 
 
@@ -359,7 +359,7 @@ Partial Public Class LST010F010
 #Region "修正ボタンクリックイベント"
     Private Sub btn047LST010F010_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn047LST010F010.Click
 
-        log(XCM.clsSysMst.logLevel.TRC, "btn047LST010F010_Click", "修正ボタンクリック時 Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "btn047LST010F010_Click", "修正ボタンクリック時 Start")
 
 
         Try
@@ -393,7 +393,7 @@ Partial Public Class LST010F010
 
     Private Sub btn048LST010F010_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn048LST010F010.Click
 
-        log(XCM.clsSysMst.logLevel.TRC, "btn048LST010F010_Click", "初期化ボタンクリック時 Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "btn048LST010F010_Click", "初期化ボタンクリック時 Start")
 
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -423,7 +423,7 @@ Partial Public Class LST010F010
 #Region "保存ボタンクリックイベント"
     Private Sub btn049LST010F010_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn049LST010F010.Click
 
-        log(XCM.clsSysMst.logLevel.TRC, "btn049LST010F010_Click", "保存ボタンクリック時 Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "btn049LST010F010_Click", "保存ボタンクリック時 Start")
 
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -466,7 +466,7 @@ Partial Public Class LST010F010
 
     Private Sub btn050LST010F010_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn050LST010F010.Click
 
-        log(XCM.clsSysMst.logLevel.TRC, "btn050LST010F010_Click", "取消ボタンクリック時 Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "btn050LST010F010_Click", "取消ボタンクリック時 Start")
 
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -494,7 +494,7 @@ Partial Public Class LST010F010
 
 #Region "テンプレートファイル参照"
     Private Sub btn063LST010F010_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn063LST010F010.Click
-        log(XCM.clsSysMst.logLevel.TRC, "btn063LST010F010_Click", "テンプレートファイルダイアログクリック時 Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "btn063LST010F010_Click", "テンプレートファイルダイアログクリック時 Start")
 
         Try
             Dim pPath As String
@@ -533,9 +533,9 @@ Partial Public Class LST010F010
     ''' </summary>
     Private Sub txt062LST010F010_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt062LST010F010.Validated
         If DirectCast(sender, XCM.BT_TextBox).CanFocus() Then
-            log(XCM.clsSysMst.logLevel.TRC, "txt062LST010F010_Validated", "テンプレートファイル名検証後 Start")
+            log(XCM.clsSysMst.logLevel.logDBG, "txt062LST010F010_Validated", "テンプレートファイル名検証後 Start")
         Else
-            log(XCM.clsSysMst.logLevel.DBG, "txt062LST010F010_Validated", "テンプレートファイル名検証後 Start")
+            log(XCM.clsSysMst.logLevel.logDBG, "txt062LST010F010_Validated", "テンプレートファイル名検証後 Start")
         End If
 
         Try
@@ -558,7 +558,7 @@ Partial Public Class LST010F010
 #Region "プレビューボタンクリックイベント"
     Private Sub btn004LST000F010_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn004LST000F010.Click
 
-        log(XCM.clsSysMst.logLevel.TRC, "btn004LST000F010_Click", "プレビューボタンクリック時 Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "btn004LST000F010_Click", "プレビューボタンクリック時 Start")
 
         Try
 
@@ -596,7 +596,7 @@ Partial Public Class LST010F010
     Private Sub btn005LST000F010_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn005LST000F010.Click
 
 
-        log(XCM.clsSysMst.logLevel.TRC, "btn005LST000F010_Click", "印刷ボタンクリック時 Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "btn005LST000F010_Click", "印刷ボタンクリック時 Start")
 
         Try
             If Not ChkPrintCondition() Then Exit Sub
@@ -629,7 +629,7 @@ Partial Public Class LST010F010
 
     Private Sub btn006LST000F010_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn006LST000F010.Click
 
-        log(XCM.clsSysMst.logLevel.TRC, "btn006LST000F010_Click", "EXCELボタンクリック時 Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "btn006LST000F010_Click", "EXCELボタンクリック時 Start")
 
         Try
             If Not ChkPrintCondition() Then Exit Sub
@@ -670,7 +670,7 @@ Partial Public Class LST010F010
 
     Private Sub btn007LST000F010_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn007LST000F010.Click
 
-        log(XCM.clsSysMst.logLevel.TRC, "btn007LST000F010_Click", "CSV出力ボタンクリック時 Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "btn007LST000F010_Click", "CSV出力ボタンクリック時 Start")
 
         Try
 
@@ -729,7 +729,7 @@ Partial Public Class LST010F010
 
         ' Logging and error handling go through the top-level frmBase rather than this form's own
         ' members.
-        CType(Me.TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.TRC, "btn66LST010F010_Click", "管理物ボタンクリックイベント")
+        CType(Me.TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.logDBG, "btn66LST010F010_Click", "管理物ボタンクリックイベント")
 
         Try
             Me.Cursor = Cursors.WaitCursor

@@ -9,7 +9,7 @@ Partial Public Class LST010F010
     ''' depends only on eventType and authority, not on the previous state of the screen.
     ''' </summary>
     Private Sub SetControlStyle(ByVal eventType As Enum_Event, Optional ByVal printType As clsLST010F010.Enum_PrintMode = clsLST010F010.Enum_PrintMode.None)
-        log(clsSysMst.logLevel.DEBUG, "SetControlStyle", "コントロールスタイル設定 Start")
+        log(clsSysMst.logLevel.logDBG, "SetControlStyle", "コントロールスタイル設定 Start")
         Try
             'コントロールスタイル設定は各画面処理の整合性維持のための設定であるが、同時に誤操作回避を目的とした設定である。
             '実務上必要な操作もスタイル設定で制限するのかの判断は別途必要であるが、要件定義では全てのコントロールに対し、
@@ -226,7 +226,7 @@ Partial Public Class LST010F010
     '** 表選択クリア
     '**************************************
     Private Sub ClearRadioButton(ByVal tlp As TableLayoutPanel)
-        log(clsSysMst.logLevel.DEBUG, "ClearRadioButton", "表選択クリア Start")
+        log(clsSysMst.logLevel.logDBG, "ClearRadioButton", "表選択クリア Start")
         Try
             Dim ctl As Control
             'テーブルレイアウトパネル内の継承元が"RadioButton"のコントロールを判定し、
@@ -249,7 +249,7 @@ Partial Public Class LST010F010
 
 #Region "統計定義マスタ取得及びコントロール設定処理"
     Private Function SetControlValueFromDefinition(ByVal pbPriorToDefault As Boolean) As Boolean
-        log(clsSysMst.logLevel.DEBUG, "SetControlValueFromDefinition", "統計定義マスタ取得及びコントロール設定処理 Start")
+        log(clsSysMst.logLevel.logDBG, "SetControlValueFromDefinition", "統計定義マスタ取得及びコントロール設定処理 Start")
         Dim objDefinitionList As ArrayList = Nothing
         Dim objDefinitionFromMaster As datLST010F010_STATISTICS_DEFINITION = Nothing
         Dim objDefinitionFromMasterDefault As datLST010F010_STATISTICS_DEFINITION = Nothing
@@ -337,7 +337,7 @@ Partial Public Class LST010F010
 
 #Region "シート名設定処理"
     Private Function SetSheetCombo(ByVal pFilename As String) As Boolean
-        log(clsSysMst.logLevel.DEBUG, "SetSheetCombo", "シート名設定処理 Start")
+        log(clsSysMst.logLevel.logDBG, "SetSheetCombo", "シート名設定処理 Start")
         Dim lArray As ArrayList = Nothing
         Dim dtComboData As New DataTable
         Dim dtRow As DataRow
@@ -398,7 +398,7 @@ Partial Public Class LST010F010
 
 #Region "個別設定情報取得"
     Private Function GetIndividualData(Optional ByVal pOrigin As datLST010F010_STATISTICS_DEFINITION = Nothing) As datLST010F010_STATISTICS_DEFINITION
-        log(clsSysMst.logLevel.DEBUG, "GetIndividualData", "個別設定情報取得 Start")
+        log(clsSysMst.logLevel.logDBG, "GetIndividualData", "個別設定情報取得 Start")
         Dim tmpData As New datLST010F010_STATISTICS_DEFINITION
         Try
             If pOrigin Is Nothing Then
@@ -431,7 +431,7 @@ Partial Public Class LST010F010
 
 #Region "個別設定情報取得"
     Private Function IsDifferentIndivisualData() As Boolean
-        log(clsSysMst.logLevel.DEBUG, "IsDifferentIndivisualData", "個別設定情報取得 Start")
+        log(clsSysMst.logLevel.logDBG, "IsDifferentIndivisualData", "個別設定情報取得 Start")
         Dim isDifferent As Boolean = False
         Dim tmpData As datLST010F010_STATISTICS_DEFINITION
         Try
@@ -462,7 +462,7 @@ Partial Public Class LST010F010
 
 #Region "出力条件のチェック"
     Private Function ChkPrintCondition() As Boolean
-        log(clsSysMst.logLevel.DEBUG, "ChkPrintCondition", "出力条件のチェック Start")
+        log(clsSysMst.logLevel.logDBG, "ChkPrintCondition", "出力条件のチェック Start")
         '変数宣言
         Dim blnDllAbst As Boolean = False
 
@@ -504,7 +504,7 @@ Partial Public Class LST010F010
 
 #Region "出力条件（日付）のチェック"
     Private Sub ChkPrintConditionDate(ByVal pDateText As String, ByVal pIntervalText As String, ByRef pDteFrom As BT_Date, ByRef pDteTo As BT_Date)
-        log(clsSysMst.logLevel.DEBUG, "ChkPrintConditionDate", "出力条件（日付）のチェック Start")
+        log(clsSysMst.logLevel.logDBG, "ChkPrintConditionDate", "出力条件（日付）のチェック Start")
         Try
             '開始日　必須チェック
             If pDteFrom.Text = Nothing Then
@@ -535,7 +535,7 @@ Partial Public Class LST010F010
 
 #Region "個別設定情報のチェック"
     Private Function ChkIndividualData() As Boolean
-        log(clsSysMst.logLevel.DEBUG, "ChkIndividualData", "個別設定情報のチェック Start")
+        log(clsSysMst.logLevel.logDBG, "ChkIndividualData", "個別設定情報のチェック Start")
         Dim outFlg As Boolean = True
         Try
             '台帳タイトル必須チェック
@@ -577,7 +577,7 @@ Partial Public Class LST010F010
 
 #Region "統計定義の更新"
     Private Function UpdStatisticsDefinition() As Boolean
-        log(clsSysMst.logLevel.DEBUG, "UpdStatisticsDefinition", "統計定義の更新 Start")
+        log(clsSysMst.logLevel.logDBG, "UpdStatisticsDefinition", "統計定義の更新 Start")
         Dim retBln As Boolean = False
         Try
             'データが空の場合、保存しようとしているデータは取得したものでないため、新規追加する
@@ -605,7 +605,7 @@ Partial Public Class LST010F010
 
 #Region "統計データ取得"
     Private Function GetStatisticsData() As Boolean
-        log(clsSysMst.logLevel.DEBUG, "GetStatisticsData", "統計データ取得 Start")
+        log(clsSysMst.logLevel.logDBG, "GetStatisticsData", "統計データ取得 Start")
         Dim retBln As Boolean = False
         Try
             '表示対象データを保持する領域を生成
@@ -639,7 +639,7 @@ Partial Public Class LST010F010
 
 #Region "貸出目的の取得"
     Private Function GetLendAim(ByVal pbDspAbbreviatedNm As Boolean) As DataTable
-        log(clsSysMst.logLevel.DEBUG, "GetLendAim", "貸出目的の取得 Start")
+        log(clsSysMst.logLevel.logDBG, "GetLendAim", "貸出目的の取得 Start")
         Dim retTable As DataTable = Nothing
         Dim vColumn As String
 

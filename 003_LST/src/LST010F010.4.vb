@@ -83,7 +83,7 @@ Partial Public Class LST010F010
     ''' <remarks></remarks>
     Private Function GetMngItem() As DataTable
 
-        log(clsSysMst.logLevel.DEBUG, "GetMngItem", "管理物コードの取得 Start")
+        log(clsSysMst.logLevel.logDBG, "GetMngItem", "管理物コードの取得 Start")
 
         Dim supDtMngItem As DataTable = Nothing
         Dim itemNm As String
@@ -151,7 +151,7 @@ Partial Public Class LST010F010
     ''' <remarks></remarks>
     Private Function GetBorrowerDiv() As DataTable
 
-        log(clsSysMst.logLevel.DEBUG, "GetBorrowerDiv", "借用者部門の取得 Start")
+        log(clsSysMst.logLevel.logDBG, "GetBorrowerDiv", "借用者部門の取得 Start")
 
         Dim supDtBorrowerDiv As DataTable = Nothing
 
@@ -200,7 +200,7 @@ Partial Public Class LST010F010
     ''' <remarks></remarks>
     Private Function GetStaff() As DataTable
 
-        log(clsSysMst.logLevel.DEBUG, "GetStaff", "職員の取得 Start")
+        log(clsSysMst.logLevel.logDBG, "GetStaff", "職員の取得 Start")
 
         Dim supDtStaff As DataTable = Nothing
 
@@ -251,7 +251,7 @@ Partial Public Class LST010F010
     ''' <remarks></remarks>
     Private Function GetCount(ByVal pSql As String, ByVal pbBackDtNull As Boolean) As DataTable
 
-        log(clsSysMst.logLevel.DEBUG, "GetCount", "件数を取得（業務量統計以外） Start")
+        log(clsSysMst.logLevel.logDBG, "GetCount", "件数を取得（業務量統計以外） Start")
 
         Dim dt As DataTable = Nothing
         Dim sSql As String
@@ -271,11 +271,11 @@ Partial Public Class LST010F010
                 db.setSQLDa(sSql, False)
                 ' pSql must use these three parameter names. The statement decides whether the
                 ' date bounds are inclusive.
-                db.setParamDa("@MNGITEM_CD", DBParamDataType.dtTxt_1)
+                db.setParamDa("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
                 db.setValDa("@MNGITEM_CD", Me.cmb003LST010F010.Text)
-                db.setParamDa("@ISSUE_DT_FROM", DBParamDataType.dtDate)
+                db.setParamDa("@ISSUE_DT_FROM", clsDB.Enum_dbType.DATE)
                 db.setValDa("@ISSUE_DT_FROM", Me.dte007LST010F010.DateValue)
-                db.setParamDa("@ISSUE_DT_TO", DBParamDataType.dtDate)
+                db.setParamDa("@ISSUE_DT_TO", clsDB.Enum_dbType.DATE)
                 db.setValDa("@ISSUE_DT_TO", Me.dte009LST010F010.DateValue)
                 db.execQueryDa(dt)
             End Using
@@ -296,7 +296,7 @@ Partial Public Class LST010F010
     ''' <remarks></remarks>
     Private Function GetCountStatisticsOnBusiness(ByVal pSql As String) As DataTable
 
-        log(clsSysMst.logLevel.DEBUG, "GetCountStatisticsOnBusiness", "件数を取得（業務量統計用） Start")
+        log(clsSysMst.logLevel.logDBG, "GetCountStatisticsOnBusiness", "件数を取得（業務量統計用） Start")
 
         Dim dt As DataTable = Nothing
 
@@ -305,11 +305,11 @@ Partial Public Class LST010F010
 
             Using db As New XCM.clsDB(ctlConfigData, False)
                 db.setSQLDa(pSql, False)
-                db.setParamDa("@BASE_DT_FROM", DBParamDataType.dtDate)
+                db.setParamDa("@BASE_DT_FROM", clsDB.Enum_dbType.DATE)
                 ' This count uses its own date range, with dte039 as start and dte041 as end, not
                 ' the issue-date range of the other statistics. It binds no item code.
                 db.setValDa("@BASE_DT_FROM", Me.dte039LST010F010.DateValue)
-                db.setParamDa("@BASE_DT_TO", DBParamDataType.dtDate)
+                db.setParamDa("@BASE_DT_TO", clsDB.Enum_dbType.DATE)
                 db.setValDa("@BASE_DT_TO", Me.dte041LST010F010.DateValue)
                 db.execQueryDa(dt)
             End Using
@@ -333,7 +333,7 @@ Partial Public Class LST010F010
     ''' <remarks></remarks>
     Private Function PutExcel(ByVal cTate As List(Of clsLST010F010.clsTate), ByVal pPrintFlg As Boolean) As Boolean
 
-        log(clsSysMst.logLevel.DEBUG, "PutExcel", "Excel作成 Start")
+        log(clsSysMst.logLevel.logDBG, "PutExcel", "Excel作成 Start")
 
         Dim bRet As Boolean = False
 
@@ -358,7 +358,7 @@ Partial Public Class LST010F010
     ''' <remarks></remarks>
     Private Function GetFileNmForCSV() As String
 
-        log(clsSysMst.logLevel.DEBUG, "GetFileNmForCSV", "CSV出力先ファイル名取得 Start")
+        log(clsSysMst.logLevel.logDBG, "GetFileNmForCSV", "CSV出力先ファイル名取得 Start")
 
         Dim sFileNm As String = Nothing
 
@@ -385,7 +385,7 @@ Partial Public Class LST010F010
     ''' <remarks></remarks>
     Private Function GetStatisticsDataForCsv(ByRef dtCsvData As DataTable) As Boolean
 
-        log(clsSysMst.logLevel.DEBUG, "GetStatisticsDataForCsv", "統計データ取得（CSV用） Start")
+        log(clsSysMst.logLevel.logDBG, "GetStatisticsDataForCsv", "統計データ取得（CSV用） Start")
 
         Dim bRet As Boolean = False
         Dim bBackDtNull As Boolean
@@ -503,11 +503,11 @@ Partial Public Class LST010F010
 
             Using db As New XCM.clsDB(ctlConfigData, False)
                 db.setSQLDa(sSql, False)
-                db.setParamDa("@MNGITEM_CD", DBParamDataType.dtTxt_1)
+                db.setParamDa("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
                 db.setValDa("@MNGITEM_CD", Me.cmb003LST010F010.Text)
-                db.setParamDa("@ISSUE_DT_FROM", DBParamDataType.dtDate)
+                db.setParamDa("@ISSUE_DT_FROM", clsDB.Enum_dbType.DATE)
                 db.setValDa("@ISSUE_DT_FROM", Me.dte007LST010F010.DateValue)
-                db.setParamDa("@ISSUE_DT_TO", DBParamDataType.dtDate)
+                db.setParamDa("@ISSUE_DT_TO", clsDB.Enum_dbType.DATE)
                 db.setValDa("@ISSUE_DT_TO", Me.dte009LST010F010.DateValue)
                 db.execQueryDa(dtCsvData)
             End Using
@@ -539,7 +539,7 @@ Partial Public Class LST010F010
     ''' <remarks></remarks>
     Private Function PutCSV(ByVal pFilePath As String, ByVal pFileNm As String, ByVal dtCsvData As DataTable) As Boolean
 
-        log(clsSysMst.logLevel.DEBUG, "PutCSV", "CSV出力 Start")
+        log(clsSysMst.logLevel.logDBG, "PutCSV", "CSV出力 Start")
 
         Dim arCsvData As ArrayList
         Dim arDetail As ArrayList
@@ -605,7 +605,7 @@ Partial Public Class LST010F010
     ''' <remarks></remarks>
     Private Sub SetDetailToArray(ByVal pDataRow As DataRow, ByRef pArData As ArrayList)
 
-        log(clsSysMst.logLevel.DEBUG, "SetDetailToArray", "明細を配列に設定 Start")
+        log(clsSysMst.logLevel.logDBG, "SetDetailToArray", "明細を配列に設定 Start")
 
         Try
             ' The header ends with four axis columns (縦軸コード, 縦軸名, 横軸コード, 横軸名). csvCommon followed
@@ -659,7 +659,7 @@ Partial Public Class LST010F010
     ''' <remarks></remarks>
     Private Function ConvComma(ByVal pPrevString As String) As String
 
-        log(clsSysMst.logLevel.DEBUG, "ConvComma", "カンマをアンダーバーに変更 Start")
+        log(clsSysMst.logLevel.logDBG, "ConvComma", "カンマをアンダーバーに変更 Start")
 
         Dim sRet As String = Nothing
 
@@ -688,7 +688,7 @@ Partial Public Class LST010F010
     ''' <remarks></remarks>
     Private Function GetStatisticsDefinition(ByVal pDefinitionCd_Prefix As String) As ArrayList
 
-        log(clsSysMst.logLevel.DEBUG, "GetStatisticsDefinition", "統計定義を取得 Start")
+        log(clsSysMst.logLevel.logDBG, "GetStatisticsDefinition", "統計定義を取得 Start")
 
         Dim rtItems As ArrayList = Nothing
 
@@ -713,13 +713,13 @@ Partial Public Class LST010F010
                             " OR DEFINITION_CD = @DEFINITION_CD_SAV " & _
                             " ORDER BY DEFINITION_CD DESC", False)
 
-                db.setParam("@DEFINITION_CD_DEF", DBParamDataType.dtTxt_2)
+                db.setParam("@DEFINITION_CD_DEF", clsDB.Enum_dbType.STRING)
                 ' Two codes are read: prefix & "10" and prefix & "11". For example, prefix "X"
                 ' reads "X10" and "X11". With DEFINITION_CD DESC, the "11" row comes first when it
                 ' exists. The list holds zero, one or two items.
                 db.setVal("@DEFINITION_CD_DEF", pDefinitionCd_Prefix & "10")
 
-                db.setParam("@DEFINITION_CD_SAV", DBParamDataType.dtTxt_2)
+                db.setParam("@DEFINITION_CD_SAV", clsDB.Enum_dbType.STRING)
                 db.setVal("@DEFINITION_CD_SAV", pDefinitionCd_Prefix & "11")
 
                 db.execQuery(GetType(datLST010F010_STATISTICS_DEFINITION), rtItems, True)
@@ -743,7 +743,7 @@ Partial Public Class LST010F010
     ''' <remarks></remarks>
     Private Function UpdStatisticsDefinition(ByVal pDat As datLST010F010_STATISTICS_DEFINITION) As Boolean
 
-        log(clsSysMst.logLevel.DEBUG, "UpdStatisticsDefinition", "統計定義の追加・更新 Start")
+        log(clsSysMst.logLevel.logDBG, "UpdStatisticsDefinition", "統計定義の追加・更新 Start")
 
         Dim rc As Integer = 0
         Dim rcErr As Boolean = False
@@ -754,7 +754,7 @@ Partial Public Class LST010F010
                 With db
                     ' The transaction opens before the existence check so the lock taken by the
                     ' SELECT also covers the INSERT or UPDATE that follows.
-                    .ctlTran(DBUse, False) ' Tran開始
+                    .ctlTran(clsDB.Enum_TranCtl.tranStart, False) ' Tran開始
 
                     Try
                         ' 既存チェック
@@ -774,7 +774,7 @@ Partial Public Class LST010F010
                                 " WITH(UPDLOCK,ROWLOCK,NOWAIT) " & _
                                 " WHERE DEFINITION_CD = @DEFINITION_CD ", False)
 
-                        .setParam("@DEFINITION_CD", DBParamDataType.dtTxt_2)
+                        .setParam("@DEFINITION_CD", clsDB.Enum_dbType.STRING)
                         .setVal("@DEFINITION_CD", pDat.DEFINITION_CD)
 
                         .execQuery(GetType(datLST010F010_STATISTICS_DEFINITION), rtItems, False)
@@ -819,27 +819,27 @@ Partial Public Class LST010F010
                                         ",@LASTUPD_DT)", False)
                         End If
 
-                        .setParam("@DEFINITION_CD", DBParamDataType.dtTxt_2)
+                        .setParam("@DEFINITION_CD", clsDB.Enum_dbType.STRING)
                         .setVal("@DEFINITION_CD", pDat.DEFINITION_CD)
-                        .setParam("@LEDGERSHEET_TITLE", DBParamDataType.dtTxt_1)
+                        .setParam("@LEDGERSHEET_TITLE", clsDB.Enum_dbType.STRING)
                         .setVal("@LEDGERSHEET_TITLE", pDat.LEDGERSHEET_TITLE)
-                        .setParam("@FILE_NM", DBParamDataType.dtTxt_1)
+                        .setParam("@FILE_NM", clsDB.Enum_dbType.STRING)
                         .setVal("@FILE_NM", pDat.FILE_NM)
-                        .setParam("@SHEET_NM", DBParamDataType.dtTxt_1)
+                        .setParam("@SHEET_NM", clsDB.Enum_dbType.STRING)
                         .setVal("@SHEET_NM", pDat.SHEET_NM)
-                        .setParam("@DSPORDER", DBParamDataType.dtInt_11)
+                        .setParam("@DSPORDER", clsDB.Enum_dbType.NUMBER)
                         Dim bIsNull As Boolean = False
                         ' An empty or Nothing display order is stored as NULL rather than
                         ' converted to an integer.
                         If String.IsNullOrEmpty(pDat.DSPORDER) Then bIsNull = True
                         .setVal("@DSPORDER", pDat.DSPORDER, bIsNull)
-                        .setParam("@ZEROLINE_DSP", DBParamDataType.dtTxt_1)
+                        .setParam("@ZEROLINE_DSP", clsDB.Enum_dbType.STRING)
                         .setVal("@ZEROLINE_DSP", pDat.ZEROLINE_DSP)
-                        .setParam("@RNM_DSP", DBParamDataType.dtTxt_1)
+                        .setParam("@RNM_DSP", clsDB.Enum_dbType.STRING)
                         .setVal("@RNM_DSP", pDat.RNM_DSP)
-                        .setParam("@LASTUPDUSER_CD", DBParamDataType.dtTxt_1)
+                        .setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.STRING)
                         .setVal("@LASTUPDUSER_CD", pDat.LASTUPDUSER_CD)
-                        .setParam("@LASTUPD_DT", DBParamDataType.dtDate)
+                        .setParam("@LASTUPD_DT", clsDB.Enum_dbType.DATE)
                         ' The update time and user come from pDat, not from the database clock.
                         .setVal("@LASTUPD_DT", pDat.LASTUPD_DT)
 
@@ -853,18 +853,18 @@ Partial Public Class LST010F010
 
                         If rcErr Then
                             '異常処理
-                            db.ctlTran(DBNoUse, False) ' Rollback
+                            db.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False) ' Rollback
                             Return False
                         Else
                             '正常処理
-                            db.ctlTran(DBYesUse, False) ' Commit
+                            db.ctlTran(clsDB.Enum_TranCtl.tranCom, False) ' Commit
                             Return True
                         End If
 
                     Catch ex As Exception
                         ' ステータス情報確認
                         If db.statTran() Then
-                            db.ctlTran(DBNoUse, False) ' Rollback
+                            db.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False) ' Rollback
                         End If
                         Throw
                     End Try

@@ -45,7 +45,7 @@ Partial Public Class LST010F010
     ''' columns already added stay in place.
     ''' </summary>
     Private Function CreateArrayYoko() As Boolean
-        log(clsSysMst.logLevel.LOG_LEVEL_DEBUG, "CreateArrayYoko", "横軸作成 Start")
+        log(clsSysMst.logLevel.logDBG, "CreateArrayYoko", "横軸作成 Start")
         CreateArrayYoko = False
 
         Try
@@ -160,7 +160,7 @@ Partial Public Class LST010F010
     ''' False when the master is empty.
     ''' </summary>
     Private Function CreateArrayTate() As Boolean
-        log(clsSysMst.logLevel.LOG_LEVEL_DEBUG, "CreateArrayTate", "縦軸作成 Start")
+        log(clsSysMst.logLevel.logDBG, "CreateArrayTate", "縦軸作成 Start")
         CreateArrayTate = False
 
         Try
@@ -254,7 +254,7 @@ Partial Public Class LST010F010
     ''' False when nothing is found or when adding a count fails.
     ''' </summary>
     Private Function SetCountToTate() As Boolean
-        log(clsSysMst.logLevel.LOG_LEVEL_DEBUG, "SetCountToTate", "件数を縦軸に設定 Start")
+        log(clsSysMst.logLevel.logDBG, "SetCountToTate", "件数を縦軸に設定 Start")
         SetCountToTate = False
 
         Try
@@ -540,7 +540,7 @@ Partial Public Class LST010F010
     ''' <returns>処理結果</returns>
     ''' <remarks></remarks>
     Private Function SetCountToTateYoko(pTate As String, pYoko1 As String, pYoko2 As String, pCnt As Integer) As Boolean
-        log(clsSysMst.logLevel.LOG_LEVEL_DEBUG, "SetCountToTateYoko", "件数を縦横配列に設定 Start")
+        log(clsSysMst.logLevel.logDBG, "SetCountToTateYoko", "件数を縦横配列に設定 Start")
         SetCountToTateYoko = False
 
         Try
@@ -583,7 +583,7 @@ Partial Public Class LST010F010
     ''' <returns>処理結果</returns>
     ''' <remarks></remarks>
     Private Function SetTateYoko(pTate As String, pYoko1 As String, pYoko2 As String, pCnt As Integer) As Boolean
-        log(clsSysMst.logLevel.LOG_LEVEL_DEBUG, "SetTateYoko", "縦横配列の設定 Start")
+        log(clsSysMst.logLevel.logDBG, "SetTateYoko", "縦横配列の設定 Start")
         SetTateYoko = False
 
         Try
@@ -642,7 +642,7 @@ Partial Public Class LST010F010
     ''' chains must stay mirror images of each other.
     ''' </summary>
     Protected Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, ByVal KeyData As System.Windows.Forms.Keys) As Boolean
-        log(clsSysMst.logLevel.LOG_LEVEL_DEBUG, "ProcessCmdKey", "ファンクションキーイベント Start")
+        log(clsSysMst.logLevel.logDBG, "ProcessCmdKey", "ファンクションキーイベント Start")
 
         Dim fncKey As Keys
 
@@ -755,14 +755,14 @@ Partial Public Class LST010F010
     Public Overrides Sub rcvData(ByVal ret As XCM.frmBase.Enum_FormReturn, ByVal de As System.Collections.DictionaryEntry)
         Dim clsCom As XSP.clsCom
 
-        CType(Me.TopLevelControl, XCM.frmBase).log(clsSysMst.logLevel.LOG_LEVEL_DEBUG, "rcvData", "子画面処理後の処理")
+        CType(Me.TopLevelControl, XCM.frmBase).log(clsSysMst.logLevel.logDBG, "rcvData", "子画面処理後の処理")
 
         Try
             clsCom = New XSP.clsCom
 
             Select Case de.Key.ToString()
                 Case C_XSP240F010_ID
-                    If ret = XCM.frmBase.Enum_FormReturn.Apply Then
+                    If ret = XCM.frmBase.Enum_FormReturn.OK Then
                         ' 適用ならコンボエリアへセット
                         clsCom.setComboValue(cmb003LST010F010, de.Value)
                     End If

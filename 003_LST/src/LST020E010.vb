@@ -69,7 +69,7 @@ Public NotInheritable Class LST020E010
                                 , ByVal pFileNm As String _
                                 , ByVal pSheetNm As String) As Boolean
 
-        Me.pFrm.log(XCM.clsSysMst.logLevel.DEBUG_INFO, "ExePutExcel", "帳票Excel出力処理 Start")
+        Me.pFrm.log(XCM.clsSysMst.logLevel.logDBG, "ExePutExcel", "帳票Excel出力処理 Start")
         Dim ret As Boolean = False
         Try
             ' This instance is replaced on every call, so the parameter sheet data and vertical

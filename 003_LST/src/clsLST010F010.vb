@@ -415,7 +415,7 @@ Public NotInheritable Class clsLST010F010
     Public Function SetVariousInfo(ByRef pFrm As LST010F010,
                                    ByVal pReplaceZeroCharacter As String,
                                    ByVal pbPutExcel As Boolean) As Boolean
-        pFrm.log(logInfo, "SetVariousInfo", "各種情報の設定 Start")
+        pFrm.log(logNML, "SetVariousInfo", "各種情報の設定 Start")
 
         Dim csx As XSP.clsXTM_HSPNAME
         Try
@@ -529,7 +529,7 @@ Public NotInheritable Class clsLST010F010
         ' and the report is written. That first sheet is then deleted and the result is shown,
         ' printed or selected. pbPutExcel False fills the fixed layout for preview or print; True
         ' writes the "パラメータ" and "データ" sheets.
-        pFrm.log(logInfo, "PutExcel", "Excel出力処理 Start")
+        pFrm.log(logNML, "PutExcel", "Excel出力処理 Start")
 
         Try
             Using xlApp As New XSP.clsExcel(pPrintFlg)
@@ -651,7 +651,7 @@ Public NotInheritable Class clsLST010F010
                                     ByRef xlOSheets As XSP.clsExcelSheets,
                                     ByRef xlOSheet As XSP.clsExcelSheet,
                                     ByRef xlRange As XSP.clsExcelRange)
-        pFrm.log(logInfo, "PutExcelDataForPrev", "プレビュー・印刷用データ出力 Start")
+        pFrm.log(logNML, "PutExcelDataForPrev", "プレビュー・印刷用データ出力 Start")
 
         Try
             Dim strStyleFrom As String
@@ -800,7 +800,7 @@ Public NotInheritable Class clsLST010F010
                             ByRef xlOSheets As XSP.clsExcelSheets,
                             ByRef xlOSheet As XSP.clsExcelSheet,
                             ByRef xlRange As XSP.clsExcelRange)
-        pFrm.log(logInfo, "PutExcelData", "帳票Excelデータ出力 Start")
+        pFrm.log(logNML, "PutExcelData", "帳票Excelデータ出力 Start")
 
         Try
             Dim strStyle As String
@@ -922,7 +922,7 @@ Public NotInheritable Class clsLST010F010
     Private Sub SetArray(ByRef pFrm As XCM.frmBase,
                          ByRef strDetail As String(,),
                          ByRef strTitleTateData As String(,))
-        pFrm.log(logInfo, "SetArray", "配列に値を設定 Start")
+        pFrm.log(logNML, "SetArray", "配列に値を設定 Start")
 
         Try
             Dim intColMax As Integer    '横軸項目数
@@ -973,7 +973,7 @@ Public NotInheritable Class clsLST010F010
     Public Function GetFileNmForStatistics(ByRef pFrm As XCM.frmBase,
                                            ByVal pFileNm As String,
                                            ByVal pbGetFullPath As Boolean) As String
-        pFrm.log(logInfo, "GetFileNmForStatistics", "統計用テンプレートファイル名取得 Start")
+        pFrm.log(logNML, "GetFileNmForStatistics", "統計用テンプレートファイル名取得 Start")
 
         Dim pFileNmForStatistics As String = String.Empty
 
@@ -1049,7 +1049,7 @@ Public NotInheritable Class clsLST010F010
                                          ByRef pErrMsgCd As String,
                                          ByRef pErrMsgParm() As String) As Boolean
 
-        pFrm.log(logInfo, "ChkMaxRowColForExcel", "Excel用最大行列数チェック Start")
+        pFrm.log(logNML, "ChkMaxRowColForExcel", "Excel用最大行列数チェック Start")
 
         Dim xlChkRes As Boolean = True
         Dim intColLimit As Integer

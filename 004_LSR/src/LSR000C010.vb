@@ -139,7 +139,7 @@ Public Class LSR000C010
 
         ' Every method logs through TopLevelControl cast to XCM.frmBase. The control must be
         ' placed on such a form before any method runs, or the log call throws.
-        Call CType(Me.TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.Debug, "ExecuteFunction", "検索条件情報取得処理をメソッド名で実行")
+        Call CType(Me.TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.logDBG, "ExecuteFunction", "検索条件情報取得処理をメソッド名で実行")
 
         Try
 
@@ -167,7 +167,7 @@ Public Class LSR000C010
     ''' <remarks></remarks>
     Public Sub Clear()
 
-        CType(Me.TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.Debug, "Clear", "検索条件をすべてクリアします。")
+        CType(Me.TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.logDBG, "Clear", "検索条件をすべてクリアします。")
 
         Try
 
@@ -188,7 +188,7 @@ Public Class LSR000C010
     ''' <remarks></remarks>
     Public Sub setCondition(ByVal iSearch_No As Integer)
 
-        CType(Me.TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.Debug, "setCondition", "検索条件値を画面に設定します。")
+        CType(Me.TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.logDBG, "setCondition", "検索条件値を画面に設定します。")
 
         Dim ctl As Control
         Dim dr As DataRow
@@ -242,7 +242,7 @@ Public Class LSR000C010
     End Sub
 
     Public Function findControl(ByVal strControlName As String) As Control
-        Call CType(Me.TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.Debug, "findControl", "コントロール名よりコントロールを取得")
+        Call CType(Me.TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.logDBG, "findControl", "コントロール名よりコントロールを取得")
 
         findControl = Nothing
 
@@ -266,7 +266,7 @@ Public Class LSR000C010
 
     Public Function checkControlEmpty(ByVal link As clsLSR000CInp.clsLinkControls) As Boolean
 
-        Call CType(Me.TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.Debug, "checkControlEmpty", "コントロール未入力判定")
+        Call CType(Me.TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.logDBG, "checkControlEmpty", "コントロール未入力判定")
 
         Dim ctrl As Control
         Dim dt As Date
@@ -323,7 +323,7 @@ Public Class LSR000C010
     ''' <param name="iIdx"></param>
     ''' <remarks></remarks>
     Public Sub setTitle(ByVal iIdx As Integer)
-        Call CType(Me.TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.Debug, "setTitle", "タブページタイトル設定")
+        Call CType(Me.TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.logDBG, "setTitle", "タブページタイトル設定")
 
         Try
 
@@ -347,7 +347,7 @@ Public Class LSR000C010
     End Sub
 
     Public Function getTableFromRows(ByVal dtFrom As DataTable, ByVal row() As DataRow) As DataTable
-        Call CType(Me.TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.Debug, "getTableFromRows", "DataRowsをDataTableに変換")
+        Call CType(Me.TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.logDBG, "getTableFromRows", "DataRowsをDataTableに変換")
 
         ' Returns Nothing even when rows are given.
         If dtFrom Is Nothing Then Return Nothing
@@ -379,7 +379,7 @@ Public Class LSR000C010
     ''' <returns>検索条件有無</returns>
     ''' <remarks></remarks>
     Private Function chkChecked(ByVal pctl As Control) As Boolean
-        Call CType(Me.TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.Debug, "chkChecked", "コントロール内の検索条件有無チェック（再帰）")
+        Call CType(Me.TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.logDBG, "chkChecked", "コントロール内の検索条件有無チェック（再帰）")
         ' Response変数初期化
         Dim fnRtn As Boolean = False
         Dim ctl As Control
@@ -420,7 +420,7 @@ CHK_END:
     End Function
 
     Private Function getResult_Dsp2(ByVal iSearch_No As Integer) As DataTable
-        Call CType(Me.TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.Debug, "getResult_Dsp2", "LTW_検索処理結果表示２取得")
+        Call CType(Me.TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.logDBG, "getResult_Dsp2", "LTW_検索処理結果表示２取得")
 
         Dim dt As DataTable
 
@@ -478,7 +478,7 @@ CHK_END:
     ''' <param name="ctl"></param>
     ''' <remarks></remarks>
     Private Sub ClearControlValue(ByVal ctl As Control)
-        Call CType(Me.TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.Debug, "ClearControlValue", "コントロールの値をクリア（再帰）")
+        Call CType(Me.TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.logDBG, "ClearControlValue", "コントロールの値をクリア（再帰）")
 
         Dim c As Control
 
@@ -513,7 +513,7 @@ CHK_END:
                         ' empty.
                         CType(c, XCM.BT_Date).DateValue = Nothing
                     Case TypeOf c Is XCM.BT_Like
-                        CType(c, XCM.BT_Like).MatchingCriteria = XCM.BT_Like.Enum_MatchingCriteria.ForwardMatch
+                        CType(c, XCM.BT_Like).MatchingCriteria = XCM.BT_Like.Enum_MatchingCriteria.cForward
                     Case TypeOf c Is XCM.BT_MultiComboBox
                         If CType(c, XCM.BT_MultiComboBox).DropDownStyle = ComboBoxStyle.DropDownList Then 'MultiComboBox
                             If CType(c, XCM.BT_MultiComboBox).DataSource IsNot Nothing Then
@@ -560,7 +560,7 @@ CHK_END:
     ''' its doctor flag.
     ''' </summary>
     Public Overridable Function StaffFormProc() As Boolean
-        Call CType(Me.TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.Debug, "StaffFormProc", "職員検索処理（F1）")
+        Call CType(Me.TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.logDBG, "StaffFormProc", "職員検索処理（F1）")
 
         Try
             If TypeOf Me.ActiveControl Is XCM.BT_MultiComboBox = True Then
@@ -641,7 +641,7 @@ CHK_END:
     ''' <returns></returns>
     ''' <remarks>デフォルト処理[□区分]</remarks>
     Public Overridable Function F10KeyProc() As Boolean
-        Call CType(Me.TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.Info, "F10KeyProc", "Ｆ１０キー押下処理")
+        Call CType(Me.TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.logNML, "F10KeyProc", "Ｆ１０キー押下処理")
 
         Try
             ' Cycles through the tabs. With 3 tabs the order is 0→1→2→0.
@@ -731,7 +731,7 @@ CHK_END:
     ''' <returns>処理判定</returns>
     ''' <remarks></remarks>
     Protected Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, ByVal KeyData As System.Windows.Forms.Keys) As Boolean
-        Call CType(Me.TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.Debug, "ProcessCmdKey", "コマンドキー処理 Start")
+        Call CType(Me.TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.logDBG, "ProcessCmdKey", "コマンドキー処理 Start")
 
         Try
             'キーが押された場合に処理を行う

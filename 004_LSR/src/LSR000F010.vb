@@ -77,7 +77,7 @@ Public Class LSR000F010
     '*************************************
     Private Sub LSR000F010_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 
-        log(XCM.clsSysMst.logLevel.INFO, _
+        log(XCM.clsSysMst.logLevel.logNML, _
             "LSR000F010_FormClosing", "フォームクローズ START")
 
         Try

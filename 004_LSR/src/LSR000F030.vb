@@ -86,7 +86,7 @@ Public Class LSR000F030
     ''' ファイル選択：ファイル選択ボタンクリック
     ''' </summary>
     Private Sub btn022LSR000F030_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn022LSR000F030.Click
-        Call Me.log(XCM.clsSysMst.logLevel.DEBUG, "btn022LSR000F030_Click", "ファイルダイアログイベント START")
+        Call Me.log(XCM.clsSysMst.logLevel.logDBG, "btn022LSR000F030_Click", "ファイルダイアログイベント START")
 
         Dim strFileName As String = Nothing
 

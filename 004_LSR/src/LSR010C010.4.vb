@@ -49,7 +49,7 @@ Partial Public Class LSR010C010
         ' method would fail there.
         If Me.DesignMode Then Exit Sub
 
-        DirectCast(TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.INFO, _
+        DirectCast(TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.logNML, _
                                             "LSR010C010_Load", _
                                             "フォームロードイベント")
 
@@ -400,9 +400,9 @@ Partial Public Class LSR010C010
         ' The event can fire while the tab control cannot take focus, and that case is logged as
         ' WARNING instead of INFO.
         If tab001LSR000C010.CanFocus = True Then
-            DirectCast(TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.INFO, "tab001LSR010C010_SelectedIndexChanged", "タブページ変更イベント")
+            DirectCast(TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.logNML, "tab001LSR010C010_SelectedIndexChanged", "タブページ変更イベント")
         Else
-            DirectCast(TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.WARNING, "tab001LSR010C010_SelectedIndexChanged", "タブページ変更イベント")
+            DirectCast(TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.logERR, "tab001LSR010C010_SelectedIndexChanged", "タブページ変更イベント")
         End If
 
         Try
@@ -432,9 +432,9 @@ Partial Public Class LSR010C010
                Handles chk051LSR010C010.CheckedChanged
 
         If chk051LSR010C010.CanFocus = True Then
-            DirectCast(TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.INFO, "chk051LSR010C010_CheckedChanged", "管理物チェック変更イベント")
+            DirectCast(TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.logNML, "chk051LSR010C010_CheckedChanged", "管理物チェック変更イベント")
         Else
-            DirectCast(TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.WARNING, "chk051LSR010C010_CheckedChanged", "管理物チェック変更イベント")
+            DirectCast(TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.logERR, "chk051LSR010C010_CheckedChanged", "管理物チェック変更イベント")
         End If
 
         Try
@@ -488,7 +488,7 @@ Partial Public Class LSR010C010
                      chk257LSR010C010.CheckedChanged
 
 
-        DirectCast(TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.INFO, "BasicInfo_CheckedChanged", "検索条件変更時（基本）")
+        DirectCast(TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.logNML, "BasicInfo_CheckedChanged", "検索条件変更時（基本）")
 
         Try
             setTitle(clsLSR000C010.setTitleMode.BasicInfo)
@@ -531,7 +531,7 @@ Partial Public Class LSR010C010
                      chk155LSR010C010.CheckedChanged
 
 
-        DirectCast(TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.INFO, "MngItemInfo_CheckedChanged", "検索条件変更時（管理物）")
+        DirectCast(TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.logNML, "MngItemInfo_CheckedChanged", "検索条件変更時（管理物）")
 
         Try
             setTitle(clsLSR000C010.setTitleMode.MngItemInfo)
@@ -577,7 +577,7 @@ Partial Public Class LSR010C010
 
 
 
-        DirectCast(TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.INFO, "LendInfo_CheckedChanged", "検索条件変更時（貸出）")
+        DirectCast(TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.logNML, "LendInfo_CheckedChanged", "検索条件変更時（貸出）")
 
         Try
             setTitle(clsLSR000C010.setTitleMode.LendInfo)

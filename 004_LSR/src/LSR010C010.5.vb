@@ -32,9 +32,9 @@ Partial Public Class LSR010C010
         If cmb052LSR010C010.CanFocus = True Then
             ' When the combo cannot take focus, for example while it is hidden or disabled during
             ' setup, the call is logged at INNORMAL instead of NORMAL.
-            CType(Me.TopLevelControl, XCM.frmBase).log(logLevel.NORMAL, "cmb052LSR010C010_SelectedIndexChanged", "管理物選択変更イベント")
+            CType(Me.TopLevelControl, XCM.frmBase).log(logLevel.logNML, "cmb052LSR010C010_SelectedIndexChanged", "管理物選択変更イベント")
         Else
-            CType(Me.TopLevelControl, XCM.frmBase).log(logLevel.INNORMAL, "cmb052LSR010C010_SelectedIndexChanged", "管理物選択変更イベント")
+            CType(Me.TopLevelControl, XCM.frmBase).log(logLevel.logNML, "cmb052LSR010C010_SelectedIndexChanged", "管理物選択変更イベント")
         End If
 
         ' Any exception goes to ErrorProc, so the filter area can be left partly updated when one
@@ -487,7 +487,7 @@ Partial Public Class LSR010C010
     Private Sub btn268LSR010C010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn268LSR010C010.Click
 
         'ログ
-        CType(Me.TopLevelControl, XCM.frmBase).log(logLevel.NORMAL, "btn268LSR010C010_Click", "管理物ボタンクリックイベント")
+        CType(Me.TopLevelControl, XCM.frmBase).log(logLevel.logNML, "btn268LSR010C010_Click", "管理物ボタンクリックイベント")
 
         ' Finally restores the cursor whether nextForm succeeds or throws.
         Try
@@ -518,7 +518,7 @@ Partial Public Class LSR010C010
     Private Sub btn269LSR010C010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn269LSR010C010.Click
 
         'ログ
-        CType(Me.TopLevelControl, XCM.frmBase).log(logLevel.NORMAL, "btn269LSR010C010_Click", "区分１ボタンクリックイベント")
+        CType(Me.TopLevelControl, XCM.frmBase).log(logLevel.logNML, "btn269LSR010C010_Click", "区分１ボタンクリックイベント")
 
         Try
             '大カーソル
@@ -547,7 +547,7 @@ Partial Public Class LSR010C010
     Private Sub btn270LSR010C010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn270LSR010C010.Click
 
         'ログ
-        CType(Me.TopLevelControl, XCM.frmBase).log(logLevel.NORMAL, "btn270LSR010C010_Click", "区分２ボタンクリックイベント")
+        CType(Me.TopLevelControl, XCM.frmBase).log(logLevel.logNML, "btn270LSR010C010_Click", "区分２ボタンクリックイベント")
 
         Try
 
@@ -576,7 +576,7 @@ Partial Public Class LSR010C010
     Private Sub btn137LSR010C010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn137LSR010C010.Click
 
         'ログ
-        CType(Me.TopLevelControl, XCM.frmBase).log(logLevel.NORMAL, "btn137LSR010C010_Click", "医師ボタンクリックイベント")
+        CType(Me.TopLevelControl, XCM.frmBase).log(logLevel.logNML, "btn137LSR010C010_Click", "医師ボタンクリックイベント")
 
         Try
             '大カーソル
@@ -607,7 +607,7 @@ Partial Public Class LSR010C010
     Private Sub btn156LSR010C010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn156LSR010C010.Click
 
         'ログ
-        CType(Me.TopLevelControl, XCM.frmBase).log(logLevel.NORMAL, "btn156LSR010C010_Click", "受領者ボタンクリックイベント")
+        CType(Me.TopLevelControl, XCM.frmBase).log(logLevel.logNML, "btn156LSR010C010_Click", "受領者ボタンクリックイベント")
 
         Try
 
@@ -639,7 +639,7 @@ Partial Public Class LSR010C010
     Private Sub btn183LSR010C010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn183LSR010C010.Click
 
         'ログ
-        CType(Me.TopLevelControl, XCM.frmBase).log(logLevel.NORMAL, "btn183LSR010C010_Click", "貸出取扱者ボタンクリックイベント")
+        CType(Me.TopLevelControl, XCM.frmBase).log(logLevel.logNML, "btn183LSR010C010_Click", "貸出取扱者ボタンクリックイベント")
 
         Try
             '大カーソル
@@ -668,7 +668,7 @@ Partial Public Class LSR010C010
     Private Sub btn190LSR010C010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn190LSR010C010.Click
 
         'ログ
-        CType(Me.TopLevelControl, XCM.frmBase).log(logLevel.NORMAL, "btn190LSR010C010_Click", "借用者ボタンクリックイベント")
+        CType(Me.TopLevelControl, XCM.frmBase).log(logLevel.logNML, "btn190LSR010C010_Click", "借用者ボタンクリックイベント")
 
         Try
             '大カーソル
@@ -698,7 +698,7 @@ Partial Public Class LSR010C010
     Private Sub btn204LSR010C010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn204LSR010C010.Click
 
         'ログ
-        CType(Me.TopLevelControl, XCM.frmBase).log(logLevel.NORMAL, "btn204LSR010C010_Click", "帯出者ボタンクリックイベント")
+        CType(Me.TopLevelControl, XCM.frmBase).log(logLevel.logNML, "btn204LSR010C010_Click", "帯出者ボタンクリックイベント")
 
         Try
             '大カーソル

@@ -30,7 +30,7 @@ Partial Public Class LSR010C010
 
         ' TopLevelControl must be an XCM.frmBase. This cast sits outside the Try, so a failure
         ' here does not reach ErrorProc and the cursor is not changed.
-        CType(TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.debug, "btn219LSR010C010_Click", "返却者ボタンクリックイベント")
+        CType(TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.logDBG, "btn219LSR010C010_Click", "返却者ボタンクリックイベント")
 
         Try
             'マウスカーソルをアイドルに変更
@@ -62,7 +62,7 @@ Partial Public Class LSR010C010
     ''' <remarks></remarks>
     Private Sub btn223LSR010C010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn223LSR010C010.Click
 
-        CType(TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.debug, "btn223LSR010C010_Click", "返却取扱者ボタンクリックイベント")
+        CType(TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.logDBG, "btn223LSR010C010_Click", "返却取扱者ボタンクリックイベント")
 
         Try
             'マウスカーソルをアイドルに変更
@@ -239,7 +239,7 @@ Partial Public Class LSR010C010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub AddControlClass()
-        CType(TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.trace, "AddControlClass", "コントロールクラスをコントロールクラス配列に追加")
+        CType(TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.logDBG, "AddControlClass", "コントロールクラスをコントロールクラス配列に追加")
 
         Try
             ' The list is cleared first so that calling this again does not append the arrays a
@@ -261,7 +261,7 @@ Partial Public Class LSR010C010
     ''' <remarks></remarks>
     Private Sub clearMngItemInfo()
 
-        CType(TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.trace, "clearMngItemInfo", "管理物検索対象外クリア")
+        CType(TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.logDBG, "clearMngItemInfo", "管理物検索対象外クリア")
 
         Try
             '管理物コンボデータソースクリア
@@ -398,7 +398,7 @@ Partial Public Class LSR010C010
     ''' <remarks></remarks>
     Private Function getWhereMngItemCD(ByVal strMngItem_Cd As String) As String
 
-        CType(TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.trace, "getWhereMngItemCD", "管理物コードWhere文作成")
+        CType(TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.logDBG, "getWhereMngItemCD", "管理物コードWhere文作成")
 
         Try
             getWhereMngItemCD = ""
@@ -421,7 +421,7 @@ Partial Public Class LSR010C010
     ''' <remarks></remarks>
     Private Function getWhereFreeCmb(ByVal strMngItem_Cd As String, ByVal strDiv_Cd As String) As String
 
-        CType(TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.trace, "getWhereFreeCmb", "貸出コンボWhere文作成")
+        CType(TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.logDBG, "getWhereFreeCmb", "貸出コンボWhere文作成")
 
         Try
             getWhereFreeCmb = ""
@@ -446,7 +446,7 @@ Partial Public Class LSR010C010
     ''' <remarks></remarks>
     Public Overrides Sub rcvData(ByVal ret As XCM.frmBase.Enum_FormReturn, ByVal de As System.Collections.DictionaryEntry)
 
-        CType(TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.trace, "rcvData", "子画面処理後の処理")
+        CType(TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.logDBG, "rcvData", "子画面処理後の処理")
 
         ' This local hides the field of the same name. A new instance is made on each call, and
         ' the field is not used here.
@@ -461,13 +461,13 @@ Partial Public Class LSR010C010
                 Case C_XSP240F010_ID
                     ' The combo is set only when the child form returns fLSR_EVT. Other return
                     ' values leave it as it was.
-                    If ret = XCM.frmBase.Enum_FormReturn.fLSR_EVT Then
+                    If ret = XCM.frmBase.Enum_FormReturn.OK Then
                         '検査コンボボックスへ値セット
                         cliCom.setComboValue(cmb052LSR010C010, CType(de.Value, String))
                     End If
 
                 Case C_XSP250F010_ID
-                    If ret = XCM.frmBase.Enum_FormReturn.fLSR_EVT Then
+                    If ret = XCM.frmBase.Enum_FormReturn.OK Then
                         'classのkeyを見て、各々の項目にセットする
                         Dim keyValue As Object
                         ' de.Value is used late bound, which works because Option Strict is not

@@ -111,7 +111,7 @@ Partial Public NotInheritable Class LSR010E050
         '*************************************************************************
 
         XCM.clsSysMst.logEx( _
-                            XCM.clsSysMst.logLevel.information, _
+                            XCM.clsSysMst.logLevel.logNML, _
                             "LSR", _
                             Me.GetType.Name, _
                             "exeExcel", _
@@ -445,7 +445,7 @@ Partial Public NotInheritable Class LSR010E050
         '*************************************************************************
 
         XCM.clsSysMst.logEx( _
-            XCM.clsSysMst.logLevel.information, _
+            XCM.clsSysMst.logLevel.logNML, _
             "LSR", _
             Me.GetType.Name, _
             "SetFormat", _

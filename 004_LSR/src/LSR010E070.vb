@@ -145,7 +145,7 @@ Partial Public NotInheritable Class LSR010E070 : Inherits System.Runtime.Constra
     Public Function exeExcel() As Boolean
 
         '開始ログ出力
-        clsSysMst.logEx(clsSysMst.logLevel.Start, "LSR", Me.GetType().Name, "exeExcel", _
+        clsSysMst.logEx(clsSysMst.logLevel.logDBG, "LSR", Me.GetType().Name, "exeExcel", _
               "貸出管理", "管理物一覧（Excel）", "印刷・プレビュー処理（管理物一覧） START")
 
         '--------------------------------------------------------------
@@ -658,7 +658,7 @@ Partial Public NotInheritable Class LSR010E070 : Inherits System.Runtime.Constra
                           ByVal strFormat As String)
 
         '開始ログ出力
-        clsSysMst.logEx(clsSysMst.logLevel.Start, "LSR", Me.GetType().Name, "SetFormat", _
+        clsSysMst.logEx(clsSysMst.logLevel.logDBG, "LSR", Me.GetType().Name, "SetFormat", _
               "貸出管理", "管理物一覧（Excel）", "書式設定 START")
 
         ' Applies strFormat from column Fromx to Tox over rows 2 to Toy + 2. For Toy = 3 that is

@@ -224,7 +224,7 @@ Partial Public NotInheritable Class LSR010E090
 
         ' Returns False for a missing settings record, a missing output folder, no checked
         ' rows, or a COM error while saving. All other errors are rethrown.
-        logEx(clsSysMst.logLevel.DebugInfo, _
+        logEx(clsSysMst.logLevel.logDBG, _
               "LSR", Me.GetType.Name, "exeExcel", _
               "貸出管理", "貸出一覧（Excel）", _
               "印刷・プレビュー処理（貸出一覧） START" _
@@ -675,7 +675,7 @@ Partial Public NotInheritable Class LSR010E090
         ' Applies one format to columns Fromx through Tox, from row 2 to row Toy+2. For
         ' example, Toy = 3 covers rows 2 to 5. Fromx and Tox receive plain column numbers from
         ' the caller through implicit conversion.
-        logEx(clsSysMst.logLevel.DebugInfo, _
+        logEx(clsSysMst.logLevel.logDBG, _
               "LSR", Me.GetType.Name, "SetFormat", _
               "貸出管理", "貸出一覧（Excel）", _
               "書式設定 START" _

@@ -85,7 +85,7 @@ Public Class LSR010F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub LSR010F010_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        log(clsSysMst.logLevel.LEVEL_1, "LSR010F010_Load", "フォームを開くイベント")
+        log(clsSysMst.logLevel.logNML, "LSR010F010_Load", "フォームを開くイベント")
         Try
             cliResultInfo = New clsLTT_RESULT_DSP
 
@@ -124,7 +124,7 @@ Public Class LSR010F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub LSR010F010_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        log(clsSysMst.logLevel.LEVEL_1, "LSR010F010_FormClosing", "フォームが閉じるイベント")
+        log(clsSysMst.logLevel.logNML, "LSR010F010_FormClosing", "フォームが閉じるイベント")
         Try
             ' The inner Catch reports cleanup errors without rethrowing, so the close goes ahead.
             ' The Finally clears the references in every case.
@@ -160,7 +160,7 @@ Public Class LSR010F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn007LSR000F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn007LSR000F010.Click
-        log(clsSysMst.logLevel.LEVEL_1, "btn007LSR000F010_Click", "終了ボタンクリックイベント")
+        log(clsSysMst.logLevel.logNML, "btn007LSR000F010_Click", "終了ボタンクリックイベント")
         Try
             closeForm()
         Catch ex As Exception
@@ -177,7 +177,7 @@ Public Class LSR010F010
     Private Sub btn010LSR010F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
         Handles btn010LSR010F010.Click, btn018LSR010F010.Click, btn026LSR010F010.Click, _
                 btn034LSR010F010.Click, btn042LSR010F010.Click
-        log(clsSysMst.logLevel.LEVEL_1, "btn010LSR010F010_Click", "一覧(n)ボタンクリックイベント（" & CType(sender, Button).Name & "）")
+        log(clsSysMst.logLevel.logNML, "btn010LSR010F010_Click", "一覧(n)ボタンクリックイベント（" & CType(sender, Button).Name & "）")
         Try
             Me.Cursor = Cursors.WaitCursor
 
@@ -230,7 +230,7 @@ Public Class LSR010F010
     Private Sub btn011LSR010F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
         Handles btn011LSR010F010.Click, btn019LSR010F010.Click, btn027LSR010F010.Click, _
                 btn035LSR010F010.Click, btn043LSR010F010.Click
-        log(clsSysMst.logLevel.LEVEL_1, "btn011LSR010F010_Click", "条件(n)ボタンクリックイベント（" & CType(sender, Button).Name & "）")
+        log(clsSysMst.logLevel.logNML, "btn011LSR010F010_Click", "条件(n)ボタンクリックイベント（" & CType(sender, Button).Name & "）")
         Try
             Me.Cursor = Cursors.WaitCursor
 
@@ -255,7 +255,7 @@ Public Class LSR010F010
     Private Sub btn012LSR010F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
         Handles btn012LSR010F010.Click, btn020LSR010F010.Click, btn028LSR010F010.Click, _
                 btn036LSR010F010.Click, btn044LSR010F010.Click
-        log(clsSysMst.logLevel.LEVEL_1, "btn012LSR010F010_Click", "クリアボタン(n)クリックイベント（" & CType(sender, Button).Name & "）")
+        log(clsSysMst.logLevel.logNML, "btn012LSR010F010_Click", "クリアボタン(n)クリックイベント（" & CType(sender, Button).Name & "）")
         Try
             Dim iSearch_No As Integer = getSearch_No(sender)
 
@@ -272,7 +272,7 @@ Public Class LSR010F010
                         '**********************
                         '**トランザクション開始
                         '**********************
-                        .ctlTran(clsDB.EnumModeTran.BEGIN_TRAN, False)
+                        .ctlTran(clsDB.Enum_TranCtl.tranStart, False)
                         '***************************
                         '**DB アクセス：ＤＥＬ
                         '***************************
@@ -283,7 +283,7 @@ Public Class LSR010F010
                         '********************************
                         '**トランザクション終了（COMMIT）
                         '********************************
-                        .ctlTran(clsDB.EnumModeTran.COMMIT_TRAN, False)
+                        .ctlTran(clsDB.Enum_TranCtl.tranCom, False)
                         ' With the display row gone, the refresh shows blank date and time and "0"
                         ' counts.
                         setDspCnt(iSearch_No)
@@ -294,7 +294,7 @@ Public Class LSR010F010
                             '*********************************
                             '**トランザクション終了（ロールバック）
                             '*********************************
-                            .ctlTran(clsDB.EnumModeTran.ROLLBACK_TRAN, False)
+                            .ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                         End If
                         Call ErrorProc(ex, True)
                     Catch ex As Exception
@@ -302,7 +302,7 @@ Public Class LSR010F010
                             '*********************************
                             '**トランザクション終了（ロールバック）
                             '*********************************
-                            .ctlTran(clsDB.EnumModeTran.ROLLBACK_TRAN, False)
+                            .ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                         End If
                         Call ErrorProc(ex, True)
                     End Try
@@ -323,7 +323,7 @@ Public Class LSR010F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn046LSR010F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn046LSR010F010.Click
-        log(clsSysMst.logLevel.LEVEL_1, "btn046LSR010F010_Click", "検索条件クリアイベント")
+        log(clsSysMst.logLevel.logNML, "btn046LSR010F010_Click", "検索条件クリアイベント")
         Try
             fLSR000C010.Clear()
         Catch ex As Exception
@@ -340,7 +340,7 @@ Public Class LSR010F010
     ''' <remarks></remarks>
     Private Sub btn047LSR010F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
         Handles btn047LSR010F010.Click, btn050LSR010F010.Click, btn053LSR010F010.Click, btn056LSR010F010.Click, btn059LSR010F010.Click
-        log(clsSysMst.logLevel.LEVEL_1, "btn047LSR010F010_Click", "検索(n)ボタンクリックイベント（" & CType(sender, Button).Name & "）")
+        log(clsSysMst.logLevel.logNML, "btn047LSR010F010_Click", "検索(n)ボタンクリックイベント（" & CType(sender, Button).Name & "）")
         Try
             Dim searchInfo As clsLSR000COut = fLSR000C010.getSearchInfo
             Me.Cursor = Cursors.WaitCursor
@@ -358,7 +358,7 @@ Public Class LSR010F010
                         '**********************
                         '**トランザクション開始
                         '**********************
-                        .ctlTran(clsDB.EnumModeTran.BEGIN_TRAN, False)
+                        .ctlTran(clsDB.Enum_TranCtl.tranStart, False)
 
                         ' The order is required. The work table must be filled before
                         ' setResultInfo reads it, and the result rows must exist before
@@ -377,7 +377,7 @@ Public Class LSR010F010
                                 '*********************************
                                 '**トランザクション終了（ロールバック）
                                 '*********************************
-                                .ctlTran(clsDB.EnumModeTran.ROLLBACK_TRAN, False)
+                                .ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                             End If
                             Exit Try
                         End If
@@ -388,7 +388,7 @@ Public Class LSR010F010
                         '********************************
                         '**トランザクション終了（COMMIT）
                         '********************************
-                        .ctlTran(clsDB.EnumModeTran.COMMIT_TRAN, False)
+                        .ctlTran(clsDB.Enum_TranCtl.tranCom, False)
                         ' Labels are refreshed only after COMMIT, so a rolled-back run never
                         ' leaves counts on screen that were not saved.
                         setDspCnt(iSearch_No)
@@ -407,7 +407,7 @@ Public Class LSR010F010
                             '*********************************
                             '**トランザクション終了（ロールバック）
                             '*********************************
-                            .ctlTran(clsDB.EnumModeTran.ROLLBACK_TRAN, False)
+                            .ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                         End If
                         Call ErrorProc(ex, True)
                         ' 2627 is the SQL Server error number for a PRIMARY KEY or UNIQUE
@@ -421,7 +421,7 @@ Public Class LSR010F010
                             '*********************************
                             '**トランザクション終了（ロールバック）
                             '*********************************
-                            .ctlTran(clsDB.EnumModeTran.ROLLBACK_TRAN, False)
+                            .ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                         End If
                         Call ErrorProc(ex, True)
                     End Try
@@ -443,7 +443,7 @@ Public Class LSR010F010
     Private Sub btn048LSR010F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
         Handles btn048LSR010F010.Click, btn051LSR010F010.Click, btn054LSR010F010.Click, _
             btn057LSR010F010.Click, btn060LSR010F010.Click
-        log(clsSysMst.logLevel.LEVEL_1, "btn048LSR010F010_Click", "ＡＮＤ(n)ボタンクリックイベント（" & CType(sender, Button).Name & "）")
+        log(clsSysMst.logLevel.logNML, "btn048LSR010F010_Click", "ＡＮＤ(n)ボタンクリックイベント（" & CType(sender, Button).Name & "）")
         Try
             Dim searchInfo As clsLSR000COut = fLSR000C010.getSearchInfo
 
@@ -461,7 +461,7 @@ Public Class LSR010F010
                         '**********************
                         '**トランザクション開始
                         '**********************
-                        .ctlTran(clsDB.EnumModeTran.BEGIN_TRAN, False)
+                        .ctlTran(clsDB.Enum_TranCtl.tranStart, False)
 
                         searchData(db, iSearch_No, searchInfo.SQL, searchInfo.DBParam)
                         '***************************
@@ -477,7 +477,7 @@ Public Class LSR010F010
                                 '*********************************
                                 '**トランザクション終了（ロールバック）
                                 '*********************************
-                                .ctlTran(clsDB.EnumModeTran.ROLLBACK_TRAN, False)
+                                .ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                             End If
                             Exit Try
                         End If
@@ -488,7 +488,7 @@ Public Class LSR010F010
                         '********************************
                         '**トランザクション終了（COMMIT）
                         '********************************
-                        .ctlTran(clsDB.EnumModeTran.COMMIT_TRAN, False)
+                        .ctlTran(clsDB.Enum_TranCtl.tranCom, False)
                         setDspCnt(iSearch_No)
 
                         showMsg("I0006", {"検索", Nothing})
@@ -497,7 +497,7 @@ Public Class LSR010F010
                             '*********************************
                             '**トランザクション終了（ロールバック）
                             '*********************************
-                            .ctlTran(clsDB.EnumModeTran.ROLLBACK_TRAN, False)
+                            .ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                         End If
                         Call ErrorProc(ex, True)
                         If ex.Number = 2627 Then
@@ -508,7 +508,7 @@ Public Class LSR010F010
                             '*********************************
                             '**トランザクション終了（ロールバック）
                             '*********************************
-                            .ctlTran(clsDB.EnumModeTran.ROLLBACK_TRAN, False)
+                            .ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                         End If
                         Call ErrorProc(ex, True)
                     End Try
@@ -530,7 +530,7 @@ Public Class LSR010F010
     Private Sub btn049LSR010F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
         Handles btn049LSR010F010.Click, btn052LSR010F010.Click, btn055LSR010F010.Click, _
                 btn058LSR010F010.Click, btn061LSR010F010.Click
-        log(clsSysMst.logLevel.LEVEL_1, "btn049LSR010F010_Click", "ＯＲ(n)ボタンクリックイベント（" & CType(sender, Button).Name & "）")
+        log(clsSysMst.logLevel.logNML, "btn049LSR010F010_Click", "ＯＲ(n)ボタンクリックイベント（" & CType(sender, Button).Name & "）")
         Try
             Dim searchInfo As clsLSR000COut = fLSR000C010.getSearchInfo
 
@@ -549,7 +549,7 @@ Public Class LSR010F010
                         '**********************
                         '**トランザクション開始
                         '**********************
-                        .ctlTran(clsDB.EnumModeTran.BEGIN_TRAN, False)
+                        .ctlTran(clsDB.Enum_TranCtl.tranStart, False)
 
                         searchData(db, iSearch_No, searchInfo.SQL, searchInfo.DBParam)
                         '***************************
@@ -564,7 +564,7 @@ Public Class LSR010F010
                                 '*********************************
                                 '**トランザクション終了（ロールバック）
                                 '*********************************
-                                .ctlTran(clsDB.EnumModeTran.ROLLBACK_TRAN, False)
+                                .ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                             End If
                             Exit Try
                         End If
@@ -573,7 +573,7 @@ Public Class LSR010F010
                         '********************************
                         '**トランザクション終了（COMMIT）
                         '********************************
-                        .ctlTran(clsDB.EnumModeTran.COMMIT_TRAN, False)
+                        .ctlTran(clsDB.Enum_TranCtl.tranCom, False)
                         setDspCnt(iSearch_No)
 
                         showMsg("I0006", {"検索", Nothing})
@@ -582,7 +582,7 @@ Public Class LSR010F010
                             '*********************************
                             '**トランザクション終了（ロールバック）
                             '*********************************
-                            .ctlTran(clsDB.EnumModeTran.ROLLBACK_TRAN, False)
+                            .ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                         End If
                         Call ErrorProc(ex, True)
                         If ex.Number = 2627 Then
@@ -593,7 +593,7 @@ Public Class LSR010F010
                             '*********************************
                             '**トランザクション終了（ロールバック）
                             '*********************************
-                            .ctlTran(clsDB.EnumModeTran.ROLLBACK_TRAN, False)
+                            .ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                         End If
                         Call ErrorProc(ex, True)
                     End Try
@@ -614,7 +614,7 @@ Public Class LSR010F010
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function getSearch_No(ByVal sender As Object) As Integer
-        log(clsSysMst.logLevel.LEVEL_2, "getSearch_No", "検索番号をコントロールより取得")
+        log(clsSysMst.logLevel.logDBG, "getSearch_No", "検索番号をコントロールより取得")
         Try
             ' Each slot owns six buttons: list, condition, clear, search, AND and OR. A sender
             ' that is not a Button throws at CType. The slot numbers here must line up with the
@@ -657,7 +657,7 @@ Public Class LSR010F010
     ''' <remarks></remarks>
     Private Function chkInput(ByVal iSearch_No As Integer, _
                               ByVal seltype As ENUM_SELTYPE) As Boolean
-        log(clsSysMst.logLevel.LEVEL_2, "chkInput", "入力チェック")
+        log(clsSysMst.logLevel.logDBG, "chkInput", "入力チェック")
         Try
             Dim blnExistPage As Boolean = False
             '検索項目登録
@@ -721,7 +721,7 @@ Public Class LSR010F010
     ''' <param name="iSearch_No">検索No</param>
     ''' <remarks></remarks>
     Private Sub setDspCnt(ByVal iSearch_No As Integer)
-        log(clsSysMst.logLevel.LEVEL_2, "setDspCnt", "件数取得")
+        log(clsSysMst.logLevel.logDBG, "setDspCnt", "件数取得")
         ' Slots are 1-based and the label name arrays are 0-based. A slot outside 1 to 5 makes the
         ' array access throw.
         Dim idx As Integer = iSearch_No - 1
@@ -763,7 +763,7 @@ Public Class LSR010F010
                                 ByVal iSearch_No As Integer, _
                                 ByVal strSQL As String, _
                                 ByVal dbParam As List(Of clsLSR000COut.clsDBPARAM)) As Boolean
-        log(clsSysMst.logLevel.LEVEL_2, "searchData", "LTW_検索処理検索作成")
+        log(clsSysMst.logLevel.logDBG, "searchData", "LTW_検索処理検索作成")
         Try
             Dim iRetSQL As Integer = 0
             Dim blnRet As Boolean = True
@@ -781,9 +781,9 @@ Public Class LSR010F010
                             ' that tab's WHERE clause. Tabs without conditions run nothing and
                             ' therefore do not take part in the match across tabs.
                             .setSQL(strSQL & Me.getSqlWhere(fLSR000C010.get_Table_Cd(i), dbParam), False)
-                            .setParam("@USER_CD", clsDB.DBDataType.DB_CHAR)
+                            .setParam("@USER_CD", clsDB.Enum_dbType.STRING)
                             .setVal("@USER_CD", _userID)
-                            .setParam("@TABLE_CD", clsDB.DBDataType.DB_INT)
+                            .setParam("@TABLE_CD", clsDB.Enum_dbType.INTEGER)
                             ' @TABLE_CD receives the tab index i, not get_Table_Cd(i).
                             ' setResultInfo only counts work rows per key and does not compare
                             ' this value.
@@ -801,10 +801,10 @@ Public Class LSR010F010
                                 End If
                             Next
 
-                            .setParam("@LASTUPDUSER_CD", clsDB.DBDataType.DB_CHAR)
+                            .setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.STRING)
                             .setVal("@LASTUPDUSER_CD", _userID)
 
-                            .setParam("@LASTUPD_DT", clsDB.DBDataType.DB_DATE)
+                            .setParam("@LASTUPD_DT", clsDB.Enum_dbType.DATE)
                             .setVal("@LASTUPD_DT", Now)
 
                             '***************************
@@ -840,7 +840,7 @@ Public Class LSR010F010
     ''' <returns>SQL文</returns>
     ''' <remarks></remarks>
     Private Function getSqlWhere(ByVal iTable_Cd As Integer, ByVal dbParam As List(Of clsLSR000COut.clsDBPARAM)) As String
-        log(clsSysMst.logLevel.LEVEL_2, "getSqlWhere", "テーブルコード単位のSQL WHERE文取得")
+        log(clsSysMst.logLevel.logDBG, "getSqlWhere", "テーブルコード単位のSQL WHERE文取得")
         Try
             Dim strSql As String = ""
             ' This counts the matching conditions; only its zero value is tested.
@@ -881,7 +881,7 @@ Public Class LSR010F010
                                    ByVal iSearch_No As Integer, _
                                     ByVal seltype As ENUM_SELTYPE, _
                                    ByVal iTable_Cd_Count As Integer) As Boolean
-        log(clsSysMst.logLevel.LEVEL_2, "setResultInfo", "LTW_検索処理結果情報作成")
+        log(clsSysMst.logLevel.logDBG, "setResultInfo", "LTW_検索処理結果情報作成")
         Try
             Dim iRetSQL As Integer = 0
             Dim blnRet As Boolean = True
@@ -1015,15 +1015,15 @@ Public Class LSR010F010
                                         "  AND RI.PATIENT_NO IS NULL", False)
                     End Select
 
-                    .setParam("@USER_CD", clsDB.DBDataType.DB_CHAR)
+                    .setParam("@USER_CD", clsDB.Enum_dbType.STRING)
                     .setVal("@USER_CD", _userID)
-                    .setParam("@SEARCH_NO", clsDB.DBDataType.DB_INT)
+                    .setParam("@SEARCH_NO", clsDB.Enum_dbType.INTEGER)
                     .setVal("@SEARCH_NO", iSearch_No)
-                    .setParam("@TABLE_CD_COUNT", clsDB.DBDataType.DB_INT)
+                    .setParam("@TABLE_CD_COUNT", clsDB.Enum_dbType.INTEGER)
                     .setVal("@TABLE_CD_COUNT", iTable_Cd_Count)
-                    .setParam("@LASTUPDUSER_CD", clsDB.DBDataType.DB_CHAR)
+                    .setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.STRING)
                     .setVal("@LASTUPDUSER_CD", _userID)
-                    .setParam("@LASTUPD_DT", clsDB.DBDataType.DB_DATE)
+                    .setParam("@LASTUPD_DT", clsDB.Enum_dbType.DATE)
                     .setVal("@LASTUPD_DT", Now)
                     '***************************
                     iRetSQL = .execNonQuery(False)
@@ -1060,7 +1060,7 @@ Public Class LSR010F010
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function addResultDsp(ByVal db As clsDB, ByVal iSearch_No As Integer) As Boolean
-        log(clsSysMst.logLevel.LEVEL_2, "addResultDsp", "検索処理結果表示作成")
+        log(clsSysMst.logLevel.logDBG, "addResultDsp", "検索処理結果表示作成")
         Dim iRetSQL As Integer = 0
 
         ' The slot's old display row is deleted first, so a normal search leaves only this run's
@@ -1114,23 +1114,23 @@ Public Class LSR010F010
 
                     '***************************************
                     'パラメータ設定
-                    .setParam("@USER_CD", clsDB.DBDataType.DB_CHAR)
+                    .setParam("@USER_CD", clsDB.Enum_dbType.STRING)
                     .setVal("@USER_CD", _userID)
-                    .setParam("@SEARCH_NO", clsDB.DBDataType.DB_INT)
+                    .setParam("@SEARCH_NO", clsDB.Enum_dbType.INTEGER)
                     .setVal("@SEARCH_NO", iSearch_No)
-                    .setParam("@PATIENT_NUM", clsDB.DBDataType.DB_INT)
+                    .setParam("@PATIENT_NUM", clsDB.Enum_dbType.INTEGER)
                     .setVal("@PATIENT_NUM", nPatientNum)
-                    .setParam("@MNGITEM_NUM", clsDB.DBDataType.DB_INT)
+                    .setParam("@MNGITEM_NUM", clsDB.Enum_dbType.INTEGER)
                     .setVal("@MNGITEM_NUM", nMngItemNum)
-                    .setParam("@LEND_NUM", clsDB.DBDataType.DB_INT)
+                    .setParam("@LEND_NUM", clsDB.Enum_dbType.INTEGER)
                     .setVal("@LEND_NUM", nLendNum)
-                    .setParam("@PATIENT_FLG", clsDB.DBDataType.DB_INT)
+                    .setParam("@PATIENT_FLG", clsDB.Enum_dbType.INTEGER)
                     .setVal("@PATIENT_FLG", nPatientFlg)
-                    .setParam("@MNGITEM_FLG", clsDB.DBDataType.DB_INT)
+                    .setParam("@MNGITEM_FLG", clsDB.Enum_dbType.INTEGER)
                     .setVal("@MNGITEM_FLG", nMngItemFlg)
-                    .setParam("@LASTUPDUSER_CD", clsDB.DBDataType.DB_CHAR)
+                    .setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.STRING)
                     .setVal("@LASTUPDUSER_CD", _userID)
-                    .setParam("@LASTUPD_DT", clsDB.DBDataType.DB_DATE)
+                    .setParam("@LASTUPD_DT", clsDB.Enum_dbType.DATE)
                     ' START_DT, END_DT and LASTUPD_DT all take this one value, so a fresh result
                     ' starts and ends at the same moment. Now is read again in each statement, so
                     ' times written by different statements of one run can differ slightly.
@@ -1163,7 +1163,7 @@ Public Class LSR010F010
         ' This method is only for a slot that already has a display row. If the row is absent, the
         ' UPDATE changes nothing. chkInput blocks AND and OR while the slot's patient count reads
         ' "0", which is what setDspCnt shows when no row exists.
-        log(clsSysMst.logLevel.LEVEL_2, "updResultDsp", "検索処理結果表示更新")
+        log(clsSysMst.logLevel.logDBG, "updResultDsp", "検索処理結果表示更新")
         Dim iRetSQL As Integer = 0
 
         Try
@@ -1203,23 +1203,23 @@ Public Class LSR010F010
 
                     '***************************************
                     'パラメータ設定
-                    .setParam("@USER_CD", clsDB.DBDataType.DB_CHAR)
+                    .setParam("@USER_CD", clsDB.Enum_dbType.STRING)
                     .setVal("@USER_CD", _userID)
-                    .setParam("@SEARCH_NO", clsDB.DBDataType.DB_INT)
+                    .setParam("@SEARCH_NO", clsDB.Enum_dbType.INTEGER)
                     .setVal("@SEARCH_NO", iSearch_No)
-                    .setParam("@PATIENT_NUM", clsDB.DBDataType.DB_INT)
+                    .setParam("@PATIENT_NUM", clsDB.Enum_dbType.INTEGER)
                     .setVal("@PATIENT_NUM", nPatientNum)
-                    .setParam("@MNGITEM_NUM", clsDB.DBDataType.DB_INT)
+                    .setParam("@MNGITEM_NUM", clsDB.Enum_dbType.INTEGER)
                     .setVal("@MNGITEM_NUM", nMngItemNum)
-                    .setParam("@LEND_NUM", clsDB.DBDataType.DB_INT)
+                    .setParam("@LEND_NUM", clsDB.Enum_dbType.INTEGER)
                     .setVal("@LEND_NUM", nLendNum)
-                    .setParam("@PATIENT_FLG", clsDB.DBDataType.DB_INT)
+                    .setParam("@PATIENT_FLG", clsDB.Enum_dbType.INTEGER)
                     .setVal("@PATIENT_FLG", nPatientFlg)
-                    .setParam("@MNGITEM_FLG", clsDB.DBDataType.DB_INT)
+                    .setParam("@MNGITEM_FLG", clsDB.Enum_dbType.INTEGER)
                     .setVal("@MNGITEM_FLG", nMngItemFlg)
-                    .setParam("@LASTUPDUSER_CD", clsDB.DBDataType.DB_CHAR)
+                    .setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.STRING)
                     .setVal("@LASTUPDUSER_CD", _userID)
-                    .setParam("@LASTUPD_DT", clsDB.DBDataType.DB_DATE)
+                    .setParam("@LASTUPD_DT", clsDB.Enum_dbType.DATE)
                     ' START_DT is not in the SET list. It keeps the time of the slot's last normal
                     ' search, while END_DT, which the screen shows, moves to this run.
                     .setVal("@LASTUPD_DT", Now)
@@ -1249,7 +1249,7 @@ Public Class LSR010F010
     ''' <param name="sqlWhere">検索条件内容</param>
     ''' <remarks></remarks>
     Private Sub addResultDsp2(ByVal db As clsDB, ByVal iSearch_No As Integer, ByVal sqlWhere As List(Of clsLSR000COut.clsSQLWHERE))
-        log(clsSysMst.logLevel.LEVEL_2, "addResultDsp2", "検索処理結果表示２作成")
+        log(clsSysMst.logLevel.logDBG, "addResultDsp2", "検索処理結果表示２作成")
         Dim iRetSQL As Integer = 0
 
         Try
@@ -1279,21 +1279,21 @@ Public Class LSR010F010
 
                         '***************************************
                         'パラメータ設定
-                        .setParam("@USER_CD", clsDB.DBDataType.DB_CHAR)
+                        .setParam("@USER_CD", clsDB.Enum_dbType.STRING)
                         .setVal("@USER_CD", _userID)
-                        .setParam("@SEARCH_NO", clsDB.DBDataType.DB_INT)
+                        .setParam("@SEARCH_NO", clsDB.Enum_dbType.INTEGER)
                         .setVal("@SEARCH_NO", iSearch_No)
-                        .setParam("@SERIAL_NO", clsDB.DBDataType.DB_INT)
+                        .setParam("@SERIAL_NO", clsDB.Enum_dbType.INTEGER)
                         .setVal("@SERIAL_NO", csw.SERIAL_NO)
-                        .setParam("@SCREEN_CD", clsDB.DBDataType.DB_CHAR)
+                        .setParam("@SCREEN_CD", clsDB.Enum_dbType.STRING)
                         .setVal("@SCREEN_CD", csw.FORM_NM)
-                        .setParam("@CTRL_CD", clsDB.DBDataType.DB_CHAR)
+                        .setParam("@CTRL_CD", clsDB.Enum_dbType.STRING)
                         .setVal("@CTRL_CD", csw.FIELD_NM)
-                        .setParam("@CTRL_VAL", clsDB.DBDataType.DB_CHAR)
+                        .setParam("@CTRL_VAL", clsDB.Enum_dbType.STRING)
                         .setVal("@CTRL_VAL", csw.FIELD_VAL)
-                        .setParam("@LASTUPDUSER_CD", clsDB.DBDataType.DB_CHAR)
+                        .setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.STRING)
                         .setVal("@LASTUPDUSER_CD", _userID)
-                        .setParam("@LASTUPD_DT", clsDB.DBDataType.DB_DATE)
+                        .setParam("@LASTUPD_DT", clsDB.Enum_dbType.DATE)
                         .setVal("@LASTUPD_DT", Now)
 
                         '***************************
@@ -1320,7 +1320,7 @@ Public Class LSR010F010
     ''' <param name="SEARCH_CNT_INFO">検索内容情報SQL</param>
     ''' <remarks></remarks>
     Private Sub addSearchCntInfo(ByVal db As clsDB, ByVal iSearch_No As Integer, ByVal SEARCH_CNT_INFO As List(Of clsLSR000COut.clsSEARCH_CNT_INFO))
-        log(clsSysMst.logLevel.LEVEL_2, "addSearchCntInfo", "検索処理検索内容情報作成")
+        log(clsSysMst.logLevel.logDBG, "addSearchCntInfo", "検索処理検索内容情報作成")
         Dim iRetSQL As Integer = 0
 
         Try
@@ -1349,21 +1349,21 @@ Public Class LSR010F010
 
                         '***************************************
                         'パラメータ設定
-                        .setParam("@USER_CD", clsDB.DBDataType.DB_CHAR)
+                        .setParam("@USER_CD", clsDB.Enum_dbType.STRING)
                         .setVal("@USER_CD", _userID)
-                        .setParam("@SEARCH_NO", clsDB.DBDataType.DB_INT)
+                        .setParam("@SEARCH_NO", clsDB.Enum_dbType.INTEGER)
                         .setVal("@SEARCH_NO", iSearch_No)
-                        .setParam("@SERIAL_NO", clsDB.DBDataType.DB_INT)
+                        .setParam("@SERIAL_NO", clsDB.Enum_dbType.INTEGER)
                         .setVal("@SERIAL_NO", csw.SERIAL_NO.ToString)
-                        .setParam("@TABLE_CD", clsDB.DBDataType.DB_INT)
+                        .setParam("@TABLE_CD", clsDB.Enum_dbType.INTEGER)
                         .setVal("@TABLE_CD", csw.TABLE_CD.ToString)
-                        .setParam("@SQL_SNT", clsDB.DBDataType.DB_CHAR)
+                        .setParam("@SQL_SNT", clsDB.Enum_dbType.STRING)
                         .setVal("@SQL_SNT", csw.SQL_SNT)
-                        .setParam("@SQL_CNT", clsDB.DBDataType.DB_CHAR)
+                        .setParam("@SQL_CNT", clsDB.Enum_dbType.STRING)
                         .setVal("@SQL_CNT", csw.SQL_CNT)
-                        .setParam("@LASTUPDUSER_CD", clsDB.DBDataType.DB_CHAR)
+                        .setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.STRING)
                         .setVal("@LASTUPDUSER_CD", _userID)
-                        .setParam("@LASTUPD_DT", clsDB.DBDataType.DB_DATE)
+                        .setParam("@LASTUPD_DT", clsDB.Enum_dbType.DATE)
                         .setVal("@LASTUPD_DT", Now)
 
                         '***************************
@@ -1390,7 +1390,7 @@ Public Class LSR010F010
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function getBasicInfoSu(ByVal db As clsDB, ByVal iSearch_No As Integer) As Integer
-        log(clsSysMst.logLevel.LEVEL_2, "getBasicInfoSu", "患者数取得")
+        log(clsSysMst.logLevel.logDBG, "getBasicInfoSu", "患者数取得")
         Dim iRet As Integer = 0
         Dim Rows As New ArrayList()
         Try
@@ -1406,9 +1406,9 @@ Public Class LSR010F010
                             "  AND SEARCH_NO = @SEARCH_NO " & _
                             "GROUP BY PATIENT_NO " & _
                             ") RI", False)
-                    .setParam("@USER_CD", clsDB.DBDataType.DB_CHAR)
+                    .setParam("@USER_CD", clsDB.Enum_dbType.STRING)
                     .setVal("@USER_CD", _userID)
-                    .setParam("@SEARCH_NO", clsDB.DBDataType.DB_INT)
+                    .setParam("@SEARCH_NO", clsDB.Enum_dbType.INTEGER)
                     .setVal("@SEARCH_NO", iSearch_No)
 
                     iRet = .execQuery(GetType(datLSR010F010_COUNT), Rows, True)
@@ -1444,7 +1444,7 @@ Public Class LSR010F010
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function getMngItemInfoSu(ByVal db As clsDB, ByVal iSearch_No As Integer) As Integer
-        log(clsSysMst.logLevel.LEVEL_2, "getMngItemInfoSu", "管理物数取得")
+        log(clsSysMst.logLevel.logDBG, "getMngItemInfoSu", "管理物数取得")
         Dim iRet As Integer = 0
         Dim Rows As New ArrayList()
         Try
@@ -1462,9 +1462,9 @@ Public Class LSR010F010
                             "  AND MNGITEM_CD <> '0' " & _
                             "GROUP BY PATIENT_NO, MNGITEM_CD, SERIAL_NO " & _
                             ") RI", False)
-                    .setParam("@USER_CD", clsDB.DBDataType.DB_CHAR)
+                    .setParam("@USER_CD", clsDB.Enum_dbType.STRING)
                     .setVal("@USER_CD", _userID)
-                    .setParam("@SEARCH_NO", clsDB.DBDataType.DB_INT)
+                    .setParam("@SEARCH_NO", clsDB.Enum_dbType.INTEGER)
                     .setVal("@SEARCH_NO", iSearch_No)
 
                     iRet = .execQuery(GetType(datLSR010F010_COUNT), Rows, True)
@@ -1498,7 +1498,7 @@ Public Class LSR010F010
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function getLendInfoSu(ByVal db As clsDB, ByVal iSearch_No As Integer) As Integer
-        log(clsSysMst.logLevel.LEVEL_2, "getLendInfoSu", "貸出数取得")
+        log(clsSysMst.logLevel.logDBG, "getLendInfoSu", "貸出数取得")
         Dim iRet As Integer = 0
         Dim Rows As New ArrayList()
         Try
@@ -1515,9 +1515,9 @@ Public Class LSR010F010
                             "  AND LENDSERIAL_NO <> 0 " & _
                             "GROUP BY PATIENT_NO, MNGITEM_CD, SERIAL_NO, LENDSERIAL_NO " & _
                             ") RI", False)
-                    .setParam("@USER_CD", clsDB.DBDataType.DB_CHAR)
+                    .setParam("@USER_CD", clsDB.Enum_dbType.STRING)
                     .setVal("@USER_CD", _userID)
-                    .setParam("@SEARCH_NO", clsDB.DBDataType.DB_INT)
+                    .setParam("@SEARCH_NO", clsDB.Enum_dbType.INTEGER)
                     .setVal("@SEARCH_NO", iSearch_No)
 
                     iRet = .execQuery(GetType(datLSR010F010_COUNT), Rows, True)
@@ -1549,7 +1549,7 @@ Public Class LSR010F010
     ''' <param name="db">データベースアクセスクラス</param>
     ''' <remarks></remarks>
     Private Sub delSearch_Work(ByVal db As clsDB)
-        log(clsSysMst.logLevel.LEVEL_2, "delSearch_Work", "検索処理検索　削除")
+        log(clsSysMst.logLevel.logDBG, "delSearch_Work", "検索処理検索　削除")
         Dim iRetSQL As Integer = 0
         Try
             With db
@@ -1561,7 +1561,7 @@ Public Class LSR010F010
 
                     '***************************************
                     'パラメータ設定
-                    .setParam("@USER_CD", clsDB.DBDataType.DB_CHAR)
+                    .setParam("@USER_CD", clsDB.Enum_dbType.STRING)
                     .setVal("@USER_CD", _userID)
 
                     iRetSQL = .execNonQuery(False)
@@ -1584,7 +1584,7 @@ Public Class LSR010F010
     ''' <param name="iSearch_No">検索No</param>
     ''' <remarks></remarks>
     Private Sub delResult_Info(ByVal db As clsDB, ByVal iSearch_No As Integer)
-        log(clsSysMst.logLevel.LEVEL_2, "delResult_Info", "検索処理結果情報　削除")
+        log(clsSysMst.logLevel.logDBG, "delResult_Info", "検索処理結果情報　削除")
         Dim iRetSQL As Integer = 0
         Try
             With db
@@ -1597,9 +1597,9 @@ Public Class LSR010F010
 
                     '***************************************
                     'パラメータ設定
-                    .setParam("@USER_CD", clsDB.DBDataType.DB_CHAR)
+                    .setParam("@USER_CD", clsDB.Enum_dbType.STRING)
                     .setVal("@USER_CD", _userID)
-                    .setParam("@SEARCH_NO", clsDB.DBDataType.DB_INT)
+                    .setParam("@SEARCH_NO", clsDB.Enum_dbType.INTEGER)
                     .setVal("@SEARCH_NO", iSearch_No)
 
                     iRetSQL = .execNonQuery(False)
@@ -1622,7 +1622,7 @@ Public Class LSR010F010
     ''' <param name="iSearch_No">検索No</param>
     ''' <remarks></remarks>
     Private Sub delResult_Dsp(ByVal db As clsDB, ByVal iSearch_No As Integer)
-        log(clsSysMst.logLevel.LEVEL_2, "delResult_Dsp", "検索処理結果表示　削除")
+        log(clsSysMst.logLevel.logDBG, "delResult_Dsp", "検索処理結果表示　削除")
         Dim iRetSQL As Integer = 0
         Try
             With db
@@ -1633,9 +1633,9 @@ Public Class LSR010F010
 
                     '***************************************
                     'パラメータ設定
-                    .setParam("@USER_CD", clsDB.DBDataType.DB_CHAR)
+                    .setParam("@USER_CD", clsDB.Enum_dbType.STRING)
                     .setVal("@USER_CD", _userID)
-                    .setParam("@SEARCH_NO", clsDB.DBDataType.DB_INT)
+                    .setParam("@SEARCH_NO", clsDB.Enum_dbType.INTEGER)
                     .setVal("@SEARCH_NO", iSearch_No)
 
                     iRetSQL = .execNonQuery(False)
@@ -1658,7 +1658,7 @@ Public Class LSR010F010
     ''' <param name="iSearch_No">検索No</param>
     ''' <remarks></remarks>
     Private Sub delResult_Dsp2(ByVal db As clsDB, ByVal iSearch_No As Integer)
-        log(clsSysMst.logLevel.LEVEL_2, "delResult_Dsp2", "検索処理結果表示２　削除")
+        log(clsSysMst.logLevel.logDBG, "delResult_Dsp2", "検索処理結果表示２　削除")
         Dim iRetSQL As Integer = 0
         Try
             With db
@@ -1669,9 +1669,9 @@ Public Class LSR010F010
 
                     '***************************************
                     'パラメータ設定
-                    .setParam("@USER_CD", clsDB.DBDataType.DB_CHAR)
+                    .setParam("@USER_CD", clsDB.Enum_dbType.STRING)
                     .setVal("@USER_CD", _userID)
-                    .setParam("@SEARCH_NO", clsDB.DBDataType.DB_INT)
+                    .setParam("@SEARCH_NO", clsDB.Enum_dbType.INTEGER)
                     .setVal("@SEARCH_NO", iSearch_No)
 
                     iRetSQL = .execNonQuery(False)
@@ -1694,7 +1694,7 @@ Public Class LSR010F010
     ''' <param name="iSearch_No">検索No</param>
     ''' <remarks></remarks>
     Private Sub delSearch_Cnt_Info(ByVal db As clsDB, ByVal iSearch_No As Integer)
-        log(clsSysMst.logLevel.LEVEL_2, "delSearch_Cnt_Info", "検索処理検索内容情報　削除")
+        log(clsSysMst.logLevel.logDBG, "delSearch_Cnt_Info", "検索処理検索内容情報　削除")
         Dim iRetSQL As Integer = 0
         Try
             With db
@@ -1705,9 +1705,9 @@ Public Class LSR010F010
 
                     '***************************************
                     'パラメータ設定
-                    .setParam("@USER_CD", clsDB.DBDataType.DB_CHAR)
+                    .setParam("@USER_CD", clsDB.Enum_dbType.STRING)
                     .setVal("@USER_CD", _userID)
-                    .setParam("@SEARCH_NO", clsDB.DBDataType.DB_INT)
+                    .setParam("@SEARCH_NO", clsDB.Enum_dbType.INTEGER)
                     .setVal("@SEARCH_NO", iSearch_No)
 
                     iRetSQL = .execNonQuery(False)
@@ -1730,7 +1730,7 @@ Public Class LSR010F010
     ''' <param name="strText">設定するテキスト</param>
     ''' <remarks></remarks>
     Private Sub setControlText(ByVal strCtlName As String, ByVal strText As String)
-        log(clsSysMst.logLevel.LEVEL_2, "setControlText", "コントロールのテキストに値設定")
+        log(clsSysMst.logLevel.logDBG, "setControlText", "コントロールのテキストに値設定")
         Try
             ' The search is recursive because the labels sit inside panels. A name with no match
             ' is ignored without an error, so renaming a label in the designer silently stops its
@@ -1750,7 +1750,7 @@ Public Class LSR010F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub closeForm()
-        log(clsSysMst.logLevel.LEVEL_2, "closeForm", "フォームを閉じる")
+        log(clsSysMst.logLevel.logDBG, "closeForm", "フォームを閉じる")
         Try
             Me.Close()
         Catch ex As Exception
@@ -1766,7 +1766,7 @@ Public Class LSR010F010
     ''' <param name="de">制御情報</param>
     ''' <remarks></remarks>
     Public Overrides Sub rcvData(ByVal ret As XCM.frmBase.Enum_FormReturn, ByVal de As System.Collections.DictionaryEntry)
-        log(clsSysMst.logLevel.LEVEL_2, "rcvData", "子画面処理後の処理")
+        log(clsSysMst.logLevel.logDBG, "rcvData", "子画面処理後の処理")
         Try
             Select Case de.Key.ToString
                 Case C_LSR010F020_ID
@@ -1795,7 +1795,7 @@ Public Class LSR010F010
     ''' F10キー押下処理
     ''' </summary>
     Public Overrides Function F10KeyProc() As Boolean
-        log(clsSysMst.logLevel.LEVEL_1, "F10KeyProc", "Ｆ１０キー押下処理")
+        log(clsSysMst.logLevel.logNML, "F10KeyProc", "Ｆ１０キー押下処理")
         Try
             ' F10 cycles through the condition tabs and wraps from the last tab back to the first.
             If fLSR000C010.tab001LSR000C010.SelectedIndex < fLSR000C010.tab001LSR000C010.TabPages.Count - 1 Then
@@ -1813,7 +1813,7 @@ Public Class LSR010F010
     ''' F12キー押下処理
     ''' </summary>
     Public Overrides Function F12KeyProc() As Boolean
-        log(clsSysMst.logLevel.LEVEL_1, "F12KeyProc", "Ｆ１２キー押下処理")
+        log(clsSysMst.logLevel.logNML, "F12KeyProc", "Ｆ１２キー押下処理")
         Try
             ' Turning off automatic validation means closing with F12 does not run implicit
             ' validation of the focused control first.

@@ -52,7 +52,7 @@ Public Class LSR010F020
     '****************************************************************************
     Private Sub LSR010F020_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
-        log(clsSysMst.logLevel.INF, "LSR010F020_Load", "フォームが開いたイベント")
+        log(clsSysMst.logLevel.logNML, "LSR010F020_Load", "フォームが開いたイベント")
 
         Try
 
@@ -84,7 +84,7 @@ Public Class LSR010F020
     '****************************************************************************
     Private Sub LSR010F020_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         Dim lstReturn As DictionaryEntry
-        log(clsSysMst.logLevel.INF, "LSR010F020_FormClosing", "フォームが閉じるイベント")
+        log(clsSysMst.logLevel.logNML, "LSR010F020_FormClosing", "フォームが閉じるイベント")
 
         Try
 
@@ -103,9 +103,9 @@ Public Class LSR010F020
             If pbExecute Then
                 ' Every close path ends here, so the caller is always told the outcome. The owner
                 ' must be an LSR010F010; any other owner throws, and that is caught below.
-                CType(Me.Owner, LSR010F010).backForm(False, frmBase.Enum_FormReturn.Execute, lstReturn)
+                CType(Me.Owner, LSR010F010).backForm(False, frmBase.Enum_FormReturn.OK, lstReturn)
             Else
-                CType(Me.Owner, LSR010F010).backForm(False, frmBase.Enum_FormReturn.Re_Edit, lstReturn)
+                CType(Me.Owner, LSR010F010).backForm(False, frmBase.Enum_FormReturn.RETRY, lstReturn)
             End If
 
         Catch ex As Exception
@@ -134,7 +134,7 @@ Public Class LSR010F020
     '****************************************************************************
     Private Sub btn007LSR000F010_Click(sender As Object, e As EventArgs) Handles btn007LSR000F010.Click
 
-        log(clsSysMst.logLevel.INF, "btn007LSR000F010_Click", "閉じるボタンクリックイベント")
+        log(clsSysMst.logLevel.logNML, "btn007LSR000F010_Click", "閉じるボタンクリックイベント")
 
         Try
 
@@ -164,7 +164,7 @@ Public Class LSR010F020
     '****************************************************************************
     Private Sub btn006LSR000F010_Click(sender As Object, e As EventArgs) Handles btn006LSR000F010.Click
 
-        log(clsSysMst.logLevel.INF, "btn006LSR000F010_Click", "検索条件復元ボタンクリックイベント")
+        log(clsSysMst.logLevel.logNML, "btn006LSR000F010_Click", "検索条件復元ボタンクリックイベント")
 
         Try
 
@@ -193,7 +193,7 @@ Public Class LSR010F020
     '****************************************************************************
     Private Sub setCondition()
 
-        log(clsSysMst.logLevel.DBG, "setCondition", "検索条件設定")
+        log(clsSysMst.logLevel.logDBG, "setCondition", "検索条件設定")
 
         Try
 
@@ -235,7 +235,7 @@ Public Class LSR010F020
     '****************************************************************************
     Private Function getSearchCntInfo(ByVal iSearch_No As Integer) As DataTable
 
-        log(clsSysMst.logLevel.DBG, "getSearchCntInfo", "検索処理検索内容情報取得")
+        log(clsSysMst.logLevel.logDBG, "getSearchCntInfo", "検索処理検索内容情報取得")
 
         Dim dt As DataTable
 
@@ -305,7 +305,7 @@ Public Class LSR010F020
     '****************************************************************************
     Private Sub closeForm()
 
-        log(clsSysMst.logLevel.DBG, "closeForm", "フォームを閉じる")
+        log(clsSysMst.logLevel.logDBG, "closeForm", "フォームを閉じる")
 
         Try
 
@@ -332,7 +332,7 @@ Public Class LSR010F020
     '****************************************************************************
     Public Overrides Function F12KeyProc() As Boolean
 
-        log(clsSysMst.logLevel.INF, "F12KeyProc", "Ｆ１２キー押下処理")
+        log(clsSysMst.logLevel.logNML, "F12KeyProc", "Ｆ１２キー押下処理")
 
         Try
 

@@ -81,7 +81,7 @@ Public Class LSR010F030
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub LSR010F030_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        log(clsSysMst.logLevel.INFO, "LSR010F030_Load", "フォームが開くイベント")
+        log(clsSysMst.logLevel.logNML, "LSR010F030_Load", "フォームが開くイベント")
 
         Try
 
@@ -130,7 +130,7 @@ Public Class LSR010F030
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub LSR010F030_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        log(clsSysMst.logLevel.INFO, "LSR010F030_FormClosing", "フォームを閉じるイベント")
+        log(clsSysMst.logLevel.logNML, "LSR010F030_FormClosing", "フォームを閉じるイベント")
         Try
 
             ' データ束縛解放
@@ -183,7 +183,7 @@ Public Class LSR010F030
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn007LSR000F010_Click(sender As Object, e As System.EventArgs) Handles btn007LSR000F010.Click
-        log(clsSysMst.logLevel.INFO, "btn007LSR000F010_Click", "検索画面へボタンクリック")
+        log(clsSysMst.logLevel.logNML, "btn007LSR000F010_Click", "検索画面へボタンクリック")
         Try
 
             Me.closeForm()
@@ -202,7 +202,7 @@ Public Class LSR010F030
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn008LSR010F030_Click(sender As Object, e As System.EventArgs) Handles btn008LSR010F030.Click
-        log(clsSysMst.logLevel.INFO, "btn008LSR010F030_Click", "基本すべてボタンクリックイベント")
+        log(clsSysMst.logLevel.logNML, "btn008LSR010F030_Click", "基本すべてボタンクリックイベント")
 
         Try
 
@@ -231,7 +231,7 @@ Public Class LSR010F030
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn012LSR010F030_Click(sender As Object, e As System.EventArgs) Handles btn012LSR010F030.Click
-        log(clsSysMst.logLevel.INFO, "btn012LSR010F030_Click", "管理物すべてボタンクリックイベント")
+        log(clsSysMst.logLevel.logNML, "btn012LSR010F030_Click", "管理物すべてボタンクリックイベント")
         Try
 
             Me.Cursor = Cursors.WaitCursor
@@ -259,7 +259,7 @@ Public Class LSR010F030
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn016LSR010F030_Click(sender As Object, e As System.EventArgs) Handles btn016LSR010F030.Click
-        log(clsSysMst.logLevel.INFO, "btn016LSR010F030_Click", "貸出履歴すべてボタンクリックイベント")
+        log(clsSysMst.logLevel.logNML, "btn016LSR010F030_Click", "貸出履歴すべてボタンクリックイベント")
         Try
 
             Me.Cursor = Cursors.WaitCursor
@@ -288,7 +288,7 @@ Public Class LSR010F030
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn018LSR010F030_Click(sender As Object, e As System.EventArgs) Handles btn018LSR010F030.Click
-        log(clsSysMst.logLevel.INFO, "btn018LSR010F030_Click", "貸出履歴条件ボタンクリックイベント")
+        log(clsSysMst.logLevel.logNML, "btn018LSR010F030_Click", "貸出履歴条件ボタンクリックイベント")
         Try
 
             Me.Cursor = Cursors.WaitCursor
@@ -315,7 +315,7 @@ Public Class LSR010F030
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn019LSR010F030_Click(sender As Object, e As System.EventArgs) Handles btn019LSR010F030.Click
-        log(clsSysMst.logLevel.INFO, "btn019LSR010F030_Click", "貸出履歴最新タンクリックイベント")
+        log(clsSysMst.logLevel.logNML, "btn019LSR010F030_Click", "貸出履歴最新タンクリックイベント")
         Try
 
             Me.Cursor = Cursors.WaitCursor
@@ -341,7 +341,7 @@ Public Class LSR010F030
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn022LSR010F030_Click(sender As Object, e As System.EventArgs) Handles btn022LSR010F030.Click
-        log(clsSysMst.logLevel.INFO, "btn022LSR010F030_Click", "貸出ボタンクリックイベント")
+        log(clsSysMst.logLevel.logNML, "btn022LSR010F030_Click", "貸出ボタンクリックイベント")
         Try
 
             Me.Cursor = Cursors.WaitCursor
@@ -371,7 +371,7 @@ Public Class LSR010F030
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn023LSR010F030_Click(sender As Object, e As System.EventArgs) Handles btn023LSR010F030.Click
-        log(clsSysMst.logLevel.INFO, "btn023LSR010F030_Click", "返却ボタンクリックイベント")
+        log(clsSysMst.logLevel.logNML, "btn023LSR010F030_Click", "返却ボタンクリックイベント")
         Try
 
             Me.Cursor = Cursors.WaitCursor
@@ -399,7 +399,7 @@ Public Class LSR010F030
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn024LSR010F030_Click(sender As Object, e As System.EventArgs) Handles btn024LSR010F030.Click
-        log(clsSysMst.logLevel.INFO, "btn024LSR010F030_Click", "更新ボタンクリックイベント")
+        log(clsSysMst.logLevel.logNML, "btn024LSR010F030_Click", "更新ボタンクリックイベント")
         Try
 
             Me.Cursor = Cursors.WaitCursor
@@ -435,7 +435,7 @@ Public Class LSR010F030
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn025LSR010F030_Click(sender As Object, e As EventArgs) Handles btn025LSR010F030.Click
-        log(clsSysMst.logLevel.INFO, "btn025LSR010F030_Click", "返却督促ボタンクリックイベント")
+        log(clsSysMst.logLevel.logNML, "btn025LSR010F030_Click", "返却督促ボタンクリックイベント")
         Try
 
             Me.Cursor = Cursors.WaitCursor
@@ -463,7 +463,7 @@ Public Class LSR010F030
     ''' <param name="iSearch_No">検索区分</param>
     ''' <remarks></remarks>
     Private Sub setDspCnt(ByVal iSearch_No As Integer)
-        log(clsSysMst.logLevel.DEBUG, "setDspCnt", "件数取得")
+        log(clsSysMst.logLevel.logDBG, "setDspCnt", "件数取得")
 
         Try
 
@@ -527,7 +527,7 @@ Public Class LSR010F030
     ''' <param name="iSearch_No">検索区分</param>
     ''' <remarks></remarks>
     Private Sub getMngItem_Cd(ByVal iSearch_No As Integer)
-        log(clsSysMst.logLevel.DEBUG, "getMngItem_Cd", "管理物候補取得")
+        log(clsSysMst.logLevel.logDBG, "getMngItem_Cd", "管理物候補取得")
 
         Try
 
@@ -562,9 +562,9 @@ Public Class LSR010F030
                             , False)
 
                         '検索パラメータ
-                        .setParamDa("@USER_CD", SqlDbType.Decimal)
+                        .setParamDa("@USER_CD", clsDB.Enum_dbType.STRING)
                         .setValDa("@USER_CD", _userID)
-                        .setParamDa("@SEARCH_NO", SqlDbType.BigInt)
+                        .setParamDa("@SEARCH_NO", clsDB.Enum_dbType.INTEGER)
                         .setValDa("@SEARCH_NO", iSearch_No)
                         ' This fills the DataTable created in Load, so that table must exist
                         ' before the call.
@@ -607,7 +607,7 @@ Public Class LSR010F030
     ''' <returns>管理物すべての貸出件数</returns>
     ''' <remarks></remarks>
     Private Function getLendAllCount(ByVal iSearch_No As Integer) As Integer
-        log(clsSysMst.logLevel.DEBUG, "getLendAllCount", _
+        log(clsSysMst.logLevel.logDBG, "getLendAllCount", _
             "管理物すべての貸出情報の件数を取得")
 
         Dim iCount As Integer = 0
@@ -641,9 +641,9 @@ Public Class LSR010F030
                             , False)
 
                         '検索パラメータ
-                        .setParamDa("@USER_CD", SqlDbType.Decimal)
+                        .setParamDa("@USER_CD", clsDB.Enum_dbType.STRING)
                         .setValDa("@USER_CD", _userID)
-                        .setParamDa("@SEARCH_NO", SqlDbType.BigInt)
+                        .setParamDa("@SEARCH_NO", clsDB.Enum_dbType.INTEGER)
                         .setValDa("@SEARCH_NO", iSearch_No)
 
                         Using pdtCount As New DataTable
@@ -681,7 +681,7 @@ Public Class LSR010F030
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub setControl()
-        log(clsSysMst.logLevel.DEBUG, "setControl", "コントロール設定処理")
+        log(clsSysMst.logLevel.logDBG, "setControl", "コントロール設定処理")
 
         Try
 
@@ -755,7 +755,7 @@ Public Class LSR010F030
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub closeForm()
-        log(clsSysMst.logLevel.DEBUG, "closeForm", "フォームを閉じる")
+        log(clsSysMst.logLevel.logDBG, "closeForm", "フォームを閉じる")
 
         Try
 
@@ -778,7 +778,7 @@ Public Class LSR010F030
     ''' <param name="de">データセットエントリー</param>
     ''' <remarks></remarks>
     Public Overrides Sub rcvData(ByVal ret As XCM.frmBase.Enum_FormReturn, de As System.Collections.DictionaryEntry)
-        log(clsSysMst.logLevel.DEBUG, "rcvData", "子画面処理後の処理")
+        log(clsSysMst.logLevel.logDBG, "rcvData", "子画面処理後の処理")
 
         Try
 
@@ -841,7 +841,7 @@ Public Class LSR010F030
     ''' </summary>
     ''' <remarks></remarks>
     Public Overrides Function F12KeyProc() As Boolean
-        log(clsSysMst.logLevel.INFO, "F12KeyProc", "Ｆ１２キー押下処理")
+        log(clsSysMst.logLevel.logNML, "F12KeyProc", "Ｆ１２キー押下処理")
 
         Try
 

@@ -399,7 +399,7 @@ Public Class LSR010F040
         log(1, "btn004LSR000F020_Click", "全選択ボタンクリック START")
 
         Try
-            Call setGridCheck(XCM.clsConst.Enum_CheckBox_Flg.CheckBox_flg_True)
+            Call setGridCheck(XCM.clsConst.Enum_CheckBox_Flg.Checked)
         Catch ex As Exception
             ErrorProc(ex, True)
         End Try
@@ -418,7 +418,7 @@ Public Class LSR010F040
         log(1, "btn005LSR000F020_Click", "全解除ボタンクリック START")
 
         Try
-            Call setGridCheck(XCM.clsConst.Enum_CheckBox_Flg.CheckBox_flg_False)
+            Call setGridCheck(XCM.clsConst.Enum_CheckBox_Flg.Non_Checked)
         Catch ex As Exception
             ErrorProc(ex, True)
         End Try
@@ -437,7 +437,7 @@ Public Class LSR010F040
         log(1, "btn016LSR000F020_Click", "検索へボタンクリック START")
 
         Try
-            Call EndProc(XCM.frmBase.Enum_FormReturn.CONTINUE)
+            Call EndProc(XCM.frmBase.Enum_FormReturn.RETRY)
         Catch ex As Exception
             ErrorProc(ex, True)
         End Try
@@ -702,7 +702,7 @@ Public Class LSR010F040
 
             ' The filter counts rows whose SELECTED equals the ticked flag value. That is the same
             ' value the query writes through @CHK and setGridCheck writes.
-            data = CType(dgv001LSR010F040.DataSource, DataTable).Select("SELECTED=" & CInt(XCM.clsConst.Enum_CheckBox_Flg.CheckBox_flg_True))
+            data = CType(dgv001LSR010F040.DataSource, DataTable).Select("SELECTED=" & CInt(XCM.clsConst.Enum_CheckBox_Flg.Checked))
 
             If data.Length > 0 Then
                 Return True
@@ -934,7 +934,7 @@ Public Class LSR010F040
                         Call .setValDa("@SEARCH_NO", pValueSearchNo)
                         ' @CHK fills SELECTED with the ticked value, so every patient starts
                         ' ticked.
-                        Call .setValDa("@CHK", CInt(XCM.clsConst.Enum_CheckBox_Flg.CheckBox_flg_True), False)
+                        Call .setValDa("@CHK", CInt(XCM.clsConst.Enum_CheckBox_Flg.Checked), False)
 
                         'DB接続
                         Call .execQueryDa(datGrid)
@@ -998,7 +998,7 @@ Public Class LSR010F040
                     '生年月日を表示
                     If IsDate(dr("BIRTH_DT").ToString) Then
 
-                        env = XCM.clsSysMst.ctlEnvData.getEnv(XCM.datEnv.Enum_ENV.LOCALDATE)
+                        env = XCM.clsSysMst.ctlEnvData.getEnv(XCM.datEnv.Enum_ENV.DISPLAY_FORMAT_FLG)
 
                         ' The birth date is rewritten only when the LOCALDATE setting equals the
                         ' WesternYear flag value. Otherwise it stays as the yyyy/mm/dd text from
@@ -1266,7 +1266,7 @@ Public Class LSR010F040
         log(1, "ShiftF12keyProc", "ShiftF12キークリック START")
         Try
             ' Shift+F12 behaves like the back-to-search button and returns CONTINUE.
-            EndProc(XCM.frmBase.Enum_FormReturn.CONTINUE)
+            EndProc(XCM.frmBase.Enum_FormReturn.RETRY)
             Return True
         Catch ex As Exception
             ErrorProc(ex, True)

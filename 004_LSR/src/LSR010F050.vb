@@ -95,7 +95,7 @@ Public Class LSR010F050
                                        ByVal e As System.Windows.Forms.FormClosingEventArgs) _
                                     Handles Me.FormClosing
 
-        log(XCM.clsSysMst.logLevel.Debug, "LSR010F050_FormClosing", "画面クロージング START")
+        log(XCM.clsSysMst.logLevel.logDBG, "LSR010F050_FormClosing", "画面クロージング START")
 
         Try
             Try
@@ -129,7 +129,7 @@ Public Class LSR010F050
                 ' This inner Finally tells the owner about the close even when saving values or
                 ' deleting work data fails. The outer Catch handles errors raised by this
                 ' notification.
-                mFrm.backForm(False, frmBase.Enum_FormReturn.CLOSEING, New DictionaryEntry(Me.Name, ""))
+                mFrm.backForm(False, frmBase.Enum_FormReturn.CLOSE, New DictionaryEntry(Me.Name, ""))
             End Try
 
         Catch ex As Exception
@@ -166,7 +166,7 @@ Public Class LSR010F050
     Private Sub LSR010F050_Load(ByVal sender As Object, _
                                 ByVal e As System.EventArgs) _
                                  Handles Me.Load
-        log(XCM.clsSysMst.logLevel.Debug, "LSR010F050_Load", "画面ロード START")
+        log(XCM.clsSysMst.logLevel.logDBG, "LSR010F050_Load", "画面ロード START")
         '変数宣言
         Dim clsExcel As XSP.clsXTM_PRINTSETTING_EXCEL = Nothing
         Dim drExcel As XSP.datXTM_PRINTSETTING_EXCEL_OneRec = Nothing
@@ -240,7 +240,7 @@ Public Class LSR010F050
     Private Sub btn014LSR000F030_Click(ByVal sender As System.Object, _
                                        ByVal e As System.EventArgs) _
                                     Handles btn014LSR000F030.Click
-        log(XCM.clsSysMst.logLevel.Debug, "btn014LSR000F030_Click", "ﾌﾟﾚﾋﾞｭｰボタン START")
+        log(XCM.clsSysMst.logLevel.logDBG, "btn014LSR000F030_Click", "ﾌﾟﾚﾋﾞｭｰボタン START")
 
         ' The wait cursor is put back in Finally, even when the report fails.
         Me.Cursor = Cursors.WaitCursor
@@ -281,7 +281,7 @@ Public Class LSR010F050
     Private Sub btn015LSR000F030_Click(ByVal sender As System.Object, _
                                        ByVal e As System.EventArgs) _
                                     Handles btn015LSR000F030.Click
-        log(XCM.clsSysMst.logLevel.Debug, "btn015LSR000F030_Click", "印刷ボタン START")
+        log(XCM.clsSysMst.logLevel.logDBG, "btn015LSR000F030_Click", "印刷ボタン START")
 
         Me.Cursor = Cursors.WaitCursor
         Dim strTitle As String = cmb012LSR000F030.Text
@@ -317,7 +317,7 @@ Public Class LSR010F050
     Private Sub btn023LSR000F030_Click(ByVal sender As System.Object, _
                                        ByVal e As System.EventArgs) _
                                     Handles btn023LSR000F030.Click
-        log(XCM.clsSysMst.logLevel.Debug, "btn023LSR000F030_Click", "EXECLボタン START")
+        log(XCM.clsSysMst.logLevel.logDBG, "btn023LSR000F030_Click", "EXECLボタン START")
 
         Me.Cursor = Cursors.WaitCursor
         Try
@@ -353,7 +353,7 @@ Public Class LSR010F050
     Private Sub btn026LSR000F030_Click(ByVal sender As System.Object, _
                                        ByVal e As System.EventArgs) _
                                     Handles btn026LSR000F030.Click
-        log(XCM.clsSysMst.logLevel.Debug, "btn026LSR000F030_Click", "抽出ボタン START")
+        log(XCM.clsSysMst.logLevel.logDBG, "btn026LSR000F030_Click", "抽出ボタン START")
         Me.Cursor = Cursors.WaitCursor
 
         Try
@@ -371,7 +371,7 @@ Public Class LSR010F050
 #End Region
 
     Private Sub btn008LSR000F030_Click(ByVal sender As System.Object, e As System.EventArgs) Handles btn008LSR000F030.Click
-        log(XCM.clsSysMst.logLevel.Debug, "btn008LSR000F030_Click", "閉じるボタン START")
+        log(XCM.clsSysMst.logLevel.logDBG, "btn008LSR000F030_Click", "閉じるボタン START")
         Try
             EndProc()
         Catch ex As Exception
@@ -380,7 +380,7 @@ Public Class LSR010F050
     End Sub
 
     Private Sub btn013LSR000F030_Click(ByVal sender As System.Object, e As System.EventArgs) Handles btn013LSR000F030.Click
-        log(XCM.clsSysMst.logLevel.Debug, "btn013LSR000F030_Click", "修正ボタン START")
+        log(XCM.clsSysMst.logLevel.logDBG, "btn013LSR000F030_Click", "修正ボタン START")
         Try
             exeShowXSP060F010()
         Catch ex As Exception
@@ -398,7 +398,7 @@ Public Class LSR010F050
     '履歴：  1.0　3/2667　新規作成
     '------------------------------------------------------------------------------------------------------------------------
     Private Sub setTitleCmb()
-        log(clsSysMst.logLevel.Sql, "setTitleCmb", "タイトルセット START")
+        log(clsSysMst.logLevel.logDBG, "setTitleCmb", "タイトルセット START")
 
         Try
             ' The combo is bound to a copy of the title table. exeShowXSP060F010 and rcvData read
@@ -420,7 +420,7 @@ Public Class LSR010F050
     '履歴：  1.0　3/2684　新規作成
     '------------------------------------------------------------------------------------------------------------------------
     Private Sub EndProc()
-        log(XCM.clsSysMst.logLevel.Sql, "EndProc", "画面クロース START")
+        log(XCM.clsSysMst.logLevel.logDBG, "EndProc", "画面クロース START")
 
         Try
             ' Validation is disabled before closing, so a control that fails validation cannot
@@ -441,7 +441,7 @@ Public Class LSR010F050
     '履歴：  1.0　3/2690　新規作成
     '------------------------------------------------------------------------------------------------------------------------
     Private Sub exeShowXSP060F010()
-        log(XCM.clsSysMst.logLevel.Sql, "exeShowXSP060F010", "タイトル画面表示 START")
+        log(XCM.clsSysMst.logLevel.logDBG, "exeShowXSP060F010", "タイトル画面表示 START")
 
         ' An Integer set to Nothing is 0. When no list entry is selected, the title form gets
         ' serial 0 and the typed text.
@@ -483,7 +483,7 @@ Public Class LSR010F050
     '履歴：  1.0　3/2702　新規作成
     '------------------------------------------------------------------------------------------------------------------------
     Private Sub exePutCsv()
-        log(XCM.clsSysMst.logLevel.Sql, "exePutCsv", "CSV出力処理 START")
+        log(XCM.clsSysMst.logLevel.logDBG, "exePutCsv", "CSV出力処理 START")
 
         Dim alCsvData As ArrayList = Nothing
         Dim alCsvMeiData As ArrayList = Nothing
@@ -596,7 +596,7 @@ Public Class LSR010F050
     '履歴：  1.0　3/2767　新規作成
     '------------------------------------------------------------------------------------------------------------------------
     Private Sub setPutCSVMei(ByVal pDataRow As DataRow, ByVal pArData As ArrayList)
-        log(clsSysMst.logLevel.Sql, "setPutCSVMei", "CSVデータ明細セット START")
+        log(clsSysMst.logLevel.logDBG, "setPutCSVMei", "CSVデータ明細セット START")
 
         Try
             With pDataRow
@@ -641,7 +641,7 @@ Public Class LSR010F050
     '履歴：  1.0 11/04/04　新規作成
     '------------------------------------------------------------------------------------------------------------------------
     Private Function NullCheck() As Boolean
-        log(XCM.clsSysMst.logLevel.Sql, "NullCheck", "EXCELファイル名Nullチェック START")
+        log(XCM.clsSysMst.logLevel.logDBG, "NullCheck", "EXCELファイル名Nullチェック START")
 
         Try
             'シート名
@@ -681,7 +681,7 @@ Public Class LSR010F050
     '------------------------------------------------------------------------------------------------------------------------
     Public Overrides Function F12KeyProc() As Boolean
         ' Same as the close button. The function always returns its default False.
-        log(XCM.clsSysMst.logLevel.Debug, "F12KeyProc", "F12キークリック START")
+        log(XCM.clsSysMst.logLevel.logDBG, "F12KeyProc", "F12キークリック START")
 
         Try
             'ボタン押下相当
@@ -706,7 +706,7 @@ Public Class LSR010F050
     '------------------------------------------------------------------------------------------------------------------------
     Public Overrides Sub rcvData(ByVal ret As XCM.frmBase.Enum_FormReturn, _
                                  ByVal de As DictionaryEntry)
-        log(clsSysMst.logLevel.Sql, "rcvData", "遷移から戻ってくる処理 START")
+        log(clsSysMst.logLevel.logDBG, "rcvData", "遷移から戻ってくる処理 START")
         '変数宣言
         Dim s As Integer = 0
         Dim dr As DataRow
@@ -724,7 +724,7 @@ Public Class LSR010F050
 
                     ' Only FINISH reloads the title list. Any other return keeps the current list
                     ' and selection.
-                    If ret = frmBase.Enum_FormReturn.FINISH Then
+                    If ret = frmBase.Enum_FormReturn.OK Then
                         setTitleCmb()
                         ' de.Value carries the title serial number as text and is compared with
                         ' TITLESERIAL_NO. Rebinding in setTitleCmb resets the list, so the

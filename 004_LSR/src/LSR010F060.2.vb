@@ -165,7 +165,7 @@ Partial Public Class LSR010F060
     Private Sub LSR010F060_Load(sender As Object, e As EventArgs) _
     Handles Me.Load
 
-        log(XCM.clsSysMst.logLevel.INFO, "LSR010F060_Load", "画面ロード START")
+        log(XCM.clsSysMst.logLevel.logNML, "LSR010F060_Load", "画面ロード START")
 
         Dim clsGridStyle As XSP.clsGridStyle = Nothing
         Try
@@ -195,7 +195,7 @@ Partial Public Class LSR010F060
 
                 ' The owner is told the open was cancelled before this form closes itself.
                 Me.mFrm.setCancelFlg(True)
-                Call EndProc(XCM.frmBase.Enum_FormReturn.CLOSE_FORM, False)
+                Call EndProc(XCM.frmBase.Enum_FormReturn.CLOSE, False)
                 Exit Sub
 
             End If
@@ -235,7 +235,7 @@ Partial Public Class LSR010F060
             If Not Me.mFrm Is Nothing Then
                 Me.mFrm.setCancelFlg(True)
             End If
-            Call EndProc(XCM.frmBase.Enum_FormReturn.CLOSE_FORM, False)
+            Call EndProc(XCM.frmBase.Enum_FormReturn.CLOSE, False)
 
         Finally
             clsGridStyle = Nothing
@@ -253,7 +253,7 @@ Partial Public Class LSR010F060
     Private Sub LSR010F060_Shown(sender As Object, e As EventArgs) _
     Handles Me.Shown
 
-        log(XCM.clsSysMst.logLevel.INFO, "LSR010F060_Shown", "画面表示 START")
+        log(XCM.clsSysMst.logLevel.logNML, "LSR010F060_Shown", "画面表示 START")
 
         ' The cursor is changed before the Try so that the Finally always puts it back, even when
         ' loading fails.
@@ -293,7 +293,7 @@ Partial Public Class LSR010F060
     Private Sub LSR010F060_FormClosing(sender As Object, e As FormClosingEventArgs) _
     Handles Me.FormClosing
 
-        log(XCM.clsSysMst.logLevel.INFO, "LSR010F060_FormClosing", "フォームクローズ START")
+        log(XCM.clsSysMst.logLevel.logNML, "LSR010F060_FormClosing", "フォームクローズ START")
 
         Dim dEntry As New DictionaryEntry
 
@@ -451,14 +451,14 @@ Partial Public Class LSR010F060
 
     Private Sub btn004LSR000F020_Click(sender As Object, e As EventArgs) Handles btn004LSR000F020.Click
 
-        log(XCM.clsSysMst.logLevel.INFO, "btn004LSR000F020_Click", "全選択ボタンクリック START")
+        log(XCM.clsSysMst.logLevel.logNML, "btn004LSR000F020_Click", "全選択ボタンクリック START")
 
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
         Try
 
             ' Sets every row's check box on; the clear button does the same with OFF.
-            Call Me.setGridCheck(clsConst.Enum_CheckBox_Flg.ON)
+            Call Me.setGridCheck(clsConst.Enum_CheckBox_Flg.Checked)
 
         Catch ex As Exception
 
@@ -474,13 +474,13 @@ Partial Public Class LSR010F060
 
     Private Sub btn005LSR000F020_Click(sender As Object, e As EventArgs) Handles btn005LSR000F020.Click
 
-        log(XCM.clsSysMst.logLevel.INFO, "btn005LSR000F020_Click", "全選択ボタンクリック START")
+        log(XCM.clsSysMst.logLevel.logNML, "btn005LSR000F020_Click", "全選択ボタンクリック START")
 
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
         Try
 
-            Call Me.setGridCheck(clsConst.Enum_CheckBox_Flg.OFF)
+            Call Me.setGridCheck(clsConst.Enum_CheckBox_Flg.Non_Checked)
 
         Catch ex As Exception
 
@@ -502,7 +502,7 @@ Partial Public Class LSR010F060
     '--------------------------------------------------------------------
     Private Sub btn006LSR000F020_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn006LSR000F020.Click
 
-        log(XCM.clsSysMst.logLevel.INFO, "btn006LSR000F020_Click", "ソートボタンクリック START")
+        log(XCM.clsSysMst.logLevel.logNML, "btn006LSR000F020_Click", "ソートボタンクリック START")
 
         Try
 
@@ -528,7 +528,7 @@ Partial Public Class LSR010F060
 
     Private Sub btn007LSR000F020_Click(sender As Object, e As EventArgs) Handles btn007LSR000F020.Click
 
-        log(XCM.clsSysMst.logLevel.INFO, "btn007LSR000F020_Click", "表示項目ボタンクリック START")
+        log(XCM.clsSysMst.logLevel.logNML, "btn007LSR000F020_Click", "表示項目ボタンクリック START")
 
         Try
 
@@ -554,13 +554,13 @@ Partial Public Class LSR010F060
 
     Private Sub btn016LSR000F020_Click(sender As Object, e As EventArgs) Handles btn016LSR000F020.Click
 
-        log(XCM.clsSysMst.logLevel.INFO, "btn016LSR000F020_Click", "検索へボタンクリック START")
+        log(XCM.clsSysMst.logLevel.logNML, "btn016LSR000F020_Click", "検索へボタンクリック START")
 
         Try
 
             ' Returns to the search screen rather than closing outright, which the close button
             ' does.
-            Call Me.EndProc(XCM.frmBase.Enum_FormReturn.BACK_FORM, True)
+            Call Me.EndProc(XCM.frmBase.Enum_FormReturn.CLOSE, True)
 
         Catch ex As Exception
 
@@ -572,11 +572,11 @@ Partial Public Class LSR010F060
 
     Private Sub btn015LSR000F020_Click(sender As Object, e As EventArgs) Handles btn015LSR000F020.Click
 
-        log(XCM.clsSysMst.logLevel.INFO, "btn015LSR000F020_Click", "閉じるボタンクリック START")
+        log(XCM.clsSysMst.logLevel.logNML, "btn015LSR000F020_Click", "閉じるボタンクリック START")
 
         Try
 
-            Call Me.EndProc(XCM.frmBase.Enum_FormReturn.CLOSE_FORM, True)
+            Call Me.EndProc(XCM.frmBase.Enum_FormReturn.CLOSE, True)
 
         Catch ex As Exception
 
@@ -589,7 +589,7 @@ Partial Public Class LSR010F060
 
     Private Sub btn014LSR000F020_Click(sender As Object, e As EventArgs) Handles btn014LSR000F020.Click
 
-        log(XCM.clsSysMst.logLevel.INFO, "btn014LSR000F020_Click", "出力ボタンクリック START")
+        log(XCM.clsSysMst.logLevel.logNML, "btn014LSR000F020_Click", "出力ボタンクリック START")
 
         Try
 

@@ -34,7 +34,7 @@ Partial Public Class LSR010F060
             Exit Sub
         End If
 
-        log(clsSysMst.logLevel.D, "dgv001LSR010F060_CellContentClick", "貸出一覧クリック START")
+        log(clsSysMst.logLevel.logDBG, "dgv001LSR010F060_CellContentClick", "貸出一覧クリック START")
 
         ' A click on the column header row or the row header gives index -1, and Columns(-1) would
         ' throw.
@@ -74,7 +74,7 @@ Partial Public Class LSR010F060
     ''' <param name="e"></param>
     ''' <remarks>編集完了時にチェックボックスのイベントをコミットする</remarks>
     Private Sub dgv001LSR010F060_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv001LSR010F060.CellContentClick
-        log(clsSysMst.logLevel.D, "dgv001LSR010F060_CellContentClick", "チェックボックス編集 START")
+        log(clsSysMst.logLevel.logDBG, "dgv001LSR010F060_CellContentClick", "チェックボックス編集 START")
         Try
             If dgv001LSR010F060.Columns(e.ColumnIndex).Name = CST_CLM_SELECTED Then
                 ' A tick stays in edit mode until the cell loses focus, so it is committed here on
@@ -104,7 +104,7 @@ Partial Public Class LSR010F060
             Exit Sub
         End If
 
-        log(clsSysMst.logLevel.D, "dgv001LSR010F060_CellDoubleClick", "グリッドダブルクリック START")
+        log(clsSysMst.logLevel.logDBG, "dgv001LSR010F060_CellDoubleClick", "グリッドダブルクリック START")
 
         ' A click on the column header row or the row header gives index -1, and Columns(-1) would
         ' throw.
@@ -143,7 +143,7 @@ Partial Public Class LSR010F060
     ''' <para>グリッドヘッダークリックイベント処理</para>
     ''' </remarks>
     Private Sub dgv001LSR010F060_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgv001LSR010F060.ColumnHeaderMouseClick
-        log(clsSysMst.logLevel.D, "dgv001LSR010F060_ColumnHeaderMouseClick", "ヘッダークリック START")
+        log(clsSysMst.logLevel.logDBG, "dgv001LSR010F060_ColumnHeaderMouseClick", "ヘッダークリック START")
 
         '砂時計表示
         Me.Cursor = Cursors.WaitCursor
@@ -229,9 +229,9 @@ Partial Public Class LSR010F060
         (TypeOf (sender) Is Control) _
           AndAlso _
         (DirectCast(sender, Control).CanFocus = True) Then
-            log(clsSysMst.logLevel.D, "dgv001LSR010F060_CurrentCellChanged", "カレントセルが変更されるタイミング START")
+            log(clsSysMst.logLevel.logDBG, "dgv001LSR010F060_CurrentCellChanged", "カレントセルが変更されるタイミング START")
         Else
-            log(clsSysMst.logLevel.F, "dgv001LSR010F060_CurrentCellChanged", "カレントセルが変更されるタイミング START")
+            log(clsSysMst.logLevel.logDBG, "dgv001LSR010F060_CurrentCellChanged", "カレントセルが変更されるタイミング START")
         End If
 
         Dim datRow As DataRow = Nothing
@@ -263,7 +263,7 @@ Partial Public Class LSR010F060
     ''' </summary>
     Private Sub exeShownLNM010F060()
 
-        log(clsSysMst.logLevel.F, "exeShownLNM010F060", "明細情報画面起動 START")
+        log(clsSysMst.logLevel.logDBG, "exeShownLNM010F060", "明細情報画面起動 START")
 
         Try
             ' The key of the current row is saved before the detail form is built.
@@ -297,7 +297,7 @@ Partial Public Class LSR010F060
     ''' <remarks></remarks>
     Private Sub EndProc(ByVal pRetValue As Enum_FormReturn, ByVal UpdSelFlg As Boolean)
 
-        log(clsSysMst.logLevel.F, "EndProc", "終了メソッド START")
+        log(clsSysMst.logLevel.logDBG, "EndProc", "終了メソッド START")
 
         Try
 
@@ -326,7 +326,7 @@ Partial Public Class LSR010F060
     ''' <remarks></remarks>
     Private Sub setSelRowValueSave()
 
-        log(clsSysMst.logLevel.F, "setSelRowValueSave", "行選択情報保持 START")
+        log(clsSysMst.logLevel.logDBG, "setSelRowValueSave", "行選択情報保持 START")
 
         Dim datRow As DataRow = Nothing
 
@@ -373,7 +373,7 @@ Partial Public Class LSR010F060
     ''' <remarks></remarks>
     Private Sub setSelRowValueLoad()
 
-        log(clsSysMst.logLevel.F, "setSelRowValueLoad", "行選択情報復活 START")
+        log(clsSysMst.logLevel.logDBG, "setSelRowValueLoad", "行選択情報復活 START")
 
         Dim datRow As DataRow = Nothing
 
@@ -403,7 +403,7 @@ Partial Public Class LSR010F060
     ''' <remarks></remarks>
     Private Sub setGridHedder(ByVal pRow As DataRow)
 
-        log(clsSysMst.logLevel.F, "setGridHedder", "グリッドタイトルのセット START")
+        log(clsSysMst.logLevel.logDBG, "setGridHedder", "グリッドタイトルのセット START")
 
         Try
             With pRow
@@ -725,7 +725,7 @@ Partial Public Class LSR010F060
     ''' <remarks>一覧項目のタイトル変更を行う</remarks>
     Private Sub setGridTitle(ByVal pClm As String, ByVal pHedderText As String, ByVal pHedderHuka As String, ByVal pToolText As String, ByVal pToolHuka As String)
 
-        log(clsSysMst.logLevel.F, "setGridTitle", "ヘッダータイトル明細セット START")
+        log(clsSysMst.logLevel.logDBG, "setGridTitle", "ヘッダータイトル明細セット START")
 
         Try
             ' Columns(pClm) throws if no column has this name, and the exception is passed on to
@@ -748,7 +748,7 @@ Partial Public Class LSR010F060
     ''' <remarks>デフォルト時は、なしとする</remarks>
     Private Function setStrHedder(ByVal pMoto As String, ByVal pHuka As String) As String
 
-        log(clsSysMst.logLevel.F, "setStrHedder", "タイトル文字セット START")
+        log(clsSysMst.logLevel.logDBG, "setStrHedder", "タイトル文字セット START")
         Try
             ' An empty base title gives an empty result and drops the suffix. For example, ("",
             ' "順") gives "", while ("区分１", "順") gives "区分１順".
@@ -775,7 +775,7 @@ Partial Public Class LSR010F060
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function chkListCheck() As Boolean
-        log(clsSysMst.logLevel.F, "chkListCheck", "一覧にチェックがあるか確認 START")
+        log(clsSysMst.logLevel.logDBG, "chkListCheck", "一覧にチェックがあるか確認 START")
         Dim rowsList() As DataRow = Nothing
         Try
             rowsList = _

@@ -16,7 +16,7 @@ Partial Public Class LSR010F060
     ''' setHedderLabel:ヘッダーラベル設定
     ''' </summary>
     Private Sub setHedderLabel()
-        log(clsSysMst.logLevel.Debug, "setHedderLabel", "ヘッダーラベル設定 START")
+        log(clsSysMst.logLevel.logDBG, "setHedderLabel", "ヘッダーラベル設定 START")
 
         Dim bind_Manager As BindingManagerBase = Nothing
         Dim dRow As DataRow = Nothing
@@ -113,7 +113,7 @@ Partial Public Class LSR010F060
     ''' setGridCheck:選択状態セット
     ''' </summary>
     Private Sub setGridCheck(ByVal pCheck As clsConst.Enum_CheckBox_Flg)
-        log(clsSysMst.logLevel.Debug, "setGridCheck", "選択状態セット START")
+        log(clsSysMst.logLevel.logDBG, "setGridCheck", "選択状態セット START")
 
         Try
             ' Sets SELECTED on every row of the bound DataTable. DataSource must be a DataTable,
@@ -136,7 +136,7 @@ Partial Public Class LSR010F060
     ''' setGridColor:グリッドのカラー設定
     ''' </summary>
     Private Sub setGridColor()
-        log(clsSysMst.logLevel.Debug, "setGridColor", "グリッドのカラー設定 START")
+        log(clsSysMst.logLevel.logDBG, "setGridColor", "グリッドのカラー設定 START")
 
         Dim wkStyle As DataGridViewCellStyle = Nothing
         Dim pColor As Color = colorBack
@@ -208,7 +208,7 @@ Partial Public Class LSR010F060
     '''   管理項目が使用される場合は、貸出管理情報が使用されるとする
     ''' </summary>
     Private Sub setColumns()
-        log(clsSysMst.logLevel.Debug, "setColumns", "表示列の制御 START")
+        log(clsSysMst.logLevel.logDBG, "setColumns", "表示列の制御 START")
 
         Dim clsLTM_MNGITEM As clsLTM_MNGITEM = Nothing
         Dim clsLTM_LENDFREEITEM As clsLTM_LENDFREEITEM = Nothing
@@ -525,7 +525,7 @@ Partial Public Class LSR010F060
     ''' setBirthDayFormat:生年月日の再設定
     ''' </summary>
     Private Sub setBirthDayFormat(ByVal datData As DataTable)
-        log(clsSysMst.logLevel.Debug, "setBirthDayFormat", "生年月日の再設定 START")
+        log(clsSysMst.logLevel.logDBG, "setBirthDayFormat", "生年月日の再設定 START")
 
         Dim clsCalender As clsCalender = Nothing
         Dim JpCal As System.Globalization.JapaneseCalendar = Nothing
@@ -543,7 +543,7 @@ Partial Public Class LSR010F060
                 If String.IsNullOrEmpty(dr("BIRTH_DT").ToString) = False _
                     AndAlso IsDate(dr("BIRTH_DT").ToString) = True Then
 
-                    strSeirekiWareki = clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.WarekiFlg)
+                    strSeirekiWareki = clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.DISPLAY_FORMAT_FLG)
                     ' The table itself is rewritten only when the WarekiFlg setting is "1";
                     ' otherwise BIRTH_DT keeps its original value. BIRTH_DT must be a string
                     ' column so it can hold the era text.
@@ -581,7 +581,7 @@ Partial Public Class LSR010F060
     ''' setMngStatusGridColor:管理状況のカラー設定
     ''' </summary>
     Private Sub setMngStatusGridColor(ByVal pRow As DataGridViewRow, ByVal pColor As Color)
-        log(clsSysMst.logLevel.Debug, "setMngStatusGridColor", "管理状況の色設定 START")
+        log(clsSysMst.logLevel.logDBG, "setMngStatusGridColor", "管理状況の色設定 START")
 
         Try
             With pRow

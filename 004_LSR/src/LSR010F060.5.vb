@@ -14,7 +14,7 @@ Partial Public Class LSR010F060
     ''' <remarks></remarks>
     Private Function GridSet() As Boolean
         Const THIS_METHOD_NAME As String = "GridSet"
-        log(clsSysMst.logLevel.DEBUG, THIS_METHOD_NAME, "一覧セット START")
+        log(clsSysMst.logLevel.logDBG, THIS_METHOD_NAME, "一覧セット START")
 
         ' Layout is suspended while the data source is replaced and colours are set. The matching
         ' ResumeLayout is in Finally, so it also runs when an exception is rethrown.
@@ -281,7 +281,7 @@ Partial Public Class LSR010F060
     ''' <remarks></remarks>
     Private Sub setKensu()
         Const THIS_METHOD_NAME As String = "setKensu"
-        log(clsSysMst.logLevel.DEBUG, THIS_METHOD_NAME, "件数セット START")
+        log(clsSysMst.logLevel.logDBG, THIS_METHOD_NAME, "件数セット START")
         Try
             If dgv001LSR010F060.Rows.Count > 0 Then
                 ' The "#,###" format renders zero as an empty string, which is why zero takes the
@@ -303,7 +303,7 @@ Partial Public Class LSR010F060
     ''' <remarks></remarks>
     Private Function chkKensu() As Boolean
         Const THIS_METHOD_NAME As String = "chkKensu"
-        log(clsSysMst.logLevel.DEBUG, THIS_METHOD_NAME, "表示件数チェック START")
+        log(clsSysMst.logLevel.logDBG, THIS_METHOD_NAME, "表示件数チェック START")
 
         Dim dt As DataTable = Nothing
         Try
@@ -336,8 +336,8 @@ Partial Public Class LSR010F060
                 ' The limit comes from the environment setting and is converted with CLng, so a
                 ' non-numeric setting throws. A count equal to the limit still passes. With a
                 ' limit of 1000, 1000 rows are shown and 1001 are refused with E0017.
-                If dt.Rows.Count > CLng(clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.L2010001)) Then
-                    showMsg("E0017", {"表示件数が" & CLng(clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.L2010001)) & "件を", "条件を見直し、再度検索してください。"})
+                If dt.Rows.Count > CLng(clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.SEARCH_MAXCNT)) Then
+                    showMsg("E0017", {"表示件数が" & CLng(clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.SEARCH_MAXCNT)) & "件を", "条件を見直し、再度検索してください。"})
                     ' False tells the caller not to load the list. The message has already been
                     ' shown here.
                     Return False
@@ -365,7 +365,7 @@ Partial Public Class LSR010F060
     ''' <remarks></remarks>
     Private Sub setSqlparam(ByVal db As clsDB, ByVal pType As Enum_SqlParam)
         Const THIS_METHOD_NAME As String = "setSqlparam"
-        log(clsSysMst.logLevel.DEBUG, THIS_METHOD_NAME, "SQLパラメータセット START")
+        log(clsSysMst.logLevel.logDBG, THIS_METHOD_NAME, "SQLパラメータセット START")
         Try
             With db
                 .setParamDa("@USER_CD", 5)
@@ -403,8 +403,8 @@ Partial Public Class LSR010F060
                     ' These labels fill VOLUMEKEY_NM. A row with a VOLUMEKEY gets the children
                     ' label. A row without one gets the parent label only when other rows point to
                     ' its serial as their VOLUMEKEY.
-                    .setValDa("@VolumeParent", clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.L2010133))
-                    .setValDa("@VolumeChildren", clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.L2010134))
+                    .setValDa("@VolumeParent", clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.VOLUMEKEY_PARENT))
+                    .setValDa("@VolumeChildren", clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.VOLUMEKEY_CHILD))
                 End If
 
             End With
@@ -419,7 +419,7 @@ Partial Public Class LSR010F060
     ''' <remarks></remarks>
     Private Sub setRecordDel(ByVal pPatientNo As String, Optional ByVal pMngitem As String = Nothing, Optional ByVal pSerial As Integer = Nothing, Optional ByVal pLednSerial As Integer = Nothing)
         Const THIS_METHOD_NAME As String = "setRecordDel"
-        log(clsSysMst.logLevel.DEBUG, THIS_METHOD_NAME, "一覧を削除 START")
+        log(clsSysMst.logLevel.logDBG, THIS_METHOD_NAME, "一覧を削除 START")
 
         Try
             For Each dr As DataRow In DirectCast(dgv001LSR010F060.DataSource, DataTable).Rows
@@ -452,7 +452,7 @@ Partial Public Class LSR010F060
     ''' <remarks></remarks>
     Private Sub setDateObject(ByRef pFrom As Object, ByVal pSetValue As Object, ByVal pFormat As String)
         Const THIS_METHOD_NAME As String = "setDateObject"
-        log(clsSysMst.logLevel.DEBUG, THIS_METHOD_NAME, "日付を設定 START")
+        log(clsSysMst.logLevel.logDBG, THIS_METHOD_NAME, "日付を設定 START")
 
         Dim clsCalender As clsCalender = Nothing
         Dim clsJCal As System.Globalization.JapaneseCalendar = Nothing
@@ -496,7 +496,7 @@ Partial Public Class LSR010F060
     ''' <remarks></remarks>
     Private Function chkFindRecord(ByVal pPatientNo As String, Optional ByVal pMngitemCd As String = Nothing, Optional ByVal pSerialNo As String = Nothing, Optional pLendSerialNo As String = Nothing) As Boolean
         Const THIS_METHOD_NAME As String = "chkFindRecord"
-        log(clsSysMst.logLevel.DEBUG, THIS_METHOD_NAME, "件数チェック START")
+        log(clsSysMst.logLevel.logDBG, THIS_METHOD_NAME, "件数チェック START")
 
         Try
             Dim sFind As String = Nothing

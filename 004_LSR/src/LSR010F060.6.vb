@@ -52,7 +52,7 @@ Partial Public Class LSR010F060
     ''' <param name="pMngStatus"> 状態 </param>
     Private Sub setMngitemUpd(ByVal pPatient As String, ByVal pMngitem As String, ByVal pSerial As Integer, ByVal pMngStatus As XSP.datLTM_MNGITEMMNGSTATUS_Kbn)
         'システムログ開始
-        log(frmBase.Enum_LogLevel.debug, "setMngitemUpd", "管理物更新 START")
+        log(clsSysMst.logLevel.logDBG, "setMngitemUpd", "管理物更新 START")
 
         Dim dt As DataTable = Nothing
         Dim dr As DataRow
@@ -179,13 +179,13 @@ Partial Public Class LSR010F060
     ''' <returns>処理結果(成功 - True, 異常 - False)</returns>
     Public Overrides Function F12KeyProc() As Boolean
         'システムログ開始
-        log(frmBase.Enum_LogLevel.info, "F12KeyProc", "F12キークリック START")
+        log(clsSysMst.logLevel.logNML, "F12KeyProc", "F12キークリック START")
 
         ' F12 closes the screen as NG, which is the cancel path.
         Try
 
             '-- 画面終了処理
-            EndProc(xcm.frmBase.Enum_FormReturn.NG, True)
+            EndProc(xcm.frmBase.Enum_FormReturn.ERROR, True)
 
             '-- 処理終了
             Return True
@@ -205,7 +205,7 @@ Partial Public Class LSR010F060
     ''' <returns>処理結果(成功 - True, 異常 - False)</returns>
     Public Overrides Function EnterProc() As Boolean
         'システムログ開始
-        log(frmBase.Enum_LogLevel.info, "EnterProc", "ENTERキークリック")
+        log(clsSysMst.logLevel.logNML, "EnterProc", "ENTERキークリック")
 
         Try
             ' Enter opens the location screen only while the grid has focus. The base EnterProc
@@ -239,7 +239,7 @@ Partial Public Class LSR010F060
     ''' <returns>処理結果(成功 - True, 異常 - False)</returns>
     Public Overrides Function ShiftF12KeyProc() As Boolean
         'システムログ開始
-        log(frmBase.Enum_LogLevel.info, "ShiftF12keyProc", "ShiftF12キークリック START")
+        log(clsSysMst.logLevel.logNML, "ShiftF12keyProc", "ShiftF12キークリック START")
 
         ' Shift+F12 closes the screen as OK, which is the confirm path.
         Try

@@ -82,7 +82,7 @@ Public Class LSR010F070
 #End Region
 #Region "画面ロード"
     Private Sub LSR010F070_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        log(XCM.clsSysMst.logLevel.TRC, "LSR010F070_Load", "画面ロード START")
+        log(XCM.clsSysMst.logLevel.logDBG, "LSR010F070_Load", "画面ロード START")
         Dim cliPrint As XSP.clsXTM_PRINTSETTING_EXCEL = Nothing
         Dim oneRec As XSP.datXTM_PRINTSETTING_EXCEL_OneRec = Nothing
         Try
@@ -136,7 +136,7 @@ Public Class LSR010F070
 #End Region
 #Region "画面クロージング"
     Private Sub LSR010F070_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        log(XCM.clsSysMst.logLevel.TRC, "LSR010F070_FormClosing", "画面クロージング START")
+        log(XCM.clsSysMst.logLevel.logDBG, "LSR010F070_FormClosing", "画面クロージング START")
         Try
             Try
                 ' Skipped when the load failed, so that blank fields are not saved as the last
@@ -160,7 +160,7 @@ Public Class LSR010F070
                 ' if cleanup or saving fails.
                 Me.mFrm.setCloseFlg()
                 Me.mFrm.Select()
-                Me.mFrm.backForm(False, XCM.frmBase.Enum_FormReturn.Cancel, New DictionaryEntry(Me.Name, Nothing))
+                Me.mFrm.backForm(False, XCM.frmBase.Enum_FormReturn.CANCEL, New DictionaryEntry(Me.Name, Nothing))
             End Try
         Catch ex As Exception
             Call ErrorProc(ex)
@@ -185,7 +185,7 @@ Public Class LSR010F070
 #Region "独自Function"
 #Region "ボタン押下処理"
     Private Sub btn013LSR000F030_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn013LSR000F030.Click
-        log(clsSysMst.logLevel.TRC, "btn013LSR000F030_Click", "修正ボタン START")
+        log(clsSysMst.logLevel.logDBG, "btn013LSR000F030_Click", "修正ボタン START")
         Try
             Me.Cursor = Cursors.WaitCursor
             ' 遷移先フォームへの画面遷移
@@ -197,7 +197,7 @@ Public Class LSR010F070
         End Try
     End Sub
     Private Sub btn014LSR000F030_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn014LSR000F030.Click
-        log(clsSysMst.logLevel.TRC, "btn014LSR000F030_Click", "ﾌﾟﾚﾋﾞｭｰボタン START")
+        log(clsSysMst.logLevel.logDBG, "btn014LSR000F030_Click", "ﾌﾟﾚﾋﾞｭｰボタン START")
         Me.Cursor = Cursors.WaitCursor
         ' An empty title falls back to the rdo001 caption as the report name.
         Dim strReportName As String = cmb012LSR000F030.Text
@@ -216,7 +216,7 @@ Public Class LSR010F070
         End Try
     End Sub
     Private Sub btn015LSR000F030_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn015LSR000F030.Click
-        log(clsSysMst.logLevel.TRC, "btn015LSR000F030_Click", "印刷ボタン START")
+        log(clsSysMst.logLevel.logDBG, "btn015LSR000F030_Click", "印刷ボタン START")
         Me.Cursor = Cursors.WaitCursor
         Dim strReportName As String = cmb012LSR000F030.Text
         Try
@@ -234,7 +234,7 @@ Public Class LSR010F070
         End Try
     End Sub
     Private Sub btn023LSR000F030_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn023LSR000F030.Click
-        log(clsSysMst.logLevel.TRC, "btn023LSR000F030_Click", "EXECLボタン START")
+        log(clsSysMst.logLevel.logDBG, "btn023LSR000F030_Click", "EXECLボタン START")
         Me.Cursor = Cursors.WaitCursor
         Try
             ' Nothing is written when the sheet name or template path is empty. The errors are
@@ -252,7 +252,7 @@ Public Class LSR010F070
         End Try
     End Sub
     Private Sub btn026LSR000F030_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn026LSR000F030.Click
-        log(XCM.clsSysMst.logLevel.TRC, "btn026LSR000F030_Click", "抽出ボタン START")
+        log(XCM.clsSysMst.logLevel.logDBG, "btn026LSR000F030_Click", "抽出ボタン START")
         Me.Cursor = Cursors.WaitCursor
         Try
             exePutCsv()
@@ -263,7 +263,7 @@ Public Class LSR010F070
         End Try
     End Sub
     Private Sub btn008LSR000F030_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn008LSR000F030.Click
-        log(clsSysMst.logLevel.TRC, "btn008LSR000F030_Click", "閉じるボタン START")
+        log(clsSysMst.logLevel.logDBG, "btn008LSR000F030_Click", "閉じるボタン START")
         Try
             Call EndProc()
         Catch ex As Exception
@@ -273,7 +273,7 @@ Public Class LSR010F070
 #End Region
 #Region "EXCEL入力チェック"
     Private Function chkExcelIndata() As Boolean
-        log(XCM.clsSysMst.logLevel.DBG, "chkExcelIndata", "【EXCEL出力】入力チェック START")
+        log(XCM.clsSysMst.logLevel.logDBG, "chkExcelIndata", "【EXCEL出力】入力チェック START")
         Try
             If String.IsNullOrEmpty(Me.txt019LSR000F030.Text) Then
                 addErrList("E0001", Me.txt019LSR000F030.Name, Me.lbl018LSR000F030.Text)
@@ -296,7 +296,7 @@ Public Class LSR010F070
 #Region "タイトルコンボのセット"
     ''' <summary>タイトルコンボのセット</summary>
     Private Sub setTitleCmb()
-        log(XCM.clsSysMst.logLevel.DBG, "setTitleCmb", "タイトルセット START")
+        log(XCM.clsSysMst.logLevel.logDBG, "setTitleCmb", "タイトルセット START")
         Try
             ' The combo gets its own copy of the table. exeShowXSP060F010 and rcvData cast
             ' DataSource back to a DataTable, so it must stay a DataTable.
@@ -309,7 +309,7 @@ Public Class LSR010F070
 #End Region
 #Region "画面クローズ"
     Private Sub EndProc()
-        log(XCM.clsSysMst.logLevel.DBG, "EndProc", "画面クローズ START")
+        log(XCM.clsSysMst.logLevel.logDBG, "EndProc", "画面クローズ START")
         Try
             ' Validation is disabled first, so a field that fails validation cannot block the
             ' close.
@@ -323,7 +323,7 @@ Public Class LSR010F070
 #Region "画面遷移"
     '遷移処理
     Private Sub exeShowXSP060F010()
-        log(XCM.clsSysMst.logLevel.DBG, "exeShowXSP060F010", "タイトル画面表示 START")
+        log(XCM.clsSysMst.logLevel.logDBG, "exeShowXSP060F010", "タイトル画面表示 START")
         Dim intSerialNo As Integer = 0
         Dim strTitle As String = Nothing
         Try
@@ -354,7 +354,7 @@ Public Class LSR010F070
 #End Region
 #Region "CSV出力処理"
     Private Sub exePutCsv()
-        log(XCM.clsSysMst.logLevel.DBG, "exePutCsv", "CSV出力処理 START")
+        log(XCM.clsSysMst.logLevel.logDBG, "exePutCsv", "CSV出力処理 START")
         Dim arCsvMstTitle As ArrayList = Nothing
         Dim arCsvMstMei As ArrayList = Nothing
         Dim arMei As ArrayList = Nothing
@@ -449,7 +449,7 @@ Public Class LSR010F070
         End Try
     End Sub
     Private Sub setPutCSVMei(ByVal pDataRow As System.Data.DataRow, ByVal pArData As ArrayList)
-        log(XCM.clsSysMst.logLevel.DBG, "setPutCSVMei", "CSVデータ明細セット START")
+        log(XCM.clsSysMst.logLevel.logDBG, "setPutCSVMei", "CSVデータ明細セット START")
         Try
             With pDataRow
                 Dim i As Integer
@@ -487,7 +487,7 @@ Public Class LSR010F070
 #Region "F12キークリック"
     ''' <summary>F12キークリック</summary>
     Public Overrides Function F12KeyProc() As Boolean
-        log(clsSysMst.logLevel.TRC, "F12KeyProc", "F12キークリック START")
+        log(clsSysMst.logLevel.logDBG, "F12KeyProc", "F12キークリック START")
         Try
             ' 閉じる処理
             Call EndProc()
@@ -499,7 +499,7 @@ Public Class LSR010F070
 #Region "遷移先からのデータ受取"
     ''' <summary>遷移先からのデータ受取</summary>
     Public Overrides Sub rcvData(ByVal ret As XCM.frmBase.Enum_FormReturn, ByVal de As System.Collections.DictionaryEntry)
-        log(XCM.clsSysMst.logLevel.DBG, "rcvData", "遷移から戻ってくる処理 START")
+        log(XCM.clsSysMst.logLevel.logDBG, "rcvData", "遷移から戻ってくる処理 START")
         Dim ii As Integer = 0
         Try
             ' Only returns from the title form are handled; any other key is ignored.

@@ -87,7 +87,7 @@ Partial Public Class LSR010F080
     Private Sub LSR010F080_Load(ByVal sender As System.Object, _
                                 ByVal e As System.EventArgs) Handles MyBase.Load
 
-        log(Normal, "LSR010F080_Load", "画面ロード START")
+        log(logNML, "LSR010F080_Load", "画面ロード START")
 
         Dim clsGridStyle As XSP.clsGridStyle = Nothing
 
@@ -121,7 +121,7 @@ Partial Public Class LSR010F080
                 showMsg("E0003", "この情報に関する条件が指定されていない", "表示", Nothing)
 
                 mFrm.setCancelFlg(True)
-                EndProc(XCM.frmBase.Enum_FormReturn.eCancel, False) : Exit Sub
+                EndProc(XCM.frmBase.Enum_FormReturn.CANCEL, False) : Exit Sub
 
             End If
 
@@ -130,7 +130,7 @@ Partial Public Class LSR010F080
 
                 '取得結果数が0件
                 mFrm.setCancelFlg(True)
-                EndProc(XCM.frmBase.Enum_FormReturn.eCancel, False) : Exit Sub
+                EndProc(XCM.frmBase.Enum_FormReturn.CANCEL, False) : Exit Sub
             End If
 
             '列を追加
@@ -172,7 +172,7 @@ Partial Public Class LSR010F080
                 mFrm.setCancelFlg(True)
             End If
 
-            EndProc(XCM.frmBase.Enum_FormReturn.eCancel, False)
+            EndProc(XCM.frmBase.Enum_FormReturn.CANCEL, False)
 
         Finally
 
@@ -190,7 +190,7 @@ Partial Public Class LSR010F080
     Private Sub LSR010F080_Shown(ByVal sender As Object, _
                                  ByVal e As System.EventArgs) Handles MyBase.Shown
 
-        log(Normal, "LSR010F080_Shown", "画面表示 START")
+        log(logNML, "LSR010F080_Shown", "画面表示 START")
 
         Dim cliLTM_LENDFREEITEM As XSP.clsLTM_LENDFREEITEM = Nothing
 
@@ -226,7 +226,7 @@ Partial Public Class LSR010F080
                                        ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 
 
-        log(Normal, "LSR010F080_FormClosing", "フォームクローズ START")
+        log(logNML, "LSR010F080_FormClosing", "フォームクローズ START")
 
         Dim itemSelectParam As System.Collections.DictionaryEntry = Nothing
 
@@ -376,7 +376,7 @@ Partial Public Class LSR010F080
     Private Sub btn006LSR000F020_Click(ByVal sender As System.Object, _
                                        ByVal e As System.EventArgs) Handles btn006LSR000F020.Click
 
-        log(Normal, "btn006LSR000F020_Click", "ソートボタンクリック START")
+        log(logNML, "btn006LSR000F020_Click", "ソートボタンクリック START")
 
         Try
 
@@ -411,7 +411,7 @@ Partial Public Class LSR010F080
     Private Sub btn007LSR000F020_Click(ByVal sender As System.Object, _
                                        ByVal e As System.EventArgs) Handles btn007LSR000F020.Click
 
-        log(Normal, "btn007LSR000F020_Click", "表示項目ボタンクリック START")
+        log(logNML, "btn007LSR000F020_Click", "表示項目ボタンクリック START")
 
         Try
 
@@ -441,14 +441,14 @@ Partial Public Class LSR010F080
     Private Sub btn004LSR000F020_Click(ByVal sender As System.Object, _
                                        ByVal e As System.EventArgs) Handles btn004LSR000F020.Click
 
-        log(Normal, "btn004LSR000F020_Click", "全選択ボタンクリック START")
+        log(logNML, "btn004LSR000F020_Click", "全選択ボタンクリック START")
 
         Me.Cursor = Cursors.WaitCursor
 
         Try
             ' One call sets every row's checkbox to the same state, and the clear button passes
             ' UNCHECKED to the same method.
-            setGridCheck(XCM.clsConst.Enum_CheckBox_Flg.CHECKED)
+            setGridCheck(XCM.clsConst.Enum_CheckBox_Flg.Checked)
         Catch ex As Exception
             ErrorProc(ex, True)
         Finally
@@ -464,12 +464,12 @@ Partial Public Class LSR010F080
     Private Sub btn005LSR000F020_Click(ByVal sender As System.Object, _
                                        ByVal e As System.EventArgs) Handles btn005LSR000F020.Click
 
-        log(Normal, "btn005LSR000F020_Click", "全選択ボタンクリック START")
+        log(logNML, "btn005LSR000F020_Click", "全選択ボタンクリック START")
 
         Me.Cursor = Cursors.WaitCursor
 
         Try
-            setGridCheck(XCM.clsConst.Enum_CheckBox_Flg.UNCHECKED)
+            setGridCheck(XCM.clsConst.Enum_CheckBox_Flg.Non_Checked)
         Catch ex As Exception
             ErrorProc(ex, True)
         Finally
@@ -485,12 +485,12 @@ Partial Public Class LSR010F080
     Private Sub btn016LSR000F020_Click(ByVal sender As System.Object, _
                                        ByVal e As System.EventArgs) Handles btn016LSR000F020.Click
 
-        log(Normal, "btn016LSR000F020_Click", "検索へボタンクリック START")
+        log(logNML, "btn016LSR000F020_Click", "検索へボタンクリック START")
 
         Try
 
             ' Going back to the search returns eRetry, while the close button returns eCancel.
-            EndProc(XCM.frmBase.Enum_FormReturn.eRetry, True)
+            EndProc(XCM.frmBase.Enum_FormReturn.RETRY, True)
 
         Catch ex As Exception
 
@@ -507,11 +507,11 @@ Partial Public Class LSR010F080
     Private Sub btn015LSR000F020_Click(ByVal sender As System.Object, _
                                        ByVal e As System.EventArgs) Handles btn015LSR000F020.Click
 
-        log(Normal, "btn015LSR000F020_Click", "閉じるボタンクリック START")
+        log(logNML, "btn015LSR000F020_Click", "閉じるボタンクリック START")
 
         Try
 
-            EndProc(XCM.frmBase.Enum_FormReturn.eCancel, True)
+            EndProc(XCM.frmBase.Enum_FormReturn.CANCEL, True)
 
         Catch ex As Exception
 

@@ -18,7 +18,7 @@ Partial Public Class LSR010F080
     ''' <remarks></remarks>
     Private Sub btn014LSR000F020_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn014LSR000F020.Click
 
-        log(logLevel.TRC, "btn014LSR000F020_Click", "出力ボタンクリック START")
+        log(logLevel.logDBG, "btn014LSR000F020_Click", "出力ボタンクリック START")
 
         Try
             'チェック（エラー時はメッセージ表示し終了）
@@ -63,7 +63,7 @@ Partial Public Class LSR010F080
         End If
 
         '処理開始ログ
-        log(logLevel.TRC, "dgv001LSR010F080_CellContentClick", "貸出一覧クリック START")
+        log(logLevel.logDBG, "dgv001LSR010F080_CellContentClick", "貸出一覧クリック START")
 
         '行インデックス（＝-1）の場合、処理終了
         If e.RowIndex <= -1 OrElse e.ColumnIndex <= -1 Then
@@ -104,7 +104,7 @@ Partial Public Class LSR010F080
     Private Sub dgv001LSR010F080_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv001LSR010F080.CellContentClick
 
         '処理開始ログ
-        log(logLevel.TRC, "dgv001LSR010F080_CellContentClick", "チェックボックス編集 START")
+        log(logLevel.logDBG, "dgv001LSR010F080_CellContentClick", "チェックボックス編集 START")
 
         Try
             If dgv001LSR010F080.Columns(e.ColumnIndex).Name = CST_CLM_SELECTED Then
@@ -134,7 +134,7 @@ Partial Public Class LSR010F080
         End If
 
         '処理開始ログ
-        log(logLevel.TRC, "dgv001LSR010F080_CellDoubleClick", "グリッドダブルクリック START")
+        log(logLevel.logDBG, "dgv001LSR010F080_CellDoubleClick", "グリッドダブルクリック START")
 
         '行インデックス（＝-1）の場合、処理終了
         If e.RowIndex <= -1 OrElse e.ColumnIndex <= -1 Then
@@ -167,7 +167,7 @@ Partial Public Class LSR010F080
     Private Sub dgv001LSR010F080_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgv001LSR010F080.ColumnHeaderMouseClick
 
         'ログ開始
-        log(logLevel.TRC, "dgv001LSR010F080_ColumnHeaderMouseClick", "ヘッダークリック START")
+        log(logLevel.logDBG, "dgv001LSR010F080_ColumnHeaderMouseClick", "ヘッダークリック START")
         'カーソル制御を砂時計にする
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
@@ -222,9 +222,9 @@ Partial Public Class LSR010F080
         'SenderがNothingか確認をしています。
 
         If Not sender Is Nothing AndAlso TypeOf sender Is Control AndAlso CType(sender, Control).CanFocus = True Then
-            log(logLevel.TRC, "dgv001LSR010F080_CurrentCellChanged", "カレントセルが変更されるタイミング START")
+            log(logLevel.logDBG, "dgv001LSR010F080_CurrentCellChanged", "カレントセルが変更されるタイミング START")
         Else
-            log(logLevel.INF, "dgv001LSR010F080_CurrentCellChanged", "カレントセルが変更されるタイミング START")
+            log(logLevel.logNML, "dgv001LSR010F080_CurrentCellChanged", "カレントセルが変更されるタイミング START")
         End If
 
         '一覧の現在行情報の取得
@@ -277,7 +277,7 @@ Partial Public Class LSR010F080
     ''' <remarks></remarks>
     Private Sub exeShownLNM010F060()
 
-        log(logLevel.INF, "opnLNM010F060", "明細情報画面起動 START")
+        log(logLevel.logNML, "opnLNM010F060", "明細情報画面起動 START")
         Try
             '選択行の内容をグローバル変数にセット
             Call setHedderLabel()
@@ -303,7 +303,7 @@ Partial Public Class LSR010F080
     ''' <remarks></remarks>
     Private Sub EndProc(ByVal pRetValue As Enum_FormReturn, ByVal UpdSelFlg As Boolean)
 
-        log(logLevel.INF, "EndProc", "終了メソッド START")
+        log(logLevel.logNML, "EndProc", "終了メソッド START")
 
         Try
             ' The value is stored before Close so the caller can read it once the form has closed.
@@ -326,7 +326,7 @@ Partial Public Class LSR010F080
     ''' <remarks></remarks>
     Private Sub setSelRowValueSave()
 
-        log(logLevel.INF, "setSelRowValueSave", "行選択情報保持 START")
+        log(logLevel.logNML, "setSelRowValueSave", "行選択情報保持 START")
         Dim drDR As System.Data.DataRow = Nothing
 
         Try
@@ -369,7 +369,7 @@ Partial Public Class LSR010F080
     ''' <remarks></remarks>
     Private Sub setSelRowValueLoad()
 
-        log(logLevel.INF, "setSelRowValueLoad", "行選択情報復活 START")
+        log(logLevel.logNML, "setSelRowValueLoad", "行選択情報復活 START")
         Dim drDR As System.Data.DataRow = Nothing
 
         Try
@@ -395,7 +395,7 @@ Partial Public Class LSR010F080
     ''' <remarks></remarks>
     Private Sub setGridHedder(ByVal pRow As System.Data.DataRow)
 
-        log(logLevel.INF, "setGridHedder", "グリッドタイトルのセット START")
+        log(logLevel.logNML, "setGridHedder", "グリッドタイトルのセット START")
 
         Try
             With pRow
@@ -628,7 +628,7 @@ Partial Public Class LSR010F080
     ''' <remarks></remarks>
     Private Sub setGridTitle(ByVal pClm As String, ByVal pHedderText As String, ByVal pHedderHuka As String, ByVal pToolText As String, ByVal pToolHuka As String)
 
-        log(logLevel.INF, "setGridTitle", "ヘッダータイトル明細セット START")
+        log(logLevel.logNML, "setGridTitle", "ヘッダータイトル明細セット START")
 
         Try
 
@@ -652,7 +652,7 @@ Partial Public Class LSR010F080
     ''' <remarks>編集対象が空の場合、""を返す。</remarks>
     Private Function setStrHedder(ByVal pMoto As String, ByVal pHuka As String) As String
 
-        log(logLevel.INF, "setStrHedder", "タイトル文字セット START")
+        log(logLevel.logNML, "setStrHedder", "タイトル文字セット START")
 
         Try
 

@@ -11,7 +11,7 @@ Partial Public Class LSR010F080
     ''' </summary>
     Private Function chkListCheck() As Boolean
 
-        log(clsSysMst.logLevel.TRC, "chkListCheck", "一覧にチェックがあるか確認 START")
+        log(clsSysMst.logLevel.logDBG, "chkListCheck", "一覧にチェックがあるか確認 START")
 
         Dim chkList() As DataRow
 
@@ -38,7 +38,7 @@ Partial Public Class LSR010F080
 
     Private Sub setHedderLabel()
 
-        log(clsSysMst.logLevel.TRC, "setHedderLabel", "ヘッダーラベル設定 START")
+        log(clsSysMst.logLevel.logDBG, "setHedderLabel", "ヘッダーラベル設定 START")
 
         Dim _PATIENTNO As String = Nothing
         Dim _MNGITEMCD As String = Nothing
@@ -130,7 +130,7 @@ Partial Public Class LSR010F080
     ''' </summary>
     ''' <param name="pCheck">選択状態</param>
     Private Sub setGridCheck(ByVal pCheck As clsConst.Enum_CheckBox_Flg)
-        log(clsSysMst.logLevel.TRC, "setGridCheck", "選択状態セット START")
+        log(clsSysMst.logLevel.logDBG, "setGridCheck", "選択状態セット START")
 
         Try
             For intLoop As Integer = 0 To CType(dgv001LSR010F080.DataSource, DataTable).Rows.Count - 1
@@ -152,7 +152,7 @@ Partial Public Class LSR010F080
 
     Private Sub setGridColor()
 
-        log(clsSysMst.logLevel.TRC, "setGridColor", "グリッドのカラー設定 START")
+        log(clsSysMst.logLevel.logDBG, "setGridColor", "グリッドのカラー設定 START")
 
         Dim _dgvcs As DataGridViewCellStyle = Nothing
         Dim _dgvr As DataGridViewRow
@@ -219,7 +219,7 @@ Partial Public Class LSR010F080
         ' once that column is gone, so this must run only once per grid. A column group stays when
         ' at least one managed item row has a non-null title for it. For example, two items with
         ' DIV1TITLE null and 'A' keep all four DIV1 columns.
-        log(clsSysMst.logLevel.TRC, "setColumns", "表示列の制御 START")
+        log(clsSysMst.logLevel.logDBG, "setColumns", "表示列の制御 START")
 
         Dim _clsMngItemDat As clsLTM_MNGITEM = Nothing           '管理項目取得クラス
         Dim _clstLendDat As clsLTM_LENDFREEITEM = Nothing        '貸出時フリー項目
@@ -618,7 +618,7 @@ Partial Public Class LSR010F080
     ''' <param name="datData">一覧データ</param>
     Private Sub setBirthDayFormat(ByVal datData As DataTable)
 
-        log(clsSysMst.logLevel.TRC, "setBirthDayFormat", "生年月日の再設定 START")
+        log(clsSysMst.logLevel.logDBG, "setBirthDayFormat", "生年月日の再設定 START")
 
         Dim _clsCalender As clsCalender = Nothing
         Dim _Clndr As JapaneseCalendar = Nothing
@@ -640,7 +640,7 @@ Partial Public Class LSR010F080
                     '生年月日に値がある場合
 
                     '和暦/西暦指定を確認する
-                    _birthFmt = clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.Dralevel_YearFormat)
+                    _birthFmt = clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.DISPLAY_FORMAT_FLG)
 
                     ' Only the setting value "1" switches to the era calendar; any other value
                     ' leaves the stored date text as it was. The result is a string, so BIRTH_DT
@@ -684,7 +684,7 @@ Partial Public Class LSR010F080
     ''' <param name="pRow">対象行</param>
     ''' <param name="pColor">文字色</param>
     Private Sub setMngStatusGridColor(ByVal pRow As DataGridViewRow, ByVal pColor As Color)
-        log(clsSysMst.logLevel.TRC, "setMngStatusGridColor", "管理状況の色設定 START")
+        log(clsSysMst.logLevel.logDBG, "setMngStatusGridColor", "管理状況の色設定 START")
 
         Try
 

@@ -14,7 +14,7 @@ Private Function GridSet() As Boolean
     ' LTT_RESULT_INFO for @USER_CD and @SEARCH_NO. It binds the result to dgv001LSR010F080,
     ' then sets the count and the colours. It returns False only for an unknown mode; any
     ' other failure is thrown on to the caller.
-    log(clsSysMst.logLevel.DEBUG, "GridSet", "一覧セット START")
+    log(clsSysMst.logLevel.logDBG, "GridSet", "一覧セット START")
 
     ' Starts as Nothing so the Finally block can tell whether there is a table to dispose.
     Dim dtA As DataTable = Nothing

@@ -50,7 +50,7 @@ Partial Public Class LSR010F080
     ''' COUNTセット
     ''' </summary>
     Private Sub setKensu()
-        log(clsSysMst.logLevel.LV_2, "setKensu", "件数セット START")
+        log(clsSysMst.logLevel.logDBG, "setKensu", "件数セット START")
         Try
             ''取得した結果がある場合
             If Me.dgv001LSR010F080.Rows.Count > 0 Then
@@ -70,7 +70,7 @@ Partial Public Class LSR010F080
     ''' 確認条件で検索されたのかチェック
     ''' </summary>
     Private Function exeSelCheckConfidion() As Boolean
-        log(clsSysMst.logLevel.LV_2, "exeSelCheckConfidion", "貸出条件で検索されたかチェック START")
+        log(clsSysMst.logLevel.logDBG, "exeSelCheckConfidion", "貸出条件で検索されたかチェック START")
         Dim dt As DataTable = Nothing
         Try
             dt = New DataTable
@@ -102,7 +102,7 @@ Partial Public Class LSR010F080
     ''' 件数チェック
     ''' </summary>
     Private Function chkKensu() As Boolean
-        log(clsSysMst.logLevel.LV_2, "chkKensu", "表示件数チェック START")
+        log(clsSysMst.logLevel.logDBG, "chkKensu", "表示件数チェック START")
         Dim dt As DataTable = Nothing
         Try
             dt = New DataTable
@@ -174,9 +174,9 @@ Partial Public Class LSR010F080
                             ' An empty or non-numeric CNT also passes.
                             If Not String.IsNullOrEmpty(dt.Rows(0).Item("CNT").ToString) AndAlso _
                                                         IsNumeric(dt.Rows(0).Item("CNT").ToString) AndAlso _
-                                                        CInt(dt.Rows(0).Item("CNT")) > CLng(clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.ENV56)) Then
+                                                        CInt(dt.Rows(0).Item("CNT")) > CLng(clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.SEARCH_MAXCNT)) Then
 
-                                showMsg("E0017", New String() {"表示件数が" & CLng(clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.ENV56)) & "件を", "条件を見直し、再度検索してください。"})
+                                showMsg("E0017", New String() {"表示件数が" & CLng(clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.SEARCH_MAXCNT)) & "件を", "条件を見直し、再度検索してください。"})
 
                                 Return False
                             End If
@@ -199,11 +199,11 @@ Partial Public Class LSR010F080
     ''' <param name="pType">パラメータタイプ</param>
     Private Sub setSqlparam(ByVal db As XCM.clsDB, _
                             ByVal pType As LSR010F080.Enum_SqlParam)
-        log(clsSysMst.logLevel.LV_2, "setSqlparam", "SQLパラメータセット START")
+        log(clsSysMst.logLevel.logDBG, "setSqlparam", "SQLパラメータセット START")
         Try
             With db
-                .setParamDa("@USER_CD", XCM.datFrmBase.Enum_DA_PARAM_TYPE.da_CHR) ''ユーザーCD
-                .setParamDa("@SEARCH_NO", XCM.datFrmBase.Enum_DA_PARAM_TYPE.da_NMR) ''検索番号
+                .setParamDa("@USER_CD", XCM.clsDB.Enum_dbType.STRING) ''ユーザーCD
+                .setParamDa("@SEARCH_NO", XCM.clsDB.Enum_dbType.INTEGER) ''検索番号
                 .setValDa("@USER_CD", Me._userID)
                 .setValDa("@SEARCH_NO", pValueSearchNo)
 
@@ -214,13 +214,13 @@ Partial Public Class LSR010F080
                    pType = Enum_SqlParam.sqlSelMain_Confidion OrElse _
                    pType = Enum_SqlParam.sqlSelMain_New Then
                     '' select main
-                    .setParamDa("@CHK", XCM.datFrmBase.Enum_DA_PARAM_TYPE.da_NMR) ''選択
-                    .setParamDa("@LENDCMB1", XCM.datFrmBase.Enum_DA_PARAM_TYPE.da_CHR) ''貸出1
-                    .setParamDa("@LENDCMB2", XCM.datFrmBase.Enum_DA_PARAM_TYPE.da_CHR) ''貸出2
-                    .setParamDa("@LENDCMB3", XCM.datFrmBase.Enum_DA_PARAM_TYPE.da_CHR) ''貸出3
-                    .setParamDa("@LENDCMB4", XCM.datFrmBase.Enum_DA_PARAM_TYPE.da_CHR) ''貸出4
-                    .setParamDa("@DivText", XCM.datFrmBase.Enum_DA_PARAM_TYPE.da_CHR) ''表示区分
-                    .setParamDa("@DivTextDate", XCM.datFrmBase.Enum_DA_PARAM_TYPE.da_CHR) ''表示区分(日付)
+                    .setParamDa("@CHK", XCM.clsDB.Enum_dbType.INTEGER) ''選択
+                    .setParamDa("@LENDCMB1", XCM.clsDB.Enum_dbType.STRING) ''貸出1
+                    .setParamDa("@LENDCMB2", XCM.clsDB.Enum_dbType.STRING) ''貸出2
+                    .setParamDa("@LENDCMB3", XCM.clsDB.Enum_dbType.STRING) ''貸出3
+                    .setParamDa("@LENDCMB4", XCM.clsDB.Enum_dbType.STRING) ''貸出4
+                    .setParamDa("@DivText", XCM.clsDB.Enum_dbType.STRING) ''表示区分
+                    .setParamDa("@DivTextDate", XCM.clsDB.Enum_dbType.STRING) ''表示区分(日付)
 
                     .setValDa("@CHK", -1)
 
@@ -247,7 +247,7 @@ Partial Public Class LSR010F080
     ''' <param name="pSetValue">元になる日付</param>
     ''' <param name="pFormat">null or empty=和暦年月日 それ意外は、指定されたフォーマット</param>
     Private Sub setDateObject(ByRef pFrom As Object, ByVal pSetValue As Object, ByVal pFormat As String)
-        log(clsSysMst.logLevel.LV_2, "setDateObject", "日付を設定 START")
+        log(clsSysMst.logLevel.logDBG, "setDateObject", "日付を設定 START")
         Dim cDte As XSP.clsCalender = Nothing
         Dim cJpc As Globalization.JapaneseCalendar = Nothing
         Try
@@ -288,7 +288,7 @@ Partial Public Class LSR010F080
                                    Optional ByVal pMngitemCd As String = Nothing, _
                                    Optional ByVal pSerialNo As String = Nothing, _
                                    Optional ByVal pLendSerialNo As String = Nothing) As Boolean
-        log(clsSysMst.logLevel.LV_2, "chkFindRecord", "件数チェック START")
+        log(clsSysMst.logLevel.logDBG, "chkFindRecord", "件数チェック START")
 
         Dim rows() As DataRow = Nothing
         Dim strSql As String = Nothing
@@ -323,12 +323,12 @@ Partial Public Class LSR010F080
     ''' 「F12」(終了処理)キー押下時のイベントをオーバーライド
     ''' </summary>
     Public Overrides Function F12KeyProc() As Boolean
-        log(clsSysMst.logLevel.LV_1, "F12KeyProc", "F12キークリック START")
+        log(clsSysMst.logLevel.logNML, "F12KeyProc", "F12キークリック START")
         Try
 
             ' F12 ends the form with エラー, and ShiftF12 ends it with 選択. The caller tells the two
             ' apart by this value.
-            Me.EndProc(XCM.frmBase.Enum_FormReturn.エラー, True)
+            Me.EndProc(XCM.frmBase.Enum_FormReturn.ERROR, True)
             Return True
         Catch ex As Exception
             ' After ErrorProc the function falls through and returns False.
@@ -340,7 +340,7 @@ Partial Public Class LSR010F080
     ''' 「Enter」(詳細処理)キー押下時のイベントをオーバーライド
     ''' </summary>
     Public Overrides Function EnterProc() As Boolean
-        log(clsSysMst.logLevel.LV_1, "EnterProc", "ENTERキークリック")
+        log(clsSysMst.logLevel.logNML, "EnterProc", "ENTERキークリック")
         Try
             With Me.dgv001LSR010F080
                 ' The detail form is opened only from the focused grid. In every other case the
@@ -369,9 +369,9 @@ Partial Public Class LSR010F080
     ''' 「ShiftF12」(終了処理)キー押下時のイベントをオーバーライド
     ''' </summary>
     Public Overrides Function ShiftF12KeyProc() As Boolean
-        log(clsSysMst.logLevel.LV_1, "ShiftF12keyProc", "ShiftF12キークリック START")
+        log(clsSysMst.logLevel.logNML, "ShiftF12keyProc", "ShiftF12キークリック START")
         Try
-            Me.EndProc(XCM.frmBase.Enum_FormReturn.選択, True)
+            Me.EndProc(XCM.frmBase.Enum_FormReturn.OK, True)
             Return True
         Catch ex As Exception
             Me.ErrorProc(ex, True)

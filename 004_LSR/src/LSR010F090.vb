@@ -109,7 +109,7 @@ Public Class LSR010F090
 #Region "フォームロード"   '---------------------------------------------------------------------------------------
 
     Private Sub LSR010F090_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        log(clsSysMst.logLevel.Info, "LSR010F090_Load", "画面ロード START")
+        log(clsSysMst.logLevel.logNML, "LSR010F090_Load", "画面ロード START")
 
         Dim cExcel As clsXTM_PRINTSETTING_EXCEL
         Dim datExcel As datXTM_PRINTSETTING_EXCEL_OneRec = Nothing
@@ -171,7 +171,7 @@ Public Class LSR010F090
 #Region "フォームクロージング"   '---------------------------------------------------------------------------------
 
     Private Sub LSR010F090_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        log(clsSysMst.logLevel.Info, "LSR010F090_FormClosing", "画面クロージング START")
+        log(clsSysMst.logLevel.logNML, "LSR010F090_FormClosing", "画面クロージング START")
 
         Try
             Try
@@ -195,7 +195,7 @@ Public Class LSR010F090
                 ' delete or the last-value save fails.
                 mFrm.setCloseFlg()
                 mFrm.Select()
-                mFrm.backForm(False, frmBase.Enum_FormReturn.Cancel, New DictionaryEntry(Me.Name, Nothing))
+                mFrm.backForm(False, frmBase.Enum_FormReturn.CANCEL, New DictionaryEntry(Me.Name, Nothing))
             End Try
 
         Catch ex As Exception
@@ -225,7 +225,7 @@ Public Class LSR010F090
 #Region "プレビューボタン"   '-------------------------------------------------------------------------------------
 
     Private Sub btn014LSR000F030_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn014LSR000F030.Click
-        log(clsSysMst.logLevel.Info, "btn014LSR000F030_Click", "ﾌﾟﾚﾋﾞｭｰボタン START")
+        log(clsSysMst.logLevel.logNML, "btn014LSR000F030_Click", "ﾌﾟﾚﾋﾞｭｰボタン START")
 
         Me.Cursor = Cursors.WaitCursor
         Dim strTitle As String = cmb012LSR000F030.Text
@@ -253,7 +253,7 @@ Public Class LSR010F090
 #Region "印刷ボタン"   '-------------------------------------------------------------------------------------------
 
     Private Sub btn015LSR000F030_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn015LSR000F030.Click
-        log(clsSysMst.logLevel.Info, "btn015LSR000F030_Click", "印刷ボタン START")
+        log(clsSysMst.logLevel.logNML, "btn015LSR000F030_Click", "印刷ボタン START")
 
         Me.Cursor = Cursors.WaitCursor
         Dim strTitle As String = cmb012LSR000F030.Text
@@ -277,7 +277,7 @@ Public Class LSR010F090
 #Region "EXCELボタン"   '------------------------------------------------------------------------------------------
 
     Private Sub btn023LSR000F030_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn023LSR000F030.Click
-        log(clsSysMst.logLevel.Info, "btn023LSR000F030_Click", "EXECLボタン START")
+        log(clsSysMst.logLevel.logNML, "btn023LSR000F030_Click", "EXECLボタン START")
 
         Me.Cursor = Cursors.WaitCursor
 
@@ -304,7 +304,7 @@ Public Class LSR010F090
 #Region "CSV出力ボタン"   '----------------------------------------------------------------------------------------
 
     Private Sub btn026LSR000F030_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn026LSR000F030.Click
-        log(clsSysMst.logLevel.Info, "btn026LSR000F030_Click", "抽出ボタン START")
+        log(clsSysMst.logLevel.logNML, "btn026LSR000F030_Click", "抽出ボタン START")
 
         Me.Cursor = Cursors.WaitCursor
 
@@ -322,7 +322,7 @@ Public Class LSR010F090
 #Region "閉じるボタン"   '-----------------------------------------------------------------------------------------
 
     Private Sub btn008LSR000F030_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn008LSR000F030.Click
-        log(clsSysMst.logLevel.Info, "btn008LSR000F030_Click", "閉じるボタン START")
+        log(clsSysMst.logLevel.logNML, "btn008LSR000F030_Click", "閉じるボタン START")
 
         Try
             EndProc()
@@ -348,7 +348,7 @@ Public Class LSR010F090
     ''' always returns False.
     ''' </summary>
     Public Overrides Function F12KeyProc() As Boolean
-        log(clsSysMst.logLevel.Info, "F12KeyProc", "F12キークリック START")
+        log(clsSysMst.logLevel.logNML, "F12KeyProc", "F12キークリック START")
 
         Try
             EndProc()
@@ -364,7 +364,7 @@ Public Class LSR010F090
 #Region "修正ボタン"   '-------------------------------------------------------------------------------------------
 
     Private Sub btn013LSR000F030_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn013LSR000F030.Click
-        log(clsSysMst.logLevel.Info, "btn013LSR000F030_Click", "修正ボタン START")
+        log(clsSysMst.logLevel.logNML, "btn013LSR000F030_Click", "修正ボタン START")
 
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -377,7 +377,7 @@ Public Class LSR010F090
     End Sub
 
     Private Sub exeShowXSP060F010()
-        log(clsSysMst.logLevel.Debug, "exeShowXSP060F010", "タイトル画面表示 START")
+        log(clsSysMst.logLevel.logDBG, "exeShowXSP060F010", "タイトル画面表示 START")
 
         Dim strTitle As String
         Dim intSerialNo As Integer = 0
@@ -416,7 +416,7 @@ Public Class LSR010F090
 #Region "チェック"   '---------------------------------------------------------------------------------------------
 
     Private Function chkExcelIndata() As Boolean
-        log(clsSysMst.logLevel.Debug, "chkExcelIndata", "【EXCEL出力】入力チェック START")
+        log(clsSysMst.logLevel.logDBG, "chkExcelIndata", "【EXCEL出力】入力チェック START")
 
         Try
             If String.IsNullOrEmpty(txt019LSR000F030.Text) Then addErrList("E0001", txt019LSR000F030.Name, lbl018LSR000F030.Text, Nothing)
@@ -440,7 +440,7 @@ Public Class LSR010F090
 #Region "サブルーチン"   '-----------------------------------------------------------------------------------------
 
     Private Sub setTitleCmb()
-        log(clsSysMst.logLevel.Debug, "setTitleCmb", "タイトルセット START")
+        log(clsSysMst.logLevel.logDBG, "setTitleCmb", "タイトルセット START")
 
         Try
             ' Binding a copy keeps the combo's rows separate from the table returned by getTitle.
@@ -453,7 +453,7 @@ Public Class LSR010F090
     End Sub
 
     Private Sub EndProc()
-        log(clsSysMst.logLevel.Debug, "EndProc", "画面クロース START")
+        log(clsSysMst.logLevel.logDBG, "EndProc", "画面クロース START")
 
         Try
             ' Disabling auto-validation first stops a failing Validating handler on the focused
@@ -470,7 +470,7 @@ Public Class LSR010F090
 #Region "CSV"   '----------------------------------------------------------------------------------------------
 
     Private Sub exePutCsv()
-        log(clsSysMst.logLevel.Debug, "exePutCsv", "CSV出力処理 START")
+        log(clsSysMst.logLevel.logDBG, "exePutCsv", "CSV出力処理 START")
 
         Dim arData, arMei As ArrayList
         Dim arWork As ArrayList = Nothing
@@ -566,7 +566,7 @@ Public Class LSR010F090
     End Sub
 
     Private Sub setPutCSVMei(ByVal pDataRow As DataRow, ByVal pArData As ArrayList)
-        log(clsSysMst.logLevel.Debug, "setPutCSVMei", "CSVデータ明細セット START")
+        log(clsSysMst.logLevel.logDBG, "setPutCSVMei", "CSVデータ明細セット START")
 
         Dim i As Integer
 
@@ -611,7 +611,7 @@ Public Class LSR010F090
 #Region "遷移から戻ってくる処理"   '---------------------------------------------------------------------------------
 
     Public Overrides Sub rcvData(ByVal ret As frmBase.Enum_FormReturn, ByVal de As DictionaryEntry)
-        log(clsSysMst.logLevel.Debug, "rcvData", "遷移から戻ってくる処理 START")
+        log(clsSysMst.logLevel.logDBG, "rcvData", "遷移から戻ってくる処理 START")
 
         Dim idx As Integer = 0
 

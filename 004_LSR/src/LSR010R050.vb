@@ -102,7 +102,7 @@ Public NotInheritable Class LSR010R050
     ''' 帳票印刷実行
     ''' </summary>
     Public Function exeReport() As Boolean
-        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.Detail, "LSR", Me.GetType.Name, "exeReport", "貸出管理", "基本一覧（Report）", "印刷・プレビュー処理（基本一覧） START")
+        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.logDBG, "LSR", Me.GetType.Name, "exeReport", "貸出管理", "基本一覧（Report）", "印刷・プレビュー処理（基本一覧） START")
         Dim mAccess As XSP.clsXTM_PRINTSETTING_ACCESS = Nothing
         Dim mCom As XSP.clsCom
         Dim mRecset As XSP.datXTM_PRINTSETTING_ACCESS_OneRec = Nothing
@@ -198,7 +198,7 @@ Public NotInheritable Class LSR010R050
     ''' </summary>
     ''' <returns></returns>
     Private Function getHedderData() As XSP.datHeader
-        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.Detail, "LSR", Me.GetType.Name, "getHedderData", "貸出管理", "基本一覧（Report）", "ヘッダーデータ取得 START")
+        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.logDBG, "LSR", Me.GetType.Name, "getHedderData", "貸出管理", "基本一覧（Report）", "ヘッダーデータ取得 START")
         Dim pResult As XSP.datHeader = Nothing
 
         Try
@@ -229,7 +229,7 @@ Public NotInheritable Class LSR010R050
     ''' <param name="MeiNo">ソートキー</param>
     ''' <remarks></remarks>
     Private Sub setParm(ByVal db As XCM.clsDB, ByVal pRow As DataRow, ByVal MeiNo As Integer)
-        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.Detail, "LSR", Me.GetType.Name, "setParm", "貸出管理", "基本一覧（Report）", "MDB登録パラメータセット START")
+        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.logDBG, "LSR", Me.GetType.Name, "setParm", "貸出管理", "基本一覧（Report）", "MDB登録パラメータセット START")
         Dim mDt As DateTime  '日付型変数
 
         'ヌルの場合、空白を格納する変数

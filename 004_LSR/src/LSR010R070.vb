@@ -92,7 +92,7 @@ Public NotInheritable Class LSR010R070
     ''' レポート出力処理
     ''' </summary>
     Public Function exeReport() As Boolean
-        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.Info, "LSR", Me.GetType.Name, "exeReport", "貸出管理", "管理物一覧（Report）", "印刷・プレビュー処理（管理物一覧） START")
+        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.logNML, "LSR", Me.GetType.Name, "exeReport", "貸出管理", "管理物一覧（Report）", "印刷・プレビュー処理（管理物一覧） START")
 
         Dim objPrintSetting As XSP.clsXTM_PRINTSETTING_ACCESS
         Dim objCom As XSP.clsCom
@@ -179,7 +179,7 @@ Public NotInheritable Class LSR010R070
     ''' ヘッダーデータ取得 
     ''' </summary>
     Private Function getHedderData() As XSP.datHeader
-        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.Info, "LSR", Me.GetType.Name, "getHedderData", "貸出管理", "管理物一覧（Report）", "ヘッダーデータ取得 START")
+        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.logNML, "LSR", Me.GetType.Name, "getHedderData", "貸出管理", "管理物一覧（Report）", "ヘッダーデータ取得 START")
 
         Dim datHeader As XSP.datHeader = Nothing
 
@@ -202,7 +202,7 @@ Public NotInheritable Class LSR010R070
     ''' MDB登録パラメータセット
     ''' </summary>
     Private Sub setParm(ByVal db As XCM.clsDB, ByVal pRow As DataRow, ByVal MeiNo As Integer)
-        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.Info, "LSR", Me.GetType.Name, "setParm", "貸出管理", "管理物一覧（Report）", "MDB登録パラメータセット START")
+        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.logNML, "LSR", Me.GetType.Name, "setParm", "貸出管理", "管理物一覧（Report）", "MDB登録パラメータセット START")
 
         Dim dtValue As DateTime
         Dim strNull As String = Nothing

@@ -118,7 +118,7 @@ Public NotInheritable Class LSR010R090
     Public Function exeReport() As Boolean
 
         '開始ログ出力
-        XCM.clsSysMst.logEx(logLevel.INFO, "LSR", Me.GetType.Name, "exeReport",
+        XCM.clsSysMst.logEx(logLevel.logNML, "LSR", Me.GetType.Name, "exeReport",
                             "貸出管理", "貸出一覧（Report）", "印刷・プレビュー処理（貸出一覧） START")
 
         Dim waSetting As XSP.clsXTM_PRINTSETTING_ACCESS = Nothing
@@ -241,7 +241,7 @@ Public NotInheritable Class LSR010R090
     Private Function getHedderData() As XSP.datHeader
 
         '開始ログ出力
-        XCM.clsSysMst.logEx(logLevel.INFO, "LSR", Me.GetType.Name, "getHedderData",
+        XCM.clsSysMst.logEx(logLevel.logNML, "LSR", Me.GetType.Name, "getHedderData",
                             "貸出管理", "貸出一覧（Report）", "ヘッダーデータ取得 START")
 
         Dim waHeader As XSP.datHeader = Nothing
@@ -277,7 +277,7 @@ Public NotInheritable Class LSR010R090
     Private Sub setParm(ByVal db As XCM.clsDB, ByVal pRow As DataRow, ByVal MeiNo As Integer)
 
         '開始ログ出力
-        XCM.clsSysMst.logEx(logLevel.INFO, "LSR", Me.GetType.Name, "setParm",
+        XCM.clsSysMst.logEx(logLevel.logNML, "LSR", Me.GetType.Name, "setParm",
                             "貸出管理", "貸出一覧（Report）", "MDB登録パラメータセット START")
 
         Dim syyval As String = Nothing

@@ -850,7 +850,7 @@ Public Class clsLSR000CFnc
                                     ByVal cTyp As LSR000C010.ENUM_CTYPE) _
                                     As clsLSR000CInp.clsLinkControls
         ' ログ出力
-        DirectCast(ctl.TopLevelControl, frmBase).log(clsSysMst.logLevel.DEBUG, "getLinkControl", "LinkControlsクラスを取得")
+        DirectCast(ctl.TopLevelControl, frmBase).log(clsSysMst.logLevel.logDBG, "getLinkControl", "LinkControlsクラスを取得")
 
         Try
             For Each link As clsLSR000CInp.clsLinkControls In cls.LinkControls
@@ -871,7 +871,7 @@ Public Class clsLSR000CFnc
                               ByVal link As clsLSR000CInp.clsLinkControls) _
                               As String
         ' ログ出力
-        DirectCast(ctl.TopLevelControl, frmBase).log(clsSysMst.logLevel.DEBUG, "getValue", "コントロールタイプ別値取得")
+        DirectCast(ctl.TopLevelControl, frmBase).log(clsSysMst.logLevel.logDBG, "getValue", "コントロールタイプ別値取得")
 
         Dim c As Control
         Try
@@ -944,7 +944,7 @@ Public Class clsLSR000CFnc
     ''' <remarks></remarks>
     Private Function getSqlWhereCls(ByVal ctl As Control, ByVal strControlName As String) As clsLSR000COut.clsSQLWHERE
         ' ログ出力
-        DirectCast(ctl.TopLevelControl, frmBase).log(clsSysMst.logLevel.DEBUG, "getSqlWhereCls", "検索条件データクラス作成")
+        DirectCast(ctl.TopLevelControl, frmBase).log(clsSysMst.logLevel.logDBG, "getSqlWhereCls", "検索条件データクラス作成")
         Dim strValue As String = ""
 
         Try

@@ -192,7 +192,7 @@ Public Class BCP010F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub BCP010F010_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        log(XCM.clsSysMst.logLevel.Debug, "BCP010F010_Load", "フォームを開くイベント START")
+        log(XCM.clsSysMst.logLevel.logDBG, "BCP010F010_Load", "フォームを開くイベント START")
         Dim GridStyle As XSP.clsGridStyle
         Try
             ' Schdt must exist before the detail search opens. When BCP010F020 returns Proceed,
@@ -288,7 +288,7 @@ Public Class BCP010F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub BCP010F010_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
-        log(XCM.clsSysMst.logLevel.Debug, "BCP010F010_Shown", "フォームを開いた後のイベント START")
+        log(XCM.clsSysMst.logLevel.logDBG, "BCP010F010_Shown", "フォームを開いた後のイベント START")
         Try
             Me.msk008BCP010F010.Select()
             If pDt IsNot Nothing Then
@@ -308,7 +308,7 @@ Public Class BCP010F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub BCP010F010_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        log(XCM.clsSysMst.logLevel.Debug, "BCP010F010_FormClosing", "フォームを閉じる時のイベント START")
+        log(XCM.clsSysMst.logLevel.logDBG, "BCP010F010_FormClosing", "フォームを閉じる時のイベント START")
         Try
             ' delStartStatus runs only when start-up succeeded. delWork runs on every close,
             ' including after a refused start.
@@ -379,7 +379,7 @@ Public Class BCP010F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn015BCP010F010_Click(sender As System.Object, e As System.EventArgs) Handles btn015BCP010F010.Click
-        log(XCM.clsSysMst.logLevel.Debug, "btn015BCP010F010_Click", "全選択ボタンクリックイベント START")
+        log(XCM.clsSysMst.logLevel.logDBG, "btn015BCP010F010_Click", "全選択ボタンクリックイベント START")
         Try
             Me.Cursor = Cursors.WaitCursor
 
@@ -405,7 +405,7 @@ Public Class BCP010F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn016BCP010F010_Click(sender As System.Object, e As System.EventArgs) Handles btn016BCP010F010.Click
-        log(XCM.clsSysMst.logLevel.Debug, "btn016BCP010F010_Click", "全解除ボタンクリックイベント START")
+        log(XCM.clsSysMst.logLevel.logDBG, "btn016BCP010F010_Click", "全解除ボタンクリックイベント START")
         Try
             Me.Cursor = Cursors.WaitCursor
 
@@ -429,7 +429,7 @@ Public Class BCP010F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn017BCP010F010_Click(sender As System.Object, e As System.EventArgs) Handles btn017BCP010F010.Click
-        log(XCM.clsSysMst.logLevel.Debug, "btn017BCP010F010_Click", "選択外クリアボタンクリックイベント START")
+        log(XCM.clsSysMst.logLevel.logDBG, "btn017BCP010F010_Click", "選択外クリアボタンクリックイベント START")
         Try
             Me.Cursor = Cursors.WaitCursor
             ' Only the table of the current unit is filtered and rebound; the other units' tables
@@ -468,7 +468,7 @@ Public Class BCP010F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn018BCP010F010_Click(sender As System.Object, e As System.EventArgs) Handles btn018BCP010F010.Click
-        log(XCM.clsSysMst.logLevel.Debug, "btn018BCP010F010_Click", "全クリアボタンクリックイベント START")
+        log(XCM.clsSysMst.logLevel.logDBG, "btn018BCP010F010_Click", "全クリアボタンクリックイベント START")
         Try
             Me.Cursor = Cursors.WaitCursor
             ' Rows of the bound table are cleared in place. Since that table is the current unit's
@@ -499,7 +499,7 @@ Public Class BCP010F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn019BCP010F010_Click(sender As System.Object, e As System.EventArgs) Handles btn019BCP010F010.Click
-        log(XCM.clsSysMst.logLevel.Debug, "btn019BCP010F010_Click", "初回入院のみボタンクリックイベント START")
+        log(XCM.clsSysMst.logLevel.logDBG, "btn019BCP010F010_Click", "初回入院のみボタンクリックイベント START")
         Try
             Me.Cursor = Cursors.WaitCursor
             ' Only the admission and department-stay units are handled; SetdgvCol disables this
@@ -542,7 +542,7 @@ Public Class BCP010F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn007BCP010F010_Click(sender As System.Object, e As System.EventArgs) Handles btn007BCP010F010.Click
-        log(XCM.clsSysMst.logLevel.Debug, "btn007BCP010F010_Click", "患者番号ボタンクリックイベント START")
+        log(XCM.clsSysMst.logLevel.logDBG, "btn007BCP010F010_Click", "患者番号ボタンクリックイベント START")
         Try
             Call Me.showPatient()
         Catch ex As Exception
@@ -557,7 +557,7 @@ Public Class BCP010F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn010BCP010F010_Click(sender As System.Object, e As System.EventArgs) Handles btn010BCP010F010.Click
-        log(XCM.clsSysMst.logLevel.Debug, "btn010BCP010F010_Click", "詳細検索ボタンクリックイベント START")
+        log(XCM.clsSysMst.logLevel.logDBG, "btn010BCP010F010_Click", "詳細検索ボタンクリックイベント START")
         Try
             Me.Cursor = Cursors.WaitCursor
             ' The detail search opens with the current unit, so its results fit the table that
@@ -579,7 +579,7 @@ Public Class BCP010F010
     ''' <remarks></remarks>
     Private Sub btnPrnClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn006BCP010F010.Click, btn005BCP010F010.Click '印刷ボタン、ﾌﾟﾚﾋﾞｭｰボタンクリック
         ' Both print buttons share this handler; sender.name is resolved late-bound.
-        log(XCM.clsSysMst.logLevel.Debug, String.Format("{0}({1})", System.Reflection.MethodBase.GetCurrentMethod.Name, sender.name), "印刷ボタン START")
+        log(XCM.clsSysMst.logLevel.logDBG, String.Format("{0}({1})", System.Reflection.MethodBase.GetCurrentMethod.Name, sender.name), "印刷ボタン START")
         Try
             Me.Cursor = Cursors.WaitCursor
             ' Printing needs at least one row whose SELECTED value in the bound table is Checked;
@@ -618,7 +618,7 @@ Public Class BCP010F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub rdoShowType_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdo011BCP010F010.Click, rdo012BCP010F010.Click, rdo013BCP010F010.Click
-        log(XCM.clsSysMst.logLevel.Debug, "rdoShowType_Click", "表示単位ラジオボタンクリック時イベント START")
+        log(XCM.clsSysMst.logLevel.logDBG, "rdoShowType_Click", "表示単位ラジオボタンクリック時イベント START")
         Try
             Me.Cursor = Cursors.WaitCursor
 
@@ -650,7 +650,7 @@ Public Class BCP010F010
     Private Sub dgv024BCP010F010_CellContentClick(sender As System.Object, _
                             e As System.Windows.Forms.DataGridViewCellEventArgs) _
      Handles dgv024BCP010F010.CellContentClick
-        log(XCM.clsSysMst.logLevel.Debug, "dgv024BCP010F010_CellContentClick", "セルコンテンツクリックイベント START")
+        log(XCM.clsSysMst.logLevel.logDBG, "dgv024BCP010F010_CellContentClick", "セルコンテンツクリックイベント START")
         Try
             Me.Cursor = Cursors.WaitCursor
 
@@ -684,7 +684,7 @@ Public Class BCP010F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub dgv024BCP010F010_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgv024BCP010F010.MouseUp
-        log(XCM.clsSysMst.logLevel.Trace, System.Reflection.MethodBase.GetCurrentMethod.Name, "グリットマウスアップ START")
+        log(XCM.clsSysMst.logLevel.logDBG, System.Reflection.MethodBase.GetCurrentMethod.Name, "グリットマウスアップ START")
         Try
             Dim dgv As DataGridView
 
@@ -719,7 +719,7 @@ Public Class BCP010F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub dgv024BCP010F010_ColumnHeaderMouseClick(sender As Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgv024BCP010F010.ColumnHeaderMouseClick
-        log(XCM.clsSysMst.logLevel.Debug, "dgv024BCP010F010_ColumnHeaderMouseClick", "一覧ヘッダクリック START")
+        log(XCM.clsSysMst.logLevel.logDBG, "dgv024BCP010F010_ColumnHeaderMouseClick", "一覧ヘッダクリック START")
         Dim alSel As ArrayList = Nothing
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -785,14 +785,14 @@ Public Class BCP010F010
     ''' <remarks></remarks>
     Private Sub delWork()
         'BTW_PRINT_TABLEから、自端末のデータを削除
-        log(XCM.clsSysMst.logLevel.Trace, "delWork", "ワークデータの削除 START")
+        log(XCM.clsSysMst.logLevel.logDBG, "delWork", "ワークデータの削除 START")
         Try
             Using db As New XCM.clsDB(XCM.clsSysMst.ctlConfigData, False)
                 With db
                     ' Only this terminal's rows are removed from the print work table, keyed by
                     ' the host name constant; rows of other terminals stay.
                     .setSQL("DELETE FROM BTW_PRINT_TABLE WHERE (HOST_NM = @HOST_NM) ", False)
-                    .setParam("@HOST_NM", XCM.clsConst.PrmType.Str)
+                    .setParam("@HOST_NM", XCM.clsDB.Enum_dbType.STRING)
                     .setVal("@HOST_NM", XCM.clsConst.CST_HOST_NM)
 
                     .execNonQuery()
@@ -809,7 +809,7 @@ Public Class BCP010F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub showPatient()
-        log(XCM.clsSysMst.logLevel.Trace, "showPatient", "患者検索画面遷移 START")
+        log(XCM.clsSysMst.logLevel.logDBG, "showPatient", "患者検索画面遷移 START")
         Try
             ' The ID passed here is the key rcvData matches to treat the returned value as a
             ' patient number.
@@ -829,7 +829,7 @@ Public Class BCP010F010
     ''' <remarks></remarks>
     Private Sub setGridData(Optional ByVal srcDT As DataTable = Nothing,
                             Optional ByVal srcFlg As Boolean = True)
-        log(XCM.clsSysMst.logLevel.Trace, "setGridData", "データ表示処理 START")
+        log(XCM.clsSysMst.logLevel.logDBG, "setGridData", "データ表示処理 START")
         Dim dt As New DataTable
         Dim dtmr As XCM.clsConst.Enum_LendUnit
 
@@ -913,7 +913,7 @@ Public Class BCP010F010
     Public Overridable Function GetData(ByVal ShowType As XCM.clsConst.Enum_LendUnit) As DataTable
         ' Returns one display unit's rows for the patient number in the mask box. Every row comes
         ' back with SELECTED set to Checked, so fetched rows start ticked.
-        log(XCM.clsSysMst.logLevel.Trace, "getData", "対象データ取得 START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getData", "対象データ取得 START")
         Dim dt As New DataTable
         Try
             Using db As New XCM.clsDB(XCM.clsSysMst.ctlConfigData, False)
@@ -1036,9 +1036,9 @@ Public Class BCP010F010
                         End With
                 End Select
 
-                Call db.setParamDa("@PATIENT_NO", XCM.clsConst.PrmType.Str)
-                Call db.setParamDa("@SELECTED", XCM.clsConst.PrmType.Int)
-                Call db.setParamDa("@LENDITEM_CD", XCM.clsConst.PrmType.Str)
+                Call db.setParamDa("@PATIENT_NO", XCM.clsDB.Enum_dbType.STRING)
+                Call db.setParamDa("@SELECTED", XCM.clsDB.Enum_dbType.INTEGER)
+                Call db.setParamDa("@LENDITEM_CD", XCM.clsDB.Enum_dbType.STRING)
 
                 'パラメータセット------------------------
                 Call db.setValDa("@PATIENT_NO", Me.msk008BCP010F010.Text)
@@ -1069,7 +1069,7 @@ Public Class BCP010F010
     Private Function mergeDataTable(ByVal dtTo As DataTable,
                                     ByVal dtFrom As DataTable,
                                     ByVal ShowType As XCM.clsConst.Enum_LendUnit) As DataTable
-        log(XCM.clsSysMst.logLevel.Trace, "mergeDataTable", "データテーブルを重複分を除きマージ START")
+        log(XCM.clsSysMst.logLevel.logDBG, "mergeDataTable", "データテーブルを重複分を除きマージ START")
         Dim wNewRow As DataRow
 
         Dim wStrSql As String = Nothing
@@ -1170,7 +1170,7 @@ Public Class BCP010F010
         ' Returns True when the row's key is already in the table held for the unit, and also when
         ' that table is Nothing; False means the row would be new. The key rules are the same as
         ' in mergeDataTable.
-        log(XCM.clsSysMst.logLevel.Trace, "chkDBlDataTable", "データテーブル重複チェック START")
+        log(XCM.clsSysMst.logLevel.logDBG, "chkDBlDataTable", "データテーブル重複チェック START")
         Dim wStrSql As String = Nothing
         Dim rowDt As DataTable = Nothing
 
@@ -1232,7 +1232,7 @@ Public Class BCP010F010
         ' Counts grid cells equal to Checked and all grid rows. For example, 1234 ticked of 5000
         ' rows shows "1,234" and "5,000". It is run after every change to ticks or rows so that
         ' both labels match the grid.
-        log(XCM.clsSysMst.logLevel.Trace, "updDisplayCount", "選択済件数と全体件数を更新 START")
+        log(XCM.clsSysMst.logLevel.logDBG, "updDisplayCount", "選択済件数と全体件数を更新 START")
         Dim wCount As Integer
 
         Try
@@ -1261,7 +1261,7 @@ Public Class BCP010F010
         ' Returns the unit of the first checked radio. If none is checked, the Select falls
         ' through and the function returns the enum's default value. The designer starts with the
         ' admission radio checked.
-        log(XCM.clsSysMst.logLevel.Trace, "getShowType", "現在の表示単位を取得")
+        log(XCM.clsSysMst.logLevel.logDBG, "getShowType", "現在の表示単位を取得")
         Try
             Select Case True
                 Case Me.rdo011BCP010F010.Checked
@@ -1283,7 +1283,7 @@ Public Class BCP010F010
     Private Sub SetdgvCol()
         ' Binds the table held for the chosen unit, which may be Nothing, and shows only that
         ' unit's columns.
-        log(XCM.clsSysMst.logLevel.Trace, "SetdgvCol", "一覧表示項目設定 START")
+        log(XCM.clsSysMst.logLevel.logDBG, "SetdgvCol", "一覧表示項目設定 START")
         Dim setInt As XCM.clsConst.Enum_LendUnit
         Dim bolMemTrue() As Boolean = Nothing
         Dim wCol As DataGridViewColumn
@@ -1331,7 +1331,7 @@ Public Class BCP010F010
     ''' <returns>True=OK False=エラー</returns>
     ''' <remarks></remarks>
     Private Function ChkInput() As Boolean
-        log(XCM.clsSysMst.logLevel.Trace, "ChkInput", "検索入力チェック START")
+        log(XCM.clsSysMst.logLevel.logDBG, "ChkInput", "検索入力チェック START")
         Try
             'チェック処理
             With Me.msk008BCP010F010
@@ -1361,7 +1361,7 @@ Public Class BCP010F010
     ''' <returns>更新されたDataTable</returns>
     ''' <remarks></remarks>
     Private Function DelUnSelectRow(ByVal dt As DataTable) As DataTable
-        log(XCM.clsSysMst.logLevel.Trace, "delUnSelectRow", "未選択データテーブル行削除 START")
+        log(XCM.clsSysMst.logLevel.logDBG, "delUnSelectRow", "未選択データテーブル行削除 START")
         Try
             ' AcceptChanges first turns rows added by mergeDataTable into unchanged rows, so
             ' Delete marks them instead of removing them at once. The loop runs backwards so
@@ -1402,7 +1402,7 @@ Public Class BCP010F010
     Private Function chkGridCnt() As Boolean
         ' Checks the bound DataTable, not the grid cells. Returns False when nothing is bound,
         ' when the table is empty, or when no row has SELECTED equal to Checked.
-        log(XCM.clsSysMst.logLevel.Trace, System.Reflection.MethodBase.GetCurrentMethod.Name, "件数判定 START")
+        log(XCM.clsSysMst.logLevel.logDBG, System.Reflection.MethodBase.GetCurrentMethod.Name, "件数判定 START")
         Try
             With Me.dgv024BCP010F010
                 If .DataSource Is Nothing Then
@@ -1435,7 +1435,7 @@ Public Class BCP010F010
         ' Loads the rows named in pDt when the form was opened with a unit and a table. pDt needs
         ' PATIENT_NO always, HSP_HISTORY_NO unless the unit is patient, and CH_NO only for the
         ' department-stay unit. A missing column shows E0035 with "引数" and loads nothing.
-        log(XCM.clsSysMst.logLevel.Trace, System.Reflection.MethodBase.GetCurrentMethod.Name, "初期データ表示処理 START")
+        log(XCM.clsSysMst.logLevel.logDBG, System.Reflection.MethodBase.GetCurrentMethod.Name, "初期データ表示処理 START")
         Dim wDt As DataTable = Nothing
 
         Try
@@ -1521,7 +1521,7 @@ Public Class BCP010F010
                                         "ORDER BY MTI_HSP.PATIENT_NO        ,  MTI_HSP.HSP_HISTORY_NO DESC",
                                         "    AND MTI_HSP.HSP_HISTORY_NO" & vbTab & vbTab & vbTab & vbTab & "= @HSP_HISTORY_NO") _
                                     , False)
-                            .setParamDa("@HSP_HISTORY_NO", XCM.clsConst.PrmType.Int)
+                            .setParamDa("@HSP_HISTORY_NO", XCM.clsDB.Enum_dbType.INTEGER)
 
                         End With
 
@@ -1574,8 +1574,8 @@ Public Class BCP010F010
                                                    "    AND MTI_CH.HSP_HISTORY_NO" & vbTab & vbTab & vbTab & vbTab & vbTab & "= @HSP_HISTORY_NO" & _
                                                    "    AND MTI_CH.CH_NO" & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & "= @CH_NO") _
                                     , False)
-                            .setParamDa("@HSP_HISTORY_NO", XCM.clsConst.PrmType.Int)
-                            .setParamDa("@CH_NO", XCM.clsConst.PrmType.Int)
+                            .setParamDa("@HSP_HISTORY_NO", XCM.clsDB.Enum_dbType.INTEGER)
+                            .setParamDa("@CH_NO", XCM.clsDB.Enum_dbType.INTEGER)
                         End With
                     ' Any other unit loads nothing and shows no message.
                     Case Else
@@ -1583,9 +1583,9 @@ Public Class BCP010F010
                 End Select
 
                 'パラメータ作成---------------------
-                oDb.setParamDa("@PATIENT_NO", XCM.clsConst.PrmType.Str)
-                oDb.setParamDa("@SELECTED", XCM.clsConst.PrmType.Int)
-                oDb.setParamDa("@LENDITEM_CD", XCM.clsConst.PrmType.Str)
+                oDb.setParamDa("@PATIENT_NO", XCM.clsDB.Enum_dbType.STRING)
+                oDb.setParamDa("@SELECTED", XCM.clsDB.Enum_dbType.INTEGER)
+                oDb.setParamDa("@LENDITEM_CD", XCM.clsDB.Enum_dbType.STRING)
 
                 'パラメータセット------------------------
                 oDb.setValDa("@SELECTED", XCM.clsConst.Enum_CheckBox_Flg.Checked)
@@ -1671,7 +1671,7 @@ Public Class BCP010F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub setGridSortCriteria()
-        log(XCM.clsSysMst.logLevel.Trace, System.Reflection.MethodBase.GetCurrentMethod.Name, "独自ソート条件作成 START")
+        log(XCM.clsSysMst.logLevel.logDBG, System.Reflection.MethodBase.GetCurrentMethod.Name, "独自ソート条件作成 START")
         Dim alSel As ArrayList = Nothing
 
 
@@ -1699,12 +1699,12 @@ Public Class BCP010F010
     ''' </summary>
     ''' <remarks></remarks>
     Public Overrides Function EnterProc() As Boolean
-        log(XCM.clsSysMst.logLevel.Trace, "EnterProc", "Enterキー押下処理 START")
+        log(XCM.clsSysMst.logLevel.logDBG, "EnterProc", "Enterキー押下処理 START")
         Try
             ' Enter in the patient number box runs the lookup and is reported as handled; Enter
             ' elsewhere goes to the base handling.
             If Me.ActiveControl.Equals(Me.msk008BCP010F010) Then
-                log(XCM.clsSysMst.logLevel.Trace, "EnterProc", "Enterキー押下")
+                log(XCM.clsSysMst.logLevel.logDBG, "EnterProc", "Enterキー押下")
                 Call Me.setGridData()
                 Return True
             End If
@@ -1721,7 +1721,7 @@ Public Class BCP010F010
     ''' </summary>
     ''' <remarks></remarks>
     Public Overrides Function F1KeyProc() As Boolean
-        log(XCM.clsSysMst.logLevel.Trace, "F1KeyProc", "Ｆ１キー押下処理 START")
+        log(XCM.clsSysMst.logLevel.logDBG, "F1KeyProc", "Ｆ１キー押下処理 START")
         Try
             ' F1 opens the patient search from any control.
             Call Me.showPatient()
@@ -1739,7 +1739,7 @@ Public Class BCP010F010
     ''' <param name="de">遷移先画面からの戻り値</param>
     ''' <remarks></remarks>
     Public Overrides Sub rcvData(ByVal ret As XCM.frmBase.Enum_FormReturn, ByVal de As System.Collections.DictionaryEntry)
-        log(XCM.clsSysMst.logLevel.Trace, "rcvData", "子画面処理後の処理 START")
+        log(XCM.clsSysMst.logLevel.logDBG, "rcvData", "子画面処理後の処理 START")
         Try
             Dim sForm As String = de.Key.ToString
             Dim rxsp001 As String
@@ -1748,13 +1748,13 @@ Public Class BCP010F010
                 Case CST_SHOW_XSP010F010_ID
                     ' Only Proceed results are used. The number returned by the patient search is
                     ' put in the box and looked up as if typed.
-                    If ret = Enum_FormReturn.Proceed Then
+                    If ret = Enum_FormReturn.OK Then
                         rxsp001 = de.Value.PATIENT_NO
                         Me.msk008BCP010F010.Text = rxsp001
                         Call setGridData()
                     End If
                 Case CST_SHOW_BCP010F020_ID
-                    If ret = Enum_FormReturn.Proceed Then
+                    If ret = Enum_FormReturn.OK Then
                         ' Detail search results are merged from Schdt without checking the box.
                         Call setGridData(Me.Schdt, False)
                     End If

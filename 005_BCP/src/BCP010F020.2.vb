@@ -28,7 +28,7 @@ Partial Public Class BCP010F020
     '-----------------------------------------------------------------------------------------------
     Private Sub BCP010F020_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         '開始ログ
-        log(clsSysMst.logLevel.LV1, "BCP010F020_FormClosing", "フォームを閉じるときのイベント START")
+        log(clsSysMst.logLevel.logNML, "BCP010F020_FormClosing", "フォームを閉じるときのイベント START")
 
         Try
 
@@ -38,7 +38,7 @@ Partial Public Class BCP010F020
             ' result. Otherwise it receives the return code and the criteria, keyed by this form's
             ' name.
             setCloseFlg()
-            If fret = Enum_FormReturn.Cancel Then
+            If fret = Enum_FormReturn.CANCEL Then
                 OwnerForm.backForm(False)
             Else
                 OwnerForm.backForm(False, fret, retSch)
@@ -76,7 +76,7 @@ Partial Public Class BCP010F020
     Private Sub BCP010F020_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         '開始ログ
-        log(clsSysMst.logLevel.LV1, "BCP010F020_Load", "フォームを開くイベント START")
+        log(clsSysMst.logLevel.logNML, "BCP010F020_Load", "フォームを開くイベント START")
 
         ' This runs outside the Try, so a failure reading the setting is not handled by this
         ' form's catch.
@@ -111,7 +111,7 @@ Partial Public Class BCP010F020
 
             ' The page tpg041 is kept only when the unit is None, which is the transfer-level
             ' search.
-            If pValueUnit <> clsConst.Enum_LendUnit.None Then
+            If pValueUnit <> clsConst.Enum_LendUnit.cli Then
                 Me.tab002BCP010F020.TabPages.Remove(Me.tpg041BCP010F020)
             End If
 
@@ -159,7 +159,7 @@ Partial Public Class BCP010F020
                                                       btn082BCP010F020.Click,
                                                       btn099BCP010F020.Click
         '開始ログ
-        log(clsSysMst.logLevel.LV1, "btnStaff_Click", "職員検索(代表医師、受領者・作成者)ボタンクリック時 START")
+        log(clsSysMst.logLevel.logNML, "btnStaff_Click", "職員検索(代表医師、受領者・作成者)ボタンクリック時 START")
 
         Try
 
@@ -195,7 +195,7 @@ Partial Public Class BCP010F020
                                      e As EventArgs) Handles btn001BCP010F020.Click
 
         '開始ログ
-        log(clsSysMst.logLevel.LV1, "btn001BCP010F020_Click", "検索ボタンクリック時 START")
+        log(clsSysMst.logLevel.logNML, "btn001BCP010F020_Click", "検索ボタンクリック時 START")
 
         Try
             '検索ボタンクリック時ポインタを砂時計に
@@ -221,7 +221,7 @@ Partial Public Class BCP010F020
     Private Sub setTabName(ByVal TabPage As TabPage, ByVal LendItemCd As clsConst.Enum_Lenditem)
 
         '開始ログ
-        log(clsSysMst.logLevel.LV2, "setTabName", "貸出物のタブ名を設定 START")
+        log(clsSysMst.logLevel.logDBG, "setTabName", "貸出物のタブ名を設定 START")
 
         Try
             Using tbl As New DataTable
@@ -272,7 +272,7 @@ Partial Public Class BCP010F020
     Private Sub setCombo()
 
         '開始ログ
-        log(clsSysMst.logLevel.LV2, "setCombo", "コンボ設定 START")
+        log(clsSysMst.logLevel.logDBG, "setCombo", "コンボ設定 START")
 
         'コンボ取得オブジェクト
         Dim oCombo As XSP.clsComboCom = Nothing
@@ -440,7 +440,7 @@ Partial Public Class BCP010F020
     Public Sub setControl(ByVal ctl As Control)
 
         '開始ログ
-        log(clsSysMst.logLevel.LV2, "setConbo", "コンボボックス設定 START")
+        log(clsSysMst.logLevel.logDBG, "setConbo", "コンボボックス設定 START")
 
         Try
 
@@ -477,7 +477,7 @@ Partial Public Class BCP010F020
     Private Sub showStaffDsp(ByVal ctl As BT_MultiComboBox)
 
         '開始ログ
-        log(clsSysMst.logLevel.LV2, "showStaffDsp", "職員検索画面表示 START")
+        log(clsSysMst.logLevel.logDBG, "showStaffDsp", "職員検索画面表示 START")
         Dim objStaff As XSP.clsStaff
 
         Try
@@ -508,7 +508,7 @@ Partial Public Class BCP010F020
     '-----------------------------------------------------------------------------------------------
     Private Function ScarchProc() As DataTable
         '開始ログ
-        log(clsSysMst.logLevel.LV2, "ScarchProc", "検索処理 START")
+        log(clsSysMst.logLevel.logDBG, "ScarchProc", "検索処理 START")
 
         'sql文作成文字列
         Dim strWhere As String = Nothing
@@ -520,7 +520,7 @@ Partial Public Class BCP010F020
                 Using clsDB As New clsDB(clsSysMst.ctlConfigData, False)
                     With clsDB
                         Select Case pValueUnit
-                            Case clsConst.Enum_LendUnit.SHICHOU
+                            Case clsConst.Enum_LendUnit.pat
                                 '条件文生成
                                 strWhere = clsSch.getSqlWhere(Enum_Tbl_CD.MTI_HSP, True)
                                 ' Admission criteria are applied through a DISTINCT subquery
@@ -565,7 +565,7 @@ Partial Public Class BCP010F020
                                                " ORDER BY XTI_BASICINFO.PATIENT_NO", _
                                                            strFrom, strWhere), False)
 
-                            Case clsConst.Enum_LendUnit.BYOTOU
+                            Case clsConst.Enum_LendUnit.hsp
                                 '条件文生成
                                 strWhere = clsSch.getSqlWhere(Enum_Tbl_CD.MTI_CH, True)
                                 ' Transfer criteria are reduced to distinct patient/admission
@@ -621,7 +621,7 @@ Partial Public Class BCP010F020
                                                "        , MTI_HSP.HSP_HISTORY_NO DESC", _
                                                strFrom, strWhere), False)
 
-                            Case clsConst.Enum_LendUnit.None
+                            Case clsConst.Enum_LendUnit.cli
                                 '条件文生成
                                 strWhere = clsSch.getSqlWhere(Nothing, True)
                                 ' At transfer level a single WHERE covers every table, so no
@@ -684,7 +684,7 @@ Partial Public Class BCP010F020
                         .setValDa("@LENDITEM_CD", CInt(clsConst.Enum_Lenditem.KS))
                         ' Every returned row carries the On value in its SELECTED column, so all
                         ' results start marked as selected.
-                        .setValDa("@SELECTED", CStr(clsConst.Enum_On_or_Off.On))
+                        .setValDa("@SELECTED", CStr(clsConst.Enum_CheckBox_Flg.Checked))
 
                         .execQueryDa(tbl)
                     End With
@@ -711,7 +711,7 @@ Partial Public Class BCP010F020
     Private Sub SchMain()
 
         '開始ログ
-        log(clsSysMst.logLevel.LV2, "SchMain", "検索処理メイン START")
+        log(clsSysMst.logLevel.logDBG, "SchMain", "検索処理メイン START")
 
         Dim tblSch As DataTable = Nothing
         Dim intDspMax As Integer
@@ -725,7 +725,7 @@ Partial Public Class BCP010F020
                 ' An empty or missing result also leaves the form open with return code None
                 ' instead of closing with nothing.
                 If tblSch Is Nothing OrElse tblSch.Rows.Count = 0 Then
-                    fret = Enum_FormReturn.None
+                    fret = Enum_FormReturn.NONE
                     showMsg("E0010")
                 Else
                     '表示結果制限チェック
@@ -749,7 +749,7 @@ Partial Public Class BCP010F020
             Else
                 'エラー処理
                 showMsg("E0003", "検索条件が未指定の", "検索", Nothing)
-                fret = Enum_FormReturn.None
+                fret = Enum_FormReturn.NONE
 
             End If
 
@@ -771,7 +771,7 @@ Partial Public Class BCP010F020
 #Region "Override"
     Public Overrides Function StaffFormProc() As Boolean
         '開始ログ
-        log(clsSysMst.logLevel.LV2, "StaffFormProc", "職員検索処理 START")
+        log(clsSysMst.logLevel.logDBG, "StaffFormProc", "職員検索処理 START")
 
         Try
             ' ActiveControl is converted implicitly to BT_MultiComboBox, so the focused control
@@ -787,7 +787,7 @@ Partial Public Class BCP010F020
     Public Overrides Function F10KeyProc() As Boolean
 
         '開始ログ
-        log(clsSysMst.logLevel.LV1, "F10KeyProc", "Ｆ10キー押下処理 START")
+        log(clsSysMst.logLevel.logNML, "F10KeyProc", "Ｆ10キー押下処理 START")
 
         Try
             ' F10 moves to the next visible tab and wraps from the last to the first. The count
@@ -807,7 +807,7 @@ Partial Public Class BCP010F020
     Public Overrides Function F11KeyProc() As Boolean
 
         '開始ログ
-        log(clsSysMst.logLevel.LV1, "F11KeyProc", "Ｆ11キー押下処理 START")
+        log(clsSysMst.logLevel.logNML, "F11KeyProc", "Ｆ11キー押下処理 START")
 
         Try
             'ポインターを砂時計に

@@ -110,7 +110,7 @@ Public NotInheritable Class BCP010R010
         _pValueCliHistryNo = 0
 
         ' 貸出単位　患者履歴
-        _pValueType = clsConst.Enum_LendUnit.emnPatient
+        _pValueType = clsConst.Enum_LendUnit.pat
         ' 空白行数
         _pValueKuhaku = 0
         ' 部数
@@ -143,7 +143,7 @@ Public NotInheritable Class BCP010R010
         _pValueCliHistryNo = 0
 
         ' 貸出単位　入院履歴
-        _pValueType = clsConst.Enum_LendUnit.emnHsp
+        _pValueType = clsConst.Enum_LendUnit.hsp
         ' 空白行数
         _pValueKuhaku = 0
         ' 部数
@@ -176,7 +176,7 @@ Public NotInheritable Class BCP010R010
         ' 診療科履歴№設定
         _pValueCliHistryNo = pCliHistryNo
         ' 貸出単位設定
-        _pValueType = clsConst.Enum_LendUnit.emnCli
+        _pValueType = clsConst.Enum_LendUnit.cli
         ' 空白行数
         _pValueKuhaku = 0
         ' 部数
@@ -192,7 +192,7 @@ Public NotInheritable Class BCP010R010
     ''' <remarks></remarks>
     Public Function exeReport() As Boolean
 
-        Call clsSysMst.logEx(clsSysMst.logLevel.emnInfo, Me.GetType().Assembly.GetName.Name, Me.GetType().Name, "exeReport", CST_LOG_PRODUCT, CST_LOG_CLASS, "印刷・プレビュー処理 START")
+        Call clsSysMst.logEx(clsSysMst.logLevel.logNML, Me.GetType().Assembly.GetName.Name, Me.GetType().Name, "exeReport", CST_LOG_PRODUCT, CST_LOG_CLASS, "印刷・プレビュー処理 START")
         Dim xtm_printsetting_access As clsXTM_PRINTSETTING_ACCESS '印刷設定
         Dim comFunc As clsCom
         Dim datXTM_PRINTSETTING_ACCESS_OneRec As datXTM_PRINTSETTING_ACCESS_OneRec
@@ -254,7 +254,7 @@ Public NotInheritable Class BCP010R010
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function getHeaderData() As datHeader
-        Call clsSysMst.logEx(clsSysMst.logLevel.emnInfo, Me.GetType().Assembly.GetName.Name, Me.GetType().Name, "getHeaderData", CST_LOG_PRODUCT, CST_LOG_CLASS, "ヘッダーデータ取得 START")
+        Call clsSysMst.logEx(clsSysMst.logLevel.logNML, Me.GetType().Assembly.GetName.Name, Me.GetType().Name, "getHeaderData", CST_LOG_PRODUCT, CST_LOG_CLASS, "ヘッダーデータ取得 START")
         Try
             Dim xDatHeader As New datHeader
             With xDatHeader
@@ -275,7 +275,7 @@ Public NotInheritable Class BCP010R010
     ''' </summary>
     Private Function setWorkData(ByVal db As clsDB) As Boolean
 
-        Call clsSysMst.logEx(clsSysMst.logLevel.emnInfo, Me.GetType().Assembly.GetName.Name, Me.GetType().Name, "setWorkData", CST_LOG_PRODUCT, CST_LOG_CLASS, "ワークテーブル更新 START")
+        Call clsSysMst.logEx(clsSysMst.logLevel.logNML, Me.GetType().Assembly.GetName.Name, Me.GetType().Name, "setWorkData", CST_LOG_PRODUCT, CST_LOG_CLASS, "ワークテーブル更新 START")
         Dim xDatHeader As datHeader
         Dim dtData As DataTable
         ' ワーク用データロウ
@@ -337,7 +337,7 @@ Public NotInheritable Class BCP010R010
 
                         ' Only rows whose SELECTED text equals CST_CHECK_ON are printed; unchecked
                         ' rows are skipped.
-                        If drData.Item("SELECTED").ToString() = CStr(clsConst.CST_CHECK_ON) Then
+                        If drData.Item("SELECTED").ToString() = CStr(clsConst.Enum_CheckBox_Flg.Checked) Then
                             For i As Integer = 1 To _pValueBusu
                                 setParm(db, drData, MeiNo)         '明細データをDBに設定
                                 .execNonQuery(True)              'ワークテーブルへの更新
@@ -365,7 +365,7 @@ Public NotInheritable Class BCP010R010
     ''' <remarks></remarks>
     Private Function getData(ByVal db As clsDB) As DataTable
 
-        Call clsSysMst.logEx(clsSysMst.logLevel.emnInfo, Me.GetType().Assembly.GetName.Name, Me.GetType().Name, "getData", CST_LOG_PRODUCT, CST_LOG_CLASS, "データ取得 START")
+        Call clsSysMst.logEx(clsSysMst.logLevel.logNML, Me.GetType().Assembly.GetName.Name, Me.GetType().Name, "getData", CST_LOG_PRODUCT, CST_LOG_CLASS, "データ取得 START")
 
         'レポート格納用データ
         Dim dtData As DataTable
@@ -379,7 +379,7 @@ Public NotInheritable Class BCP010R010
 
                     ' Column names must match what setParm reads. SELECTED is a constant so that
                     ' these rows have the same shape as grid rows.
-                    Case clsConst.Enum_LendUnit.emnPatient
+                    Case clsConst.Enum_LendUnit.pat
 
                         'データ詳細の作成
                         .setSQLDa(" SELECT @SELECTED AS SELECTED " & _
@@ -397,7 +397,7 @@ Public NotInheritable Class BCP010R010
                                    " WHERE XTI_BASICINFO.PATIENT_NO              =@PATIENT_NO " & _
                                    " ORDER BY XTI_BASICINFO.PATIENT_NO", False)
 
-                    Case clsConst.Enum_LendUnit.emnHsp
+                    Case clsConst.Enum_LendUnit.hsp
 
                         'データ詳細の作成
                         .setSQLDa(" SELECT @SELECTED AS SELECTED " & _
@@ -428,10 +428,10 @@ Public NotInheritable Class BCP010R010
                                   " WHERE MTI_HSP.PATIENT_NO                    =@PATIENT_NO  " & _
                                   "  AND MTI_HSP.HSP_HISTORY_NO                =@HSP_HISTORY_NO " & _
                                   " ORDER BY MTI_HSP.PATIENT_NO        ,  MTI_HSP.HSP_HISTORY_NO DESC", False)
-                        .setParamDa("@HSP_HISTORY_NO", clsConst.Enum_DB_DataType.emnDBFldString)
+                        .setParamDa("@HSP_HISTORY_NO", clsDB.Enum_dbType.STRING)
                         .setValDa("@HSP_HISTORY_NO", _pValueHspHistryNo)
 
-                    Case clsConst.Enum_LendUnit.emnCli
+                    Case clsConst.Enum_LendUnit.cli
 
                         'データ詳細の作成
                         .setSQLDa(" SELECT @SELECTED AS SELECTED " & _
@@ -478,8 +478,8 @@ Public NotInheritable Class BCP010R010
                                   " ORDER  BY MTI_CH.PATIENT_NO" & _
                                   "         , MTI_CH.HSP_HISTORY_NO DESC" & _
                                   "         , MTI_CH.CH_NO DESC", False)
-                        .setParamDa("@HSP_HISTORY_NO", clsConst.Enum_DB_DataType.emnDBFldString)
-                        .setParamDa("@CH_NO", clsConst.Enum_DB_DataType.emnDBFldString)
+                        .setParamDa("@HSP_HISTORY_NO", clsDB.Enum_dbType.STRING)
+                        .setParamDa("@CH_NO", clsDB.Enum_dbType.STRING)
                         .setValDa("@HSP_HISTORY_NO", _pValueHspHistryNo)
                         .setValDa("@CH_NO", _pValueCliHistryNo)
 
@@ -487,15 +487,15 @@ Public NotInheritable Class BCP010R010
 
                 ' These parameters are shared by all three queries, so they are bound after the
                 ' Select Case. The patient query uses only these.
-                .setParamDa("@PATIENT_NO", clsConst.Enum_DB_DataType.emnDBFldString)
+                .setParamDa("@PATIENT_NO", clsDB.Enum_dbType.STRING)
 
                 .setValDa("@PATIENT_NO", _pValuePatirntNo)
 
-                .setParamDa("@LENDITEM_CD", clsConst.Enum_DB_DataType.emnDBFldString)
+                .setParamDa("@LENDITEM_CD", clsDB.Enum_dbType.STRING)
                 .setValDa("@LENDITEM_CD", XCM.clsConst.Enum_BasicCat.emnLend)
 
-                .setParamDa("@SELECTED", clsConst.Enum_DB_DataType.emnDBFldNum)
-                .setValDa("@SELECTED", CStr(clsConst.CST_CHECK_ON))
+                .setParamDa("@SELECTED", clsDB.Enum_dbType.INTEGER)
+                .setValDa("@SELECTED", CStr(clsConst.Enum_CheckBox_Flg.Checked))
 
                 .execQueryDa(dtData)
 
@@ -517,39 +517,39 @@ Public NotInheritable Class BCP010R010
     ''' <param name="db"></param>
     ''' <remarks></remarks>
     Private Sub setSqlParm(ByVal db As clsDB)
-        Call clsSysMst.logEx(clsSysMst.logLevel.emnInfo, Me.GetType().Assembly.GetName.Name, Me.GetType().Name, "setSqlParm", CST_LOG_PRODUCT, CST_LOG_CLASS, "パラメータデータ型セット START")
+        Call clsSysMst.logEx(clsSysMst.logLevel.logNML, Me.GetType().Assembly.GetName.Name, Me.GetType().Name, "setSqlParm", CST_LOG_PRODUCT, CST_LOG_CLASS, "パラメータデータ型セット START")
         Try
             With db
-                .setParam("@HOST_NM", clsConst.Enum_DB_DataType.emnDBFldString)
-                .setParam("@PATIENT_ID_V3", clsConst.Enum_DB_DataType.emnDBFldString)
-                .setParam("@PATIENT_NM", clsConst.Enum_DB_DataType.emnDBFldString)
-                .setParam("@PATIENT_KNM", clsConst.Enum_DB_DataType.emnDBFldString)
-                .setParam("@DEPT_CD", clsConst.Enum_DB_DataType.emnDBFldString)
-                .setParam("@DEPT_NM", clsConst.Enum_DB_DataType.emnDBFldString)
-                .setParam("@GENDER_CD", clsConst.Enum_DB_DataType.emnDBFldString)
-                .setParam("@BYOREKI_NO", clsConst.Enum_DB_DataType.emnDBFldString)
-                .setParam("@HSP_DT", clsConst.Enum_DB_DataType.emnDBFldString)
-                .setParam("@OUT_HSP_DT", clsConst.Enum_DB_DataType.emnDBFldString)
-                .setParam("@REMARKS1", clsConst.Enum_DB_DataType.emnDBFldString)
-                .setParam("@REMARKS2", clsConst.Enum_DB_DataType.emnDBFldString)
-                .setParam("@BARCODE", clsConst.Enum_DB_DataType.emnDBFldString)
-                .setParam("@CHECK_FLG", clsConst.Enum_DB_DataType.emnDBFldNum)
-                .setParam("@PATIENT_NO", clsConst.Enum_DB_DataType.emnDBFldString)
-                .setParam("@HSP_HISTORY_NO", clsConst.Enum_DB_DataType.emnDBFldNum)
-                .setParam("@CH_NO", clsConst.Enum_DB_DataType.emnDBFldNum)
-                .setParam("@WARD_CD", clsConst.Enum_DB_DataType.emnDBFldString)
-                .setParam("@WARD_NM", clsConst.Enum_DB_DataType.emnDBFldString)
-                .setParam("@HSP_CNL_CD", clsConst.Enum_DB_DataType.emnDBFldString)
-                .setParam("@HSP_CNL_NM", clsConst.Enum_DB_DataType.emnDBFldString)
-                .setParam("@OUT_HSP_CNL_CD", clsConst.Enum_DB_DataType.emnDBFldString)
-                .setParam("@HOUT_HSP_CNL_NM", clsConst.Enum_DB_DataType.emnDBFldString)
-                .setParam("@OUT_HSP_OUTCOME_CD", clsConst.Enum_DB_DataType.emnDBFldString)
-                .setParam("@OUT_HSP_OUTCOME_NM", clsConst.Enum_DB_DataType.emnDBFldString)
-                .setParam("@RECORD_MNGSTATUS_CD", clsConst.Enum_DB_DataType.emnDBFldString)
-                .setParam("@MNGSTATUS_NM", clsConst.Enum_DB_DataType.emnDBFldString)
-                .setParam("@DSPORDER", clsConst.Enum_DB_DataType.emnDBFldNum)
-                .setParam("@LASTUPDUSER_CD", clsConst.Enum_DB_DataType.emnDBFldString)
-                .setParam("@LASTUPD_DT", clsConst.Enum_DB_DataType.emnDBFldDateTime)
+                .setParam("@HOST_NM", clsDB.Enum_dbType.STRING)
+                .setParam("@PATIENT_ID_V3", clsDB.Enum_dbType.STRING)
+                .setParam("@PATIENT_NM", clsDB.Enum_dbType.STRING)
+                .setParam("@PATIENT_KNM", clsDB.Enum_dbType.STRING)
+                .setParam("@DEPT_CD", clsDB.Enum_dbType.STRING)
+                .setParam("@DEPT_NM", clsDB.Enum_dbType.STRING)
+                .setParam("@GENDER_CD", clsDB.Enum_dbType.STRING)
+                .setParam("@BYOREKI_NO", clsDB.Enum_dbType.STRING)
+                .setParam("@HSP_DT", clsDB.Enum_dbType.STRING)
+                .setParam("@OUT_HSP_DT", clsDB.Enum_dbType.STRING)
+                .setParam("@REMARKS1", clsDB.Enum_dbType.STRING)
+                .setParam("@REMARKS2", clsDB.Enum_dbType.STRING)
+                .setParam("@BARCODE", clsDB.Enum_dbType.STRING)
+                .setParam("@CHECK_FLG", clsDB.Enum_dbType.INTEGER)
+                .setParam("@PATIENT_NO", clsDB.Enum_dbType.STRING)
+                .setParam("@HSP_HISTORY_NO", clsDB.Enum_dbType.INTEGER)
+                .setParam("@CH_NO", clsDB.Enum_dbType.INTEGER)
+                .setParam("@WARD_CD", clsDB.Enum_dbType.STRING)
+                .setParam("@WARD_NM", clsDB.Enum_dbType.STRING)
+                .setParam("@HSP_CNL_CD", clsDB.Enum_dbType.STRING)
+                .setParam("@HSP_CNL_NM", clsDB.Enum_dbType.STRING)
+                .setParam("@OUT_HSP_CNL_CD", clsDB.Enum_dbType.STRING)
+                .setParam("@HOUT_HSP_CNL_NM", clsDB.Enum_dbType.STRING)
+                .setParam("@OUT_HSP_OUTCOME_CD", clsDB.Enum_dbType.STRING)
+                .setParam("@OUT_HSP_OUTCOME_NM", clsDB.Enum_dbType.STRING)
+                .setParam("@RECORD_MNGSTATUS_CD", clsDB.Enum_dbType.STRING)
+                .setParam("@MNGSTATUS_NM", clsDB.Enum_dbType.STRING)
+                .setParam("@DSPORDER", clsDB.Enum_dbType.INTEGER)
+                .setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.STRING)
+                .setParam("@LASTUPD_DT", clsDB.Enum_dbType.DATE)
             End With
             setParm_Space(db)
         Catch ex As Exception
@@ -562,7 +562,7 @@ Public NotInheritable Class BCP010R010
     ''' _pValueType.
     ''' </summary>
     Private Sub setParm(ByVal db As clsDB, ByVal pRow As DataRow, ByVal MeiNo As Integer)
-        Call clsSysMst.logEx(clsSysMst.logLevel.emnInfo, Me.GetType().Assembly.GetName.Name, Me.GetType().Name, "setParm", CST_LOG_PRODUCT, CST_LOG_CLASS, "MDB登録パラメータセット START")
+        Call clsSysMst.logEx(clsSysMst.logLevel.logNML, Me.GetType().Assembly.GetName.Name, Me.GetType().Name, "setParm", CST_LOG_PRODUCT, CST_LOG_CLASS, "MDB登録パラメータセット START")
         Dim wrkPatientID As String = Nothing
         Dim wrkNo As String = Nothing               '患者ID
         Dim wrkFormat As String = Nothing           '編集用フォーマット
@@ -583,15 +583,15 @@ Public NotInheritable Class BCP010R010
                 ' MeiNo is passed by value, and the caller increments it after each insert.
                 .setVal("@DSPORDER", MeiNo)                 '明細№
                 Select Case _pValueType
-                    Case clsConst.Enum_LendUnit.emnPatient
+                    Case clsConst.Enum_LendUnit.pat
                         ' For a patient, the barcode is always the trimmed patient number between
                         ' two start characters. Env_BCFormat is not used in this case.
                         wrkPatientID = CST_BC_CAR & cnvPatientNo(pRow("PATIENT_NO").ToString) & CST_BC_CAR
                         .setVal("@BARCODE", wrkPatientID)            'バーコード
-                        .setVal("@CHECK_FLG", clsConst.CST_CHECK_ON)              'チェックフラグ
+                        .setVal("@CHECK_FLG", clsConst.Enum_CheckBox_Flg.Checked)              'チェックフラグ
                         .setVal("@PATIENT_NO", pRow("PATIENT_NO").ToString)       '患者番号
                         .setVal("@MNGSTATUS_NM", pRow("MNGSTATUS_NM").ToString)   '管理状態名称
-                    Case clsConst.Enum_LendUnit.emnHsp
+                    Case clsConst.Enum_LendUnit.hsp
                         .setVal("@DEPT_CD", pRow("DEPT_CD").ToString)             '診療科コード
                         .setVal("@DEPT_NM", pRow("DEPT_RNM").ToString)            '診療科名
                         .setVal("@BYOREKI_NO", pRow("BYOREKI_NO").ToString)       '病歴番号
@@ -642,12 +642,12 @@ Public NotInheritable Class BCP010R010
                         ' 01 and date type N give the start character, 1234567801, the admission
                         ' date digits, and the start character again.
                         .setVal("@BARCODE", CST_BC_CAR & wrkPatientID & CST_BC_CAR)            'バーコード
-                        .setVal("@CHECK_FLG", clsConst.CST_CHECK_ON)              'チェックフラグ
+                        .setVal("@CHECK_FLG", clsConst.Enum_CheckBox_Flg.Checked)              'チェックフラグ
                         .setVal("@PATIENT_NO", pRow("PATIENT_NO").ToString)       '患者番号
                         .setVal("@HSP_HISTORY_NO", pRow("HSP_HISTORY_NO").ToString)   '入院履歴№
                         .setVal("@WARD_NM", pRow("WARD_RNM").ToString)       '病棟短縮名称
                         .setVal("@MNGSTATUS_NM", pRow("MNGSTATUS_NM").ToString)   '管理状態名称
-                    Case clsConst.Enum_LendUnit.emnCli
+                    Case clsConst.Enum_LendUnit.cli
                         .setVal("@DEPT_CD", pRow("DEPT_CD").ToString)             '診療科コード
                         ' DEPT_RNM and WARD_RNM are the stay's own department and ward. The
                         ' admission's are in DEPT_RNM_M and WARD_RNM_M, which are not written.
@@ -689,7 +689,7 @@ Public NotInheritable Class BCP010R010
                         Next
 
                         .setVal("@BARCODE", CST_BC_CAR & wrkPatientID & CST_BC_CAR)  'バーコード
-                        .setVal("@CHECK_FLG", clsConst.CST_CHECK_ON)              'チェックフラグ
+                        .setVal("@CHECK_FLG", clsConst.Enum_CheckBox_Flg.Checked)              'チェックフラグ
                         .setVal("@PATIENT_NO", pRow("PATIENT_NO").ToString)       '患者番号
                         .setVal("@HSP_HISTORY_NO", pRow("HSP_HISTORY_NO").ToString)   '入院履歴№
                         .setVal("@CH_NO", pRow("CH_NO").ToString)                  '診療科履歴№
@@ -707,7 +707,7 @@ Public NotInheritable Class BCP010R010
     ''' state of a blank row.
     ''' </summary>
     Private Sub setParm_Space(ByVal db As clsDB)
-        Call clsSysMst.logEx(clsSysMst.logLevel.emnInfo, Me.GetType().Assembly.GetName.Name, Me.GetType().Name, "setParm_Space", CST_LOG_PRODUCT, CST_LOG_CLASS, "MDB登録パラメータセット(空白行) START")
+        Call clsSysMst.logEx(clsSysMst.logLevel.logNML, Me.GetType().Assembly.GetName.Name, Me.GetType().Name, "setParm_Space", CST_LOG_PRODUCT, CST_LOG_CLASS, "MDB登録パラメータセット(空白行) START")
         Try
             With db
                 ' HOST_NM is the key that the work delete in exeReport uses to clear this host's
@@ -759,7 +759,7 @@ Public NotInheritable Class BCP010R010
         ' Empty text returns Nothing, so the parameter is stored as null. Other text is parsed by
         ' CDate and reformatted as the current culture's short date. Text that is not a date
         ' throws InvalidCastException, which is rethrown and ends the whole print run.
-        Call clsSysMst.logEx(clsSysMst.logLevel.emnInfo, Me.GetType().Assembly.GetName.Name, Me.GetType().Name, "chkDbDate", CST_LOG_PRODUCT, CST_LOG_CLASS, "パラメータ日付チェック START")
+        Call clsSysMst.logEx(clsSysMst.logLevel.logNML, Me.GetType().Assembly.GetName.Name, Me.GetType().Name, "chkDbDate", CST_LOG_PRODUCT, CST_LOG_CLASS, "パラメータ日付チェック START")
         Try
             If String.IsNullOrEmpty(wrkDate) = True Then
                 Return Nothing
@@ -781,7 +781,7 @@ Public NotInheritable Class BCP010R010
         ' when it is numeric and between 1 and 10, otherwise it is 10. Shorter numbers are
         ' returned unpadded, and null or empty input is returned unchanged. For example, a size of
         ' 8 turns 000001234567 into 01234567.
-        Call clsSysMst.logEx(clsSysMst.logLevel.emnInfo, Me.GetType().Assembly.GetName.Name, Me.GetType().Name, "cnvPatientNo", CST_LOG_PRODUCT, CST_LOG_CLASS, "患者番号を変換 START")
+        Call clsSysMst.logEx(clsSysMst.logLevel.logNML, Me.GetType().Assembly.GetName.Name, Me.GetType().Name, "cnvPatientNo", CST_LOG_PRODUCT, CST_LOG_CLASS, "患者番号を変換 START")
         Dim inscnv As Integer = 10
         Try
             If String.IsNullOrEmpty(PatientNo) = True Then

@@ -147,7 +147,7 @@ Partial Public Class BCP020F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub BCP020F010_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        log(clsSysMst.logLevel.PROCESS, "BCP020F010_Load", "フォームを開くイベント START")
+        log(clsSysMst.logLevel.logNML, "BCP020F010_Load", "フォームを開くイベント START")
         Dim cliGridStyle As clsGridStyle
         Try
             Schdt = New DataTable
@@ -220,7 +220,7 @@ Partial Public Class BCP020F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub BCP020F010_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
-        log(clsSysMst.logLevel.PROCESS, "BCP020F010_Shown", "フォームを開いた後のイベント START")
+        log(clsSysMst.logLevel.logNML, "BCP020F010_Shown", "フォームを開いた後のイベント START")
         Try
             If Not m_Array Is Nothing AndAlso m_Array.Count > 0 Then
                 '起動パラメータ有り
@@ -306,7 +306,7 @@ Partial Public Class BCP020F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub BCP020F010_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        log(clsSysMst.logLevel.PROCESS, "BCP020F010_FormClosing", "フォームを閉じる時のイベント START")
+        log(clsSysMst.logLevel.logNML, "BCP020F010_FormClosing", "フォームを閉じる時のイベント START")
         ' The order is: release the status (only if it was obtained), save the last values, then
         ' delete this host's print work rows. If one step throws, the later ones in this Try are
         ' skipped, but the Finally below still runs.
@@ -368,11 +368,11 @@ Partial Public Class BCP020F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn016BCP020F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn016BCP020F010.Click
-        log(clsSysMst.logLevel.PROCESS, "btn016BCP020F010_Click", "全選択ボタンクリックイベント START")
+        log(clsSysMst.logLevel.logNML, "btn016BCP020F010_Click", "全選択ボタンクリックイベント START")
         Try
             Me.Cursor = Cursors.WaitCursor
             For Each row As DataGridViewRow In dgv025BCP020F010.Rows
-                row.Cells(COL_SELECTED).Value = clsConst.Enum_CheckBox_Flg.CheckFlg
+                row.Cells(COL_SELECTED).Value = clsConst.Enum_CheckBox_Flg.Checked
             Next
             Call updDisplayCount(COL_SELECTED, dgv025BCP020F010, lbl021BCP020F010, lbl023BCP020F010)
         Catch ex As Exception
@@ -390,11 +390,11 @@ Partial Public Class BCP020F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn017BCP020F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn017BCP020F010.Click
-        log(clsSysMst.logLevel.PROCESS, "btn017BCP020F010_Click", "全解除ボタンクリックイベント START")
+        log(clsSysMst.logLevel.logNML, "btn017BCP020F010_Click", "全解除ボタンクリックイベント START")
         Try
             Me.Cursor = Cursors.WaitCursor
             For Each row As DataGridViewRow In dgv025BCP020F010.Rows
-                row.Cells(COL_SELECTED).Value = clsConst.Enum_CheckBox_Flg.NoCheckFlg
+                row.Cells(COL_SELECTED).Value = clsConst.Enum_CheckBox_Flg.Non_Checked
             Next
             Call updDisplayCount(COL_SELECTED, dgv025BCP020F010, lbl021BCP020F010, lbl023BCP020F010)
         Catch ex As Exception
@@ -411,7 +411,7 @@ Partial Public Class BCP020F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn018BCP020F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn018BCP020F010.Click
-        log(clsSysMst.logLevel.PROCESS, "btn018BCP020F010_Click", "並べ替えボタンクリックイベント")
+        log(clsSysMst.logLevel.logNML, "btn018BCP020F010_Click", "並べ替えボタンクリックイベント")
         Try
             ' The sort screen gets the grid. Its sort string comes back in de.Value under the
             ' XSP020F010 key.
@@ -433,7 +433,7 @@ Partial Public Class BCP020F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn019BCP020F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn019BCP020F010.Click
-        log(clsSysMst.logLevel.PROCESS, "btn019BCP020F010_Click", "選択外クリアボタンクリックイベント START")
+        log(clsSysMst.logLevel.logNML, "btn019BCP020F010_Click", "選択外クリアボタンクリックイベント START")
         Try
             Me.Cursor = Cursors.WaitCursor
             ' This works on pdtData, which is filled only by setGridData and setInitGridData. When
@@ -459,7 +459,7 @@ Partial Public Class BCP020F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn020BCP020F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn020BCP020F010.Click
-        log(clsSysMst.logLevel.PROCESS, "btn020BCP020F010_Click", "全クリアボタンクリックイベント START")
+        log(clsSysMst.logLevel.logNML, "btn020BCP020F010_Click", "全クリアボタンクリックイベント START")
         Try
             Me.Cursor = Cursors.WaitCursor
             Dim dt As DataTable = CType(dgv025BCP020F010.DataSource, DataTable) 'データテーブル取得
@@ -485,7 +485,7 @@ Partial Public Class BCP020F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn013BCP020F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn013BCP020F010.Click
-        log(clsSysMst.logLevel.PROCESS, "btn013BCP020F010_Click", "患者番号ボタンクリックイベント START")
+        log(clsSysMst.logLevel.logNML, "btn013BCP020F010_Click", "患者番号ボタンクリックイベント START")
         Try
             '患者検索画面遷移
             Call showPatient()
@@ -501,7 +501,7 @@ Partial Public Class BCP020F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn015BCP020F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn015BCP020F010.Click
-        log(clsSysMst.logLevel.PROCESS, "btn015BCP020F010_Click", "詳細検索ボタンクリックイベント START")
+        log(clsSysMst.logLevel.logNML, "btn015BCP020F010_Click", "詳細検索ボタンクリックイベント START")
         Dim cBC As BCP020F020
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -524,7 +524,7 @@ Partial Public Class BCP020F010
     ''' <remarks></remarks>
     Private Sub btnPrnClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn009BCP020F010.Click, btn008BCP020F010.Click
         ' sender.name is resolved late-bound.
-        log(clsSysMst.logLevel.PROCESS, String.Format("{0}({1})", Reflection.MethodBase.GetCurrentMethod().Name _
+        log(clsSysMst.logLevel.logNML, String.Format("{0}({1})", Reflection.MethodBase.GetCurrentMethod().Name _
                                                       , sender.name) _
             , "印刷ボタン START")
 
@@ -614,7 +614,7 @@ Partial Public Class BCP020F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub dgv025BCP020F010_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv025BCP020F010.CellContentClick
-        log(clsSysMst.logLevel.PROCESS, "dgv025BCP020F010_CellContentClick", "セルコンテンツクリックイベント START")
+        log(clsSysMst.logLevel.logNML, "dgv025BCP020F010_CellContentClick", "セルコンテンツクリックイベント START")
         Try
             Me.Cursor = Cursors.WaitCursor
 
@@ -646,7 +646,7 @@ Partial Public Class BCP020F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub dgv025BCP020F010_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgv025BCP020F010.MouseUp
-        log(clsSysMst.logLevel.DELIVER, Reflection.MethodBase.GetCurrentMethod().Name, "グリットマウスアップ START")
+        log(clsSysMst.logLevel.logDBG, Reflection.MethodBase.GetCurrentMethod().Name, "グリットマウスアップ START")
         Try
             Dim dgv As DataGridView = CType(sender, DataGridView)
             If dgv.Rows.Count = 0 Then
@@ -671,7 +671,7 @@ Partial Public Class BCP020F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub dgv025BCP020F010_ColumnHeaderMouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgv025BCP020F010.ColumnHeaderMouseClick
-        log(clsSysMst.logLevel.PROCESS, "dgv025BCP020F010_ColumnHeaderMouseClick", "一覧ヘッダークリック START")
+        log(clsSysMst.logLevel.logNML, "dgv025BCP020F010_ColumnHeaderMouseClick", "一覧ヘッダークリック START")
         Dim oList As ArrayList = Nothing
 
         Try
@@ -731,7 +731,7 @@ Partial Public Class BCP020F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub dgv025BCP020F010_SelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgv025BCP020F010.SelectionChanged
-        log(clsSysMst.logLevel.PROCESS, "dgv025BCP020F010_SelectionChanged", "一覧カレント行変更イベント START")
+        log(clsSysMst.logLevel.logNML, "dgv025BCP020F010_SelectionChanged", "一覧カレント行変更イベント START")
         Try
             ' The division column headers and tooltips follow the current row's item titles,
             ' because each item type defines its own titles.
@@ -777,9 +777,9 @@ Partial Public Class BCP020F010
     ''' <remarks></remarks>
     Private Sub chk010BCP020F010_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chk010BCP020F010.CheckedChanged
         If chk010BCP020F010.CanFocus Then
-            log(clsSysMst.logLevel.PROCESS, "chk010BCP020F010_CheckedChanged", "ﾊﾞｰｺｰﾄﾞ印刷(貸出)")
+            log(clsSysMst.logLevel.logNML, "chk010BCP020F010_CheckedChanged", "ﾊﾞｰｺｰﾄﾞ印刷(貸出)")
         Else
-            log(clsSysMst.logLevel.DELIVER, "chk010BCP020F010_CheckedChanged", "ﾊﾞｰｺｰﾄﾞ印刷(貸出)")
+            log(clsSysMst.logLevel.logDBG, "chk010BCP020F010_CheckedChanged", "ﾊﾞｰｺｰﾄﾞ印刷(貸出)")
         End If
         Try
             ' Ticking the item box enables the item combo, and unticking it disables it.
@@ -798,14 +798,14 @@ Partial Public Class BCP020F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub delWork()
-        log(clsSysMst.logLevel.DELIVER, "delWork", "ワークデータの削除 START")
+        log(clsSysMst.logLevel.logDBG, "delWork", "ワークデータの削除 START")
         Try
             Using dbm As New clsDB(clsSysMst.ctlConfigData, False)
                 With dbm
                     ' Only the work rows for this host name are deleted. Other workstations keep
                     ' their rows in LTW_PRINT_TABLE.
                     .setSQL("DELETE FROM LTW_PRINT_TABLE WHERE (HOST_NM = @HOST_NM) ", False)
-                    .setParam("@HOST_NM", clsConst.Enum_DbType.VARCHAR)
+                    .setParam("@HOST_NM", clsDB.Enum_dbType.STRING)
                     .setVal("@HOST_NM", clsConst.CST_HOST_NM)
                     .execNonQuery()
                 End With
@@ -823,7 +823,7 @@ Partial Public Class BCP020F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub setUnVisibleColumns()
-        log(clsSysMst.logLevel.DELIVER, "setUnVisibleColumns", "非表示列設定処理")
+        log(clsSysMst.logLevel.logDBG, "setUnVisibleColumns", "非表示列設定処理")
 
         Try
 
@@ -857,7 +857,7 @@ Partial Public Class BCP020F010
     ''' <param name="dgv"></param>
     ''' <remarks></remarks>
     Private Sub setGridStyle(ByVal dgv As DataGridView)
-        log(clsSysMst.logLevel.DELIVER, "setGridStyle", "データグリッドビュースタイル設定")
+        log(clsSysMst.logLevel.logDBG, "setGridStyle", "データグリッドビュースタイル設定")
 
         Try
 
@@ -891,7 +891,7 @@ Partial Public Class BCP020F010
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function getDspPtnRow() As DataTable
-        log(clsSysMst.logLevel.DELIVER, "getDspPtnRow", "種類コンボボックス設定")
+        log(clsSysMst.logLevel.logDBG, "getDspPtnRow", "種類コンボボックス設定")
         Dim dt As New DataTable
         Try
             ' The columns are added without a type, so PTN_CD holds strings such as "1".
@@ -917,7 +917,7 @@ Partial Public Class BCP020F010
     ''' <param name="bVisible"></param>
     ''' <remarks></remarks>
     Private Sub setVisibleFalse(ByVal dgvc As DataGridViewColumn, ByVal [bVisible] As Boolean)
-        log(clsSysMst.logLevel.DELIVER, "setVisibleFalse", "値がFalseの場合のみVisible=Falseを設定")
+        log(clsSysMst.logLevel.logDBG, "setVisibleFalse", "値がFalseの場合のみVisible=Falseを設定")
 
         Try
             ' This only ever hides a column. Passing True leaves Visible unchanged, so a hidden
@@ -936,7 +936,7 @@ Partial Public Class BCP020F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub showPatient()
-        log(clsSysMst.logLevel.DELIVER, "showPatient", "患者検索画面遷移 START")
+        log(clsSysMst.logLevel.logDBG, "showPatient", "患者検索画面遷移 START")
         Dim frm As XSP.XSP010F010
 
         Try
@@ -967,7 +967,7 @@ Partial Public Class BCP020F010
     ''' <remarks></remarks>
     Private Sub setGridData(Optional ByVal srcDT As DataTable = Nothing _
                       , Optional ByVal srcFlg As Boolean = True)
-        log(clsSysMst.logLevel.DELIVER, "setGridData", "データ表示処理 START")
+        log(clsSysMst.logLevel.logDBG, "setGridData", "データ表示処理 START")
         Dim dt As DataTable
         Try
             Cursor = Cursors.WaitCursor
@@ -1032,7 +1032,7 @@ Partial Public Class BCP020F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Function GetData() As DataTable
-        log(clsSysMst.logLevel.DELIVER, "getData", "対象データ取得 START")
+        log(clsSysMst.logLevel.logDBG, "getData", "対象データ取得 START")
         Try
             Dim resultDT As New DataTable
             Using cDB As New clsDB(clsSysMst.ctlConfigData, False)
@@ -1046,11 +1046,11 @@ Partial Public Class BCP020F010
                 End If
                 ' @MNGITEM_CD is always declared and filled, even though the second SQL does not
                 ' use it.
-                cDB.setParamDa("@SELECTED", clsConst.Enum_DbType.SMALLINT)
-                cDB.setParamDa("@MNGITEM_CD", clsConst.Enum_DbType.VARCHAR)
-                cDB.setParamDa("@PATIENT_NO", clsConst.Enum_DbType.VARCHAR)
+                cDB.setParamDa("@SELECTED", clsDB.Enum_dbType.INTEGER)
+                cDB.setParamDa("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
+                cDB.setParamDa("@PATIENT_NO", clsDB.Enum_dbType.STRING)
                 ' Every fetched row starts with SELECTED set to CheckFlg, so new rows are ticked.
-                cDB.setValDa("@SELECTED", CStr(clsConst.Enum_CheckBox_Flg.CheckFlg))
+                cDB.setValDa("@SELECTED", CStr(clsConst.Enum_CheckBox_Flg.Checked))
                 ' The item combo's Text is the MNGITEM_CD code, because DisplayMember is the code
                 ' and the name only appears in DisplayMemberEx.
                 cDB.setValDa("@MNGITEM_CD", cmb011BCP020F010.Text)
@@ -1072,18 +1072,18 @@ Partial Public Class BCP020F010
     ''' <remarks></remarks>
     Private Function GetData_Else(ByVal strSql As String, _
                                   Optional ByVal lstParam As List(Of DictionaryEntry) = Nothing) As DataTable
-        log(clsSysMst.logLevel.DELIVER, "GetData_Else", "対象データ取得( BCP020F010以外からの遷移) START")
+        log(clsSysMst.logLevel.logDBG, "GetData_Else", "対象データ取得( BCP020F010以外からの遷移) START")
         Dim resultDT As DataTable = Nothing
         Try
             resultDT = New DataTable
             Using cDB As New clsDB(clsSysMst.ctlConfigData, False)
                 cDB.setSQLDa(strSql, False)
-                cDB.setParamDa("@SELECTED", clsConst.Enum_DbType.SMALLINT)
-                cDB.setValDa("@SELECTED", CStr(clsConst.Enum_CheckBox_Flg.CheckFlg))
+                cDB.setParamDa("@SELECTED", clsDB.Enum_dbType.INTEGER)
+                cDB.setValDa("@SELECTED", CStr(clsConst.Enum_CheckBox_Flg.Checked))
                 '起動パラメータの値をパラメータとして設定
                 If Not lstParam Is Nothing Then
                     For Each prm As DictionaryEntry In lstParam
-                        cDB.setParamDa(CStr(prm.Key), clsConst.Enum_DbType.VARCHAR)
+                        cDB.setParamDa(CStr(prm.Key), clsDB.Enum_dbType.STRING)
                         cDB.setValDa(CStr(prm.Key), CStr(prm.Value))
                     Next
                 End If
@@ -1107,7 +1107,7 @@ Partial Public Class BCP020F010
     Private Function mergeDataTable(ByVal dtTo As DataTable _
                                     , ByVal dtFrom As DataTable) As DataTable
 
-        log(clsSysMst.logLevel.DELIVER, "mergeDataTable", "データテーブルを重複分を除きマージ START")
+        log(clsSysMst.logLevel.logDBG, "mergeDataTable", "データテーブルを重複分を除きマージ START")
 
         Dim cCom As clsCom = Nothing
         Dim dtTMP As DataTable = Nothing
@@ -1189,7 +1189,7 @@ Partial Public Class BCP020F010
     ''' <remarks></remarks>
     Private Function chkDBlDataTable(ByVal row As DataRow) As Boolean
 
-        log(clsSysMst.logLevel.DELIVER, "chkDBlDataTable", "データテーブル重複チェック")
+        log(clsSysMst.logLevel.logDBG, "chkDBlDataTable", "データテーブル重複チェック")
 
         Try
             If pdtData Is Nothing Then Return True
@@ -1217,7 +1217,7 @@ Partial Public Class BCP020F010
                                          , ByVal strMngItem_Cd As String _
                                          , ByVal strSerial_No As String) As String
 
-        log(clsSysMst.logLevel.DELIVER, "getWhereMngItemInfo", "管理物情報データテーブルWhere文作成")
+        log(clsSysMst.logLevel.logDBG, "getWhereMngItemInfo", "管理物情報データテーブルWhere文作成")
 
         Dim strWhere As String
 
@@ -1249,7 +1249,7 @@ Partial Public Class BCP020F010
                                 , ByVal lblCount As Label _
                                 , ByVal lblTotalCount As Label)
 
-        log(clsSysMst.logLevel.DELIVER, "updDisplayCount", "選択済件数と全体件数を更新 START")
+        log(clsSysMst.logLevel.logDBG, "updDisplayCount", "選択済件数と全体件数を更新 START")
 
         Try
             If Not dgv.Rows Is Nothing Then
@@ -1259,7 +1259,7 @@ Partial Public Class BCP020F010
                     ' The cell value and the enum are compared late-bound. Any value other than
                     ' CheckFlg counts as unticked.
                     If dgvr.Cells(strColumnName).Value = _
-                       clsConst.Enum_CheckBox_Flg.CheckFlg Then
+                       clsConst.Enum_CheckBox_Flg.Checked Then
                         Select_Cnt += 1
                     End If
                 Next
@@ -1281,7 +1281,7 @@ Partial Public Class BCP020F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub SetdgvCol()
-        log(clsSysMst.logLevel.DELIVER, "SetdgvCol", "一覧表示項目設定 START")
+        log(clsSysMst.logLevel.logDBG, "SetdgvCol", "一覧表示項目設定 START")
         Dim fldGrpNo() As Boolean = Nothing
         Dim defEdit As clsConst.Enum_LendUnit
 
@@ -1289,7 +1289,7 @@ Partial Public Class BCP020F010
             '一覧の表示
             dgv025BCP020F010.DataSource = pdtData
 
-            defEdit = clsConst.Enum_LendUnit.記録物
+            defEdit = clsConst.Enum_LendUnit.pat
 
             cmb011BCP020F010.Enabled = False
 
@@ -1309,7 +1309,7 @@ Partial Public Class BCP020F010
     ''' <remarks></remarks>
     Private Function ChkInput() As Boolean
 
-        log(clsSysMst.logLevel.DELIVER, "ChkInput", "検索入力チェック START")
+        log(clsSysMst.logLevel.logDBG, "ChkInput", "検索入力チェック START")
 
         Try
             With msk014BCP020F010
@@ -1342,7 +1342,7 @@ Partial Public Class BCP020F010
     ''' <remarks></remarks>
     Private Function DelUnSelectRow(ByVal dt As DataTable) As DataTable
 
-        log(clsSysMst.logLevel.DELIVER, "delUnSelectRow", "未選択データテーブル行削除 START")
+        log(clsSysMst.logLevel.logDBG, "delUnSelectRow", "未選択データテーブル行削除 START")
         Try
             If Not dt Is Nothing Then
                 ' AcceptChanges runs first so every row is Unchanged and Delete only marks it. The
@@ -1351,7 +1351,7 @@ Partial Public Class BCP020F010
                 ' CType throw.
                 dt.AcceptChanges()
                 For intCnt As Integer = dt.Rows.Count - 1 To 0 Step -1
-                    If CType(dt.Rows(intCnt)("SELECTED").ToString(), Integer) = clsConst.Enum_CheckBox_Flg.NoCheckFlg Then
+                    If CType(dt.Rows(intCnt)("SELECTED").ToString(), Integer) = clsConst.Enum_CheckBox_Flg.Non_Checked Then
                         dt.Rows(intCnt).Delete()
                     End If
                 Next
@@ -1372,7 +1372,7 @@ Partial Public Class BCP020F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Function chkGridCnt() As Boolean
-        log(clsSysMst.logLevel.DELIVER, System.Reflection.MethodBase.GetCurrentMethod().Name, "件数判定 START")
+        log(clsSysMst.logLevel.logDBG, System.Reflection.MethodBase.GetCurrentMethod().Name, "件数判定 START")
         Try
             With dgv025BCP020F010
                 If .DataSource Is Nothing Then Return False
@@ -1397,7 +1397,7 @@ Partial Public Class BCP020F010
     ''' <remarks></remarks>
     Private Sub createCellStyles()
 
-        log(clsSysMst.logLevel.DELIVER, "createCellStyles", "セルスタイル作成")
+        log(clsSysMst.logLevel.logDBG, "createCellStyles", "セルスタイル作成")
 
         Dim r, g, b As Integer
         Dim dr As DataRow = Nothing
@@ -1477,16 +1477,16 @@ Partial Public Class BCP020F010
     ''' <remarks></remarks>
     Private Sub setInitGridData()
 
-        log(clsSysMst.logLevel.DELIVER, "setInitGridData", "初期データ表示処理 START")
+        log(clsSysMst.logLevel.logDBG, "setInitGridData", "初期データ表示処理 START")
 
         Dim dt As DataTable = Nothing
         Try
             Using cDB As New clsDB(clsSysMst.ctlConfigData, False)
                 With cDB
-                    .setParamDa("@PATIENT_NO", clsConst.Enum_DbType.VARCHAR)
-                    .setParamDa("@SELECTED", clsConst.Enum_DbType.SMALLINT)
-                    .setParamDa("@MNGITEM_CD", clsConst.Enum_DbType.VARCHAR)
-                    .setValDa("@SELECTED", CStr(clsConst.Enum_CheckBox_Flg.CheckFlg))
+                    .setParamDa("@PATIENT_NO", clsDB.Enum_dbType.STRING)
+                    .setParamDa("@SELECTED", clsDB.Enum_dbType.INTEGER)
+                    .setParamDa("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
+                    .setValDa("@SELECTED", CStr(clsConst.Enum_CheckBox_Flg.Checked))
                     .setValDa("@MNGITEM_CD", 1)
                 End With
             End Using
@@ -1513,7 +1513,7 @@ Partial Public Class BCP020F010
     ''' <remarks></remarks>
     Private Sub setControlStyle()
 
-        log(clsSysMst.logLevel.DELIVER, "setControlStyle", "コントロールのスタイルを変更")
+        log(clsSysMst.logLevel.logDBG, "setControlStyle", "コントロールのスタイルを変更")
 
         Try
             If chk010BCP020F010.Checked Then              '管理物
@@ -1552,7 +1552,7 @@ Partial Public Class BCP020F010
     ''' <remarks></remarks>
     Private Function GetSortOrder(ByVal strSort As String) As String
 
-        log(clsSysMst.logLevel.DELIVER, "GetSortOrder", "ソート文字列付加")
+        log(clsSysMst.logLevel.logDBG, "GetSortOrder", "ソート文字列付加")
 
         Dim Ret As String
         Dim orderSplit() As String
@@ -1601,7 +1601,7 @@ Partial Public Class BCP020F010
     ''' <remarks></remarks>
     Private Function getTableFromRows(ByVal dtFrom As DataTable, ByVal row() As DataRow) As DataTable
 
-        log(clsSysMst.logLevel.DELIVER, "getTableFromRows", "DataRowsをDataTableに変換")
+        log(clsSysMst.logLevel.logDBG, "getTableFromRows", "DataRowsをDataTableに変換")
 
         Dim dtRet As DataTable
         Try
@@ -1636,13 +1636,13 @@ Partial Public Class BCP020F010
     ''' <remarks></remarks>
     Public Overrides Function EnterProc() As Boolean
 
-        log(clsSysMst.logLevel.DELIVER, "EnterProc", "Enterキー押下処理 START")
+        log(clsSysMst.logLevel.logDBG, "EnterProc", "Enterキー押下処理 START")
 
         Try
 
             'フォーカス項目によって処理を振り分ける
             If Me.ActiveControl.Equals(msk014BCP020F010) Then
-                log(clsSysMst.logLevel.PROCESS, "EnterProc", "Enterキー押下")
+                log(clsSysMst.logLevel.logNML, "EnterProc", "Enterキー押下")
                 '一覧の表示
                 setGridData()
                 Return True
@@ -1663,7 +1663,7 @@ Partial Public Class BCP020F010
     ''' <remarks></remarks>
     Public Overrides Function F1KeyProc() As Boolean
 
-        log(clsSysMst.logLevel.PROCESS, "F1KeyProc", "Ｆ１キー押下処理 START")
+        log(clsSysMst.logLevel.logNML, "F1KeyProc", "Ｆ１キー押下処理 START")
 
         Try
             '患者検索画面遷移
@@ -1684,7 +1684,7 @@ Partial Public Class BCP020F010
     ''' <remarks></remarks>
     Public Overrides Sub rcvData(ByVal ret As frmBase.Enum_FormReturn, ByVal de As System.Collections.DictionaryEntry)
 
-        log(clsSysMst.logLevel.DELIVER, "rcvData", "子画面処理後の処理 START")
+        log(clsSysMst.logLevel.logDBG, "rcvData", "子画面処理後の処理 START")
         Dim strPatient_No As String
         Try
             ' de.Key is the ID of the child form that returned. Only results with ExecResult

@@ -31,7 +31,7 @@ Public Class BCP020F020
     ''' <summary>
     ''' This stays BACK_MSK until a search is attempted.
     ''' </summary>
-    Private fret As Enum_FormReturn = Enum_FormReturn.BACK_MSK
+    Private fret As Enum_FormReturn = Enum_FormReturn.CANCEL
     Private retSch As DictionaryEntry
     Private frmBCP020F010 As BCP020F010
 
@@ -46,23 +46,23 @@ Public Class BCP020F020
         "chk005BCP020F020", Enum_Tbl_CD.XTI_BASICINFO, "XTI_BASICINFO.PATIENT_NO",
         XSP.clsSearch.ENUM_SEARCH_TYPE.DBL,
                  {New XSP.datSearchInput.clsLinkControls(
-                  "msk006BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.GTE, XCM.clsDB.Enum_dbType.VARCHAR),
+                  "msk006BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.GTE, XCM.clsDB.Enum_dbType.STRING),
                   New XSP.datSearchInput.clsLinkControls(
-                  "msk008BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.LTE, XCM.clsDB.Enum_dbType.VARCHAR)}
+                  "msk008BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.LTE, XCM.clsDB.Enum_dbType.STRING)}
                  ),
     New XSP.datSearchInput(
         "chk009BCP020F020", Enum_Tbl_CD.XTI_BASICINFO, "XTI_BASICINFO.PATIENT_KNM",
         XSP.clsSearch.ENUM_SEARCH_TYPE.PRL,
                 {New XSP.datSearchInput.clsLinkControls(
-                 "txt010BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.IN_STR, XCM.clsDB.Enum_dbType.VARCHAR),
+                 "txt010BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.IN_STR, XCM.clsDB.Enum_dbType.STRING),
                  New XSP.datSearchInput.clsLinkControls(
-                 "lik011BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.LIK, XCM.clsDB.Enum_dbType.VARCHAR)}
+                 "lik011BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.LIK, XCM.clsDB.Enum_dbType.STRING)}
                 ),
     New XSP.datSearchInput(
         "chk012BCP020F020", Enum_Tbl_CD.XTI_BASICINFO, "XTI_BASICINFO.GENDER_CD",
         XSP.clsSearch.ENUM_SEARCH_TYPE.IN_STR,
                 {New XSP.datSearchInput.clsLinkControls(
-                 "cmb013BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.IN_STR, XCM.clsDB.Enum_dbType.VARCHAR)}
+                 "cmb013BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.IN_STR, XCM.clsDB.Enum_dbType.STRING)}
                 )
 }
 
@@ -75,40 +75,40 @@ Public Class BCP020F020
         "chk016BCP020F020", Enum_Tbl_CD.LTI_MNGITEMINFO, "LTI_MNGITEMINFO.MNGITEM_CD",
         XSP.clsSearch.ENUM_SEARCH_TYPE.IN_STR,
         {New XSP.datSearchInput.clsLinkControls(
-         "cmb017BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.IN_STR, XCM.clsDB.Enum_dbType.VARCHAR)
+         "cmb017BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.IN_STR, XCM.clsDB.Enum_dbType.STRING)
         }
     ),
     New XSP.datSearchInput(
         "chk019BCP020F020", Enum_Tbl_CD.LTI_MNGITEMINFO, "LTI_MNGITEMINFO.MNGSTATUS_CD",
         XSP.clsSearch.ENUM_SEARCH_TYPE.IN_STR,
         {New XSP.datSearchInput.clsLinkControls(
-         "cmb020BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.IN_STR, XCM.clsDB.Enum_dbType.VARCHAR)
+         "cmb020BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.IN_STR, XCM.clsDB.Enum_dbType.STRING)
     }
 ),
     New XSP.datSearchInput(
         "chk022BCP020F020", Enum_Tbl_CD.LTI_MNGITEMINFO, "LTI_MNGITEMINFO.KEEPLCT_CD",
         XSP.clsSearch.ENUM_SEARCH_TYPE.IN_STR,
         {New XSP.datSearchInput.clsLinkControls(
-         "cmb023BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.IN_STR, XCM.clsDB.Enum_dbType.VARCHAR)
+         "cmb023BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.IN_STR, XCM.clsDB.Enum_dbType.STRING)
         }
     ),
     New XSP.datSearchInput(
         "chk025BCP020F020", Enum_Tbl_CD.LTI_MNGITEMINFO, "LTI_MNGITEMINFO.FIRSTRECEIVING_DT",
         XSP.clsSearch.ENUM_SEARCH_TYPE.IN_STR,
         {New XSP.datSearchInput.clsLinkControls(
-         "dte026BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.IN_STR, XCM.clsDB.Enum_dbType.DATETIME)}
+         "dte026BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.IN_STR, XCM.clsDB.Enum_dbType.DATE)}
     ),
     New XSP.datSearchInput(
         "chk027BCP020F020", Enum_Tbl_CD.LTI_MNGITEMINFO, "LTI_MNGITEMINFO.LASTRECEIVING_DT",
         XSP.clsSearch.ENUM_SEARCH_TYPE.IN_STR,
         {New XSP.datSearchInput.clsLinkControls(
-         "dte028BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.IN_STR, XCM.clsDB.Enum_dbType.DATETIME)}
+         "dte028BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.IN_STR, XCM.clsDB.Enum_dbType.DATE)}
     ),
     New XSP.datSearchInput(
         "chk029BCP020F020", Enum_Tbl_CD.LTI_MNGITEMINFO, "LTI_MNGITEMINFO.RECIPIENT_CD",
         XSP.clsSearch.ENUM_SEARCH_TYPE.IN_STR,
         {New XSP.datSearchInput.clsLinkControls(
-         "cmb031BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.IN_STR, XCM.clsDB.Enum_dbType.VARCHAR)
+         "cmb031BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.IN_STR, XCM.clsDB.Enum_dbType.STRING)
     }
 )
 }
@@ -128,7 +128,7 @@ Public Class BCP020F020
     ''' </summary>
     Private Sub BCP020F020_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
 
-        log(clsSysMst.logLevel.INFO, "BCP020F020_FormClosing", "フォームを閉じるときのイベント START")
+        log(clsSysMst.logLevel.logNML, "BCP020F020_FormClosing", "フォームを閉じるときのイベント START")
 
         Try
             ' フォームを閉じる際の処理
@@ -145,7 +145,7 @@ Public Class BCP020F020
 
             ' fret stays BACK_MSK only while no search has been tried. After a search with no rows
             ' or no conditions, NO_KEY_BACK is sent back together with retSch.
-            If fret = Enum_FormReturn.BACK_MSK Then
+            If fret = Enum_FormReturn.CANCEL Then
                 OwnerForm.backForm(False)
             Else
                 OwnerForm.backForm(False, fret, retSch)
@@ -169,7 +169,7 @@ Public Class BCP020F020
     ''' </summary>
     Private Sub BCP020F020_Load(sender As Object, e As System.EventArgs) Handles Me.Load
 
-        log(clsSysMst.logLevel.INFO, "BCP020F020_Load", "フォームを開くイベント START")
+        log(clsSysMst.logLevel.logNML, "BCP020F020_Load", "フォームを開くイベント START")
 
         Dim clsMngItemKeepLct As XSP.clsLTM_MNGITEMKEEPLCT
         Dim clsMngItem As XSP.clsLTM_MNGITEMMNGSTATUS
@@ -229,7 +229,7 @@ Public Class BCP020F020
     ''' </summary>
     Private Sub btnStaff_Click(sender As Object, e As System.EventArgs) Handles btn030BCP020F020.Click
 
-        log(clsSysMst.logLevel.INFO, "btnStaff_Click", "職員検索(代表医師、受領者・作成者)ボタンクリック時 START")
+        log(clsSysMst.logLevel.logNML, "btnStaff_Click", "職員検索(代表医師、受領者・作成者)ボタンクリック時 START")
 
         Try
             ' Only btn030 is handled. Any other sender does nothing.
@@ -249,7 +249,7 @@ Public Class BCP020F020
     ''' </summary>
     Private Sub btn002BCP020F020_Click(sender As Object, e As System.EventArgs) Handles btn002BCP020F020.Click
 
-        log(clsSysMst.logLevel.INFO, "btn002BCP020F020_Click", "検索ボタンクリック時 START")
+        log(clsSysMst.logLevel.logNML, "btn002BCP020F020_Click", "検索ボタンクリック時 START")
 
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -273,9 +273,9 @@ Public Class BCP020F020
         ' When the combo cannot take focus, for example before it is shown, the change is logged
         ' at DEBUG only.
         If cmb017BCP020F020.CanFocus Then
-            log(clsSysMst.logLevel.INFO, "cmb017BCP020F020_SelectedIndexChanged", "管理物選択変更時 START")
+            log(clsSysMst.logLevel.logNML, "cmb017BCP020F020_SelectedIndexChanged", "管理物選択変更時 START")
         Else
-            log(clsSysMst.logLevel.DEBUG, "cmb017BCP020F020_SelectedIndexChanged", "管理物選択変更時 START")
+            log(clsSysMst.logLevel.logDBG, "cmb017BCP020F020_SelectedIndexChanged", "管理物選択変更時 START")
         End If
 
         Dim clsCom As XSP.clsCom
@@ -309,7 +309,7 @@ Public Class BCP020F020
     ''' </summary>
     Private Sub chk016BCP020F020_CheckedChanged(sender As Object, e As EventArgs) Handles chk016BCP020F020.CheckedChanged
 
-        log(clsSysMst.logLevel.INFO, "btn002BCP020F020_Click", "検索ボタンクリック時 START")
+        log(clsSysMst.logLevel.logNML, "btn002BCP020F020_Click", "検索ボタンクリック時 START")
 
         Try
             ' Status choices depend on the item, so clearing the item box also clears the status
@@ -334,7 +334,7 @@ Public Class BCP020F020
     ''' </summary>
     Private Sub setCombo()
 
-        log(clsSysMst.logLevel.DEBUG, "setCombo", "コンボ設定 START")
+        log(clsSysMst.logLevel.logDBG, "setCombo", "コンボ設定 START")
 
         Dim clsCombo As XSP.clsComboCom = Nothing
         Dim clsCom As XSP.clsCom = Nothing
@@ -396,7 +396,7 @@ Public Class BCP020F020
     '''　　パラメータで渡された管理物コードを条件とする、管理物管理状況データテーブルWhere文を返す。
     ''' </summary>
     Private Function getWhereMngItemMngStatusMNGITEM_CD(ByVal strMngItem_Cd As String) As String
-        log(clsSysMst.logLevel.DEBUG, "getWhereMngItemMngStatusMNGITEM_CD", "管理物管理状況データテーブルWhere文作成（MNGITEM_CDのみ））")
+        log(clsSysMst.logLevel.logDBG, "getWhereMngItemMngStatusMNGITEM_CD", "管理物管理状況データテーブルWhere文作成（MNGITEM_CDのみ））")
 
         Dim strWhere As String = ""
         Dim clsCom As XSP.clsCom
@@ -426,7 +426,7 @@ Public Class BCP020F020
     '''　　パラメータで渡された管理物コードを条件とする、管理物保管場所データテーブルWhere文を返す。
     ''' </summary>
     Private Function getWhereMngItemKeepLctMNGITEM_CD(ByVal strMngItem_Cd As String) As String
-        log(clsSysMst.logLevel.DEBUG, "getWhereMngItemKeepLctMNGITEM_CD", "保管場所データテーブルWhere文作成（MNGITEM_CDのみ））")
+        log(clsSysMst.logLevel.logDBG, "getWhereMngItemKeepLctMNGITEM_CD", "保管場所データテーブルWhere文作成（MNGITEM_CDのみ））")
 
         Dim strWhere As String = ""
         Dim clsCom As XSP.clsCom
@@ -455,7 +455,7 @@ Public Class BCP020F020
     ''' </summary>
     Public Sub setControl(ByVal ctl As Control)
 
-        log(clsSysMst.logLevel.DEBUG, "setConbo", "コンボボックス設定 START")
+        log(clsSysMst.logLevel.logDBG, "setConbo", "コンボボックス設定 START")
 
         Try
 
@@ -495,7 +495,7 @@ Public Class BCP020F020
     ''' </summary>
     Private Sub showStaffDsp(ByVal ctl As XCM.BT_MultiComboBox)
 
-        log(clsSysMst.logLevel.DEBUG, "showStaffDsp", "職員検索画面表示 START")
+        log(clsSysMst.logLevel.logDBG, "showStaffDsp", "職員検索画面表示 START")
 
         Dim clsStaff As XSP.clsStaff
 
@@ -519,7 +519,7 @@ Public Class BCP020F020
     ''' 検索
     ''' </summary>
     Private Function ScarchProc() As DataTable
-        log(clsSysMst.logLevel.DEBUG, "ScarchProc", "検索処理 START")
+        log(clsSysMst.logLevel.logDBG, "ScarchProc", "検索処理 START")
         Dim strWhereClause As String = Nothing
         Dim strWhereOption As String = Nothing
 
@@ -600,7 +600,7 @@ Public Class BCP020F020
     ''' </summary>
     Private Sub SchMain()
 
-        log(clsSysMst.logLevel.DEBUG, "SchMain", "検索処理メイン START")
+        log(clsSysMst.logLevel.logDBG, "SchMain", "検索処理メイン START")
 
         Dim iMaxRow As Integer
         Dim dt As DataTable = Nothing
@@ -615,14 +615,14 @@ Public Class BCP020F020
                 If dt Is Nothing OrElse dt.Rows.Count = 0 Then
                     ' Nothing or zero rows both end here. Nothing in this path closes the form, so
                     ' the user can change the conditions and search again.
-                    fret = Enum_FormReturn.NO_KEY_BACK
+                    fret = Enum_FormReturn.NONE
                     showMsg("E0010")
 
                 Else
                     ' CInt throws if the setting is not a number. A limit of 0 or less turns the
                     ' cap off. With a limit of 500, a result of 501 rows shows W0003, leaves fret
                     ' unchanged and keeps the dialog open.
-                    iMaxRow = CInt(clsSysMst.ctlEnvData.getEnv(XCM.datEnv.Enum_ENV.MAX_DISPLAY_LENGSCH))
+                    iMaxRow = CInt(clsSysMst.ctlEnvData.getEnv(XCM.datEnv.Enum_ENV.SEARCH_MAXCNT))
 
                     ' 検索結果が対象>0の場合
                     If iMaxRow > 0 AndAlso dt.Rows.Count > iMaxRow Then
@@ -638,7 +638,7 @@ Public Class BCP020F020
             Else
                 ' 検索条件未指定
                 showMsg("E0003", New String() {"検索条件が未指定の", "検索", Nothing})
-                fret = Enum_FormReturn.NO_KEY_BACK
+                fret = Enum_FormReturn.NONE
             End If
 
 
@@ -662,7 +662,7 @@ Public Class BCP020F020
     ''' </summary>
     Public Overrides Function StaffFormProc() As Boolean
 
-        log(clsSysMst.logLevel.DEBUG, "StaffFormProc", "職員検索処理 START")
+        log(clsSysMst.logLevel.logDBG, "StaffFormProc", "職員検索処理 START")
 
         Try
             ' ActiveControl is converted to BT_MultiComboBox at run time, so any other focused
@@ -680,7 +680,7 @@ Public Class BCP020F020
     ''' </summary>
     Public Overrides Function F10KeyProc() As Boolean
 
-        log(clsSysMst.logLevel.INFO, "F10KeyProc", "Ｆ10キー押下処理 START")
+        log(clsSysMst.logLevel.logNML, "F10KeyProc", "Ｆ10キー押下処理 START")
 
         Try
             ' From the last tab, focus wraps to the first one.
@@ -703,7 +703,7 @@ Public Class BCP020F020
     ''' </summary>
     Public Overrides Function F11KeyProc() As Boolean
 
-        log(clsSysMst.logLevel.INFO, "F11KeyProc", "Ｆ11キー押下処理 START")
+        log(clsSysMst.logLevel.logNML, "F11KeyProc", "Ｆ11キー押下処理 START")
 
         Try
             Me.Cursor = Cursors.WaitCursor

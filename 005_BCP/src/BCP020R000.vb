@@ -64,7 +64,7 @@ Public MustInherit Class BCP020R000
 
     Public Function exeReport() As Boolean
 
-        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.Debug _
+        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.logDBG _
                           , Me.GetType.Assembly.GetName.Name _
                           , Me.GetType.Name _
                           , "exeReport", "", CST_LOG_CLASS, "印刷・プレビュー処理 START")
@@ -133,7 +133,7 @@ Public MustInherit Class BCP020R000
     ''' </summary>
     ''' <returns>ヘッダーデータDTO</returns>
     Private Function getHeaderData() As XSP.datHeader
-        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.Debug _
+        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.logDBG _
                           , Me.GetType.Assembly.GetName.Name _
                           , Me.GetType.Name _
                           , "getHeaderData", "", CST_LOG_CLASS, "ヘッダーデータ取得 START")
@@ -159,7 +159,7 @@ Public MustInherit Class BCP020R000
         ' Writes the blank lines first, then each selected row pBusu times, numbering DSPORDER
         ' from 1 in insert order. For example, 2 blank lines and 2 selected rows at 3 copies
         ' give 1-2 blank, 3-5 for the first row and 6-8 for the second.
-        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.Debug _
+        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.logDBG _
                           , Me.GetType.Assembly.GetName.Name _
                           , Me.GetType.Name _
                           , "setWorkData", "", CST_LOG_CLASS, "ワークテーブル更新 START")
@@ -215,7 +215,7 @@ Public MustInherit Class BCP020R000
     ''' </summary>
     Private Sub setSqlParm(ByVal db As XCM.clsDB)
         ' Declares each parameter's type code once per run, before any value is set.
-        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.Debug _
+        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.logDBG _
                           , Me.GetType.Assembly.GetName.Name _
                           , Me.GetType.Name _
                           , "setSqlParm", "", CST_LOG_CLASS, "パラメータデータ型セット START")
@@ -283,7 +283,7 @@ Public MustInherit Class BCP020R000
     Private Sub setParm(ByVal db As XCM.clsDB, ByVal pRow As DataRow, ByVal MeiNo As Integer)
         ' Fills one data row's values and builds its barcode. The host, user and timestamp
         ' keep the values set by setParm_Space.
-        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.Debug _
+        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.logDBG _
                           , Me.GetType.Assembly.GetName.Name _
                           , Me.GetType.Name _
                           , "setParm", "", CST_LOG_CLASS, "MDB登録パラメータセット START")
@@ -388,7 +388,7 @@ Public MustInherit Class BCP020R000
     ''' </summary>
     ''' <param name="db">DBアクセス</param>
     Private Sub setParm_Space(ByVal db As XCM.clsDB)
-        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.Debug _
+        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.logDBG _
                           , Me.GetType.Assembly.GetName.Name _
                           , Me.GetType.Name _
                           , "setParm_Space", "", CST_LOG_CLASS, "MDB登録パラメータセット(空白行) START")
@@ -457,7 +457,7 @@ Public MustInherit Class BCP020R000
         ' An empty value is stored as Nothing, and a DBNull field read through ToString is
         ' also empty. Any other text must parse with CDate in the current culture or
         ' InvalidCastException is thrown. The result is the culture's short date text.
-        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.Debug _
+        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.logDBG _
                           , Me.GetType.Assembly.GetName.Name _
                           , Me.GetType.Name _
                           , "chkDbDate", "", CST_LOG_CLASS, "パラメータ日付チェック START")
@@ -484,7 +484,7 @@ Public MustInherit Class BCP020R000
         ' The code is read as a date only when TextFlg equals CST_TEXTFLG_DATE. It is then
         ' rewritten as the year followed by a two-digit month and day, so month 4, day 5 ends
         ' in "0405". Text that does not parse throws. Other flags return the code unchanged.
-        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.Debug _
+        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.logDBG _
                           , Me.GetType.Assembly.GetName.Name _
                           , Me.GetType.Name _
                           , "cnvDivCd", "", CST_LOG_CLASS, "区分コード変換 START")

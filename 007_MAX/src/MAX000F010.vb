@@ -59,7 +59,7 @@ Public Class MAX000F010
     Private Sub MAX000F010_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 
         ' After closing starts, the Finally block clears _Title, so Title returns Nothing.
-        Call Me.log(XCM.clsSysMst.logLevel.INFO, "MAX000F010_FormClosing", "フォームクローズ START")
+        Call Me.log(XCM.clsSysMst.logLevel.logNML, "MAX000F010_FormClosing", "フォームクローズ START")
 
         Try
 
@@ -78,7 +78,7 @@ Public Class MAX000F010
     ''' <summary>閉じるボタン押下</summary>
     ''' <remarks>クリックされた時に行う処理を記述します。</remarks>
     Private Sub btn004MAX000F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn004MAX000F010.Click
-        log(clsSysMst.logLevel.INFO, "btn004MAX000F010_Click", "閉じるボタンクリックイベント START")
+        log(clsSysMst.logLevel.logNML, "btn004MAX000F010_Click", "閉じるボタンクリックイベント START")
         Try
             Me.Cursor = Cursors.WaitCursor
             ' Validation is turned off first, so a focused control that fails validation cannot
@@ -95,7 +95,7 @@ Public Class MAX000F010
     ''' <summary>実行ボタン押下</summary>
     ''' <remarks>クリックされた時に行う処理を記述します。</remarks>
     Protected Overridable Sub btn005MAX000F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn005MAX000F010.Click
-        log(clsSysMst.logLevel.INFO, "btn005MAX000F010_Click", "実行ボタンクリックイベント START")
+        log(clsSysMst.logLevel.logNML, "btn005MAX000F010_Click", "実行ボタンクリックイベント START")
         Try
             Me.Cursor = Cursors.WaitCursor
             'UPDプロセス
@@ -130,7 +130,7 @@ Public Class MAX000F010
     ''' 下位クラスでのオーバーライドは任意とします。</remarks>
     Protected Overridable Sub EndProc()
 
-        log(clsSysMst.logLevel.DEBUG, "EndProc", "終了処理 START")
+        log(clsSysMst.logLevel.logDBG, "EndProc", "終了処理 START")
         Try
 
             Me.AutoValidate = Windows.Forms.AutoValidate.Disable
@@ -147,7 +147,7 @@ Public Class MAX000F010
     ''' 呼出元画面へ遷移する</remarks>
     Protected Sub FormClosingProc(Optional repaint As Boolean = False)
 
-        log(clsSysMst.logLevel.DEBUG, "FormClosingProc", "呼出元画面へ遷移")
+        log(clsSysMst.logLevel.logDBG, "FormClosingProc", "呼出元画面へ遷移")
 
         Dim parentForm As frmBase
 
@@ -173,7 +173,7 @@ Public Class MAX000F010
     ''' <remarks>子画面を開設するときに呼べば使用する</remarks>
     Protected Sub CancelProc()
 
-        log(clsSysMst.logLevel.DEBUG, "CancelProc", "画面開設中止 Start")
+        log(clsSysMst.logLevel.logDBG, "CancelProc", "画面開設中止 Start")
 
         Try
 
@@ -207,7 +207,7 @@ Public Class MAX000F010
     ''' <summary>Ｆ７キー押下</summary>
     Public Overrides Function F7KeyProc() As Boolean
 
-        log(clsSysMst.logLevel.INFO, "F7KeyProc", "Ｆ７キー押下 Start")
+        log(clsSysMst.logLevel.logNML, "F7KeyProc", "Ｆ７キー押下 Start")
 
         Try
 
@@ -235,7 +235,7 @@ Public Class MAX000F010
     ''' <summary>Ｆ１２キー押下</summary>
     Public Overrides Function F12KeyProc() As Boolean
 
-        log(clsSysMst.logLevel.INFO, "F12KeyProc", "Ｆ１２キー押下 Start")
+        log(clsSysMst.logLevel.logNML, "F12KeyProc", "Ｆ１２キー押下 Start")
 
         Try
 

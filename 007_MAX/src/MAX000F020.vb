@@ -210,64 +210,64 @@ Public Class MAX000F020
         , New XSP.datSearchInput.clsLinkControls() { _
             New XSP.datSearchInput.clsLinkControls("dte008MAX000F020" _
                                                     , XSP.clsSearch.ENUM_SQL_CTYPE.CTYPE_DATE_FROM _
-                                                    , XCM.clsDB.Enum_dbType.ENUM_DBDATA_TYPE_DATE) _
+                                                    , XCM.clsDB.Enum_dbType.DATE) _
             , New XSP.datSearchInput.clsLinkControls("dte010MAX000F020" _
                                                     , XSP.clsSearch.ENUM_SQL_CTYPE.CTYPE_DATE_TO _
-                                                    , XCM.clsDB.Enum_dbType.ENUM_DBDATA_TYPE_DATE) _
+                                                    , XCM.clsDB.Enum_dbType.DATE) _
         }) _
         , New XSP.datSearchInput("chk011MAX000F020", "MTI_CH", CST_REG_STATUS_CD, XSP.clsSearch.ENUM_SEARCH_TYPE.TYPE_STR _
         , New XSP.datSearchInput.clsLinkControls() { _
             New XSP.datSearchInput.clsLinkControls("cmb012MAX000F020" _
                                                     , XSP.clsSearch.ENUM_SQL_CTYPE.CTYPE_STRING _
-                                                    , XCM.clsDB.Enum_dbType.ENUM_DBDATA_TYPE_STR) _
+                                                    , XCM.clsDB.Enum_dbType.STRING) _
         }) _
         , New XSP.datSearchInput("chk014MAX000F020", "MTI_CH", CST_PATIENT_NO_CH, XSP.clsSearch.ENUM_SEARCH_TYPE.TYPE_STR _
         , New XSP.datSearchInput.clsLinkControls() { _
             New XSP.datSearchInput.clsLinkControls("msk015MAX000F020" _
                                                     , XSP.clsSearch.ENUM_SQL_CTYPE.CTYPE_STRING _
-                                                    , XCM.clsDB.Enum_dbType.ENUM_DBDATA_TYPE_STR) _
+                                                    , XCM.clsDB.Enum_dbType.STRING) _
         }) _
         , New XSP.datSearchInput("chk016MAX000F020", "MTI_CH", CST_REG_FINISHED_DT, XSP.clsSearch.ENUM_SEARCH_TYPE.TYPE_DATE _
         , New XSP.datSearchInput.clsLinkControls() { _
             New XSP.datSearchInput.clsLinkControls("dte017MAX000F020" _
                                                     , XSP.clsSearch.ENUM_SQL_CTYPE.CTYPE_DATE_FROM _
-                                                    , XCM.clsDB.Enum_dbType.ENUM_DBDATA_TYPE_DATE) _
+                                                    , XCM.clsDB.Enum_dbType.DATE) _
             , New XSP.datSearchInput.clsLinkControls("dte019MAX000F020" _
                                                     , XSP.clsSearch.ENUM_SQL_CTYPE.CTYPE_DATE_TO _
-                                                    , XCM.clsDB.Enum_dbType.ENUM_DBDATA_TYPE_DATE) _
+                                                    , XCM.clsDB.Enum_dbType.DATE) _
         }) _
         , New XSP.datSearchInput("chk020MAX000F020", "MTI_CH", CST_LASTUPD_DT_CH, XSP.clsSearch.ENUM_SEARCH_TYPE.TYPE_DATE _
         , New XSP.datSearchInput.clsLinkControls() { _
             New XSP.datSearchInput.clsLinkControls("dte021MAX000F020" _
                                                     , XSP.clsSearch.ENUM_SQL_CTYPE.CTYPE_DATE_FROM _
-                                                    , XCM.clsDB.Enum_dbType.ENUM_DBDATA_TYPE_DATE) _
+                                                    , XCM.clsDB.Enum_dbType.DATE) _
             , New XSP.datSearchInput.clsLinkControls("dte023MAX000F020" _
                                                     , XSP.clsSearch.ENUM_SQL_CTYPE.CTYPE_DATE_TO _
-                                                    , XCM.clsDB.Enum_dbType.ENUM_DBDATA_TYPE_DATE) _
+                                                    , XCM.clsDB.Enum_dbType.DATE) _
         }) _
         , New XSP.datSearchInput("chk025MAX000F020", "MTI_HSP", CST_OUT_HSP_DT, XSP.clsSearch.ENUM_SEARCH_TYPE.TYPE_DATE _
         , New XSP.datSearchInput.clsLinkControls() { _
             New XSP.datSearchInput.clsLinkControls("dte026MAX000F020" _
                                                     , XSP.clsSearch.ENUM_SQL_CTYPE.CTYPE_DATE_FROM _
-                                                    , XCM.clsDB.Enum_dbType.ENUM_DBDATA_TYPE_DATE) _
+                                                    , XCM.clsDB.Enum_dbType.DATE) _
             , New XSP.datSearchInput.clsLinkControls("dte028MAX000F020" _
                                                     , XSP.clsSearch.ENUM_SQL_CTYPE.CTYPE_DATE_TO _
-                                                    , XCM.clsDB.Enum_dbType.ENUM_DBDATA_TYPE_DATE) _
+                                                    , XCM.clsDB.Enum_dbType.DATE) _
         }) _
         , New XSP.datSearchInput("chk029MAX000F020", "MTI_HSP", CST_PATIENT_NO_HSP, XSP.clsSearch.ENUM_SEARCH_TYPE.TYPE_STR _
         , New XSP.datSearchInput.clsLinkControls() { _
             New XSP.datSearchInput.clsLinkControls("msk030MAX000F020" _
                                                     , XSP.clsSearch.ENUM_SQL_CTYPE.CTYPE_STRING _
-                                                    , XCM.clsDB.Enum_dbType.ENUM_DBDATA_TYPE_STR) _
+                                                    , XCM.clsDB.Enum_dbType.STRING) _
         }) _
         , New XSP.datSearchInput("chk031MAX000F020", "MTI_HSP", CST_LASTUPD_DT_HSP, XSP.clsSearch.ENUM_SEARCH_TYPE.TYPE_DATE _
         , New XSP.datSearchInput.clsLinkControls() { _
             New XSP.datSearchInput.clsLinkControls("dte032MAX000F020" _
                                                     , XSP.clsSearch.ENUM_SQL_CTYPE.CTYPE_DATE_FROM _
-                                                    , XCM.clsDB.Enum_dbType.ENUM_DBDATA_TYPE_DATE) _
+                                                    , XCM.clsDB.Enum_dbType.DATE) _
             , New XSP.datSearchInput.clsLinkControls("dte034MAX000F020" _
                                                     , XSP.clsSearch.ENUM_SQL_CTYPE.CTYPE_DATE_TO _
-                                                    , XCM.clsDB.Enum_dbType.ENUM_DBDATA_TYPE_DATE) _
+                                                    , XCM.clsDB.Enum_dbType.DATE) _
         }) _
     }
 
@@ -287,7 +287,7 @@ Public Class MAX000F020
         ' Nothing is loaded in the designer, so the form opens there without a database.
         If Me.DesignMode Then Return
 
-        log(XCM.clsSysMst.logLevel.DebugMode, "MAX000F020_Load", "継承元画面（チェック系）＿初期設定 Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "MAX000F020_Load", "継承元画面（チェック系）＿初期設定 Start")
         Dim cliCombo As XSP.clsComboCom = Nothing
         Try
             cliCombo = New XSP.clsComboCom
@@ -333,7 +333,7 @@ Public Class MAX000F020
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub MAX000F020_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        log(XCM.clsSysMst.logLevel.DebugMode, "MAX000F020_FormClosing", "継承元画面（チェック系）＿閉じる Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "MAX000F020_FormClosing", "継承元画面（チェック系）＿閉じる Start")
         Try
             '** 前画面への遷移共通処理 **
             FormClosingProc(False)
@@ -368,7 +368,7 @@ Public Class MAX000F020
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn004MAX000F020_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn004MAX000F020.Click
-        log(XCM.clsSysMst.logLevel.DebugMode, "btn004MAX000F020_Click", "閉じるボタンクリックイベント START")
+        log(XCM.clsSysMst.logLevel.logDBG, "btn004MAX000F020_Click", "閉じるボタンクリックイベント START")
         Try
             Me.Cursor = Cursors.WaitCursor
 
@@ -392,7 +392,7 @@ Public Class MAX000F020
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn005MAX000F020_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn005MAX000F020.Click
-        log(XCM.clsSysMst.logLevel.DebugMode, "btn005MAX000F020_Click", "クリアボタンクリックイベント START")
+        log(XCM.clsSysMst.logLevel.logDBG, "btn005MAX000F020_Click", "クリアボタンクリックイベント START")
         Try
             Me.Cursor = Cursors.WaitCursor
 
@@ -415,7 +415,7 @@ Public Class MAX000F020
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn035MAX000F020_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn035MAX000F020.Click
-        log(XCM.clsSysMst.logLevel.DebugMode, "btn035MAX000F020_Click", "実行ボタンクリックイベント START")
+        log(XCM.clsSysMst.logLevel.logDBG, "btn035MAX000F020_Click", "実行ボタンクリックイベント START")
         Try
             Me.Cursor = Cursors.WaitCursor
 
@@ -443,7 +443,7 @@ Public Class MAX000F020
     Protected Overridable Sub EndProc()
         ' Automatic validation is disabled before Close because a focused control that fails
         ' validation would cancel the close.
-        log(XCM.clsSysMst.logLevel.DetailMode, "EndProc", "終了処理 START")
+        log(XCM.clsSysMst.logLevel.logDBG, "EndProc", "終了処理 START")
         Try
             '** 前処理 **
             Me.AutoValidate = Windows.Forms.AutoValidate.Disable
@@ -463,7 +463,7 @@ Public Class MAX000F020
     ''' <param name="repaint">再描画フラグ</param>
     ''' <remarks></remarks>
     Protected Sub FormClosingProc(Optional ByVal repaint As Boolean = False)
-        log(XCM.clsSysMst.logLevel.DetailMode, "FormClosingProc", "呼出元画面へ遷移")
+        log(XCM.clsSysMst.logLevel.logDBG, "FormClosingProc", "呼出元画面へ遷移")
 
         Dim frmPrev As XCM.frmBase = Nothing
 
@@ -496,7 +496,7 @@ Public Class MAX000F020
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub SetSearchCondMode()
-        log(XCM.clsSysMst.logLevel.DetailMode, "SetSearchCondMode", "検索条件入力状態設定 Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "SetSearchCondMode", "検索条件入力状態設定 Start")
 
         Try
             ' Any checked condition in grp006 (long-term record columns) disables the grp024 group
@@ -530,7 +530,7 @@ Public Class MAX000F020
     ''' </summary>
     ''' <remarks></remarks>
     Protected Sub CancelProc()
-        log(XCM.clsSysMst.logLevel.DetailMode, "CancelProc", "画面開設中止 Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "CancelProc", "画面開設中止 Start")
         Try
             cancelFlg = True
             If Not Me.Owner Is Nothing Then
@@ -567,7 +567,7 @@ Public Class MAX000F020
     ''' <returns></returns>
     ''' <remarks></remarks>
     Protected Overridable Function ChkData() As Boolean
-        log(XCM.clsSysMst.logLevel.DetailMode, "ChkData", "入力チェック Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "ChkData", "入力チェック Start")
 
         ' The result is False unless the error count below is zero.
         Dim ret As Boolean = False
@@ -704,7 +704,7 @@ Public Class MAX000F020
 
         ' The log goes through TopLevelControl, so ctl must sit on a form derived from XCM.frmBase
         ' or the cast throws.
-        CType(Me.TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.DetailMode, "setControl", "コントロールの設定（再帰） START")
+        CType(Me.TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.logDBG, "setControl", "コントロールの設定（再帰） START")
 
         Try
             For Each childCtl As Control In ctl.Controls
@@ -742,7 +742,7 @@ Public Class MAX000F020
 
                             With DirectCast(childCtl, Button)
                                 ' ボタンの状態毎に画像を設定
-                                .Image = cli.getBmp(XCM.clsBmp.Enum_BmpType.TYPE_PRINTBTN)
+                                .Image = cli.getBmp(XCM.clsBmp.Enum_BmpType.PRINT)
 
                                 ' Click時に呼び出されるイベントの設定
                                 AddHandler .Click, AddressOf PrintButton_Click
@@ -904,7 +904,7 @@ Public Class MAX000F020
     ''' <remarks></remarks>
     Protected Overridable Sub CheckBox_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Every click on a condition box recomputes which group is enabled.
-        log(XCM.clsSysMst.logLevel.DebugMode, "CheckBox_CheckedChanged", "チェックボックス値変更 Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "CheckBox_CheckedChanged", "チェックボックス値変更 Start")
 
         Try
             '* 検索条件の入力状態に応じて動作状態を変更
@@ -921,7 +921,7 @@ Public Class MAX000F020
     ''' </summary>
     ''' <remarks></remarks>
     Protected Overridable Sub ClearDsp(Optional ByVal type As MAX000F020.ENUM_SET_CONTROL = MAX000F020.ENUM_SET_CONTROL.ENUM_CLEAR)
-        log(XCM.clsSysMst.logLevel.DetailMode, "ClearDsp", "画面初期化 Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "ClearDsp", "画面初期化 Start")
 
         ' Order matters. setControl unchecks every condition box first, so SetSearchCondMode then
         ' sees nothing checked and enables both groups. Calling SetSearchCondMode earlier would
@@ -954,7 +954,7 @@ Public Class MAX000F020
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Protected Overridable Sub Label_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-        log(XCM.clsSysMst.logLevel.DebugMode, "Label_TextChanged", "ラベルテキスト変更 Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "Label_TextChanged", "ラベルテキスト変更 Start")
 
         Try
             Dim i As Integer = 0
@@ -990,7 +990,7 @@ Public Class MAX000F020
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Protected Overridable Sub PrintButton_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        log(XCM.clsSysMst.logLevel.DebugMode, "PrintButton_Click", "印刷ボタンクリック Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "PrintButton_Click", "印刷ボタンクリック Start")
 
         Try
             ' Only buttons that setControl turned into print buttons are wired to this handler, so
@@ -1020,7 +1020,7 @@ Public Class MAX000F020
     ''' </summary>
     ''' <remarks></remarks>
     Protected Overridable Function GetSearchCondString() As String
-        log(XCM.clsSysMst.logLevel.DetailMode, "GetSearchCondString", "検索条件文字列生成（帳票出力用） Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "GetSearchCondString", "検索条件文字列生成（帳票出力用） Start")
 
         Dim strRet As String = Nothing
 
@@ -1135,7 +1135,7 @@ Public Class MAX000F020
     ''' </summary>
     ''' <remarks></remarks>
     Public Overrides Function F7KeyProc() As Boolean
-        log(XCM.clsSysMst.logLevel.DebugMode, "F7KeyProc", "Ｆ７キー押下 Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "F7KeyProc", "Ｆ７キー押下 Start")
 
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -1168,7 +1168,7 @@ Public Class MAX000F020
     ''' </summary>
     ''' <remarks></remarks>
     Public Overrides Function F12KeyProc() As Boolean
-        log(XCM.clsSysMst.logLevel.DebugMode, "F12KeyProc", "Ｆ１２キー押下 Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "F12KeyProc", "Ｆ１２キー押下 Start")
 
         Try
             Me.Cursor = Cursors.WaitCursor

@@ -15,7 +15,7 @@ Public Class MAX010F010
     '   初期表示
     '----------------------------------------------------------------------------------------
     Private Sub MAX010F010_Load(sender As Object, e As EventArgs) Handles Me.Load
-        log(clsSysMst.logLevel.Info, "MAX010F010_Load", "メニュー画面＿初期設定 Start")
+        log(clsSysMst.logLevel.logNML, "MAX010F010_Load", "メニュー画面＿初期設定 Start")
         Try
             If setStartStatus(False) = False Then
                 ' setStartStatus returned False, so this flag makes FormClosing skip
@@ -34,7 +34,7 @@ Public Class MAX010F010
     End Sub
 
     Private Sub MAX010F010_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        log(clsSysMst.logLevel.Info, "MAX010F010_FormClosing", "メニュー画面＿閉じる Start")
+        log(clsSysMst.logLevel.logNML, "MAX010F010_FormClosing", "メニュー画面＿閉じる Start")
         Try
             ' The catch logs any failure from delStartStatus and does not set e.Cancel, so the
             ' form still closes.
@@ -55,7 +55,7 @@ Public Class MAX010F010
         , btn007MAX010F010.Click _
         , btn008MAX010F010.Click _
         , btn009MAX010F010.Click
-        log(clsSysMst.logLevel.Info, "menubtn_Click", "メニューボタンクリック Start")
+        log(clsSysMst.logLevel.logNML, "menubtn_Click", "メニューボタンクリック Start")
         Try
             Try
                 Cursor = Cursors.WaitCursor    '処理中カーソル

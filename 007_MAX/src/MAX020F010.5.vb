@@ -7,7 +7,7 @@ Partial Public Class MAX020F010
     Private Sub setSQL(ByRef db As XCM.clsDB, ByRef sql As String, _
                            Optional ByVal prcId As Integer = 0)
         'ログ出力
-        log(XCM.clsSysMst.logLevel.DEBUG, "setSQL", "SQL文作成 Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "setSQL", "SQL文作成 Start")
 
         ' Every case returns a single value aliased COUNTER, and every WHERE clause ends in {0},
         ' where the search condition goes. A predicate always comes before {0}, so the inserted
@@ -51,7 +51,7 @@ Partial Public Class MAX020F010
                         " {0}", Nothing)
                     ' The name must match the @HSP_FLG written in the SQL text above. The value is
                     ' fixed at -1 and is not taken from the search condition.
-                    db.setParamDa("@HSP_FLG", SqlDbType.BigInt)
+                    db.setParamDa("@HSP_FLG", clsDB.Enum_dbType.INTEGER)
                     '値設定(固定）
                     db.setValDa("@HSP_FLG", -1)
 
@@ -67,7 +67,7 @@ Partial Public Class MAX020F010
                         "WHERE " & _
                         "MTI_CH.MAIN_DPM_FLG = @MAIN_DPM_FLG" & _
                         " {0}", Nothing)
-                    db.setParamDa("@MAIN_DPM_FLG", SqlDbType.BigInt)
+                    db.setParamDa("@MAIN_DPM_FLG", clsDB.Enum_dbType.INTEGER)
                     '値設定(固定）
                     db.setValDa("@MAIN_DPM_FLG", -1)
 
@@ -83,7 +83,7 @@ Partial Public Class MAX020F010
                         "WHERE " & _
                         "MTI_CH.OUT_HSP_FLG = @OUT_HSP_FLG" & _
                         " {0}", Nothing)
-                    db.setParamDa("@OUT_HSP_FLG", SqlDbType.BigInt)
+                    db.setParamDa("@OUT_HSP_FLG", clsDB.Enum_dbType.INTEGER)
                     '値設定(固定）
                     db.setValDa("@OUT_HSP_FLG", -1)
 
@@ -197,8 +197,8 @@ Partial Public Class MAX020F010
                         "	WHERE MTM_DISEASE_DIV.FIXED_CD				= @FIXED_CD {0}", Nothing)
                     ' @MAIN_DPM_FLG is used in an ON clause and @FIXED_CD in WHERE. Both must be
                     ' declared here, because each name appears in the SQL text of this case.
-                    db.setParamDa("@MAIN_DPM_FLG", SqlDbType.BigInt)
-                    db.setParamDa("@FIXED_CD", SqlDbType.Decimal)
+                    db.setParamDa("@MAIN_DPM_FLG", clsDB.Enum_dbType.INTEGER)
+                    db.setParamDa("@FIXED_CD", clsDB.Enum_dbType.STRING)
                     db.setValDa("@MAIN_DPM_FLG", -1)
                     db.setValDa("@FIXED_CD", 1)
 
@@ -214,7 +214,7 @@ Partial Public Class MAX020F010
                         "					AND MTI_CH.HSP_HISTORY_NO	= MTI_DISEASE.HSP_HISTORY_NO" & _
                         "					AND MTI_CH.CH_NO			= MTI_DISEASE.CH_NO" & _
                         "	WHERE MTI_DISEASE.HSP_CHANCE_DISEASE_FLG	= @HSP_CHANCE_DISEASE_FLG {0}", Nothing)
-                    db.setParamDa("@HSP_CHANCE_DISEASE_FLG", SqlDbType.BigInt)
+                    db.setParamDa("@HSP_CHANCE_DISEASE_FLG", clsDB.Enum_dbType.INTEGER)
                     db.setValDa("@HSP_CHANCE_DISEASE_FLG", -1)
 
                 Case 19
@@ -229,7 +229,7 @@ Partial Public Class MAX020F010
                         "					AND MTI_CH.HSP_HISTORY_NO	= MTI_DISEASE.HSP_HISTORY_NO" & _
                         "					AND MTI_CH.CH_NO			= MTI_DISEASE.CH_NO" & _
                         "	WHERE MTI_DISEASE.DISEASE_MED_RES_FLG1		= @DISEASE_MED_RES_FLG1 {0}", Nothing)
-                    db.setParamDa("@DISEASE_MED_RES_FLG1", SqlDbType.BigInt)
+                    db.setParamDa("@DISEASE_MED_RES_FLG1", clsDB.Enum_dbType.INTEGER)
                     db.setValDa("@DISEASE_MED_RES_FLG1", -1)
 
                 Case 20
@@ -244,7 +244,7 @@ Partial Public Class MAX020F010
                         "					AND MTI_CH.HSP_HISTORY_NO	= MTI_DISEASE.HSP_HISTORY_NO" & _
                         "					AND MTI_CH.CH_NO			= MTI_DISEASE.CH_NO" & _
                         "	WHERE MTI_DISEASE.DISEASE_MED_RES_FLG2		= @DISEASE_MED_RES_FLG2 {0}", Nothing)
-                    db.setParamDa("@DISEASE_MED_RES_FLG2", SqlDbType.BigInt)
+                    db.setParamDa("@DISEASE_MED_RES_FLG2", clsDB.Enum_dbType.INTEGER)
                     db.setValDa("@DISEASE_MED_RES_FLG2", -1)
 
                 ' The flag test sits in the ON clause of the LEFT JOIN, not in WHERE, so an
@@ -266,7 +266,7 @@ Partial Public Class MAX020F010
 
                     ' @HSP_FLG appears only inside the ON clause, so it limits which MTI_CH rows
                     ' can match. It does not limit which admissions are grouped.
-                    db.setParamDa("@HSP_FLG", SqlDbType.BigInt)
+                    db.setParamDa("@HSP_FLG", clsDB.Enum_dbType.INTEGER)
                     db.setValDa("@HSP_FLG", -1)
 
                 ' This has the same shape as case 21, keyed on MAIN_DPM_FLG. It reports admissions
@@ -280,7 +280,7 @@ Partial Public Class MAX020F010
                     "	 LEFT JOIN MTI_CH					 ON MTI_HSP.PATIENT_NO		= MTI_CH.PATIENT_NO					AND MTI_HSP.HSP_HISTORY_NO	= MTI_CH.HSP_HISTORY_NO					AND @MAIN_DPM_FLG	= MTI_CH.MAIN_DPM_FLG" & _
                     " WHERE MTI_HSP.PATIENT_NO IS NOT NULL {0} GROUP BY	 MTI_HSP.PATIENT_NO	,MTI_HSP.HSP_HISTORY_NO HAVING COUNT(MTI_CH.PATIENT_NO) = 0 OR COUNT(MTI_CH.PATIENT_NO) > 1) AS TMP ", Nothing)
 
-                    db.setParamDa("@MAIN_DPM_FLG", SqlDbType.BigInt)
+                    db.setParamDa("@MAIN_DPM_FLG", clsDB.Enum_dbType.INTEGER)
                     db.setValDa("@MAIN_DPM_FLG", -1)
 
                 ' This has the same shape as case 21, keyed on OUT_HSP_FLG. It reports admissions
@@ -294,7 +294,7 @@ Partial Public Class MAX020F010
                     "	 LEFT JOIN MTI_CH					 ON MTI_HSP.PATIENT_NO		= MTI_CH.PATIENT_NO					AND MTI_HSP.HSP_HISTORY_NO	= MTI_CH.HSP_HISTORY_NO					AND @OUT_HSP_FLG	= MTI_CH.OUT_HSP_FLG" & _
                     " WHERE MTI_HSP.PATIENT_NO IS NOT NULL {0} GROUP BY	 MTI_HSP.PATIENT_NO	,MTI_HSP.HSP_HISTORY_NO HAVING COUNT(MTI_CH.PATIENT_NO) = 0 OR COUNT(MTI_CH.PATIENT_NO) > 1) AS TMP ", Nothing)
 
-                    db.setParamDa("@OUT_HSP_FLG", SqlDbType.BigInt)
+                    db.setParamDa("@OUT_HSP_FLG", clsDB.Enum_dbType.INTEGER)
                     db.setValDa("@OUT_HSP_FLG", -1)
 
                 ' Three LEFT JOINs chain from the main-department row to its diagnoses and then to
@@ -316,8 +316,8 @@ Partial Public Class MAX020F010
 
                     ' Both parameters appear only in ON clauses, so their values narrow which
                     ' joined rows are counted. They do not narrow which admissions are grouped.
-                    db.setParamDa("@FIXED_CD", SqlDbType.Decimal)
-                    db.setParamDa("@MAIN_DPM_FLG", SqlDbType.Decimal)
+                    db.setParamDa("@FIXED_CD", clsDB.Enum_dbType.STRING)
+                    db.setParamDa("@MAIN_DPM_FLG", clsDB.Enum_dbType.STRING)
                     db.setValDa("@FIXED_CD", 1)
                     db.setValDa("@MAIN_DPM_FLG", -1)
 
@@ -336,7 +336,7 @@ Partial Public Class MAX020F010
                     "	 LEFT JOIN MTI_DISEASE					 ON MTI_HSP.PATIENT_NO		= MTI_DISEASE.PATIENT_NO					AND MTI_HSP.HSP_HISTORY_NO	= MTI_DISEASE.HSP_HISTORY_NO					AND @HSP_CHANCE_DISEASE_FLG	= MTI_DISEASE.HSP_CHANCE_DISEASE_FLG" & _
                     " WHERE MTI_HSP.PATIENT_NO IS NOT NULL {0} GROUP BY	 MTI_HSP.PATIENT_NO	,MTI_HSP.HSP_HISTORY_NO HAVING COUNT(MTI_DISEASE.PATIENT_NO) = 0 OR COUNT(MTI_DISEASE.PATIENT_NO) > 1) AS TMP ", Nothing)
 
-                    db.setParamDa("@HSP_CHANCE_DISEASE_FLG", SqlDbType.BigInt)
+                    db.setParamDa("@HSP_CHANCE_DISEASE_FLG", clsDB.Enum_dbType.INTEGER)
                     db.setValDa("@HSP_CHANCE_DISEASE_FLG", -1)
 
                 ' This has the same shape as case 25, keyed on DISEASE_MED_RES_FLG1. Diagnoses
@@ -350,7 +350,7 @@ Partial Public Class MAX020F010
                     "	 LEFT JOIN MTI_DISEASE					 ON MTI_HSP.PATIENT_NO		= MTI_DISEASE.PATIENT_NO					AND MTI_HSP.HSP_HISTORY_NO	= MTI_DISEASE.HSP_HISTORY_NO					AND @DISEASE_MED_RES_FLG1	= MTI_DISEASE.DISEASE_MED_RES_FLG1" & _
                     " WHERE MTI_HSP.PATIENT_NO IS NOT NULL {0} GROUP BY	 MTI_HSP.PATIENT_NO	,MTI_HSP.HSP_HISTORY_NO HAVING COUNT(MTI_DISEASE.PATIENT_NO) = 0 OR COUNT(MTI_DISEASE.PATIENT_NO) > 1) AS TMP ", Nothing)
 
-                    db.setParamDa("@DISEASE_MED_RES_FLG1", SqlDbType.BigInt)
+                    db.setParamDa("@DISEASE_MED_RES_FLG1", clsDB.Enum_dbType.INTEGER)
                     db.setValDa("@DISEASE_MED_RES_FLG1", -1)
 
                 ' This has the same shape as case 25, keyed on DISEASE_MED_RES_FLG2.
@@ -363,7 +363,7 @@ Partial Public Class MAX020F010
                     "	 LEFT JOIN MTI_DISEASE					 ON MTI_HSP.PATIENT_NO		= MTI_DISEASE.PATIENT_NO					AND MTI_HSP.HSP_HISTORY_NO	= MTI_DISEASE.HSP_HISTORY_NO					AND @DISEASE_MED_RES_FLG2	= MTI_DISEASE.DISEASE_MED_RES_FLG2" & _
                     " WHERE MTI_HSP.PATIENT_NO IS NOT NULL {0} GROUP BY	 MTI_HSP.PATIENT_NO	,MTI_HSP.HSP_HISTORY_NO HAVING COUNT(MTI_DISEASE.PATIENT_NO) = 0 OR COUNT(MTI_DISEASE.PATIENT_NO) > 1) AS TMP ", Nothing)
 
-                    db.setParamDa("@DISEASE_MED_RES_FLG2", SqlDbType.BigInt)
+                    db.setParamDa("@DISEASE_MED_RES_FLG2", clsDB.Enum_dbType.INTEGER)
                     db.setValDa("@DISEASE_MED_RES_FLG2", -1)
 
 
@@ -443,7 +443,7 @@ Partial Public Class MAX020F010
                         "					AND MTI_CH.HSP_HISTORY_NO	= MTI_WARD.HSP_HISTORY_NO" & _
                         "					AND MTI_CH.CH_NO			= MTI_WARD.CH_NO" & _
                         " WHERE MTI_WARD.MAIN_WARD_FLG =@MAIN_WARD_FLG {0}", Nothing)
-                    db.setParamDa("@MAIN_WARD_FLG", SqlDbType.BigInt)
+                    db.setParamDa("@MAIN_WARD_FLG", clsDB.Enum_dbType.INTEGER)
                     '値設定(固定）
                     db.setValDa("@MAIN_WARD_FLG", -1)
 
@@ -471,7 +471,7 @@ Partial Public Class MAX020F010
                         "					AND MTI_CH.CH_NO			= MTI_DOCTOR.CH_NO" & _
                         " WHERE ( MTI_DOCTOR.MAIN_DOCTOR_FLG = @MAIN_DOCTOR_FLG" & _
                         " AND MTI_CH.DOCTOR_CD IS NOT NULL ) {0}", Nothing)
-                    db.setParamDa("@MAIN_DOCTOR_FLG", SqlDbType.BigInt)
+                    db.setParamDa("@MAIN_DOCTOR_FLG", clsDB.Enum_dbType.INTEGER)
                     '値設定(固定）
                     db.setValDa("@MAIN_DOCTOR_FLG", -1)
 
@@ -525,7 +525,7 @@ Partial Public Class MAX020F010
                         "	INNER JOIN MTM_HSP_CNL" & _
                         "					 ON MTI_CH.START_CNL_CD		= MTM_HSP_CNL.HSP_CNL_CD" & _
                         " WHERE MTM_HSP_CNL.FIXED_CD3 = @FIXED_CD3 {0}", Nothing)
-                    db.setParamDa("@FIXED_CD3", SqlDbType.Decimal)
+                    db.setParamDa("@FIXED_CD3", clsDB.Enum_dbType.STRING)
                     '値設定(固定）
                     db.setValDa("@FIXED_CD3", 5)
 
@@ -541,7 +541,7 @@ Partial Public Class MAX020F010
                         "	INNER JOIN MTM_HSP_CNL" & _
                         "					 ON MTI_CH.START_CNL_CD		= MTM_HSP_CNL.HSP_CNL_CD" & _
                         " WHERE MTM_HSP_CNL.FIXED_CD = @FIXED_CD {0}", Nothing)
-                    db.setParamDa("@FIXED_CD", SqlDbType.Decimal)
+                    db.setParamDa("@FIXED_CD", clsDB.Enum_dbType.STRING)
                     '値設定(固定）
                     db.setValDa("@FIXED_CD", 1)
 
@@ -556,7 +556,7 @@ Partial Public Class MAX020F010
                         "	INNER JOIN MTM_HSP_CNL" & _
                         "					 ON MTI_CH.START_CNL_CD		= MTM_HSP_CNL.HSP_CNL_CD" & _
                         " WHERE MTM_HSP_CNL.FIXED_CD = @FIXED_CD {0}", Nothing)
-                    db.setParamDa("@FIXED_CD", SqlDbType.Decimal)
+                    db.setParamDa("@FIXED_CD", clsDB.Enum_dbType.STRING)
                     '値設定(固定）
                     db.setValDa("@FIXED_CD", 9)
 
@@ -608,7 +608,7 @@ Partial Public Class MAX020F010
                         "	INNER JOIN MTM_OUT_HSP_CNL" & _
                         "					 ON MTI_CH.END_CNL_CD		= MTM_OUT_HSP_CNL.OUT_HSP_CNL_CD" & _
                         " WHERE MTM_OUT_HSP_CNL.FIXED_CD3 = @FIXED_CD3 {0}", Nothing)
-                    db.setParamDa("@FIXED_CD3", SqlDbType.Decimal)
+                    db.setParamDa("@FIXED_CD3", clsDB.Enum_dbType.STRING)
                     '値設定(固定）
                     db.setValDa("@FIXED_CD3", 5)
 
@@ -624,7 +624,7 @@ Partial Public Class MAX020F010
                         "	INNER JOIN MTM_OUT_HSP_CNL" & _
                         "					 ON MTI_CH.END_CNL_CD		= MTM_OUT_HSP_CNL.OUT_HSP_CNL_CD" & _
                         " WHERE MTM_OUT_HSP_CNL.FIXED_CD = @FIXED_CD {0}", Nothing)
-                    db.setParamDa("@FIXED_CD", SqlDbType.Decimal)
+                    db.setParamDa("@FIXED_CD", clsDB.Enum_dbType.STRING)
                     '値設定(固定）
                     db.setValDa("@FIXED_CD", 1)
 
@@ -652,7 +652,7 @@ Partial Public Class MAX020F010
                         "					 ON MTI_CH.END_OUTCOME_CD	= MTM_OUT_HSP_OUTCOME.OUT_HSP_OUTCOME_CD" & _
                         "					AND @FIXED_CD		= MTM_OUT_HSP_OUTCOME.FIXED_CD" & _
                         " WHERE MTI_CH.END_OUTCOME_CD IS NOT NULL {0}", Nothing)
-                    db.setParamDa("@FIXED_CD", SqlDbType.Decimal)
+                    db.setParamDa("@FIXED_CD", clsDB.Enum_dbType.STRING)
                     '値設定(固定）
                     db.setValDa("@FIXED_CD", 3)
 
@@ -673,7 +673,7 @@ Partial Public Class MAX020F010
                         "					 ON MTI_DISEASE.DISEASE_DIV	= MTM_DISEASE_DIV.DISEASE_DIV_CD" & _
                         "					AND @FIXED_CD		= MTM_DISEASE_DIV.FIXED_CD" & _
                         " WHERE MTM_DISEASE_DIV.DISEASE_DIV_CD IS NOT NULL {0}", Nothing)
-                    db.setParamDa("@FIXED_CD", SqlDbType.Decimal)
+                    db.setParamDa("@FIXED_CD", clsDB.Enum_dbType.STRING)
                     '値設定(固定）
                     db.setValDa("@FIXED_CD", 1)
 
@@ -691,7 +691,7 @@ Partial Public Class MAX020F010
                     "	INNER JOIN MTI_HSP					 ON MTI_CH.PATIENT_NO		= MTI_HSP.PATIENT_NO					AND MTI_CH.HSP_HISTORY_NO	= MTI_HSP.HSP_HISTORY_NO	 LEFT JOIN MTI_DISEASE					 ON MTI_CH.PATIENT_NO		= MTI_DISEASE.PATIENT_NO					AND MTI_CH.HSP_HISTORY_NO	= MTI_DISEASE.HSP_HISTORY_NO					AND MTI_CH.CH_NO			= MTI_DISEASE.CH_NO	 LEFT JOIN MTM_DISEASE_DIV					 ON MTI_DISEASE.DISEASE_DIV	= MTM_DISEASE_DIV.DISEASE_DIV_CD					AND @FIXED_CD		= MTM_DISEASE_DIV.FIXED_CD" & _
                     " WHERE MTI_CH.PATIENT_NO IS NOT NULL {0} GROUP BY	 MTI_CH.PATIENT_NO	,MTI_CH.HSP_HISTORY_NO	,MTI_CH.CH_NO HAVING COUNT(MTM_DISEASE_DIV.DISEASE_DIV_CD) = 0 OR COUNT(MTM_DISEASE_DIV.DISEASE_DIV_CD) > 1) AS TMP ", Nothing)
 
-                    db.setParamDa("@FIXED_CD", SqlDbType.Decimal)
+                    db.setParamDa("@FIXED_CD", clsDB.Enum_dbType.STRING)
                     db.setValDa("@FIXED_CD", 1)
                 ' From here the second argument to setSubSql is a table name instead of Nothing.
                 ' It is MTI_DISEASE for 61 to 80, MTI_OPE for 91 to 111, MTI_CARE for 121 to 128
@@ -922,7 +922,7 @@ Partial Public Class MAX020F010
                         "					AND MTI_CH.HSP_HISTORY_NO	= MTI_DISEASE.HSP_HISTORY_NO" & _
                         "					AND MTI_CH.CH_NO			= MTI_DISEASE.CH_NO" & _
                         " WHERE MTI_DISEASE.DEATH_DISEASE_FLG =@DEATH_DISEASE_FLG {0}", "MTI_DISEASE")
-                    db.setParamDa("@DEATH_DISEASE_FLG", SqlDbType.BigInt)
+                    db.setParamDa("@DEATH_DISEASE_FLG", clsDB.Enum_dbType.INTEGER)
                     '値設定(固定）
                     db.setValDa("@DEATH_DISEASE_FLG", -1)
 
@@ -941,7 +941,7 @@ Partial Public Class MAX020F010
                         "					AND MTI_CH.CH_NO			= MTI_DISEASE.CH_NO" & _
                         " WHERE MTI_DISEASE.DEATH_DISEASE_FLG =@DEATH_DISEASE_FLG " & _
                         "  AND MTI_DISEASE.DEATH_GRP_CD IS NOT NULL {0}", "MTI_DISEASE")
-                    db.setParamDa("@DEATH_DISEASE_FLG", SqlDbType.BigInt)
+                    db.setParamDa("@DEATH_DISEASE_FLG", clsDB.Enum_dbType.INTEGER)
                     '値設定(固定）
                     db.setValDa("@DEATH_DISEASE_FLG", -1)
 
@@ -957,7 +957,7 @@ Partial Public Class MAX020F010
                         "					AND MTI_CH.HSP_HISTORY_NO	= MTI_DISEASE.HSP_HISTORY_NO" & _
                         "					AND MTI_CH.CH_NO			= MTI_DISEASE.CH_NO" & _
                         " WHERE MTI_DISEASE.DEATH_CAUSE_FLG =@DEATH_CAUSE_FLG {0}", "MTI_DISEASE")
-                    db.setParamDa("@DEATH_CAUSE_FLG", SqlDbType.BigInt)
+                    db.setParamDa("@DEATH_CAUSE_FLG", clsDB.Enum_dbType.INTEGER)
                     '値設定(固定）
                     db.setValDa("@DEATH_CAUSE_FLG", -1)
 
@@ -976,7 +976,7 @@ Partial Public Class MAX020F010
                         "					AND MTI_CH.CH_NO			= MTI_DISEASE.CH_NO" & _
                         " WHERE MTI_DISEASE.DEATH_CAUSE_FLG =@DEATH_CAUSE_FLG " & _
                         "  AND MTI_DISEASE.CAUSE_DEATH_GRP_CD IS NOT NULL {0}", "MTI_DISEASE")
-                    db.setParamDa("@DEATH_CAUSE_FLG", SqlDbType.BigInt)
+                    db.setParamDa("@DEATH_CAUSE_FLG", clsDB.Enum_dbType.INTEGER)
                     '値設定(固定）
                     db.setValDa("@DEATH_CAUSE_FLG", -1)
 
@@ -1561,7 +1561,7 @@ Partial Public Class MAX020F010
                     "				MTI_CH.END_OUTCOME_CD = MTM_OUT_HSP_OUTCOME.OUT_HSP_OUTCOME_CD " & _
                     "	WHERE " & _
                     "		MTM_OUT_HSP_OUTCOME.FIXED_CD = @FIXED_CD {0}", Nothing)
-                    db.setParamDa("@FIXED_CD", SqlDbType.Decimal)
+                    db.setParamDa("@FIXED_CD", clsDB.Enum_dbType.STRING)
                     db.setValDa("@FIXED_CD", 3)
                 ' This uses the same filter as case 161, but DISTINCT on the patient makes each
                 ' patient count once. A patient with two matching stays gives 2 in case 161 and 1
@@ -1589,7 +1589,7 @@ Partial Public Class MAX020F010
                     "		 WHERE " & _
                     "			MTM_OUT_HSP_OUTCOME.FIXED_CD = @FIXED_CD" & _
                     "			{0} ) A ", Nothing)
-                    db.setParamDa("@FIXED_CD", SqlDbType.Decimal)
+                    db.setParamDa("@FIXED_CD", clsDB.Enum_dbType.STRING)
                     db.setValDa("@FIXED_CD", 3)
                 ' This counts diagnosis rows, not stays. Each diagnosis of a stay whose end
                 ' outcome has FIXED_CD 3, and whose division has FIXED_CD 1, adds one. @FIXED_CD
@@ -1627,8 +1627,8 @@ Partial Public Class MAX020F010
                     "		MTM_OUT_HSP_OUTCOME.FIXED_CD = @FIXED_CD" & _
                     "		AND " & _
                     "		MTM_DISEASE_DIV.FIXED_CD = @FIXED_CD_EX {0}", Nothing)
-                    db.setParamDa("@FIXED_CD", SqlDbType.Decimal)
-                    db.setParamDa("@FIXED_CD_EX", SqlDbType.Decimal)
+                    db.setParamDa("@FIXED_CD", clsDB.Enum_dbType.STRING)
+                    db.setParamDa("@FIXED_CD_EX", clsDB.Enum_dbType.STRING)
                     db.setValDa("@FIXED_CD", 3)
                     db.setValDa("@FIXED_CD_EX", 1)
                 ' MTI_DEATH joins MTI_CH on PATIENT_NO alone, so one death row matches every stay
@@ -1663,8 +1663,8 @@ Partial Public Class MAX020F010
                     "		MTM_OUT_HSP_OUTCOME.FIXED_CD = @FIXED_CD" & _
                     "		AND " & _
                     "		MTM_DEATH_LCT.FIXED_CD = @FIXED_CD_EX {0}", Nothing)
-                    db.setParamDa("@FIXED_CD", SqlDbType.Decimal)
-                    db.setParamDa("@FIXED_CD_EX", SqlDbType.Decimal)
+                    db.setParamDa("@FIXED_CD", clsDB.Enum_dbType.STRING)
+                    db.setParamDa("@FIXED_CD_EX", clsDB.Enum_dbType.STRING)
                     db.setValDa("@FIXED_CD", 3)
                     db.setValDa("@FIXED_CD_EX", 1)
 
@@ -1706,8 +1706,8 @@ Partial Public Class MAX020F010
                     "				AND " & _
                     "				MTI_DEATH.DEATH_DT IS NOT NULL " & _
                     "				{0} ) A ", Nothing)
-                    db.setParamDa("@FIXED_CD", SqlDbType.Decimal)
-                    db.setParamDa("@FIXED_CD_EX", SqlDbType.Decimal)
+                    db.setParamDa("@FIXED_CD", clsDB.Enum_dbType.STRING)
+                    db.setParamDa("@FIXED_CD_EX", clsDB.Enum_dbType.STRING)
                     db.setValDa("@FIXED_CD", 3)
                     db.setValDa("@FIXED_CD_EX", 1)
 
@@ -1745,8 +1745,8 @@ Partial Public Class MAX020F010
                     "				AND " & _
                     "				MTI_DEATH.DEATH_TIME IS NOT NULL " & _
                     "				{0} ) A ", Nothing)
-                    db.setParamDa("@FIXED_CD", SqlDbType.Decimal)
-                    db.setParamDa("@FIXED_CD_EX", SqlDbType.Decimal)
+                    db.setParamDa("@FIXED_CD", clsDB.Enum_dbType.STRING)
+                    db.setParamDa("@FIXED_CD_EX", clsDB.Enum_dbType.STRING)
                     db.setValDa("@FIXED_CD", 3)
                     db.setValDa("@FIXED_CD_EX", 1)
                 ' The INNER JOIN to MTM_DEATH_DIV limits the count to death rows whose DEATH_DIV
@@ -1789,8 +1789,8 @@ Partial Public Class MAX020F010
                     "				AND " & _
                     "				MTM_DEATH_DIV.DEATH_DIV_CD IS NOT NULL " & _
                     "				{0} ) A ", Nothing)
-                    db.setParamDa("@FIXED_CD", SqlDbType.Decimal)
-                    db.setParamDa("@FIXED_CD_EX", SqlDbType.Decimal)
+                    db.setParamDa("@FIXED_CD", clsDB.Enum_dbType.STRING)
+                    db.setParamDa("@FIXED_CD_EX", clsDB.Enum_dbType.STRING)
                     db.setValDa("@FIXED_CD", 3)
                     db.setValDa("@FIXED_CD_EX", 1)
                 ' Any non-NULL AUTOPSY_CHK counts here. Case 172 narrows this to the value 1.
@@ -1827,8 +1827,8 @@ Partial Public Class MAX020F010
                     "				AND " & _
                     "				MTI_DEATH.AUTOPSY_CHK IS NOT NULL " & _
                     "				{0} ) A ", Nothing)
-                    db.setParamDa("@FIXED_CD", SqlDbType.Decimal)
-                    db.setParamDa("@FIXED_CD_EX", SqlDbType.Decimal)
+                    db.setParamDa("@FIXED_CD", clsDB.Enum_dbType.STRING)
+                    db.setParamDa("@FIXED_CD_EX", clsDB.Enum_dbType.STRING)
                     db.setValDa("@FIXED_CD", 3)
                     db.setValDa("@FIXED_CD_EX", 1)
                 ' The parentheses group the two flag tests so that the FIXED_CD test and any
@@ -1868,9 +1868,9 @@ Partial Public Class MAX020F010
                     " {0}", Nothing)
                     ' Both flag parameters get -1, but each name in the SQL needs its own declared
                     ' parameter.
-                    db.setParamDa("@FIXED_CD", SqlDbType.Decimal)
-                    db.setParamDa("@DEATH_DISEASE_FLG", SqlDbType.Decimal)
-                    db.setParamDa("@DEATH_CAUSE_FLG", SqlDbType.Decimal)
+                    db.setParamDa("@FIXED_CD", clsDB.Enum_dbType.STRING)
+                    db.setParamDa("@DEATH_DISEASE_FLG", clsDB.Enum_dbType.STRING)
+                    db.setParamDa("@DEATH_CAUSE_FLG", clsDB.Enum_dbType.STRING)
                     db.setValDa("@FIXED_CD", 3)
                     db.setValDa("@DEATH_DISEASE_FLG", -1)
                     db.setValDa("@DEATH_CAUSE_FLG", -1)
@@ -1902,8 +1902,8 @@ Partial Public Class MAX020F010
                     "		AND " & _
                     "		MTI_DISEASE.DEATH_DISEASE_FLG = @DEATH_DISEASE_FLG" & _
                     " {0}", Nothing)
-                    db.setParamDa("@FIXED_CD", SqlDbType.Decimal)
-                    db.setParamDa("@DEATH_DISEASE_FLG", SqlDbType.Decimal)
+                    db.setParamDa("@FIXED_CD", clsDB.Enum_dbType.STRING)
+                    db.setParamDa("@DEATH_DISEASE_FLG", clsDB.Enum_dbType.STRING)
                     db.setValDa("@FIXED_CD", 3)
                     db.setValDa("@DEATH_DISEASE_FLG", -1)
                 ' Counts only DEATH_CAUSE_FLG rows. A diagnosis that also has DEATH_DISEASE_FLG is
@@ -1935,8 +1935,8 @@ Partial Public Class MAX020F010
                     "		MTM_OUT_HSP_OUTCOME.FIXED_CD = @FIXED_CD" & _
                     "		AND " & _
                     "		MTI_DISEASE.DEATH_CAUSE_FLG = @DEATH_CAUSE_FLG {0}", Nothing)
-                    db.setParamDa("@FIXED_CD", SqlDbType.Decimal)
-                    db.setParamDa("@DEATH_CAUSE_FLG", SqlDbType.Decimal)
+                    db.setParamDa("@FIXED_CD", clsDB.Enum_dbType.STRING)
+                    db.setParamDa("@DEATH_CAUSE_FLG", clsDB.Enum_dbType.STRING)
                     db.setValDa("@FIXED_CD", 3)
                     db.setValDa("@DEATH_CAUSE_FLG", -1)
                 ' AUTOPSY_CHK is compared with the fixed value 1, not -1 as the flag columns are.
@@ -1973,9 +1973,9 @@ Partial Public Class MAX020F010
                     "				AND " & _
                     "				MTI_DEATH.AUTOPSY_CHK = @AUTOPSY_CHK" & _
                     "				{0} ) A ", Nothing)
-                    db.setParamDa("@FIXED_CD", SqlDbType.Decimal)
-                    db.setParamDa("@FIXED_CD_EX", SqlDbType.Decimal)
-                    db.setParamDa("@AUTOPSY_CHK", SqlDbType.Decimal)
+                    db.setParamDa("@FIXED_CD", clsDB.Enum_dbType.STRING)
+                    db.setParamDa("@FIXED_CD_EX", clsDB.Enum_dbType.STRING)
+                    db.setParamDa("@AUTOPSY_CHK", clsDB.Enum_dbType.STRING)
                     db.setValDa("@FIXED_CD", 3)
                     db.setValDa("@FIXED_CD_EX", 1)
                     db.setValDa("@AUTOPSY_CHK", 1)
@@ -2013,8 +2013,8 @@ Partial Public Class MAX020F010
                     "				AND " & _
                     "				MTI_DEATH.AUTOPSY_NO IS NOT NULL " & _
                     "				{0} ) A ", Nothing)
-                    db.setParamDa("@FIXED_CD", SqlDbType.Decimal)
-                    db.setParamDa("@FIXED_CD_EX", SqlDbType.Decimal)
+                    db.setParamDa("@FIXED_CD", clsDB.Enum_dbType.STRING)
+                    db.setParamDa("@FIXED_CD_EX", clsDB.Enum_dbType.STRING)
                     db.setValDa("@FIXED_CD", 3)
                     db.setValDa("@FIXED_CD_EX", 1)
                 ' The FIXED_CD3 test in WHERE drops stays whose START_CNL_CD has no MTM_HSP_CNL
@@ -2032,7 +2032,7 @@ Partial Public Class MAX020F010
                        " WHERE " & _
                        "		MTM_HSP_CNL.FIXED_CD3 = @FIXED_CD3 {0}", Nothing)
                     '値設定(固定）
-                    db.setParamDa("@FIXED_CD3", SqlDbType.Decimal)
+                    db.setParamDa("@FIXED_CD3", clsDB.Enum_dbType.STRING)
                     db.setValDa("@FIXED_CD3", 5)
                 Case 182
                     ' 紹介元機関コード
@@ -2048,7 +2048,7 @@ Partial Public Class MAX020F010
                        "		AND " & _
                        "		MTI_CH.INTRODUCED_CD IS NOT NULL  {0}", Nothing)
                     '値設定(固定）
-                    db.setParamDa("@FIXED_CD3", SqlDbType.Decimal)
+                    db.setParamDa("@FIXED_CD3", clsDB.Enum_dbType.STRING)
                     db.setValDa("@FIXED_CD3", 5)
                 Case 183
                     ' 紹介元機関名
@@ -2064,7 +2064,7 @@ Partial Public Class MAX020F010
                        "		AND " & _
                        "		MTI_CH.INTRODUCED_NM IS NOT NULL  {0}", Nothing)
                     '値設定(固定）
-                    db.setParamDa("@FIXED_CD3", SqlDbType.Decimal)
+                    db.setParamDa("@FIXED_CD3", clsDB.Enum_dbType.STRING)
                     db.setValDa("@FIXED_CD3", 5)
                 Case 184
                     ' 紹介元機関医師名
@@ -2080,7 +2080,7 @@ Partial Public Class MAX020F010
                          "		AND " & _
                          "		MTI_CH.INTRODUCED_DOCTOR_NM IS NOT NULL  {0}", Nothing)
                     '値設定(固定）
-                    db.setParamDa("@FIXED_CD3", SqlDbType.Decimal)
+                    db.setParamDa("@FIXED_CD3", clsDB.Enum_dbType.STRING)
                     db.setValDa("@FIXED_CD3", 5)
                 ' Cases 185 to 188 apply the same FIXED_CD3 = 5 filter to the discharge route in
                 ' MTM_OUT_HSP_CNL. Cases 186 to 188 add a referral-destination field.
@@ -2097,7 +2097,7 @@ Partial Public Class MAX020F010
                             "		MTM_OUT_HSP_CNL.FIXED_CD3 = @FIXED_CD3" & _
                             " {0}", Nothing)
                     '値設定(固定）
-                    db.setParamDa("@FIXED_CD3", SqlDbType.Decimal)
+                    db.setParamDa("@FIXED_CD3", clsDB.Enum_dbType.STRING)
                     db.setValDa("@FIXED_CD3", 5)
                 Case 186
                     ' 紹介先機関コード
@@ -2113,7 +2113,7 @@ Partial Public Class MAX020F010
                             "		AND " & _
                             "		MTI_CH.REFERENCE_CD IS NOT NULL  {0}", Nothing)
                     '値設定(固定）
-                    db.setParamDa("@FIXED_CD3", SqlDbType.Decimal)
+                    db.setParamDa("@FIXED_CD3", clsDB.Enum_dbType.STRING)
                     db.setValDa("@FIXED_CD3", 5)
                 Case 187
                     ' 紹介先機関名
@@ -2129,7 +2129,7 @@ Partial Public Class MAX020F010
                              "		AND " & _
                              "		MTI_CH.REFERENCE_NM IS NOT NULL  {0}", Nothing)
                     '値設定(固定）
-                    db.setParamDa("@FIXED_CD3", SqlDbType.Decimal)
+                    db.setParamDa("@FIXED_CD3", clsDB.Enum_dbType.STRING)
                     db.setValDa("@FIXED_CD3", 5)
                 Case 188
                     ' 紹介先機関医師名
@@ -2145,7 +2145,7 @@ Partial Public Class MAX020F010
                            "		AND " & _
                            "		MTI_CH.REFERENCE_DOCTOR_NM IS NOT NULL  {0}", Nothing)
                     '値設定(固定）
-                    db.setParamDa("@FIXED_CD3", SqlDbType.Decimal)
+                    db.setParamDa("@FIXED_CD3", clsDB.Enum_dbType.STRING)
                     db.setValDa("@FIXED_CD3", 5)
             End Select
 

@@ -174,7 +174,7 @@ Public Class MAX020R010
         ' nothing was found. Otherwise it writes the header and prints or previews. It returns
         ' False when settings are missing, the pattern is unknown, no rows are found or AcPrint
         ' fails. Exceptions reach the caller unchanged.
-        logEx(clsSysMst.logLevel.DEBUG, _
+        logEx(clsSysMst.logLevel.logDBG, _
               Me.GetType.Assembly.GetName.Name, Me.GetType.Name, _
               "exeReport", _
              Me.CST_LOG_PRODUCT, Me.CST_LOG_CLASS, "帳票出力処理 Start")
@@ -278,7 +278,7 @@ Public Class MAX020R010
     ''' <param name="db">ＤＢクラス</param>
     ''' <remarks></remarks>
     Friend Function exeReportPre(ByRef db As clsDB) As Boolean
-        logEx(clsSysMst.logLevel.DEBUG, _
+        logEx(clsSysMst.logLevel.logDBG, _
                Me.GetType.Assembly.GetName.Name, Me.GetType.Name, _
                "exeReportPre", _
               Me.CST_LOG_PRODUCT, Me.CST_LOG_CLASS, "帳票出力用データ準備処理 Start")
@@ -386,7 +386,7 @@ Public Class MAX020R010
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function GetPrtDatCnt(ByRef db As clsDB) As Integer
-        logEx(clsSysMst.logLevel.DEBUG, _
+        logEx(clsSysMst.logLevel.logDBG, _
               Me.GetType.Assembly.GetName.Name, Me.GetType.Name, _
               "GetPrtDatCnt", _
               Me.CST_LOG_PRODUCT, Me.CST_LOG_CLASS, "帳票出力用データ件数の確認 Start")
@@ -442,7 +442,7 @@ Public Class MAX020R010
     ''' <remarks></remarks>
     Private Sub GetPrtDat(ByRef db As clsDB, ByVal tbltyp As Enum_SQLID)
 
-        logEx(clsSysMst.logLevel.DEBUG, _
+        logEx(clsSysMst.logLevel.logDBG, _
               Me.GetType.Assembly.GetName.Name, Me.GetType.Name, _
               "GetPrtDat", _
               Me.CST_LOG_PRODUCT, Me.CST_LOG_CLASS, "件数の取得（１回のSQL発行で件数が取得できるもの用） Start")
@@ -476,7 +476,7 @@ Public Class MAX020R010
     ''' <remarks></remarks>
     Private Sub setSQL(ByRef db As clsDB, ByRef sql As String, Optional ByVal prcId As Integer = 0)
 
-        logEx(clsSysMst.logLevel.DEBUG, _
+        logEx(clsSysMst.logLevel.logDBG, _
         Me.GetType.Assembly.GetName.Name, Me.GetType.Name, _
         "setSQL", _
        Me.CST_LOG_PRODUCT, Me.CST_LOG_CLASS, "SQL文作成 Start")
@@ -1453,7 +1453,7 @@ Public Class MAX020R010
     ''' <param name="addTblCd">条件テーブルコード（省略可）</param>
     ''' <remarks></remarks>
     Private Sub setSubSql(ByRef db As clsDB, ByVal sql As String, Optional ByVal addTblCd As String = Nothing)
-        logEx(clsSysMst.logLevel.DEBUG, _
+        logEx(clsSysMst.logLevel.logDBG, _
              Me.GetType.Assembly.GetName.Name, Me.GetType.Name, _
              "setSubSql", _
             Me.CST_LOG_PRODUCT, Me.CST_LOG_CLASS, "SQL文作成 Start")
@@ -1509,7 +1509,7 @@ Public Class MAX020R010
     Protected Function getHeaderData() As datHeader
         ' This builds the header row that exeReport inserts. PRT_ID is this class's name, the same
         ' key used for the header delete and the print settings lookup.
-        logEx(clsSysMst.logLevel.DEBUG, _
+        logEx(clsSysMst.logLevel.logDBG, _
                Me.GetType.Assembly.GetName.Name, Me.GetType.Name, _
                "getHeaderData", _
               Me.CST_LOG_PRODUCT, Me.CST_LOG_CLASS, "ヘッダ情報編集 START")

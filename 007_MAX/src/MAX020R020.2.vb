@@ -14,7 +14,7 @@ Partial Public Class MAX020R020
     Friend Function exeReportPre(ByRef db As clsDB) As Boolean
         ' The start log is written before the Try, so it also appears for a pattern that later
         ' returns False.
-        clsSysMst.logEx(clsSysMst.logLevel.INFO _
+        clsSysMst.logEx(clsSysMst.logLevel.logNML _
                         , Me.GetType.Assembly.GetName.Name _
                         , Me.GetType.Name _
                         , "exeReportPre" _
@@ -272,7 +272,7 @@ Partial Public Class MAX020R020
     ''' </remarks>
     Private Function GetPrtDatCnt(ByRef db As clsDB) As Integer
 
-        clsSysMst.logEx(clsSysMst.logLevel.INFO _
+        clsSysMst.logEx(clsSysMst.logLevel.logNML _
                         , Me.GetType.Assembly.GetName.Name _
                         , Me.GetType.Name _
                         , "GetPrtDatCnt" _
@@ -326,7 +326,7 @@ Partial Public Class MAX020R020
     ''' <param name="db"></param>
     ''' <remarks>SQL文を毎回定数に入れてもいいのだが、プログラムが読みづらくなるためにSQL文は設定箇所を変えない</remarks>
     Private Sub GetPrtDat(ByRef db As clsDB, ByVal tbltyp As Enum_SQLID)
-        clsSysMst.logEx(clsSysMst.logLevel.INFO _
+        clsSysMst.logEx(clsSysMst.logLevel.logNML _
                         , Me.GetType.Assembly.GetName.Name _
                         , Me.GetType.Name _
                         , "GetPrtDat" _

@@ -16,7 +16,7 @@ Partial Public Class MAX020R020
 
         ' The start entry is written before the search check, so it appears even when the method
         ' exits early.
-        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.Info _
+        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.logNML _
                             , Me.GetType.Assembly.GetName.Name _
                             , Me.GetType.Name _
                             , "GetSQL", CST_LOG_PRODUCT, CST_LOG_CLASS, "SQL文作成 Start")

@@ -20,7 +20,7 @@ Partial Public Class MAX020R020
     '******************************************************************************
     Private Sub setSubSql(ByRef db As XCM.clsDB, ByVal sql As String, Optional ByVal addTblCd As String = Nothing)
 
-        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.Trace, [GetType].Assembly.GetName().Name, [GetType].Name, "setSubSql", CST_LOG_PRODUCT, CST_LOG_CLASS, "SQL文作成 Start")
+        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.logDBG, [GetType].Assembly.GetName().Name, [GetType].Name, "setSubSql", CST_LOG_PRODUCT, CST_LOG_CLASS, "SQL文作成 Start")
 
         Dim strWhere As String = Nothing
         Try
@@ -66,7 +66,7 @@ Partial Public Class MAX020R020
     '******************************************************************************
     Protected Function getHeaderData() As XSP.datHeader
         'ログ出力
-        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.Trace, [GetType].Assembly.GetName().Name, [GetType].Name, "getHeaderData", CST_LOG_PRODUCT, CST_LOG_CLASS, "ヘッダ情報編集 START")
+        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.logDBG, [GetType].Assembly.GetName().Name, [GetType].Name, "getHeaderData", CST_LOG_PRODUCT, CST_LOG_CLASS, "ヘッダ情報編集 START")
 
         Dim datHeader As XSP.datHeader
         Try

@@ -198,7 +198,7 @@ Partial Public Class MAX020R020
     Friend Function exeReport() As Boolean
 
         '開始ログ出力(INFO) 
-        logEx(logLevel.INFO, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "exeReport", CST_LOG_PRODUCT, CST_LOG_CLASS, _
+        logEx(logLevel.logNML, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "exeReport", CST_LOG_PRODUCT, CST_LOG_CLASS, _
            "帳票出力処理 Start")
 
         ' These are declared outside Try so that Finally can reach them.

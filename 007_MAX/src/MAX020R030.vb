@@ -97,7 +97,7 @@ Public Class MAX020R030
     '******************************************************************************
     Friend Function exeReport() As Boolean
         'ログ出力
-        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.Trace, [GetType].Assembly.GetName().Name, [GetType].Name, "exeReport", CST_LOG_PRODUCT, CST_LOG_CLASS, "帳票出力処理 Start")
+        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.logDBG, [GetType].Assembly.GetName().Name, [GetType].Name, "exeReport", CST_LOG_PRODUCT, CST_LOG_CLASS, "帳票出力処理 Start")
         ' RET stays False on every early return, so the caller sees failure for missing settings,
         ' an unknown pattern or no data.
         Dim RET As Boolean                         ' 処理結果
@@ -194,7 +194,7 @@ Public Class MAX020R030
     Friend Function exeReportPre(ByRef db As XCM.clsDB) As Boolean
 
         'ログ出力
-        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.Trace, [GetType].Assembly.GetName().Name, [GetType].Name, "exeReportPre", CST_LOG_PRODUCT, CST_LOG_CLASS, "帳票出力用データ準備処理 Start")
+        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.logDBG, [GetType].Assembly.GetName().Name, [GetType].Name, "exeReportPre", CST_LOG_PRODUCT, CST_LOG_CLASS, "帳票出力用データ準備処理 Start")
 
         Try
 
@@ -227,7 +227,7 @@ Public Class MAX020R030
     Private Function GetPrtDatCnt(ByRef db As XCM.clsDB) As Integer
 
         'ログ出力
-        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.Trace, [GetType].Assembly.GetName().Name, [GetType].Name, "GetPrtDatCnt", CST_LOG_PRODUCT, CST_LOG_CLASS, "帳票出力用データ件数の確認 Start")
+        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.logDBG, [GetType].Assembly.GetName().Name, [GetType].Name, "GetPrtDatCnt", CST_LOG_PRODUCT, CST_LOG_CLASS, "帳票出力用データ件数の確認 Start")
 
         ' Stays 0 if the query returns no row, which exeReport treats as no data.
         GetPrtDatCnt = 0
@@ -265,7 +265,7 @@ Public Class MAX020R030
     Private Sub GetPrtDat(ByRef db As XCM.clsDB, ByVal tbltyp As Enum_SQLID)
 
         'ログ出力
-        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.Trace, [GetType].Assembly.GetName().Name, [GetType].Name, "GetPrtDat", CST_LOG_PRODUCT, CST_LOG_CLASS, "件数の取得（１回のSQL発行で件数が取得できるもの用） Start")
+        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.logDBG, [GetType].Assembly.GetName().Name, [GetType].Name, "GetPrtDat", CST_LOG_PRODUCT, CST_LOG_CLASS, "件数の取得（１回のSQL発行で件数が取得できるもの用） Start")
 
         Try
             ' The SQL and its parameters are built inside setSQL. Nothing is passed because the
@@ -298,7 +298,7 @@ Public Class MAX020R030
         Dim clsMTM_LENDITEM As XSP.clsMTM_LENDITEM
 
         'ログ出力
-        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.Trace, [GetType].Assembly.GetName().Name, [GetType].Name, "GetSQL", CST_LOG_PRODUCT, CST_LOG_CLASS, "SQL文作成 Start")
+        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.logDBG, [GetType].Assembly.GetName().Name, [GetType].Name, "GetSQL", CST_LOG_PRODUCT, CST_LOG_CLASS, "SQL文作成 Start")
 
         Try
             ' Reads the lending-item setting for disease records. This runs for every prcId,
@@ -337,7 +337,7 @@ Public Class MAX020R030
                     ' WHERE to attach to, so a non-empty fragment must begin with a connector such
                     ' as AND. The three cases differ only in {0} and {2}.
                     Select Case eUNIT_CD
-                        Case XCM.clsConst.Enum_LendUnit.OPE
+                        Case XCM.clsConst.Enum_LendUnit.pat
                             ' The status comes from the patient-level MTI_LENDITM row, where
                             ' HSP_HISTORY_NO and CH_NO are both 0. Each matching row gives its own
                             ' work row; with no match the status is NULL.
@@ -417,7 +417,7 @@ Public Class MAX020R030
                         ' The status comes from the admission-level MTI_LENDITM row, with the same
                         ' HSP_HISTORY_NO and CH_NO 0. Several matching rows give several work
                         ' rows; with no match the status is NULL.
-                        Case XCM.clsConst.Enum_LendUnit.CH
+                        Case XCM.clsConst.Enum_LendUnit.hsp
                             sql = String.Format( _
                             " INSERT INTO MTW_CHK_HSP_OBJECT( " _
                             & "  HOST_NM " _
@@ -493,7 +493,7 @@ Public Class MAX020R030
 
                         ' There is no join to MTI_LENDITM, so the status column is always NULL for
                         ' this unit.
-                        Case XCM.clsConst.Enum_LendUnit.DISEASE
+                        Case XCM.clsConst.Enum_LendUnit.cli
                             sql = String.Format( _
                             " INSERT INTO MTW_CHK_HSP_OBJECT( " _
                             & "  HOST_NM " _
@@ -625,7 +625,7 @@ Public Class MAX020R030
     '******************************************************************************
     Protected Function getHeaderData() As XSP.datHeader
         'ログ出力
-        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.Trace, [GetType].Assembly.GetName().Name, [GetType].Name, "getHeaderData", CST_LOG_PRODUCT, CST_LOG_CLASS, "ヘッダ情報編集 START")
+        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.logDBG, [GetType].Assembly.GetName().Name, [GetType].Name, "getHeaderData", CST_LOG_PRODUCT, CST_LOG_CLASS, "ヘッダ情報編集 START")
 
         Dim datHeader As XSP.datHeader
         Try

@@ -92,7 +92,7 @@ Public Class MAX020R040
     ''' <returns>成否</returns>
     ''' <remarks></remarks>
     Friend Function exeReport() As Boolean
-        clsSysMst.logEx(clsSysMst.logLevel.info, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "exeReport",
+        clsSysMst.logEx(clsSysMst.logLevel.logNML, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "exeReport",
                 CST_LOG_PRODUCT, CST_LOG_CLASS, "帳票出力処理 Start")
         Dim pDao As XSP.clsXTM_PRINTSETTING_ACCESS = Nothing
         Dim pDatTph As XSP.datXTM_PRINTSETTING_ACCESS_OneRec = Nothing
@@ -167,7 +167,7 @@ Public Class MAX020R040
     ''' <returns>成否</returns>
     ''' <remarks></remarks>
     Friend Function exeReportPre(ByRef db As XCM.clsDB) As Boolean
-        clsSysMst.logEx(clsSysMst.logLevel.info, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "exeReportPre",
+        clsSysMst.logEx(clsSysMst.logLevel.logNML, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "exeReportPre",
                 CST_LOG_PRODUCT, CST_LOG_CLASS, "帳票出力用データ準備処理 Start")
         Try
 
@@ -194,7 +194,7 @@ Public Class MAX020R040
     ''' </summary>
     ''' <returns>レコード件数</returns>
     Private Function GetPrtDatCnt(ByRef db As XCM.clsDB) As Integer
-        clsSysMst.logEx(clsSysMst.logLevel.info, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "GetPrtDatCnt",
+        clsSysMst.logEx(clsSysMst.logLevel.logNML, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "GetPrtDatCnt",
                 CST_LOG_PRODUCT, CST_LOG_CLASS, "帳票出力用データ件数の確認 Start")
         Const CST_COUNTER_NM As String = "COUNTER"
         Dim lngRtnCnt As Integer = 0
@@ -230,7 +230,7 @@ Public Class MAX020R040
     ''' <param name="tbltyp">SQL ID</param>
     ''' <remarks></remarks>
     Private Sub GetPrtDat(ByRef db As XCM.clsDB, ByVal tbltyp As Enum_SQLID)
-        clsSysMst.logEx(clsSysMst.logLevel.info, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "GetPrtDat",
+        clsSysMst.logEx(clsSysMst.logLevel.logNML, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "GetPrtDat",
                 CST_LOG_PRODUCT, CST_LOG_CLASS, "件数の取得（１回のSQL発行で件数が取得できるもの用） Start")
         Try
 
@@ -248,7 +248,7 @@ Public Class MAX020R040
     ''' </summary>
     ''' <param name="sql">SQL文字列</param>
     Private Sub setSQL(ByRef db As XCM.clsDB, ByRef sql As String, Optional ByVal prcId As Integer = 0)
-        clsSysMst.logEx(clsSysMst.logLevel.info, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "GetSQL",
+        clsSysMst.logEx(clsSysMst.logLevel.logNML, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "GetSQL",
                 CST_LOG_PRODUCT, CST_LOG_CLASS, "SQL文作成 Start")
         Dim dt As DataTable = Nothing
         Try
@@ -358,7 +358,7 @@ Public Class MAX020R040
                     ' record key. With LEFT JOIN, a record with no lending row is still inserted,
                     ' with a NULL status.
                     Select Case eUNIT_CD
-                        Case clsConst.Enum_LendUnit.SUM
+                        Case clsConst.Enum_LendUnit.pat
                             sql = String.Format(CST_SQL_INSERT,
                                 pCliSearch.getSqlWhere(pTblCd, False),
                                 "			LEFT JOIN " &
@@ -369,7 +369,7 @@ Public Class MAX020R040
                                 "				MTI_LENDITM.HSP_HISTORY_NO = 0 " &
                                 "				AND " &
                                 "				MTI_LENDITM.CH_NO = 0 ")
-                        Case clsConst.Enum_LendUnit.HSP_HIS
+                        Case clsConst.Enum_LendUnit.hsp
                             sql = String.Format(CST_SQL_INSERT,
                                 pCliSearch.getSqlWhere(pTblCd, False),
                                 "			LEFT JOIN " &
@@ -380,7 +380,7 @@ Public Class MAX020R040
                                 "				TMP.HSP_HISTORY_NO = MTI_LENDITM.HSP_HISTORY_NO " &
                                 "				AND " &
                                 "				MTI_LENDITM.CH_NO = 0 ")
-                        Case clsConst.Enum_LendUnit.CH
+                        Case clsConst.Enum_LendUnit.cli
                             sql = String.Format(CST_SQL_INSERT,
                                 pCliSearch.getSqlWhere(pTblCd, False),
                                 "			LEFT JOIN " &
@@ -428,7 +428,7 @@ Public Class MAX020R040
     ''' </summary>
     ''' <returns>ヘッダー部情報</returns>
     Protected Function getHeaderData() As XSP.datHeader
-        clsSysMst.logEx(clsSysMst.logLevel.info, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "getHeaderData",
+        clsSysMst.logEx(clsSysMst.logLevel.logNML, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "getHeaderData",
                CST_LOG_PRODUCT, CST_LOG_CLASS, "ヘッダ情報編集 START")
         Dim rtnData As XSP.datHeader = Nothing
         Try

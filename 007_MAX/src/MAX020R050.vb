@@ -132,7 +132,7 @@ Public Class MAX020R050
         ' rtn stays False on every path except a successful AcPrint.
         Dim rtn As Boolean = False
 
-        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.DEBUG,
+        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.logDBG,
                             Me.GetType.Assembly.GetName.Name,
                             Me.GetType.Name,
                             sFncNm,
@@ -229,7 +229,7 @@ Public Class MAX020R050
 
         Const sFncNm As String = "exeReportPre"
 
-        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.DEBUG,
+        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.logDBG,
                             Me.GetType.Assembly.GetName.Name,
                             Me.GetType.Name,
                             sFncNm,
@@ -297,7 +297,7 @@ Public Class MAX020R050
 
         Const sFncNm As String = "GetPrtDatCnt"
 
-        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.DEBUG,
+        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.logDBG,
                             Me.GetType.Assembly.GetName.Name,
                             Me.GetType.Name,
                             sFncNm,
@@ -354,7 +354,7 @@ Public Class MAX020R050
 
         Const sFncNm As String = "GetPrtDat"
 
-        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.DEBUG,
+        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.logDBG,
                             Me.GetType.Assembly.GetName.Name,
                             Me.GetType.Name,
                             sFncNm,
@@ -389,7 +389,7 @@ Public Class MAX020R050
 
         Const sFncNm As String = "GetSQL"
 
-        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.DEBUG,
+        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.logDBG,
                                 Me.GetType.Assembly.GetName.Name,
                                 Me.GetType.Name,
                                 sFncNm,
@@ -905,7 +905,7 @@ Public Class MAX020R050
 
         Const sFncNm As String = "setSubSql"
 
-        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.DEBUG,
+        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.logDBG,
                                 Me.GetType.Assembly.GetName.Name,
                                 Me.GetType.Name,
                                 sFncNm,
@@ -964,7 +964,7 @@ Public Class MAX020R050
 
         Const sFncNm As String = "getHeaderData"
 
-        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.DEBUG,
+        XCM.clsSysMst.logEx(XCM.clsSysMst.logLevel.logDBG,
                                     Me.GetType.Assembly.GetName.Name,
                                     Me.GetType.Name,
                                     sFncNm,

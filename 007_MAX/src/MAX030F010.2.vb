@@ -21,7 +21,7 @@ Partial Public Class MAX030F010
         If Me.IsDisposed Then
             Return
         End If
-        log(logLevel.Low, "MAX030F010_Load", "論理チェック画面＿初期設定 Start")
+        log(logLevel.logNML, "MAX030F010_Load", "論理チェック画面＿初期設定 Start")
 
         ' Any failure in the setup below cancels the form. The three item lists built below share
         ' one order of 25 entries: 7 stay, 1 death, 4 CH, 4 surgery, 5 ward, 2 emergency and 2 CB.
@@ -119,7 +119,7 @@ Partial Public Class MAX030F010
     Private Sub MAX030F010_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         ' The last ticked values are restored here rather than in Load, because Load must first
         ' build strLastValues, which holds the control names used as keys.
-        log(logLevel.Low, "MAX030F010_Shown", "論理チェック画面＿表示 Start")
+        log(logLevel.logNML, "MAX030F010_Shown", "論理チェック画面＿表示 Start")
 
         ' The cursor is reset in Finally, so a failed restore never leaves it as the wait mark.
         Try
@@ -147,7 +147,7 @@ Partial Public Class MAX030F010
     '* 戻り値   : なし
     '************************************************************************************************
     Private Sub MAX030F010_FormClosing(sender As Object, e As EventArgs) Handles Me.FormClosing
-        log(logLevel.Low, "MAX030F010_Disposed", "論理チェック画面＿破棄 Start")
+        log(logLevel.logNML, "MAX030F010_Disposed", "論理チェック画面＿破棄 Start")
 
         Try
             ' Ticks are saved only when the form was not cancelled. The save must run before
@@ -182,7 +182,7 @@ Partial Public Class MAX030F010
     '帳票名を取得
     '------------------------------------------------------------------------------------------------------
     Private Function GetPrintTitle(ByVal obtn As Button) As String
-        log(logLevel.Mid, "GetPrintTitle", "帳票名取得処理 Start")
+        log(logLevel.logDBG, "GetPrintTitle", "帳票名取得処理 Start")
 
         Dim strResult As String = Nothing
         Dim strWork As String = Nothing
@@ -364,7 +364,7 @@ Partial Public Class MAX030F010
     'Return   : 件数
     '-------------------------------------------------------------------------------------------------------------------------------------
     Private Function GetAllCnt(ByVal db As clsDB, ByVal tbltyp As Enum_SQLID) As Integer
-        log(logLevel.Mid, "GetAllCnt", "件数の取得（１回のSQL発行で件数が取得できるもの用） Start")
+        log(logLevel.logDBG, "GetAllCnt", "件数の取得（１回のSQL発行で件数が取得できるもの用） Start")
 
         Try
 
@@ -397,7 +397,7 @@ Partial Public Class MAX030F010
     ' * 戻り値       該当件数
     '**********************************************************************************************************************************
     Private Function GetMTI_HSP_CHK1() As Integer
-        log(logLevel.Mid, "GetMTI_HSP_CHK1", "入院日が前の退院日よりも過去日のチェック Start")
+        log(logLevel.logDBG, "GetMTI_HSP_CHK1", "入院日が前の退院日よりも過去日のチェック Start")
 
         '---------------------------------
         '変数宣言

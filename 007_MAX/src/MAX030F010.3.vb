@@ -17,7 +17,7 @@ Partial Public Class MAX030F010
         ' Returns the number of admissions whose discharge date is later than the admission date
         ' of the next admission. An empty date on either side is not counted. An unparseable date
         ' throws out of the whole check.
-        log(clsSysMst.logLevel.INFO, "GetMTI_HSP_CHK2", "退院日が次の入院日よりも未来日のチェック Start")
+        log(clsSysMst.logLevel.logNML, "GetMTI_HSP_CHK2", "退院日が次の入院日よりも未来日のチェック Start")
 
         Dim dtMain As New DataTable
         Dim dtDb As New DataTable
@@ -103,7 +103,7 @@ Partial Public Class MAX030F010
 
         ' Returns the number of admissions in which some department period does not start where
         ' the previous one ended.
-        log(clsSysMst.logLevel.INFO, "GetMTI_HSP_CHK7", "入退院歴内の科歴の前後関係チェック Start")
+        log(clsSysMst.logLevel.logNML, "GetMTI_HSP_CHK7", "入退院歴内の科歴の前後関係チェック Start")
 
         Dim dtMain As New DataTable
         Dim dtDb As New DataTable
@@ -221,7 +221,7 @@ Partial Public Class MAX030F010
 
         ' Returns the number of department periods whose start date does not follow the end date
         ' of the preceding department. A period with no preceding row found also counts.
-        log(clsSysMst.logLevel.INFO, "GetMTI_CH_CHK1", "科歴内の転科元終了日との前後関係チェック Start")
+        log(clsSysMst.logLevel.logNML, "GetMTI_CH_CHK1", "科歴内の転科元終了日との前後関係チェック Start")
 
         Dim dtMain As New DataTable
         Dim dtDb As New DataTable
@@ -330,7 +330,7 @@ Partial Public Class MAX030F010
 
         ' Returns the number of department periods whose end date is not followed by the start
         ' date of the next department. A period with no following row found also counts.
-        log(clsSysMst.logLevel.INFO, "GetMTI_CH_CHK2", "科歴内の転科先開始日との前後関係チェック Start")
+        log(clsSysMst.logLevel.logNML, "GetMTI_CH_CHK2", "科歴内の転科先開始日との前後関係チェック Start")
 
         Dim dtMain As New DataTable
         Dim dtDb As New DataTable
@@ -439,7 +439,7 @@ Partial Public Class MAX030F010
 
         ' Returns the number of department periods with an operation whose recorded pre-operative
         ' day count disagrees with the dates or is below -1.
-        log(clsSysMst.logLevel.INFO, "GetMTI_OPE_CHK3", "術前日数が違っている、又はﾏｲﾅｽ(固定コード2が1or2)のチェック Start")
+        log(clsSysMst.logLevel.logNML, "GetMTI_OPE_CHK3", "術前日数が違っている、又はﾏｲﾅｽ(固定コード2が1or2)のチェック Start")
 
         Dim dtMain As New DataTable
         Dim dtDb As New DataTable
@@ -550,7 +550,7 @@ Partial Public Class MAX030F010
 
         ' Returns the number of department periods with an operation whose recorded post-operative
         ' day count disagrees with the dates or is below 0.
-        log(clsSysMst.logLevel.INFO, "GetMTI_OPE_CHK4", "術後日数が違っている、又はﾏｲﾅｽ(固定コード2が1or2)のチェック Start")
+        log(clsSysMst.logLevel.logNML, "GetMTI_OPE_CHK4", "術後日数が違っている、又はﾏｲﾅｽ(固定コード2が1or2)のチェック Start")
 
         Dim dtMain As New DataTable
         Dim dtDb As New DataTable

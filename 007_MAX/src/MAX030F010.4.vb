@@ -19,7 +19,7 @@ Partial Public Class MAX030F010
         ' Returns the number of department stays in which some ward stay starts before the
         ' previous ward stay ended. A department stay counts at most once, however many ward stays
         ' overlap.
-        Call log(XCM.clsSysMst.logLevel.DEBUG_, "GetMTI_WARD_CHK3", "病棟開始日が前の病棟の病棟終了日より過去のチェック Start")
+        Call log(XCM.clsSysMst.logLevel.logDBG, "GetMTI_WARD_CHK3", "病棟開始日が前の病棟の病棟終了日より過去のチェック Start")
 
         ''' <summary>取得データテーブル</summary>
         Dim tbData1 As DataTable
@@ -142,7 +142,7 @@ Partial Public Class MAX030F010
 
         ' Returns the number of department stays in which a ward change breaks the rule chosen by
         ' strENV0005. Each stay counts at most once.
-        Call log(XCM.clsSysMst.logLevel.DEBUG_, "GetMTI_WARD_CHK5", "科歴内での病棟前後関係のチェック Start")
+        Call log(XCM.clsSysMst.logLevel.logDBG, "GetMTI_WARD_CHK5", "科歴内での病棟前後関係のチェック Start")
 
         ''' <summary>取得データテーブル</summary>
         Dim tbData1 As DataTable

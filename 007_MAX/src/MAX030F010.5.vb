@@ -17,7 +17,7 @@ Partial Public Class MAX030F010
     Private Sub setSQL(ByRef db As XCM.clsDB, ByRef sql As String, Optional ByVal prcId As Integer = 0)
 
         'ログ出力
-        log(XCM.clsSysMst.logLevel.DEBUG, "setSQL", "SQL文作成 Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "setSQL", "SQL文作成 Start")
 
         Try
 
@@ -168,8 +168,8 @@ Partial Public Class MAX030F010
 
                     ' @FIXED_CD_A is compared with MTM_OUT_HSP_OUTCOME and @FIXED_CD_B with
                     ' MTM_HSP_CNL. The two values are independent, so they need separate names.
-                    db.setParamDa("@FIXED_CD_A", SqlDbType.Decimal)
-                    db.setParamDa("@FIXED_CD_B", SqlDbType.Decimal)
+                    db.setParamDa("@FIXED_CD_A", clsDB.Enum_dbType.STRING)
+                    db.setParamDa("@FIXED_CD_B", clsDB.Enum_dbType.STRING)
 
                     db.setValDa("@FIXED_CD_A", 3)
                     db.setValDa("@FIXED_CD_B", 9)
@@ -217,7 +217,7 @@ Partial Public Class MAX030F010
 
                     ' The same -1 value is used for the flags in cases 7 and 8. These flags are
                     ' bound as BigInt, unlike the Decimal FIXED_CD parameters.
-                    db.setParamDa("@HSP_CHANCE_DISEASE_FLG", SqlDbType.BigInt)
+                    db.setParamDa("@HSP_CHANCE_DISEASE_FLG", clsDB.Enum_dbType.INTEGER)
                     db.setValDa("@HSP_CHANCE_DISEASE_FLG", -1)
 
                 Case 7
@@ -256,7 +256,7 @@ Partial Public Class MAX030F010
     "		MTI_HSP.HSP_HISTORY_NO " & _
     "	HAVING COUNT(MTI_HSP.HSP_HISTORY_NO) > 1) AS TMP ", True)
 
-                    db.setParamDa("@DISEASE_MED_RES_FLG1", SqlDbType.BigInt)
+                    db.setParamDa("@DISEASE_MED_RES_FLG1", clsDB.Enum_dbType.INTEGER)
                     db.setValDa("@DISEASE_MED_RES_FLG1", -1)
 
                 Case 8
@@ -295,7 +295,7 @@ Partial Public Class MAX030F010
     "		MTI_HSP.HSP_HISTORY_NO " & _
     "	HAVING COUNT(MTI_HSP.HSP_HISTORY_NO) > 1) AS TMP ", True)
 
-                    db.setParamDa("@DISEASE_MED_RES_FLG2", SqlDbType.BigInt)
+                    db.setParamDa("@DISEASE_MED_RES_FLG2", clsDB.Enum_dbType.INTEGER)
                     db.setValDa("@DISEASE_MED_RES_FLG2", -1)
 
                 Case 9
@@ -365,7 +365,7 @@ Partial Public Class MAX030F010
     "				MTI_HSP.PATIENT_NO = MTI_DEATH.PATIENT_NO " & _
     "	{0}", True)
 
-                    db.setParamDa("@FIXED_CD", SqlDbType.Decimal)
+                    db.setParamDa("@FIXED_CD", clsDB.Enum_dbType.STRING)
                     db.setValDa("@FIXED_CD", 3)
 
                 Case 12
@@ -400,7 +400,7 @@ Partial Public Class MAX030F010
     "				MTI_HSP.OUT_HSP_DT <> MTI_DEATH.DEATH_DT " & _
     "	{0}", True)
 
-                    db.setParamDa("@FIXED_CD", SqlDbType.Decimal)
+                    db.setParamDa("@FIXED_CD", clsDB.Enum_dbType.STRING)
                     db.setValDa("@FIXED_CD", 3)
 
                 Case 13
@@ -453,7 +453,7 @@ Partial Public Class MAX030F010
     "				MTM_HSP_CNL.FIXED_CD = @FIXED_CD " & _
     "	{0}", True)
 
-                    db.setParamDa("@FIXED_CD", SqlDbType.Decimal)
+                    db.setParamDa("@FIXED_CD", clsDB.Enum_dbType.STRING)
                     db.setValDa("@FIXED_CD", 1)
 
                 ' This returns earlier courses of the same admission whose end code has FIXED_CD 1
@@ -491,7 +491,7 @@ Partial Public Class MAX030F010
                         System.Diagnostics.Debug.Print(sql)
                     End If
 
-                    db.setParamDa("@FIXED_CD", SqlDbType.Decimal)
+                    db.setParamDa("@FIXED_CD", clsDB.Enum_dbType.STRING)
                     db.setValDa("@FIXED_CD", 1)
 
                 ' This lists courses whose end code has FIXED_CD 1 in MTM_OUT_HSP_CNL. As in case
@@ -528,7 +528,7 @@ Partial Public Class MAX030F010
     "				MTM_OUT_HSP_CNL.FIXED_CD = @FIXED_CD " & _
     "	{0}", True)
 
-                    db.setParamDa("@FIXED_CD", SqlDbType.Decimal)
+                    db.setParamDa("@FIXED_CD", clsDB.Enum_dbType.STRING)
                     db.setValDa("@FIXED_CD", 1)
 
                 ' This returns later courses of the same admission whose start code has FIXED_CD 1
@@ -566,7 +566,7 @@ Partial Public Class MAX030F010
                         System.Diagnostics.Debug.Print(sql)
                     End If
 
-                    db.setParamDa("@FIXED_CD", SqlDbType.Decimal)
+                    db.setParamDa("@FIXED_CD", clsDB.Enum_dbType.STRING)
                     db.setValDa("@FIXED_CD", 1)
 
                     'データ数取得用

@@ -16,7 +16,7 @@ Partial Public Class MAX030F010
     ''' </summary>
     ''' <remarks>サブ画面用SQL取得 Overload</remarks>
     Private Overloads Sub setSubSql(ByRef db As clsDB, ByVal sql As String, Optional ByVal condFlg As Boolean = False)
-        log(clsSysMst.logLevel.DEBUG, "setSubSql", "SQL文作成 Start")
+        log(clsSysMst.logLevel.logDBG, "setSubSql", "SQL文作成 Start")
         Dim strCnd As String = Nothing
         Try
             ' The condition is built for the current sTBL_CD, so callers must set it first.
@@ -39,7 +39,7 @@ Partial Public Class MAX030F010
     ''' </summary>
     ''' <remarks>印刷ボタン使用可否制御</remarks>
     Private Sub ChangePrtBtnAttr()
-        log(clsSysMst.logLevel.DEBUG, "ChangePrtBtnAttr", "印刷ボタン使用可否制御 Start")
+        log(clsSysMst.logLevel.logDBG, "ChangePrtBtnAttr", "印刷ボタン使用可否制御 Start")
         Try
             Dim lblObj As Label
             Dim pos As Integer = 0
@@ -89,7 +89,7 @@ Partial Public Class MAX030F010
     ''' 検索処理
     ''' </summary>
     Protected Overrides Sub SelProc()
-        log(clsSysMst.logLevel.DEBUG, "SelProc", "データ検索処理 Start")
+        log(clsSysMst.logLevel.logDBG, "SelProc", "データ検索処理 Start")
         Try
             Me.Cursor = Cursors.WaitCursor
 
@@ -449,7 +449,7 @@ Partial Public Class MAX030F010
     ''' 一覧印刷処理
     ''' </summary>
     Protected Overrides Sub PrintReport(ByVal obtn As Button)
-        log(clsSysMst.logLevel.DEBUG, "PrintReport", "帳票出力処理 Start")
+        log(clsSysMst.logLevel.logDBG, "PrintReport", "帳票出力処理 Start")
         Try
             Dim strTitle As String = Nothing
             Dim strWhere As String = Nothing

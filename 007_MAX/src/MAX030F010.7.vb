@@ -164,7 +164,7 @@ Partial Public Class MAX030F010
     ''' </history>
     Protected Overrides Sub CheckBox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-        log(clsSysMst.logLevel.INFO, "CheckBox_Click", "チェックボックスクリック Start")
+        log(clsSysMst.logLevel.logNML, "CheckBox_Click", "チェックボックスクリック Start")
         Try
             Dim bChk = True
 
@@ -245,7 +245,7 @@ Partial Public Class MAX030F010
     ''' </history>
     Protected Overrides Sub ClearDsp(Optional ByVal type As MAX000F020.ENUM_SET_CONTROL = MAX000F020.ENUM_SET_CONTROL.ENUM_CLEAR)
 
-        log(clsSysMst.logLevel.DEBUG, "ClearDsp", "画面初期化 Start")
+        log(clsSysMst.logLevel.logDBG, "ClearDsp", "画面初期化 Start")
         Try
             '基底クラスを実行
             MyBase.ClearDsp(type)

@@ -97,7 +97,7 @@ Public Class MAX030R010
     ''' </summary>
     ''' <remarks></remarks>
     Friend Function exeReport() As Boolean
-        logEx(clsSysMst.logLevel.DEBUG, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "exeReport", _
+        logEx(clsSysMst.logLevel.logDBG, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "exeReport", _
               CST_LOG_PRODUCT, CST_LOG_CLASS, "帳票出力処理 Start")
         Dim objXTMPRINTSETTINGAC As XSP.clsXTM_PRINTSETTING_ACCESS
         Dim objComs As XSP.clsCom
@@ -112,7 +112,7 @@ Public Class MAX030R010
             objComs = New XSP.clsCom
 
             'ENV設定
-            strENV0005 = clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.ENV_0005)
+            strENV0005 = clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.ENV0005)
 
             ' pTitle must hold "title,subtitle". Without a comma, sTitleArray(1) throws an
             ' IndexOutOfRangeException. Text after a second comma is dropped. pTitle is
@@ -188,7 +188,7 @@ Public Class MAX030R010
     ''' <remarks></remarks>
     Friend Function exeReportPre(ByRef db As XCM.clsDB) As Boolean
 
-        XCM.clsSysMst.logEx(clsSysMst.logLevel.DEBUG, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "exeReportPre", _
+        XCM.clsSysMst.logEx(clsSysMst.logLevel.logDBG, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "exeReportPre", _
                 CST_LOG_PRODUCT, CST_LOG_CLASS, "帳票出力用データ準備処理 Start")
 
         Try
@@ -235,7 +235,7 @@ Public Class MAX030R010
     ''' <returns>0：存在しない　0以外：存在する</returns>
     ''' <remarks></remarks>
     Private Function GetPrtDatCnt(ByRef db As XCM.clsDB) As Integer
-        XCM.clsSysMst.logEx(clsSysMst.logLevel.DEBUG, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "GetPrtDatCnt", _
+        XCM.clsSysMst.logEx(clsSysMst.logLevel.logDBG, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "GetPrtDatCnt", _
                 CST_LOG_PRODUCT, CST_LOG_CLASS, "帳票出力用データ件数の確認 Start")
         Dim Ret As Integer = 0
 
@@ -261,7 +261,7 @@ Public Class MAX030R010
     End Function
 
     Private Sub GetPrtDat(ByRef db As XCM.clsDB, ByVal tbltyp As Enum_SQLID)
-        XCM.clsSysMst.logEx(clsSysMst.logLevel.DEBUG, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "GetPrtDat", _
+        XCM.clsSysMst.logEx(clsSysMst.logLevel.logDBG, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "GetPrtDat", _
                 CST_LOG_PRODUCT, CST_LOG_CLASS, "件数の取得（１回のSQL発行で件数が取得できるもの用） Start")
         Try
 
@@ -282,7 +282,7 @@ Public Class MAX030R010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub GetMTI_HSP_CHK1(ByRef db As XCM.clsDB)
-        XCM.clsSysMst.logEx(clsSysMst.logLevel.DEBUG, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "GetMTI_HSP_CHK1", _
+        XCM.clsSysMst.logEx(clsSysMst.logLevel.logDBG, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "GetMTI_HSP_CHK1", _
              CST_LOG_PRODUCT, CST_LOG_CLASS, "入院日が前の退院日よりも過去日のチェック Start")
 
         Dim dt1 As DataTable = Nothing
@@ -365,7 +365,7 @@ Public Class MAX030R010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub GetMTI_HSP_CHK2(ByRef db As XCM.clsDB)
-        XCM.clsSysMst.logEx(clsSysMst.logLevel.DEBUG, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "GetMTI_HSP_CHK2", _
+        XCM.clsSysMst.logEx(clsSysMst.logLevel.logDBG, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "GetMTI_HSP_CHK2", _
              CST_LOG_PRODUCT, CST_LOG_CLASS, "退院日が次の入院日よりも未来日のチェック Start")
 
         Dim dt1 As DataTable = Nothing
@@ -446,7 +446,7 @@ Public Class MAX030R010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub GetMTI_HSP_CHK7(ByRef db As XCM.clsDB)
-        XCM.clsSysMst.logEx(clsSysMst.logLevel.DEBUG, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "GetMTI_HSP_CHK7", _
+        XCM.clsSysMst.logEx(clsSysMst.logLevel.logDBG, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "GetMTI_HSP_CHK7", _
              CST_LOG_PRODUCT, CST_LOG_CLASS, "入退院歴内の科歴の前後関係チェック Start")
 
         Dim dt1 As DataTable = Nothing
@@ -576,7 +576,7 @@ Public Class MAX030R010
     ''' <param name="prcId">定数ENUM</param>
     ''' <remarks></remarks>
     Private Sub setSQL(ByRef db As XCM.clsDB, Optional ByRef sql As String = Nothing, Optional ByVal prcId As Integer = 0)
-        XCM.clsSysMst.logEx(clsSysMst.logLevel.DEBUG, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "setSQL", _
+        XCM.clsSysMst.logEx(clsSysMst.logLevel.logDBG, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "setSQL", _
                CST_LOG_PRODUCT, CST_LOG_CLASS, "SQL文作成 Start")
         Try
             Dim WhereStr As String = Nothing
@@ -1003,7 +1003,7 @@ Public Class MAX030R010
     ''' <param name="condFlg"></param>
     ''' <remarks></remarks>
     Private Sub setSubSql(ByRef db As XCM.clsDB, ByVal sql As String, Optional ByVal condFlg As Boolean = False)
-        XCM.clsSysMst.logEx(clsSysMst.logLevel.DEBUG, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "setSubSql", _
+        XCM.clsSysMst.logEx(clsSysMst.logLevel.logDBG, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "setSubSql", _
                               CST_LOG_PRODUCT, CST_LOG_CLASS, "SQL文作成 Start")
         Dim whereStr As String = Nothing
         Try
@@ -1039,7 +1039,7 @@ Public Class MAX030R010
     ''' <param name="condFlg"></param>
     ''' <remarks></remarks>
     Private Sub setSubSqlIns(ByRef db As XCM.clsDB, ByVal sql As String, Optional ByVal condFlg As Boolean = False)
-        XCM.clsSysMst.logEx(clsSysMst.logLevel.DEBUG, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "setSubSql", _
+        XCM.clsSysMst.logEx(clsSysMst.logLevel.logDBG, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "setSubSql", _
                               CST_LOG_PRODUCT, CST_LOG_CLASS, "SQL文作成 Start")
         Dim whereStr As String = Nothing
         Try
@@ -1073,7 +1073,7 @@ Public Class MAX030R010
                                       ByVal sBYOREKI_NO As String, ByVal sPATIENT_NM As String, ByVal sDEPT_CD As String, _
                                       ByVal sDOCTOR_CD As String, ByVal sOUT_HSP_DT As String, ByVal sCODE As String, _
                                       ByVal sRECORD_MNGSTATUS_CD As String, ByVal sREG_PERSON_CD As String)
-        XCM.clsSysMst.logEx(clsSysMst.logLevel.DEBUG, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "InsMTW_CHK_HSP_OBJECT", _
+        XCM.clsSysMst.logEx(clsSysMst.logLevel.logDBG, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "InsMTW_CHK_HSP_OBJECT", _
             CST_LOG_PRODUCT, CST_LOG_CLASS, "『TW_チェック入退院対象一覧』テーブルへ帳票出力用データ格納 Start")
         Try
 
@@ -1124,7 +1124,7 @@ Public Class MAX030R010
     ''' <getHeader>ヘッダ出力処理</getHeader>
     ''' <remarks></remarks>
     Protected Function getHeaderData() As datHeader
-        XCM.clsSysMst.logEx(clsSysMst.logLevel.DEBUG, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "getHeaderData", _
+        XCM.clsSysMst.logEx(clsSysMst.logLevel.logDBG, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "getHeaderData", _
                  CST_LOG_PRODUCT, CST_LOG_CLASS, "ヘッダ情報編集 START")
         Dim objHeader As datHeader
 
@@ -1142,7 +1142,7 @@ Public Class MAX030R010
                 .STR2 = pCondition
                 ' STR3 is read from the environment setting at header time, not taken from the
                 ' constructor.
-                .STR3 = XCM.clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.ENV_0001)   '印刷日時
+                .STR3 = XCM.clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.ENV0001)   '印刷日時
             End With
 
             Return objHeader

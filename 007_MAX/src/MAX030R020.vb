@@ -163,7 +163,7 @@ Public Class MAX030R020
         ' chosen check, stop with E0004 when nothing was found, then write the header and print.
         ' The function returns False when no print setting exists, the pattern is unknown, nothing
         ' was found or AcPrint fails. Exceptions propagate.
-        logEx(XCM.clsSysMst.logLevel.infoLevel, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "exeReport", CST_LOG_PRODUCT, CST_LOG_CLASS, "帳票出力処理 Start")   'Ver.3.3.0 2015.11.16
+        logEx(XCM.clsSysMst.logLevel.logNML, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "exeReport", CST_LOG_PRODUCT, CST_LOG_CLASS, "帳票出力処理 Start")   'Ver.3.3.0 2015.11.16
 
         Dim ACCESS As New clsXTM_PRINTSETTING_ACCESS
         Dim COM As New clsCom
@@ -276,7 +276,7 @@ Public Class MAX030R020
         ' pPattern selects exactly one check. Checks that compare neighbouring rows run their own
         ' loops, and the rest are single INSERT...SELECT statements through GetPrtDat. An unlisted
         ' pattern returns False without writing anything.
-        logEx(XCM.clsSysMst.logLevel.infoLevel, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "exeReportPre", CST_LOG_PRODUCT, CST_LOG_CLASS, "帳票出力用データ準備処理 Start")   'Ver.3.3.0 2015.11.16
+        logEx(XCM.clsSysMst.logLevel.logNML, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "exeReportPre", CST_LOG_PRODUCT, CST_LOG_CLASS, "帳票出力用データ準備処理 Start")   'Ver.3.3.0 2015.11.16
 
         Try
             '********************************************************
@@ -371,7 +371,7 @@ Public Class MAX030R020
     ''' <param name="db">clsDBオブジェクト</param>
     Private Function GetPrtDatCnt(ByRef db As clsDB) As Integer
 
-        logEx(XCM.clsSysMst.logLevel.infoLevel, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "GetPrtDatCnt", CST_LOG_PRODUCT, CST_LOG_CLASS, "帳票出力用データ件数の確認 Start")   'Ver.3.3.0 2015.11.16
+        logEx(XCM.clsSysMst.logLevel.logNML, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "GetPrtDatCnt", CST_LOG_PRODUCT, CST_LOG_CLASS, "帳票出力用データ件数の確認 Start")   'Ver.3.3.0 2015.11.16
 
         Dim cnt As Integer = 0
         Dim dt As New DataTable
@@ -383,7 +383,7 @@ Public Class MAX030R020
 
             ' Only this workstation's rows are counted, matching the HOST_NM used by the delete
             ' and the inserts.
-            db.setParamDa("@HOST_NM", XCM.clsDB.SQL_DATA_TYPE.CHAR)
+            db.setParamDa("@HOST_NM", XCM.clsDB.Enum_dbType.STRING)
             db.setValDa("@HOST_NM", XCM.clsConst.CST_HOST_NM)
             db.execQueryDa(dt)
             ' The COUNT query returns one row, and the loop reads its value. cnt stays 0 if no row
@@ -412,7 +412,7 @@ Public Class MAX030R020
     Private Sub GetPrtDat(ByRef db As clsDB, _
                            ByVal tbltyp As Enum_SQLID)
 
-        logEx(XCM.clsSysMst.logLevel.infoLevel, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "GetPrtDat", CST_LOG_PRODUCT, CST_LOG_CLASS, "件数の取得（１回のSQL発行で件数が取得できるもの用） Start")   'Ver.3.3.0 2015.11.16
+        logEx(XCM.clsSysMst.logLevel.logNML, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "GetPrtDat", CST_LOG_PRODUCT, CST_LOG_CLASS, "件数の取得（１回のSQL発行で件数が取得できるもの用） Start")   'Ver.3.3.0 2015.11.16
 
 
         Try
@@ -433,7 +433,7 @@ Public Class MAX030R020
     ''' 科歴内の転科元終了日との前後関係チェック
     ''' </summary>
     Private Sub GetMTI_CH_CHK1(ByRef db As clsDB)
-        logEx(XCM.clsSysMst.logLevel.infoLevel, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "GetMTI_CH_CHK1", CST_LOG_PRODUCT, CST_LOG_CLASS, "科歴内の転科元終了日との前後関係チェック Start")   'Ver.3.3.0 2015.11.16
+        logEx(XCM.clsSysMst.logLevel.logNML, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "GetMTI_CH_CHK1", CST_LOG_PRODUCT, CST_LOG_CLASS, "科歴内の転科元終了日との前後関係チェック Start")   'Ver.3.3.0 2015.11.16
 
         Dim tbl As DataTable = Nothing
         Dim tblSub As DataTable = Nothing
@@ -482,7 +482,7 @@ Public Class MAX030R020
                 tblSub.Clear()
 
                 setSQL(db, , Enum_SQLID.SQLID_MTI_CH_CHK1_SUB2)
-                db.setParamDa("@PATIENT_NO", XCM.clsDB.SQL_DATA_TYPE.CHAR)
+                db.setParamDa("@PATIENT_NO", XCM.clsDB.Enum_dbType.STRING)
                 db.setParamDa("@HSP_HISTORY_NO")
                 db.setParamDa("@CH_NO")
                 db.setValDa("@PATIENT_NO", sPATIENT_NO)
@@ -554,7 +554,7 @@ Public Class MAX030R020
     ''' </summary>
     Private Sub GetMTI_CH_CHK2(ByRef db As clsDB)
 
-        logEx(XCM.clsSysMst.logLevel.infoLevel, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "GetMTI_CH_CHK2", CST_LOG_PRODUCT, CST_LOG_CLASS, "科歴内の転科先開始日との前後関係チェック Start")   'Ver.3.3.0 2015.11.16
+        logEx(XCM.clsSysMst.logLevel.logNML, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "GetMTI_CH_CHK2", CST_LOG_PRODUCT, CST_LOG_CLASS, "科歴内の転科先開始日との前後関係チェック Start")   'Ver.3.3.0 2015.11.16
 
         Dim tbl As DataTable = Nothing
         Dim tblSub As DataTable = Nothing
@@ -600,7 +600,7 @@ Public Class MAX030R020
                 cntFlg = False
                 tblSub.Clear()
                 setSQL(db, , Enum_SQLID.SQLID_MTI_CH_CHK2_SUB2)
-                db.setParamDa("@PATIENT_NO", XCM.clsDB.SQL_DATA_TYPE.CHAR)
+                db.setParamDa("@PATIENT_NO", XCM.clsDB.Enum_dbType.STRING)
                 db.setParamDa("@HSP_HISTORY_NO")
                 db.setParamDa("@CH_NO")
                 db.setValDa("@PATIENT_NO", sPATIENT_NO)
@@ -668,7 +668,7 @@ Public Class MAX030R020
     ''' </summary>
     Private Sub GetMTI_OPE_CHK3(ByRef db As clsDB)
 
-        logEx(XCM.clsSysMst.logLevel.infoLevel, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "GetMTI_OPE_CHK3", CST_LOG_PRODUCT, CST_LOG_CLASS, "術前日数が違っている、又はﾏｲﾅｽ(固定コード2が1or2)のチェック Start")   'Ver.3.3.0 2015.11.16
+        logEx(XCM.clsSysMst.logLevel.logNML, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "GetMTI_OPE_CHK3", CST_LOG_PRODUCT, CST_LOG_CLASS, "術前日数が違っている、又はﾏｲﾅｽ(固定コード2が1or2)のチェック Start")   'Ver.3.3.0 2015.11.16
 
         Dim tblBase As DataTable = Nothing
         Dim tblSub As DataTable = Nothing
@@ -717,7 +717,7 @@ Public Class MAX030R020
                 If Not String.IsNullOrEmpty(sCH_NO) Then
                     tblSub.Clear()
                     setSQL(db, , Enum_SQLID.SQLID_MTI_OPE_CHK3_CHK4)
-                    db.setParamDa("@PATIENT_NO", XCM.clsDB.SQL_DATA_TYPE.CHAR)
+                    db.setParamDa("@PATIENT_NO", XCM.clsDB.Enum_dbType.STRING)
                     db.setParamDa("@HSP_HISTORY_NO")
                     db.setParamDa("@CH_NO")
                     db.setValDa("@PATIENT_NO", sPATIENT_NO)
@@ -788,7 +788,7 @@ Public Class MAX030R020
 
         ' This follows the same flow as GetMTI_OPE_CHK3, but checks post-operative days measured
         ' up to the discharge date OUT_HSP_DT.
-        logEx(XCM.clsSysMst.logLevel.infoLevel, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "GetMTI_OPE_CHK4", CST_LOG_PRODUCT, CST_LOG_CLASS, "術後日数が違っている、又はﾏｲﾅｽ(固定コード2が1or2)のチェック Start")   'Ver.3.3.0 2015.11.16
+        logEx(XCM.clsSysMst.logLevel.logNML, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "GetMTI_OPE_CHK4", CST_LOG_PRODUCT, CST_LOG_CLASS, "術後日数が違っている、又はﾏｲﾅｽ(固定コード2が1or2)のチェック Start")   'Ver.3.3.0 2015.11.16
 
         Dim tblBase As DataTable = Nothing
         Dim tblSub As DataTable = Nothing
@@ -831,7 +831,7 @@ Public Class MAX030R020
                 If Not String.IsNullOrEmpty(sCH_NO) Then
                     tblSub.Clear()
                     setSQL(db, , Enum_SQLID.SQLID_MTI_OPE_CHK3_CHK4)
-                    db.setParamDa("@PATIENT_NO", XCM.clsDB.SQL_DATA_TYPE.CHAR)
+                    db.setParamDa("@PATIENT_NO", XCM.clsDB.Enum_dbType.STRING)
                     db.setParamDa("@HSP_HISTORY_NO")
                     db.setParamDa("@CH_NO")
                     db.setValDa("@PATIENT_NO", sPATIENT_NO)
@@ -909,7 +909,7 @@ Public Class MAX030R020
     ''' </summary>
     Private Sub GetMTI_WARD_CHK3(ByRef db As clsDB)
 
-        logEx(XCM.clsSysMst.logLevel.infoLevel, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "GetMTI_WARD_CHK3", CST_LOG_PRODUCT, CST_LOG_CLASS, "病棟開始日が前の病棟の病棟終了日より過去のチェック Start")   'Ver.3.3.0 2015.11.16
+        logEx(XCM.clsSysMst.logLevel.logNML, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "GetMTI_WARD_CHK3", CST_LOG_PRODUCT, CST_LOG_CLASS, "病棟開始日が前の病棟の病棟終了日より過去のチェック Start")   'Ver.3.3.0 2015.11.16
 
         Dim tblBase As DataTable = Nothing
         Dim tblSub As DataTable = Nothing
@@ -950,7 +950,7 @@ Public Class MAX030R020
                 If Not String.IsNullOrEmpty(sCH_NO) Then
                     tblSub.Clear()
                     setSQL(db, , Enum_SQLID.SQLID_MTI_WARD_CHK3_CHK5)
-                    db.setParamDa("@PATIENT_NO", XCM.clsDB.SQL_DATA_TYPE.CHAR)
+                    db.setParamDa("@PATIENT_NO", XCM.clsDB.Enum_dbType.STRING)
                     db.setParamDa("@HSP_HISTORY_NO")
                     db.setParamDa("@CH_NO")
                     db.setValDa("@PATIENT_NO", sPATIENT_NO)
@@ -1000,7 +1000,7 @@ Public Class MAX030R020
     ''' </summary>
     Private Sub GetMTI_WARD_CHK5(ByRef db As clsDB)
 
-        logEx(XCM.clsSysMst.logLevel.infoLevel, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "GetMTI_WARD_CHK5", CST_LOG_PRODUCT, CST_LOG_CLASS, "科歴内での病棟前後関係のチェック Start")   'Ver.3.3.0 2015.11.16
+        logEx(XCM.clsSysMst.logLevel.logNML, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "GetMTI_WARD_CHK5", CST_LOG_PRODUCT, CST_LOG_CLASS, "科歴内での病棟前後関係のチェック Start")   'Ver.3.3.0 2015.11.16
 
         Dim tblBase As DataTable = Nothing
         Dim tblSub As DataTable = Nothing
@@ -1044,7 +1044,7 @@ Public Class MAX030R020
                 If Not String.IsNullOrEmpty(sCH_NO) Then
                     tblSub.Clear()
                     setSQL(db, , Enum_SQLID.SQLID_MTI_WARD_CHK3_CHK5)
-                    db.setParamDa("@PATIENT_NO", XCM.clsDB.SQL_DATA_TYPE.CHAR)
+                    db.setParamDa("@PATIENT_NO", XCM.clsDB.Enum_dbType.STRING)
                     db.setParamDa("@HSP_HISTORY_NO")
                     db.setParamDa("@CH_NO")
                     db.setValDa("@PATIENT_NO", sPATIENT_NO)
@@ -1122,7 +1122,7 @@ Public Class MAX030R020
     ''' <param name="prcId">SQL分岐ID</param>
     Private Sub setSQL(ByRef db As clsDB, Optional ByRef sql As String = Nothing, Optional ByVal prcId As Integer = 0)
 
-        logEx(XCM.clsSysMst.logLevel.infoLevel, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "setSQL", CST_LOG_PRODUCT, CST_LOG_CLASS, "SQL文作成 Start")   'Ver.3.3.0 2015.11.16
+        logEx(XCM.clsSysMst.logLevel.logNML, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "setSQL", CST_LOG_PRODUCT, CST_LOG_CLASS, "SQL文作成 Start")   'Ver.3.3.0 2015.11.16
 
         Dim strWhere As String = Nothing
         Try
@@ -1175,7 +1175,7 @@ Public Class MAX030R020
                             True)
                     ' @FIXED_CD is bound as CHAR with the value 1 in all four SUB queries. Only
                     ' stays whose joined code row carries that fixed code come through.
-                    db.setParamDa("@FIXED_CD", XCM.clsDB.SQL_DATA_TYPE.CHAR)
+                    db.setParamDa("@FIXED_CD", XCM.clsDB.Enum_dbType.STRING)
                     db.setValDa("@FIXED_CD", 1)
 
                 Case Enum_SQLID.SQLID_MTI_CH_CHK1_SUB2
@@ -1210,7 +1210,7 @@ Public Class MAX030R020
                     If System.Diagnostics.Debugger.IsAttached Then
                         Debug.Print(sql)
                     End If
-                    db.setParamDa("@FIXED_CD", XCM.clsDB.SQL_DATA_TYPE.CHAR)
+                    db.setParamDa("@FIXED_CD", XCM.clsDB.Enum_dbType.STRING)
                     db.setValDa("@FIXED_CD", 1)
 
                 Case Enum_SQLID.SQLID_MTI_CH_CHK2_SUB1
@@ -1246,7 +1246,7 @@ Public Class MAX030R020
                             "				MTM_OUT_HSP_CNL.FIXED_CD = @FIXED_CD " & _
                             "	{0}", _
                             True)
-                    db.setParamDa("@FIXED_CD", XCM.clsDB.SQL_DATA_TYPE.CHAR)
+                    db.setParamDa("@FIXED_CD", XCM.clsDB.Enum_dbType.STRING)
                     db.setValDa("@FIXED_CD", 1)
 
                 Case Enum_SQLID.SQLID_MTI_CH_CHK2_SUB2
@@ -1278,7 +1278,7 @@ Public Class MAX030R020
                     If System.Diagnostics.Debugger.IsAttached Then
                         Debug.Print(sql)
                     End If
-                    db.setParamDa("@FIXED_CD", XCM.clsDB.SQL_DATA_TYPE.CHAR)
+                    db.setParamDa("@FIXED_CD", XCM.clsDB.Enum_dbType.STRING)
                     db.setValDa("@FIXED_CD", 1)
 
                 ' Every INSERT...SELECT in this method relies on column order because no column
@@ -1320,9 +1320,9 @@ Public Class MAX030R020
                             "		MTI_CH.START_DT < MTI_HSP.HSP_DT " & _
                             "		{0}", _
                             False)
-                    db.setParam("@HOST_NM", XCM.clsDB.SQL_DATA_TYPE.CHAR)
-                    db.setParam("@LASTUPDUSER_CD", XCM.clsDB.SQL_DATA_TYPE.CHAR)
-                    db.setParam("@LASTUPD_DT", XCM.clsDB.SQL_DATA_TYPE.DATETIME)
+                    db.setParam("@HOST_NM", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@LASTUPDUSER_CD", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@LASTUPD_DT", XCM.clsDB.Enum_dbType.DATE)
                     ' @HOST_NM tags each inserted row with this workstation, so the count and the
                     ' delete in exeReport see only its own rows.
                     db.setVal("@HOST_NM", XCM.clsConst.CST_HOST_NM)
@@ -1365,9 +1365,9 @@ Public Class MAX030R020
                             "		MTI_CH.END_DT > MTI_HSP.OUT_HSP_DT " & _
                             "		{0}", _
                             False)
-                    db.setParam("@HOST_NM", XCM.clsDB.SQL_DATA_TYPE.CHAR)
-                    db.setParam("@LASTUPDUSER_CD", XCM.clsDB.SQL_DATA_TYPE.CHAR)
-                    db.setParam("@LASTUPD_DT", XCM.clsDB.SQL_DATA_TYPE.DATETIME)
+                    db.setParam("@HOST_NM", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@LASTUPDUSER_CD", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@LASTUPD_DT", XCM.clsDB.Enum_dbType.DATE)
                     db.setVal("@HOST_NM", XCM.clsConst.CST_HOST_NM)
                     db.setVal("@LASTUPDUSER_CD", XCM.clsSysMst.getLoginId)
                     db.setVal("@LASTUPD_DT", Date.Now)
@@ -1461,9 +1461,9 @@ Public Class MAX030R020
                     End If
 
                     setSubSqlIns(db, sql)
-                    db.setParam("@HOST_NM", XCM.clsDB.SQL_DATA_TYPE.CHAR)
-                    db.setParam("@LASTUPDUSER_CD", XCM.clsDB.SQL_DATA_TYPE.CHAR)
-                    db.setParam("@LASTUPD_DT", XCM.clsDB.SQL_DATA_TYPE.DATETIME)
+                    db.setParam("@HOST_NM", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@LASTUPDUSER_CD", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@LASTUPD_DT", XCM.clsDB.Enum_dbType.DATE)
                     db.setVal("@HOST_NM", XCM.clsConst.CST_HOST_NM)
                     db.setVal("@LASTUPDUSER_CD", XCM.clsSysMst.getLoginId)
                     db.setVal("@LASTUPD_DT", Date.Now)
@@ -1555,9 +1555,9 @@ Public Class MAX030R020
                     End If
 
                     setSubSqlIns(db, sql)
-                    db.setParam("@HOST_NM", XCM.clsDB.SQL_DATA_TYPE.CHAR)
-                    db.setParam("@LASTUPDUSER_CD", XCM.clsDB.SQL_DATA_TYPE.CHAR)
-                    db.setParam("@LASTUPD_DT", XCM.clsDB.SQL_DATA_TYPE.DATETIME)
+                    db.setParam("@HOST_NM", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@LASTUPDUSER_CD", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@LASTUPD_DT", XCM.clsDB.Enum_dbType.DATE)
                     db.setVal("@HOST_NM", XCM.clsConst.CST_HOST_NM)
                     db.setVal("@LASTUPDUSER_CD", XCM.clsSysMst.getLoginId)
                     db.setVal("@LASTUPD_DT", Date.Now)
@@ -1638,9 +1638,9 @@ Public Class MAX030R020
                             "		MTI_WARD.WARD_START_DT < MTI_CH.START_DT " & _
                             "		{0}", _
                             False)
-                    db.setParam("@HOST_NM", XCM.clsDB.SQL_DATA_TYPE.CHAR)
-                    db.setParam("@LASTUPDUSER_CD", XCM.clsDB.SQL_DATA_TYPE.CHAR)
-                    db.setParam("@LASTUPD_DT", XCM.clsDB.SQL_DATA_TYPE.DATETIME)
+                    db.setParam("@HOST_NM", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@LASTUPDUSER_CD", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@LASTUPD_DT", XCM.clsDB.Enum_dbType.DATE)
                     db.setVal("@HOST_NM", XCM.clsConst.CST_HOST_NM)
                     db.setVal("@LASTUPDUSER_CD", XCM.clsSysMst.getLoginId)
                     db.setVal("@LASTUPD_DT", Date.Now)
@@ -1688,9 +1688,9 @@ Public Class MAX030R020
                             "		MTI_WARD.WARD_END_DT > MTI_CH.END_DT " & _
                             "		{0}", _
                             False)
-                    db.setParam("@HOST_NM", XCM.clsDB.SQL_DATA_TYPE.CHAR)
-                    db.setParam("@LASTUPDUSER_CD", XCM.clsDB.SQL_DATA_TYPE.CHAR)
-                    db.setParam("@LASTUPD_DT", XCM.clsDB.SQL_DATA_TYPE.DATETIME)
+                    db.setParam("@HOST_NM", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@LASTUPDUSER_CD", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@LASTUPD_DT", XCM.clsDB.Enum_dbType.DATE)
                     db.setVal("@HOST_NM", XCM.clsConst.CST_HOST_NM)
                     db.setVal("@LASTUPDUSER_CD", XCM.clsSysMst.getLoginId)
                     db.setVal("@LASTUPD_DT", Date.Now)
@@ -1758,9 +1758,9 @@ Public Class MAX030R020
                             "		MTI_WARD.WARD_START_DT > MTI_WARD.WARD_END_DT " & _
                             "		{0}", _
                             False)
-                    db.setParam("@HOST_NM", XCM.clsDB.SQL_DATA_TYPE.CHAR)
-                    db.setParam("@LASTUPDUSER_CD", XCM.clsDB.SQL_DATA_TYPE.CHAR)
-                    db.setParam("@LASTUPD_DT", XCM.clsDB.SQL_DATA_TYPE.DATETIME)
+                    db.setParam("@HOST_NM", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@LASTUPDUSER_CD", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@LASTUPD_DT", XCM.clsDB.Enum_dbType.DATE)
                     db.setVal("@HOST_NM", XCM.clsConst.CST_HOST_NM)
                     db.setVal("@LASTUPDUSER_CD", XCM.clsSysMst.getLoginId)
                     db.setVal("@LASTUPD_DT", Date.Now)
@@ -1807,9 +1807,9 @@ Public Class MAX030R020
                             "		MTI_EMERGENCY.ENTERING_DT < MTI_CH.START_DT " & _
                             "		{0}", _
                             False)
-                    db.setParam("@HOST_NM", XCM.clsDB.SQL_DATA_TYPE.CHAR)
-                    db.setParam("@LASTUPDUSER_CD", XCM.clsDB.SQL_DATA_TYPE.CHAR)
-                    db.setParam("@LASTUPD_DT", XCM.clsDB.SQL_DATA_TYPE.DATETIME)
+                    db.setParam("@HOST_NM", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@LASTUPDUSER_CD", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@LASTUPD_DT", XCM.clsDB.Enum_dbType.DATE)
                     db.setVal("@HOST_NM", XCM.clsConst.CST_HOST_NM)
                     db.setVal("@LASTUPDUSER_CD", XCM.clsSysMst.getLoginId)
                     db.setVal("@LASTUPD_DT", Date.Now)
@@ -1856,9 +1856,9 @@ Public Class MAX030R020
                             "		MTI_EMERGENCY.LEAVING_DT > MTI_CH.END_DT " & _
                             "		{0}", _
                             False)
-                    db.setParam("@HOST_NM", XCM.clsDB.SQL_DATA_TYPE.CHAR)
-                    db.setParam("@LASTUPDUSER_CD", XCM.clsDB.SQL_DATA_TYPE.CHAR)
-                    db.setParam("@LASTUPD_DT", XCM.clsDB.SQL_DATA_TYPE.DATETIME)
+                    db.setParam("@HOST_NM", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@LASTUPDUSER_CD", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@LASTUPD_DT", XCM.clsDB.Enum_dbType.DATE)
                     db.setVal("@HOST_NM", XCM.clsConst.CST_HOST_NM)
                     db.setVal("@LASTUPDUSER_CD", XCM.clsSysMst.getLoginId)
                     db.setVal("@LASTUPD_DT", Date.Now)
@@ -1951,9 +1951,9 @@ Public Class MAX030R020
                                 "		{0}", _
                                 False)
                     End If
-                    db.setParam("@HOST_NM", XCM.clsDB.SQL_DATA_TYPE.CHAR)
-                    db.setParam("@LASTUPDUSER_CD", XCM.clsDB.SQL_DATA_TYPE.CHAR)
-                    db.setParam("@LASTUPD_DT", XCM.clsDB.SQL_DATA_TYPE.DATETIME)
+                    db.setParam("@HOST_NM", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@LASTUPDUSER_CD", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@LASTUPD_DT", XCM.clsDB.Enum_dbType.DATE)
                     db.setVal("@HOST_NM", XCM.clsConst.CST_HOST_NM)
                     db.setVal("@LASTUPDUSER_CD", XCM.clsSysMst.getLoginId)
                     db.setVal("@LASTUPD_DT", Date.Now)
@@ -2043,9 +2043,9 @@ Public Class MAX030R020
                                 "		{0}", _
                                 False)
                     End If
-                    db.setParam("@HOST_NM", XCM.clsDB.SQL_DATA_TYPE.CHAR)
-                    db.setParam("@LASTUPDUSER_CD", XCM.clsDB.SQL_DATA_TYPE.CHAR)
-                    db.setParam("@LASTUPD_DT", XCM.clsDB.SQL_DATA_TYPE.DATETIME)
+                    db.setParam("@HOST_NM", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@LASTUPDUSER_CD", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@LASTUPD_DT", XCM.clsDB.Enum_dbType.DATE)
                     db.setVal("@HOST_NM", XCM.clsConst.CST_HOST_NM)
                     db.setVal("@LASTUPDUSER_CD", XCM.clsSysMst.getLoginId)
                     db.setVal("@LASTUPD_DT", Date.Now)
@@ -2134,7 +2134,7 @@ Public Class MAX030R020
                         ByVal sql As String, _
                         Optional ByVal condFlg As Boolean = False)
 
-        logEx(XCM.clsSysMst.logLevel.infoLevel, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "setSubSql", CST_LOG_PRODUCT, CST_LOG_CLASS, "SQL文作成 Start")   'Ver.3.3.0 2015.11.16
+        logEx(XCM.clsSysMst.logLevel.logNML, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "setSubSql", CST_LOG_PRODUCT, CST_LOG_CLASS, "SQL文作成 Start")   'Ver.3.3.0 2015.11.16
 
         Dim strSubSet As String = Nothing
         Try
@@ -2172,7 +2172,7 @@ Public Class MAX030R020
         ' This is the counterpart of setSubSql for INSERT...SELECT statements run through
         ' execNonQuery, using setSQL and setDbParam. Any literal brace in a template would be read
         ' by String.Format as a placeholder.
-        logEx(XCM.clsSysMst.logLevel.infoLevel, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "setSubSql", CST_LOG_PRODUCT, CST_LOG_CLASS, "SQL文作成 Start")   'Ver.3.3.0 2015.11.16
+        logEx(XCM.clsSysMst.logLevel.logNML, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "setSubSql", CST_LOG_PRODUCT, CST_LOG_CLASS, "SQL文作成 Start")   'Ver.3.3.0 2015.11.16
 
         Dim strSubSet As String = Nothing
         Try
@@ -2219,27 +2219,27 @@ Public Class MAX030R020
         ' This writes one flagged stay. Callers pass Nothing for sCODE, sRECORD_MNGSTATUS_CD and
         ' sREG_PERSON_CD. The GET_BASE checks pass CH_NO as a string, which is converted
         ' implicitly, and they only call with a non-empty CH_NO.
-        logEx(XCM.clsSysMst.logLevel.infoLevel, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "InsMTW_CHK_OBJECT", CST_LOG_PRODUCT, CST_LOG_CLASS, "『TW_チェック対象一覧』テーブルへ帳票出力用データ格納 Start")   'Ver.3.3.0 2015.11.16
+        logEx(XCM.clsSysMst.logLevel.logNML, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "InsMTW_CHK_OBJECT", CST_LOG_PRODUCT, CST_LOG_CLASS, "『TW_チェック対象一覧』テーブルへ帳票出力用データ格納 Start")   'Ver.3.3.0 2015.11.16
 
         Try
 
             ' The statement and all fourteen parameters are rebuilt for every flagged row, and
             ' getSearch is called again each time.
             setSQL(db, , Enum_SQLID.SQLID_INS_MTW_CHK_OBJECT)
-            db.setParam("@HOST_NM", XCM.clsDB.SQL_DATA_TYPE.CHAR)
-            db.setParam("@PATIENT_NO", XCM.clsDB.SQL_DATA_TYPE.CHAR)   '患者番号 
+            db.setParam("@HOST_NM", XCM.clsDB.Enum_dbType.STRING)
+            db.setParam("@PATIENT_NO", XCM.clsDB.Enum_dbType.STRING)   '患者番号 
             db.setParam("@HSP_HISTORY_NO")
             db.setParam("@CH_NO")
-            db.setParam("@BYOREKI_NO", XCM.clsDB.SQL_DATA_TYPE.CHAR)  '@BYOREKI_NO 
-            db.setParam("@PATIENT_NM", XCM.clsDB.SQL_DATA_TYPE.CHAR)  '漢字氏名
-            db.setParam("@DEPT_CD", XCM.clsDB.SQL_DATA_TYPE.CHAR)  '診療科コード
-            db.setParam("@DOCTOR_CD", XCM.clsDB.SQL_DATA_TYPE.CHAR)  '主治医コード
-            db.setParam("@END_DT", XCM.clsDB.SQL_DATA_TYPE.DATETIME)  '科歴終了日
-            db.setParam("@CODE", XCM.clsDB.SQL_DATA_TYPE.CHAR)  'コード(2：術前、4：術後)
-            db.setParam("@RECORD_MNGSTATUS_CD ", XCM.clsDB.SQL_DATA_TYPE.CHAR)  'カルテ管理状態コード
-            db.setParam("@REG_PERSON_CD", XCM.clsDB.SQL_DATA_TYPE.CHAR)  '登録者
-            db.setParam("@LASTUPDUSER_CD", XCM.clsDB.SQL_DATA_TYPE.CHAR)
-            db.setParam("@LASTUPD_DT", XCM.clsDB.SQL_DATA_TYPE.DATETIME)
+            db.setParam("@BYOREKI_NO", XCM.clsDB.Enum_dbType.STRING)  '@BYOREKI_NO 
+            db.setParam("@PATIENT_NM", XCM.clsDB.Enum_dbType.STRING)  '漢字氏名
+            db.setParam("@DEPT_CD", XCM.clsDB.Enum_dbType.STRING)  '診療科コード
+            db.setParam("@DOCTOR_CD", XCM.clsDB.Enum_dbType.STRING)  '主治医コード
+            db.setParam("@END_DT", XCM.clsDB.Enum_dbType.DATE)  '科歴終了日
+            db.setParam("@CODE", XCM.clsDB.Enum_dbType.STRING)  'コード(2：術前、4：術後)
+            db.setParam("@RECORD_MNGSTATUS_CD ", XCM.clsDB.Enum_dbType.STRING)  'カルテ管理状態コード
+            db.setParam("@REG_PERSON_CD", XCM.clsDB.Enum_dbType.STRING)  '登録者
+            db.setParam("@LASTUPDUSER_CD", XCM.clsDB.Enum_dbType.STRING)
+            db.setParam("@LASTUPD_DT", XCM.clsDB.Enum_dbType.DATE)
 
             db.setVal("@HOST_NM", XCM.clsConst.CST_HOST_NM)
             db.setVal("@PATIENT_NO", sPATIENT_NO)
@@ -2275,7 +2275,7 @@ Public Class MAX030R020
 
         ' The header is built from the title and subtitle split in exeReport, the condition text
         ' and the ENV0001 setting.
-        logEx(XCM.clsSysMst.logLevel.infoLevel, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "getHeaderData", CST_LOG_PRODUCT, CST_LOG_CLASS, "ヘッダ情報編集 START")   'Ver.3.3.0 2015.11.16
+        logEx(XCM.clsSysMst.logLevel.logNML, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, "getHeaderData", CST_LOG_PRODUCT, CST_LOG_CLASS, "ヘッダ情報編集 START")   'Ver.3.3.0 2015.11.16
 
         Dim header As datHeader = Nothing
         Try

@@ -5,7 +5,7 @@ Partial Public Class MAX050F010
     Inherits MAX.MAX000F010
 
     Private Sub MAX050F010_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-        log(clsSysMst.logLevel.INFO, "MAX050F010_Load", "矛盾データ削除画面＿初期設定 Start")
+        log(clsSysMst.logLevel.logNML, "MAX050F010_Load", "矛盾データ削除画面＿初期設定 Start")
 
         ' Element 0 stays Nothing because the labels are indexed directly by the Enum_TBLID value,
         ' so the first table must have the value 1 or lblDsp(enumCd) dereferences Nothing. A new
@@ -45,7 +45,7 @@ Partial Public Class MAX050F010
     End Sub
 
     Private Sub MAX050F010_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        log(clsSysMst.logLevel.INFO, "MAX050F010_FormClosing", "矛盾データ削除画面＿閉じる Start")
+        log(clsSysMst.logLevel.logNML, "MAX050F010_FormClosing", "矛盾データ削除画面＿閉じる Start")
 
         Try
             FormClosingProc(False)
@@ -64,7 +64,7 @@ Partial Public Class MAX050F010
     End Sub
 
     Private Sub btn001MAX050F010_Click(sender As System.Object, e As System.EventArgs) Handles btn001MAX050F010.Click
-        log(clsSysMst.logLevel.INFO, "btn001MAX050F010_Click", "確認ボタンクリック Start")
+        log(clsSysMst.logLevel.logNML, "btn001MAX050F010_Click", "確認ボタンクリック Start")
 
         Try
             ' The cursor is restored in Finally, so an error in SelProc does not leave the wait
@@ -87,7 +87,7 @@ Partial Public Class MAX050F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub SelData()
-        log(clsSysMst.logLevel.DEBUG, "SelData", "データ検索処理 Start")
+        log(clsSysMst.logLevel.logDBG, "SelData", "データ検索処理 Start")
 
         ' -1 means no count was obtained, matching the result of GetSelData when its query returns
         ' no row.
@@ -150,7 +150,7 @@ Partial Public Class MAX050F010
     ''' <param name="tblId"></param>
     ''' <remarks></remarks>
     Private Function GetSelData(ByRef db As clsDB, ByVal tblId As Integer) As Integer
-        log(clsSysMst.logLevel.DEBUG, "GetSelData", "データ検索SQL実行処理 Start")
+        log(clsSysMst.logLevel.logDBG, "GetSelData", "データ検索SQL実行処理 Start")
 
         Dim objData As ArrayList = Nothing
         Dim ret As Integer = -1
@@ -184,7 +184,7 @@ Partial Public Class MAX050F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub DelData()
-        log(clsSysMst.logLevel.DEBUG, "DelData", "データ削除処理 Start")
+        log(clsSysMst.logLevel.logDBG, "DelData", "データ削除処理 Start")
 
         Dim findCNT As Integer
 
@@ -195,7 +195,7 @@ Partial Public Class MAX050F010
             Using db As New clsDB(clsSysMst.ctlConfigData, False)
                 Try
                     'トランザクション処理開始
-                    db.ctlTran(clsDB.emCommand.BEGIN_, False)
+                    db.ctlTran(clsDB.Enum_TranCtl.tranStart, False)
 
                     Dim enumArr As String() = [Enum].GetNames(GetType(Enum_TBLID))
                     Dim enumName As String
@@ -238,7 +238,7 @@ Partial Public Class MAX050F010
                     Next enumName
 
                     'コミット処理
-                    db.ctlTran(clsDB.emCommand.COMMIT_, False)
+                    db.ctlTran(clsDB.Enum_TranCtl.tranCom, False)
 
                 Catch ex As Exception
                     Throw
@@ -247,7 +247,7 @@ Partial Public Class MAX050F010
                     'トランザクションIDが設定されていれば、ロールバック処理を実行します。
                     '※トランザクションIDの制御は処理中にて行って下さい。
                     If db.statTran() Then
-                        db.ctlTran(clsDB.emCommand.ROLLBACK_, False)
+                        db.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                     End If
 
                     '開いているメッセージ子画面を解放します。
@@ -267,7 +267,7 @@ Partial Public Class MAX050F010
     ''' <param name="tblId"></param>
     ''' <remarks></remarks>
     Private Function ExeDelData(ByRef db As clsDB, ByVal tblId As Integer) As Integer
-        log(clsSysMst.logLevel.DEBUG, "ExeDelData", "データ削除SQL実行処理 Start")
+        log(clsSysMst.logLevel.logDBG, "ExeDelData", "データ削除SQL実行処理 Start")
 
         Dim retu As Integer = -1
 
@@ -293,7 +293,7 @@ Partial Public Class MAX050F010
     ''' <param name="tblId"></param>
     ''' <remarks></remarks>
     Private Function CsvData(ByRef db As clsDB, ByVal tblId As Integer) As Integer
-        log(clsSysMst.logLevel.DEBUG, "CsvData", "CSVデータ取得処理 Start")
+        log(clsSysMst.logLevel.logDBG, "CsvData", "CSVデータ取得処理 Start")
 
         Dim objData As ArrayList = Nothing
         Dim ret As Integer = -1
@@ -333,7 +333,7 @@ Partial Public Class MAX050F010
     ''' <param name="tbl"></param>
     ''' <remarks></remarks>
     Private Function GetSQL(prcId As Integer, tbl As Integer) As String
-        log(clsSysMst.logLevel.DEBUG, "GetSQL", "SQL文作成 Start")
+        log(clsSysMst.logLevel.logDBG, "GetSQL", "SQL文作成 Start")
 
         Try
             ' 1 builds the count query, 2 the CSV export query and 3 the delete query. Any other

@@ -79,7 +79,7 @@ Partial Public Class MAX050F010
     Private Sub exePutCsv(ByVal tbl As Integer, ByVal rec As ArrayList, ByVal typ As Type)
         '*-------------------------------------------------------------------------------
         'ログ出力
-        log(XCM.clsSysMst.logLevel.DEBUG, "exePutCsv", "CSV出力処理 Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "exePutCsv", "CSV出力処理 Start")
         '*-------------------------------------------------------------------------------
         '*ローカル変数定義
         '*-------------------------------------------------------------------------------
@@ -192,7 +192,7 @@ Partial Public Class MAX050F010
     Protected Overrides Sub SelProc()
         '*-------------------------------------------------------------------------------
         'ログ出力
-        log(XCM.clsSysMst.logLevel.DEBUG, "SelProc", "検索処理 Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "SelProc", "検索処理 Start")
         '*-------------------------------------------------------------------------------
 
         Try
@@ -221,7 +221,7 @@ Partial Public Class MAX050F010
     Protected Overrides Sub UpdProc()
         '*-------------------------------------------------------------------------------
         'ログ出力
-        log(XCM.clsSysMst.logLevel.DEBUG, "UpdProc", "削除処理 Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "UpdProc", "削除処理 Start")
         '*-------------------------------------------------------------------------------
 
         Try
@@ -283,7 +283,7 @@ Partial Public Class MAX050F010
     Public Overrides Function F11KeyProc() As Boolean
         '*-------------------------------------------------------------------------------
         'ログ出力
-        log(XCM.clsSysMst.logLevel.INFO, "F11KeyProc", "Ｆ１１キー押下 Start")
+        log(XCM.clsSysMst.logLevel.logNML, "F11KeyProc", "Ｆ１１キー押下 Start")
         '*-------------------------------------------------------------------------------
 
         Try

@@ -151,10 +151,10 @@ Public Class MAX060F010
 
     '検索項目
     Private ReadOnly clsScInpCommon() As datSearchInput = {
-        New datSearchInput("chk003MAX060F010", CST_TABLECD_MTI_MED_COST_DETAILS, CST_DATA_CAPTURE_DT, clsSearch.ENUM_SEARCH_TYPE.Range, {New datSearchInput.clsLinkControls("dte004MAX060F010", clsSearch.ENUM_SQL_CTYPE.Start, clsDB.Enum_dbType.DbTypeDate), New datSearchInput.clsLinkControls("dte006MAX060F010", clsSearch.ENUM_SQL_CTYPE.Last, clsDB.Enum_dbType.DbTypeDate)}),
-        New datSearchInput("chk007MAX060F010", CST_TABLECD_MTI_MED_COST_DETAILS, CST_MED_COST_DATE, clsSearch.ENUM_SEARCH_TYPE.Range, {New datSearchInput.clsLinkControls("dte008MAX060F010", clsSearch.ENUM_SQL_CTYPE.Start, clsDB.Enum_dbType.DbTypeDate), New datSearchInput.clsLinkControls("dte010MAX060F010", clsSearch.ENUM_SQL_CTYPE.Last, clsDB.Enum_dbType.DbTypeDate)}),
-        New datSearchInput("chk011MAX060F010", CST_TABLECD_MTI_MED_COST_DETAILS, CST_PATIENT_NO, clsSearch.ENUM_SEARCH_TYPE.Range, {New datSearchInput.clsLinkControls("msk012MAX060F010", clsSearch.ENUM_SQL_CTYPE.Start, clsDB.Enum_dbType.DbTypeString), New datSearchInput.clsLinkControls("msk014MAX060F010", clsSearch.ENUM_SQL_CTYPE.Last, clsDB.Enum_dbType.DbTypeString)}),
-        New datSearchInput("chk015MAX060F010", CST_TABLECD_MTI_MED_COST_DETAILS, CST_MNG_NO, clsSearch.ENUM_SEARCH_TYPE.Range, {New datSearchInput.clsLinkControls("num016MAX060F010", clsSearch.ENUM_SQL_CTYPE.Start, clsDB.Enum_dbType.DbTypeNumber), New datSearchInput.clsLinkControls("num018MAX060F010", clsSearch.ENUM_SQL_CTYPE.Last, clsDB.Enum_dbType.DbTypeNumber)})
+        New datSearchInput("chk003MAX060F010", CST_TABLECD_MTI_MED_COST_DETAILS, CST_DATA_CAPTURE_DT, clsSearch.ENUM_SEARCH_TYPE.Range, {New datSearchInput.clsLinkControls("dte004MAX060F010", clsSearch.ENUM_SQL_CTYPE.Start, clsDB.Enum_dbType.DATE), New datSearchInput.clsLinkControls("dte006MAX060F010", clsSearch.ENUM_SQL_CTYPE.Last, clsDB.Enum_dbType.DATE)}),
+        New datSearchInput("chk007MAX060F010", CST_TABLECD_MTI_MED_COST_DETAILS, CST_MED_COST_DATE, clsSearch.ENUM_SEARCH_TYPE.Range, {New datSearchInput.clsLinkControls("dte008MAX060F010", clsSearch.ENUM_SQL_CTYPE.Start, clsDB.Enum_dbType.DATE), New datSearchInput.clsLinkControls("dte010MAX060F010", clsSearch.ENUM_SQL_CTYPE.Last, clsDB.Enum_dbType.DATE)}),
+        New datSearchInput("chk011MAX060F010", CST_TABLECD_MTI_MED_COST_DETAILS, CST_PATIENT_NO, clsSearch.ENUM_SEARCH_TYPE.Range, {New datSearchInput.clsLinkControls("msk012MAX060F010", clsSearch.ENUM_SQL_CTYPE.Start, clsDB.Enum_dbType.STRING), New datSearchInput.clsLinkControls("msk014MAX060F010", clsSearch.ENUM_SQL_CTYPE.Last, clsDB.Enum_dbType.STRING)}),
+        New datSearchInput("chk015MAX060F010", CST_TABLECD_MTI_MED_COST_DETAILS, CST_MNG_NO, clsSearch.ENUM_SEARCH_TYPE.Range, {New datSearchInput.clsLinkControls("num016MAX060F010", clsSearch.ENUM_SQL_CTYPE.Start, clsDB.Enum_dbType.INTEGER), New datSearchInput.clsLinkControls("num018MAX060F010", clsSearch.ENUM_SQL_CTYPE.Last, clsDB.Enum_dbType.INTEGER)})
     }
 
 #End Region
@@ -167,7 +167,7 @@ Public Class MAX060F010
     ''' cancelled.
     ''' </summary>
     Private Sub MAX060F010_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        log(clsSysMst.logLevel.Info, "MAX060F010_Load", "医療費明細情報削除画面＿初期設定 Start")
+        log(clsSysMst.logLevel.logNML, "MAX060F010_Load", "医療費明細情報削除画面＿初期設定 Start")
 
         Try
             cliGridSort = New clsGridSort
@@ -198,7 +198,7 @@ Public Class MAX060F010
     ''' <remarks></remarks>
     Private Sub MAX060F010_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' Releases the helpers whatever FormClosingProc does; cliSearch is the only one disposed.
-        log(clsSysMst.logLevel.Info, "MAX060F010_FormClosing", "医療費明細情報削除画面＿閉じる Start")
+        log(clsSysMst.logLevel.logNML, "MAX060F010_FormClosing", "医療費明細情報削除画面＿閉じる Start")
 
         Try
             FormClosingProc(False)
@@ -225,7 +225,7 @@ Public Class MAX060F010
     Private Sub msk012MAX060F010_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles msk012MAX060F010.Validated
 
 
-        log(clsSysMst.logLevel.Info, "msk012MAX060F010_Validated", "患者番号From＿フォーカス移動 Start")
+        log(clsSysMst.logLevel.logNML, "msk012MAX060F010_Validated", "患者番号From＿フォーカス移動 Start")
 
         Try
             If Me.msk014MAX060F010.Text.Length = 0 Then
@@ -243,7 +243,7 @@ Public Class MAX060F010
     Private Sub num016MAX060F010_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles num016MAX060F010.Validated
 
 
-        log(clsSysMst.logLevel.Info, "txt016MAX060F010_Validated", "管理番号From＿フォーカス移動 Start")
+        log(clsSysMst.logLevel.logNML, "txt016MAX060F010_Validated", "管理番号From＿フォーカス移動 Start")
 
         Try
             If Me.num018MAX060F010.Text.Length = 0 Then
@@ -259,7 +259,7 @@ Public Class MAX060F010
 
 #Region "ボタンイベント"
     Private Sub btn019MAX060F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn019MAX060F010.Click
-        log(clsSysMst.logLevel.Info, "btn019MAX060F010_Click", "検索ボタンクリック Start")
+        log(clsSysMst.logLevel.logNML, "btn019MAX060F010_Click", "検索ボタンクリック Start")
 
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -273,7 +273,7 @@ Public Class MAX060F010
     End Sub
 
     Private Sub btn024MAX060F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn024MAX060F010.Click
-        log(clsSysMst.logLevel.Info, "btn024MAX060F010_Click", "削除ボタンクリック Start")
+        log(clsSysMst.logLevel.logNML, "btn024MAX060F010_Click", "削除ボタンクリック Start")
 
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -287,7 +287,7 @@ Public Class MAX060F010
     End Sub
 
     Private Sub btn023MAX060F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn023MAX060F010.Click
-        log(clsSysMst.logLevel.Info, "btn023MAX060F010_Click", "クリアボタンクリック Start")
+        log(clsSysMst.logLevel.logNML, "btn023MAX060F010_Click", "クリアボタンクリック Start")
 
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -304,7 +304,7 @@ Public Class MAX060F010
     ''' DataGridCheck does not touch the counter, so the recount must follow it.
     ''' </summary>
     Private Sub btn021MAX060F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn021MAX060F010.Click
-        log(clsSysMst.logLevel.Info, "btn021MAX060F010_Click", "全選択ボタンクリック Start")
+        log(clsSysMst.logLevel.logNML, "btn021MAX060F010_Click", "全選択ボタンクリック Start")
 
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -322,7 +322,7 @@ Public Class MAX060F010
     ''' Same as the select-all button: the counter is refreshed after every tick is cleared.
     ''' </summary>
     Private Sub btn022MAX060F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn022MAX060F010.Click
-        log(clsSysMst.logLevel.Info, "btn022MAX060F010_Click", "全解除ボタンクリック Start")
+        log(clsSysMst.logLevel.logNML, "btn022MAX060F010_Click", "全解除ボタンクリック Start")
 
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -348,7 +348,7 @@ Public Class MAX060F010
     Protected Overridable Sub dgv030MAX060F010_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv030MAX060F010.CellContentClick
         ' Header clicks give a row index of -1 and are ignored; Exit Sub still runs Finally, so
         ' the cursor is restored.
-        log(clsSysMst.logLevel.Info, System.Reflection.MethodBase.GetCurrentMethod().Name, "チェックボックス編集 START")
+        log(clsSysMst.logLevel.logNML, System.Reflection.MethodBase.GetCurrentMethod().Name, "チェックボックス編集 START")
         Try
             Me.Cursor = Cursors.WaitCursor
 
@@ -380,7 +380,7 @@ Public Class MAX060F010
     ''' <remarks></remarks>
     Private Sub dgv030MAX060F010_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles dgv030MAX060F010.MouseUp
 
-        log(clsSysMst.logLevel.Debug, System.Reflection.MethodBase.GetCurrentMethod().Name, "グリットマウスアップ START")
+        log(clsSysMst.logLevel.logDBG, System.Reflection.MethodBase.GetCurrentMethod().Name, "グリットマウスアップ START")
 
         Try
 
@@ -413,7 +413,7 @@ Public Class MAX060F010
     ''' <remarks></remarks>
     Private Sub dgv030MAX060F010_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgv030MAX060F010.ColumnHeaderMouseClick
 
-        log(clsSysMst.logLevel.Info, "dgv030MAX060F010_ColumnHeaderMouseClick", "データグリッドヘッダクリック START")
+        log(clsSysMst.logLevel.logNML, "dgv030MAX060F010_ColumnHeaderMouseClick", "データグリッドヘッダクリック START")
         Dim ht As ArrayList = Nothing
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -465,7 +465,7 @@ Public Class MAX060F010
     ''' <remarks></remarks>
     Private Sub dgv030MAX060F010_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv030MAX060F010.Validated
 
-        log(clsSysMst.logLevel.Info, "dgv030MAX060F010_Validated", "データグリッドフォーカス移動 Start")
+        log(clsSysMst.logLevel.logNML, "dgv030MAX060F010_Validated", "データグリッドフォーカス移動 Start")
         Try
             Me.Cursor = Cursors.WaitCursor
             DataGridCheckCounter()
@@ -491,7 +491,7 @@ Public Class MAX060F010
         ' least one of the four conditions must be ticked, and each ticked condition needs both
         ' ends. Every gap is added to the list, and nextErrForm shows them together instead of
         ' stopping at the first.
-        log(clsSysMst.logLevel.Debug, "ChkData", "入力チェック Start")
+        log(clsSysMst.logLevel.logDBG, "ChkData", "入力チェック Start")
 
         Dim result As Boolean = False
 
@@ -600,7 +600,7 @@ Public Class MAX060F010
         ' Fills dat with the search result and returns its row count. The WHERE parameters are
         ' bound by cliSearch for the same table the clause was built for, and the connection is
         ' closed by Using before the table is bound to the grid.
-        log(clsSysMst.logLevel.Debug, "SelData", "データ検索処理 Start")
+        log(clsSysMst.logLevel.logDBG, "SelData", "データ検索処理 Start")
         Dim intRetCnt As Integer = -1
 
         Try
@@ -619,7 +619,7 @@ Public Class MAX060F010
                 cliSearch.setDbParamDa(db, CST_TABLECD_MTI_MED_COST_DETAILS)
 
                 '--グリッドOnOff
-                db.setParamDa("@SELECTED", clsDB.Enum_dbType.DbTypeNumber)
+                db.setParamDa("@SELECTED", clsDB.Enum_dbType.INTEGER)
                 ' Every row starts unticked; the column exists so that the tick box has a data
                 ' column to bind to.
                 db.setValDa("@SELECTED", 0, False)
@@ -647,7 +647,7 @@ Public Class MAX060F010
         ' leave periods, and summed. Only at the very end are the ticked rows deleted. Any step
         ' that returns False rolls the whole run back, and that includes the work-table rows,
         ' because they were inserted inside the same transaction.
-        log(clsSysMst.logLevel.Debug, "DelData", "データ削除処理 Start")
+        log(clsSysMst.logLevel.logDBG, "DelData", "データ削除処理 Start")
 
         Dim alPatno As ArrayList = Nothing
 
@@ -658,7 +658,7 @@ Public Class MAX060F010
 
                 Try
 
-                    db.ctlTran(clsDB.Enum_Tran.Start, False)
+                    db.ctlTran(clsDB.Enum_TranCtl.tranStart, False)
 
                     '選択された患者を取得する
                     GetPatnoAry(alPatno)
@@ -681,7 +681,7 @@ Public Class MAX060F010
 
                     '明細日付情報のクリア
                     If ClearDetailData(db, alChkStart) = False Then
-                        db.ctlTran(clsDB.Enum_Tran.Rollback, False)
+                        db.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                         Return True
                     End If
 
@@ -698,62 +698,62 @@ Public Class MAX060F010
 
                         '１．医療費明細ワーク作成
                         If CopyDetailData(db, pid) = False Then
-                            db.ctlTran(clsDB.Enum_Tran.Rollback, False)
+                            db.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                             Return True
                         End If
 
                         '２．入院・外泊関連付け（医療費明細）作成
                         If DetailRelationship(db, pid) = False Then
-                            db.ctlTran(clsDB.Enum_Tran.Rollback, False)
+                            db.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                             Return True
                         End If
 
                         '３．対象外データの削除
                         If DelDetailDataNoRel(db, pid) = False Then
-                            db.ctlTran(clsDB.Enum_Tran.Rollback, False)
+                            db.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                             Return True
                         End If
 
                         '医療費情報の削除（準備）
                         If DelMedCostPre(db, pid) = False Then
-                            db.ctlTran(clsDB.Enum_Tran.Rollback, False)
+                            db.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                             Return True
                         End If
 
                         '医療費情報計算
                         If CalcMedCost(db, pid) = False Then
-                            db.ctlTran(clsDB.Enum_Tran.Rollback, False)
+                            db.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                             Return True
                         End If
 
                         '医療費情報の削除（医療費無しのもの）
                         If DelMedCostZero(db, pid) = False Then
-                            db.ctlTran(clsDB.Enum_Tran.Rollback, False)
+                            db.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                             Return True
                         End If
 
                         '９．医療費合計、医療費数の更新
                         If UpdateMedCost(db, pid) = False Then
-                            db.ctlTran(clsDB.Enum_Tran.Rollback, False)
+                            db.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                             Return True
                         End If
                     Next
 
                     'ワークテーブルの削除
                     If DelWrk(db) = False Then
-                        db.ctlTran(clsDB.Enum_Tran.Rollback, False)
+                        db.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                         Return True
                     End If
 
                     'チェックした明細情報の削除
                     If DelDetail(db, alChkStart) = False Then
-                        db.ctlTran(clsDB.Enum_Tran.Rollback, False)
+                        db.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                         Return True
                     End If
 
                     ' Errors recorded during the run do not undo the committed changes; they are
                     ' only shown afterwards.
-                    db.ctlTran(clsDB.Enum_Tran.Commit, False)
+                    db.ctlTran(clsDB.Enum_TranCtl.tranCom, False)
 
                     If getErrCount() > 0 Then
                         ' nextErrForm receives CST_RUNPROC_NAME, and rcvData shows the completion
@@ -772,7 +772,7 @@ Public Class MAX060F010
                     ' Runs on every exit, including exceptions and the early returns above, and
                     ' rolls back only while statTran still reports an open transaction.
                     If db.statTran = True Then
-                        db.ctlTran(clsDB.Enum_Tran.Rollback, False)
+                        db.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                     End If
 
                 End Try
@@ -801,7 +801,7 @@ Public Class MAX060F010
         ' DelDetail, so the recalculation still sees them with zero cost. Rows whose patient
         ' number is in errPtn are left as they are. A result of -1 from execNonQuery counts as
         ' failure; zero rows updated does not.
-        log(clsSysMst.logLevel.Debug, "ClearDetailData", "データグリッドで選択された明細の医療費データをクリア Start")
+        log(clsSysMst.logLevel.logDBG, "ClearDetailData", "データグリッドで選択された明細の医療費データをクリア Start")
 
         Dim blnResult As Boolean = False
 
@@ -830,9 +830,9 @@ Public Class MAX060F010
                         db.setSQL(sql, False)
 
                         '-- 入力パラメータの設定
-                        db.setParam("@PATIENT_NO", clsDB.Enum_dbType.DbTypeString)
-                        db.setParam("@MED_COST_DATE", clsDB.Enum_dbType.DbTypeDate)
-                        db.setParam("@SERIAL_NO", clsDB.Enum_dbType.DbTypeNumber)
+                        db.setParam("@PATIENT_NO", clsDB.Enum_dbType.STRING)
+                        db.setParam("@MED_COST_DATE", clsDB.Enum_dbType.DATE)
+                        db.setParam("@SERIAL_NO", clsDB.Enum_dbType.INTEGER)
 
                         '-- 入力パラメータへ値を設定
                         db.setVal("@PATIENT_NO", strPatNo)
@@ -872,7 +872,7 @@ Public Class MAX060F010
         ' Copies every detail row of the patient, not only the ticked ones, because the totals are
         ' rebuilt from the patient's whole history. The rows already zeroed by ClearDetailData are
         ' copied too, with zero costs.
-        log(clsSysMst.logLevel.Debug, "CopyDetailData", "医療費明細レコードをワークへコピー Start")
+        log(clsSysMst.logLevel.logDBG, "CopyDetailData", "医療費明細レコードをワークへコピー Start")
 
         Dim blnResult As Boolean = False
 
@@ -884,10 +884,10 @@ Public Class MAX060F010
             db.setSQL(sql, False)
 
             '-- 入力パラメータの設定
-            db.setParam("@HOST_NM", clsDB.Enum_dbType.DbTypeString)
-            db.setParam("@PATIENT_NO", clsDB.Enum_dbType.DbTypeString)
-            db.setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.DbTypeString)
-            db.setParam("@LASTUPD_DT", clsDB.Enum_dbType.DbTypeDate)
+            db.setParam("@HOST_NM", clsDB.Enum_dbType.STRING)
+            db.setParam("@PATIENT_NO", clsDB.Enum_dbType.STRING)
+            db.setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.STRING)
+            db.setParam("@LASTUPD_DT", clsDB.Enum_dbType.DATE)
 
             '-- 入力パラメータへ値を設定
             db.setVal("@HOST_NM", clsConst.CST_HOST_NM)
@@ -923,7 +923,7 @@ Public Class MAX060F010
         ' first period whose date range holds its service date, and sets OBJECT_FLG to 1 on that
         ' row. Rows that fall in no period keep their initial values and are deleted by
         ' DelDetailDataNoRel, so their costs reach no total.
-        log(clsSysMst.logLevel.Debug, "DetailRelationship", "医療費明細の関連付け Start")
+        log(clsSysMst.logLevel.logDBG, "DetailRelationship", "医療費明細の関連付け Start")
 
         Dim blnResult As Boolean = False
 
@@ -958,7 +958,7 @@ Public Class MAX060F010
                     GetSQL(sql, Enum_PRCID.PRCID_DEL, Enum_SQLSUBID.SQLSUBID_GET_MTI_HSP)
                     db.setSQL(sql, False)
 
-                    db.setParam("@PATIENT_NO", clsDB.Enum_dbType.DbTypeString)
+                    db.setParam("@PATIENT_NO", clsDB.Enum_dbType.STRING)
                     db.setVal("@PATIENT_NO", strPatNo)
 
                     intRecCnt = db.execQuery(GetType(datMAX060F010_CHECKDATMST_HSP_Rec), resTableHSP, False)
@@ -973,7 +973,7 @@ Public Class MAX060F010
                     GetSQL(sql, Enum_PRCID.PRCID_DEL, Enum_SQLSUBID.SQLSUBID_GET_MTI_CH)
                     db.setSQL(sql, False)
 
-                    db.setParam("@PATIENT_NO", clsDB.Enum_dbType.DbTypeString)
+                    db.setParam("@PATIENT_NO", clsDB.Enum_dbType.STRING)
                     db.setVal("@PATIENT_NO", strPatNo)
 
                     intRecCnt = db.execQuery(GetType(datMAX060F010_CHECKDATMST_CH_Rec), resTableHSP, False)
@@ -992,8 +992,8 @@ Public Class MAX060F010
             GetSQL(sql, Enum_PRCID.PRCID_DEL, Enum_SQLSUBID.SQLSUBID_GET_MTW_MED_COST_INFO)
             db.setSQL(sql, False)
 
-            db.setParam("@HOST_NM", clsDB.Enum_dbType.DbTypeString)
-            db.setParam("@PATIENT_NO", clsDB.Enum_dbType.DbTypeString)
+            db.setParam("@HOST_NM", clsDB.Enum_dbType.STRING)
+            db.setParam("@PATIENT_NO", clsDB.Enum_dbType.STRING)
             db.setVal("@HOST_NM", clsConst.CST_HOST_NM)
             db.setVal("@PATIENT_NO", strPatNo)
 
@@ -1064,12 +1064,12 @@ Public Class MAX060F010
                         GetSQL(sql, Enum_PRCID.PRCID_DEL, Enum_SQLSUBID.SQLSUBID_UPD_MTW_MED_COST_INFO)
                         db.setSQL(sql, False)
 
-                        db.setParam("@HSP_HISTORY_NO", clsDB.Enum_dbType.DbTypeNumber)
-                        db.setParam("@CH_NO", clsDB.Enum_dbType.DbTypeNumber)
-                        db.setParam("@HOST_NM", clsDB.Enum_dbType.DbTypeString)
-                        db.setParam("@PATIENT_NO", clsDB.Enum_dbType.DbTypeString)
-                        db.setParam("@MED_COST_DATE", clsDB.Enum_dbType.DbTypeDate)
-                        db.setParam("@SERIAL_NO", clsDB.Enum_dbType.DbTypeNumber)
+                        db.setParam("@HSP_HISTORY_NO", clsDB.Enum_dbType.INTEGER)
+                        db.setParam("@CH_NO", clsDB.Enum_dbType.INTEGER)
+                        db.setParam("@HOST_NM", clsDB.Enum_dbType.STRING)
+                        db.setParam("@PATIENT_NO", clsDB.Enum_dbType.STRING)
+                        db.setParam("@MED_COST_DATE", clsDB.Enum_dbType.DATE)
+                        db.setParam("@SERIAL_NO", clsDB.Enum_dbType.INTEGER)
 
                         db.setVal("@HSP_HISTORY_NO", intHspNo, False)
                         db.setVal("@CH_NO", intChNo, False)
@@ -1129,7 +1129,7 @@ Public Class MAX060F010
         ' Deletes every work row of this HOST_NM that DetailRelationship did not mark with
         ' OBJECT_FLG 1. This includes rows from earlier patients in the run that matched no
         ' period.
-        log(clsSysMst.logLevel.Debug, "DelDetailDataNoRel", "対象外の医療費明細ワーク削除 Start")
+        log(clsSysMst.logLevel.logDBG, "DelDetailDataNoRel", "対象外の医療費明細ワーク削除 Start")
 
         Dim blnResult As Boolean = False
 
@@ -1141,7 +1141,7 @@ Public Class MAX060F010
             db.setSQL(sql, False)
 
             '-- 入力パラメータの設定
-            db.setParam("@HOST_NM", clsDB.Enum_dbType.DbTypeString)
+            db.setParam("@HOST_NM", clsDB.Enum_dbType.STRING)
 
             '-- 入力パラメータへ値を設定
             db.setVal("@HOST_NM", clsConst.CST_HOST_NM)
@@ -1174,7 +1174,7 @@ Public Class MAX060F010
         ' removes the CH_NO 0 rows of every admission present in the work table. In settings 0, 3
         ' and 4 the second also removes the rows of each leave period present there. Without this
         ' step the inserts would run against existing rows with the same keys.
-        log(clsSysMst.logLevel.Debug, "DelMedCostPre", "医療費の削除（準備） Start")
+        log(clsSysMst.logLevel.logDBG, "DelMedCostPre", "医療費の削除（準備） Start")
 
         Dim blnResult As Boolean = False
 
@@ -1186,7 +1186,7 @@ Public Class MAX060F010
             db.setSQL(sql, False)
 
             '-- 入力パラメータの設定
-            db.setParam("@HOST_NM", clsDB.Enum_dbType.DbTypeString)
+            db.setParam("@HOST_NM", clsDB.Enum_dbType.STRING)
 
             '-- 入力パラメータへ値を設定
             db.setVal("@HOST_NM", clsConst.CST_HOST_NM)
@@ -1208,7 +1208,7 @@ Public Class MAX060F010
                 db.setSQL(sql, False)
 
                 '-- 入力パラメータの設定
-                db.setParam("@HOST_NM", clsDB.Enum_dbType.DbTypeString)
+                db.setParam("@HOST_NM", clsDB.Enum_dbType.STRING)
 
                 '-- 入力パラメータへ値を設定
                 db.setVal("@HOST_NM", clsConst.CST_HOST_NM)
@@ -1244,7 +1244,7 @@ Public Class MAX060F010
         ' then, in settings 0, 3 and 4, it adds an admission-level row summed from the
         ' leave-period rows. The second insert reads the rows the first one just wrote, so the two
         ' must stay in this order.
-        log(clsSysMst.logLevel.Debug, "CalcMedCost", "医療費情報計算 Start")
+        log(clsSysMst.logLevel.logDBG, "CalcMedCost", "医療費情報計算 Start")
 
         Dim blnResult As Boolean = False
 
@@ -1256,11 +1256,11 @@ Public Class MAX060F010
             db.setSQL(sql, False)
 
             '-- 入力パラメータの設定
-            db.setParam("@DATA_CAPTURE_DT", clsDB.Enum_dbType.DbTypeDate)
-            db.setParam("@NEW_REG_DT", clsDB.Enum_dbType.DbTypeDate)
-            db.setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.DbTypeString)
-            db.setParam("@LASTUPD_DT", clsDB.Enum_dbType.DbTypeDate)
-            db.setParam("@HOST_NM", clsDB.Enum_dbType.DbTypeString)
+            db.setParam("@DATA_CAPTURE_DT", clsDB.Enum_dbType.DATE)
+            db.setParam("@NEW_REG_DT", clsDB.Enum_dbType.DATE)
+            db.setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.STRING)
+            db.setParam("@LASTUPD_DT", clsDB.Enum_dbType.DATE)
+            db.setParam("@HOST_NM", clsDB.Enum_dbType.STRING)
 
             '-- 入力パラメータへ値を設定
             db.setVal("@DATA_CAPTURE_DT", Date.Now)
@@ -1286,11 +1286,11 @@ Public Class MAX060F010
                 db.setSQL(sql, False)
 
                 '-- 入力パラメータの設定
-                db.setParam("@DATA_CAPTURE_DT", clsDB.Enum_dbType.DbTypeDate)
-                db.setParam("@NEW_REG_DT", clsDB.Enum_dbType.DbTypeDate)
-                db.setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.DbTypeString)
-                db.setParam("@LASTUPD_DT", clsDB.Enum_dbType.DbTypeDate)
-                db.setParam("@HOST_NM", clsDB.Enum_dbType.DbTypeString)
+                db.setParam("@DATA_CAPTURE_DT", clsDB.Enum_dbType.DATE)
+                db.setParam("@NEW_REG_DT", clsDB.Enum_dbType.DATE)
+                db.setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.STRING)
+                db.setParam("@LASTUPD_DT", clsDB.Enum_dbType.DATE)
+                db.setParam("@HOST_NM", clsDB.Enum_dbType.STRING)
 
                 '-- 入力パラメータへ値を設定
                 db.setVal("@DATA_CAPTURE_DT", Date.Now)
@@ -1328,7 +1328,7 @@ Public Class MAX060F010
         ' an admission or leave period was cleared. This must run before UpdateMedCost. There, the
         ' count is 1 only where a MTI_MED_COST row still exists, so removing the all-zero rows is
         ' what brings the count of such a period back to 0.
-        log(clsSysMst.logLevel.Debug, "DelMedCostZero", "医療費情報の削除（医療費無しのもの） Start")
+        log(clsSysMst.logLevel.logDBG, "DelMedCostZero", "医療費情報の削除（医療費無しのもの） Start")
 
         Dim blnResult As Boolean = False
 
@@ -1340,7 +1340,7 @@ Public Class MAX060F010
             db.setSQL(sql, False)
 
             '-- 入力パラメータの設定
-            db.setParam("@HOST_NM", clsDB.Enum_dbType.DbTypeString)
+            db.setParam("@HOST_NM", clsDB.Enum_dbType.STRING)
 
             '-- 入力パラメータへ値を設定
             db.setVal("@HOST_NM", clsConst.CST_HOST_NM)
@@ -1358,7 +1358,7 @@ Public Class MAX060F010
             db.setSQL(sql, False)
 
             '-- 入力パラメータの設定
-            db.setParam("@HOST_NM", clsDB.Enum_dbType.DbTypeString)
+            db.setParam("@HOST_NM", clsDB.Enum_dbType.STRING)
 
             '-- 入力パラメータへ値を設定
             db.setVal("@HOST_NM", clsConst.CST_HOST_NM)
@@ -1391,7 +1391,7 @@ Public Class MAX060F010
         ' period (settings 0, 3 and 4) that has rows in the work table. The total is the sum of
         ' the cost columns whose item has TOTAL_OBJECT_FLG -1, as built by GetSubSQL. The count is
         ' 1 when the period still has a MTI_MED_COST row and 0 when it does not.
-        log(clsSysMst.logLevel.Debug, "UpdateMedCost", "医療費合計、医療費数の更新 Start")
+        log(clsSysMst.logLevel.logDBG, "UpdateMedCost", "医療費合計、医療費数の更新 Start")
 
         Dim blnResult As Boolean = False
 
@@ -1415,7 +1415,7 @@ Public Class MAX060F010
                     GetSQL(sql, Enum_PRCID.PRCID_DEL, Enum_SQLSUBID.SQLSUBID_SEL_MTI_HSP_COST)
                     db.setSQL(sql, False)
 
-                    db.setParam("@HOST_NM", clsDB.Enum_dbType.DbTypeString)
+                    db.setParam("@HOST_NM", clsDB.Enum_dbType.STRING)
                     db.setVal("@HOST_NM", clsConst.CST_HOST_NM)
                     intRecCnt = db.execQuery(GetType(datMAX060F010_TOTALCOST_Rec), resTable, False)
 
@@ -1433,13 +1433,13 @@ Public Class MAX060F010
 
                         datMAX060F010_TOTALCOST_Recs = CType(resTable(intIdx), datMAX060F010_TOTALCOST_Rec)
 
-                        db.setParam("@PATIENT_NO", clsDB.Enum_dbType.DbTypeString)
-                        db.setParam("@HSP_HISTORY_NO", clsDB.Enum_dbType.DbTypeNumber)
-                        db.setParam("@TOTAL_MED_COST", clsDB.Enum_dbType.DbTypeNumber)
-                        db.setParam("@MED_COST_COUNT", clsDB.Enum_dbType.DbTypeNumber)
-                        db.setParam("@DATA_CAPTURE_DT", clsDB.Enum_dbType.DbTypeDate)
-                        db.setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.DbTypeString)
-                        db.setParam("@LASTUPD_DT", clsDB.Enum_dbType.DbTypeDate)
+                        db.setParam("@PATIENT_NO", clsDB.Enum_dbType.STRING)
+                        db.setParam("@HSP_HISTORY_NO", clsDB.Enum_dbType.INTEGER)
+                        db.setParam("@TOTAL_MED_COST", clsDB.Enum_dbType.INTEGER)
+                        db.setParam("@MED_COST_COUNT", clsDB.Enum_dbType.INTEGER)
+                        db.setParam("@DATA_CAPTURE_DT", clsDB.Enum_dbType.DATE)
+                        db.setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.STRING)
+                        db.setParam("@LASTUPD_DT", clsDB.Enum_dbType.DATE)
 
                         db.setVal("@PATIENT_NO", datMAX060F010_TOTALCOST_Recs.PATIENT_NO)
                         db.setVal("@HSP_HISTORY_NO", datMAX060F010_TOTALCOST_Recs.HSP_HISTORY_NO, False)
@@ -1463,7 +1463,7 @@ Public Class MAX060F010
                     GetSQL(sql, Enum_PRCID.PRCID_DEL, Enum_SQLSUBID.SQLSUBID_SEL_MTI_CH_COST)
                     db.setSQL(sql, False)
 
-                    db.setParam("@HOST_NM", clsDB.Enum_dbType.DbTypeString)
+                    db.setParam("@HOST_NM", clsDB.Enum_dbType.STRING)
                     db.setVal("@HOST_NM", clsConst.CST_HOST_NM)
                     intRecCnt = db.execQuery(GetType(datMAX060F010_TOTALCOST_Rec), resTable, False)
 
@@ -1480,14 +1480,14 @@ Public Class MAX060F010
 
                         datMAX060F010_TOTALCOST_Recs = CType(resTable(intIdx), datMAX060F010_TOTALCOST_Rec)
 
-                        db.setParam("@PATIENT_NO", clsDB.Enum_dbType.DbTypeString)
-                        db.setParam("@HSP_HISTORY_NO", clsDB.Enum_dbType.DbTypeNumber)
-                        db.setParam("@CH_NO", clsDB.Enum_dbType.DbTypeNumber)
-                        db.setParam("@TOTAL_MED_COST", clsDB.Enum_dbType.DbTypeNumber)
-                        db.setParam("@MED_COST_COUNT", clsDB.Enum_dbType.DbTypeNumber)
-                        db.setParam("@DATA_CAPTURE_DT", clsDB.Enum_dbType.DbTypeDate)
-                        db.setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.DbTypeString)
-                        db.setParam("@LASTUPD_DT", clsDB.Enum_dbType.DbTypeDate)
+                        db.setParam("@PATIENT_NO", clsDB.Enum_dbType.STRING)
+                        db.setParam("@HSP_HISTORY_NO", clsDB.Enum_dbType.INTEGER)
+                        db.setParam("@CH_NO", clsDB.Enum_dbType.INTEGER)
+                        db.setParam("@TOTAL_MED_COST", clsDB.Enum_dbType.INTEGER)
+                        db.setParam("@MED_COST_COUNT", clsDB.Enum_dbType.INTEGER)
+                        db.setParam("@DATA_CAPTURE_DT", clsDB.Enum_dbType.DATE)
+                        db.setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.STRING)
+                        db.setParam("@LASTUPD_DT", clsDB.Enum_dbType.DATE)
 
                         db.setVal("@PATIENT_NO", datMAX060F010_TOTALCOST_Recs.PATIENT_NO)
                         db.setVal("@HSP_HISTORY_NO", datMAX060F010_TOTALCOST_Recs.HSP_HISTORY_NO, False)
@@ -1515,9 +1515,9 @@ Public Class MAX060F010
                     GetSQL(sql, Enum_PRCID.PRCID_DEL, Enum_SQLSUBID.SQLSUBID_UPD_MIT_HSP_COST_FR_CH)
                     db.setSQL(sql, False)
 
-                    db.setParam("@HOST_NM", clsDB.Enum_dbType.DbTypeString)
-                    db.setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.DbTypeString)
-                    db.setParam("@LASTUPD_DT", clsDB.Enum_dbType.DbTypeDate)
+                    db.setParam("@HOST_NM", clsDB.Enum_dbType.STRING)
+                    db.setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.STRING)
+                    db.setParam("@LASTUPD_DT", clsDB.Enum_dbType.DATE)
 
                     db.setVal("@LASTUPDUSER_CD", clsSysMst.getLoginId)
                     db.setVal("@LASTUPD_DT", Date.Now)
@@ -1560,7 +1560,7 @@ Public Class MAX060F010
         ' the transaction, so a rollback leaves the work table as it was before the run. Every
         ' work-table statement filters on @HOST_NM = CST_HOST_NM, so rows written under another
         ' HOST_NM are never read, changed or removed here.
-        log(clsSysMst.logLevel.Debug, "DelWrk", "ワークテーブルの削除 Start")
+        log(clsSysMst.logLevel.logDBG, "DelWrk", "ワークテーブルの削除 Start")
 
         Dim blnResult As Boolean = False
 
@@ -1573,7 +1573,7 @@ Public Class MAX060F010
             db.setSQL(sql, False)
 
             '-- 入力パラメータの設定
-            db.setParam("@HOST_NM", clsDB.Enum_dbType.DbTypeString)
+            db.setParam("@HOST_NM", clsDB.Enum_dbType.STRING)
 
             '-- 入力パラメータへ値を設定
             db.setVal("@HOST_NM", clsConst.CST_HOST_NM)
@@ -1605,7 +1605,7 @@ Public Class MAX060F010
         ' with the same skip rule for errPtn. It runs last, so the recalculation above has already
         ' counted these rows as zero. It reads the grid again, so the grid must not be reloaded
         ' between ClearDetailData and this call.
-        log(clsSysMst.logLevel.Debug, "DelDetail", "チェックした明細情報の削除 Start")
+        log(clsSysMst.logLevel.logDBG, "DelDetail", "チェックした明細情報の削除 Start")
 
         Dim blnResult As Boolean = False
 
@@ -1630,9 +1630,9 @@ Public Class MAX060F010
                         db.setSQL(sql, False)
 
                         '-- 入力パラメータの設定
-                        db.setParam("@PATIENT_NO", clsDB.Enum_dbType.DbTypeString)
-                        db.setParam("@MED_COST_DATE", clsDB.Enum_dbType.DbTypeDate)
-                        db.setParam("@SERIAL_NO", clsDB.Enum_dbType.DbTypeNumber)
+                        db.setParam("@PATIENT_NO", clsDB.Enum_dbType.STRING)
+                        db.setParam("@MED_COST_DATE", clsDB.Enum_dbType.DATE)
+                        db.setParam("@SERIAL_NO", clsDB.Enum_dbType.INTEGER)
 
                         '-- 入力パラメータへ値を設定
                         db.setVal("@PATIENT_NO", strPatNo)
@@ -1669,7 +1669,7 @@ Public Class MAX060F010
         ' Returns statement text only; callers bind the parameters. prcId 1 gives the search
         ' query, with the WHERE clause taken from cliSearch. prcId 2 picks the statement by subFlg
         ' from Enum_SQLSUBID, and an unknown subFlg leaves sql as it was.
-        log(clsSysMst.logLevel.Debug, "GetSQL", "SQL文作成 Start")
+        log(clsSysMst.logLevel.logDBG, "GetSQL", "SQL文作成 Start")
         Try
 
             Dim strWhere As String = Nothing
@@ -2563,7 +2563,7 @@ Public Class MAX060F010
     ''' </summary>
     Private Sub GetSubSQL(ByRef sql As String)
 
-        log(clsSysMst.logLevel.Debug, "GetSQL", "SQL文作成（補助版） Start")
+        log(clsSysMst.logLevel.logDBG, "GetSQL", "SQL文作成（補助版） Start")
         Dim resTable As ArrayList = Nothing
 
         Try
@@ -2578,7 +2578,7 @@ Public Class MAX060F010
                 db.setSQL(sql, False)
 
                 '-- 入力パラメータの設定
-                db.setParam("@TOTAL_OBJECT_FLG", clsDB.Enum_dbType.DbTypeNumber)
+                db.setParam("@TOTAL_OBJECT_FLG", clsDB.Enum_dbType.INTEGER)
 
                 '-- 入力パラメータへ値を設定
                 db.setVal("@TOTAL_OBJECT_FLG", -1, False)
@@ -2632,7 +2632,7 @@ Public Class MAX060F010
         ' Collects each ticked patient number once, in grid order of first appearance. Example:
         ' ticked rows for patients 1001, 1002 and 1001 give [1001, 1002]. It uses the same two-way
         ' tick test as ClearDetailData.
-        log(clsSysMst.logLevel.Debug, "GetPatnoAry", "データグリッドで選択された患者番号を取得 Start")
+        log(clsSysMst.logLevel.logDBG, "GetPatnoAry", "データグリッドで選択された患者番号を取得 Start")
 
         ' 対象データを抽出
         Try
@@ -2664,7 +2664,7 @@ Public Class MAX060F010
     ''' <remarks></remarks>
     Private Sub ClearInput()
 
-        log(clsSysMst.logLevel.Debug, "ClearInput", "入力項目クリア Start")
+        log(clsSysMst.logLevel.logDBG, "ClearInput", "入力項目クリア Start")
 
         Try
             dgv030MAX060F010.DataSource = Nothing
@@ -2688,7 +2688,7 @@ Public Class MAX060F010
 
         ' Writes Value directly on every row without going through a cell edit; the tick tests
         ' elsewhere read Value for this reason. Does nothing when the grid is unbound.
-        log(clsSysMst.logLevel.Debug, "DataGridCheck", "データグリッド一括チェック処理 Start")
+        log(clsSysMst.logLevel.logDBG, "DataGridCheck", "データグリッド一括チェック処理 Start")
 
         Try
             Dim drList As DataGridViewRow
@@ -2716,7 +2716,7 @@ Public Class MAX060F010
         ' result is formatted with "#,##0", for example 1234 as "1,234". UpdProc compares the text
         ' with "0", so the format must keep zero as "0". When the grid is unbound or empty, the
         ' label keeps its previous text.
-        log(clsSysMst.logLevel.Debug, "DataGridCheckCounter", "データグリッド一括チェック数カウント処理 Start")
+        log(clsSysMst.logLevel.logDBG, "DataGridCheckCounter", "データグリッド一括チェック数カウント処理 Start")
 
         Try
             Dim intCnt As Integer = 0
@@ -2753,7 +2753,7 @@ Public Class MAX060F010
         ' Clears the grid first, so an empty result leaves it unbound with blank counters;
         ' SelProc's RowCount check relies on that. On a non-empty result the ticked counter starts
         ' at 0, because every row comes in unticked.
-        log(clsSysMst.logLevel.Debug, "setDataGridView", "データグリッドに一覧データセット Start")
+        log(clsSysMst.logLevel.logDBG, "setDataGridView", "データグリッドに一覧データセット Start")
         Dim intDataCnt As Integer
         Dim dattbl As DataTable
 
@@ -2802,7 +2802,7 @@ Public Class MAX060F010
     ''' </summary>
     Public Overrides Sub rcvData(ByVal ret As XCM.frmBase.Enum_FormReturn, ByVal de As System.Collections.DictionaryEntry)
 
-        log(clsSysMst.logLevel.Debug, System.Reflection.MethodBase.GetCurrentMethod().Name, "戻り処理 Start")
+        log(clsSysMst.logLevel.logDBG, System.Reflection.MethodBase.GetCurrentMethod().Name, "戻り処理 Start")
 
         Try
             ' 前画面から引き渡されたパラメータ設定
@@ -2830,7 +2830,7 @@ Public Class MAX060F010
     ''' </summary>
     Protected Overrides Sub SelProc()
 
-        log(clsSysMst.logLevel.Debug, "SelProc", "検索処理 Start")
+        log(clsSysMst.logLevel.logDBG, "SelProc", "検索処理 Start")
 
         Try
             If ChkData() = True Then
@@ -2857,7 +2857,7 @@ Public Class MAX060F010
     ''' </summary>
     Protected Overrides Sub UpdProc()
 
-        log(clsSysMst.logLevel.Debug, "UpdProc", "削除処理 Start")
+        log(clsSysMst.logLevel.logDBG, "UpdProc", "削除処理 Start")
 
         Try
             DataGridCheckCounter()
@@ -2896,7 +2896,7 @@ Public Class MAX060F010
         ' Same path as the delete button. Returns True whenever UpdProc finishes without an
         ' exception, including when it stops because nothing is ticked or the user declines. Only
         ' an exception gives False.
-        log(clsSysMst.logLevel.Debug, "F5KeyProc", "Ｆ５キー押下処理 Start")
+        log(clsSysMst.logLevel.logDBG, "F5KeyProc", "Ｆ５キー押下処理 Start")
 
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -2917,7 +2917,7 @@ Public Class MAX060F010
     ''' <remarks></remarks>
     Public Overrides Function F11KeyProc() As Boolean
         ' Same path as the search button; returns False only when an exception was handled.
-        log(clsSysMst.logLevel.Debug, "F11KeyProc", "Ｆ１１キー押下処理 Start")
+        log(clsSysMst.logLevel.logDBG, "F11KeyProc", "Ｆ１１キー押下処理 Start")
         Try
             Me.Cursor = Cursors.WaitCursor
 

@@ -65,7 +65,7 @@ Public Partial Class MAX070F010
     Private Sub MAX070F010_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         'Log出力
-        log(logLevel.INFO, "MAX070F010_Load", "診療圏変更画面＿初期設定 Start")
+        log(logLevel.logNML, "MAX070F010_Load", "診療圏変更画面＿初期設定 Start")
         Dim combo As XSP.clsComboCom
         Dim dt As DataTable = Nothing
         Try
@@ -113,7 +113,7 @@ Public Partial Class MAX070F010
     Private Sub MAX070F010_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 
         'Log出力
-        log(logLevel.INFO, "MAX070F010_FormClosing", "診療圏変更画面＿閉じる Start")
+        log(logLevel.logNML, "MAX070F010_FormClosing", "診療圏変更画面＿閉じる Start")
         Try
 
             'フォームを閉じる時処理
@@ -139,7 +139,7 @@ Public Partial Class MAX070F010
     Protected Overrides Sub btn005MAX000F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn005MAX000F010.Click
 
         'Log出力
-        log(logLevel.INFO, "btn005MAX000F010_Click", "クリアボタンクリック Start")
+        log(logLevel.logNML, "btn005MAX000F010_Click", "クリアボタンクリック Start")
 
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -166,7 +166,7 @@ Public Partial Class MAX070F010
     Private Sub btn016MAX070F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn016MAX070F010.Click
 
         'Log出力
-        log(logLevel.INFO, "btn016MAX070F010_Click", "検索ボタンクリック Start")
+        log(logLevel.logNML, "btn016MAX070F010_Click", "検索ボタンクリック Start")
 
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -191,7 +191,7 @@ Public Partial Class MAX070F010
     Private Sub btn021MAX070F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn021MAX070F010.Click
 
         'Log出力
-        log(logLevel.INFO, "btn021MAX070F010_Click", "Excelボタンクリック Start")
+        log(logLevel.logNML, "btn021MAX070F010_Click", "Excelボタンクリック Start")
 
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -217,7 +217,7 @@ Public Partial Class MAX070F010
     Private Sub btn026MAX070F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn026MAX070F010.Click
 
         'Log出力
-        log(logLevel.INFO, "btn026MAX070F010_Click", "変更ボタンクリック Start")
+        log(logLevel.logNML, "btn026MAX070F010_Click", "変更ボタンクリック Start")
 
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -244,7 +244,7 @@ Public Partial Class MAX070F010
     Private Sub rdo004MAX070F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdo004MAX070F010.Click
 
         'Log出力
-        log(logLevel.INFO, "rdo004MAX070F010_Click", "診療圏ラジオボタンクリック Start")
+        log(logLevel.logNML, "rdo004MAX070F010_Click", "診療圏ラジオボタンクリック Start")
 
         Try
             ' Only a user click clears the other modes' inputs; ClearInput clears them all itself.
@@ -269,7 +269,7 @@ Public Partial Class MAX070F010
     Private Sub rdo007MAX070F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdo007MAX070F010.Click
 
         'Log出力
-        log(logLevel.INFO, "rdo007MAX070F010_Click", "郵便番号ラジオボタンクリック Start")
+        log(logLevel.logNML, "rdo007MAX070F010_Click", "郵便番号ラジオボタンクリック Start")
 
         Try
             Me.cmb005MAX070F010.Text = Nothing
@@ -292,7 +292,7 @@ Public Partial Class MAX070F010
     Private Sub rdo011MAX070F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdo011MAX070F010.Click
 
         'Log出力
-        log(logLevel.INFO, "rdo011MAX070F010_Click", "住所マスタラジオボタンクリック Start")
+        log(logLevel.logNML, "rdo011MAX070F010_Click", "住所マスタラジオボタンクリック Start")
 
         Try
             Me.cmb005MAX070F010.Text = Nothing
@@ -314,7 +314,7 @@ Public Partial Class MAX070F010
     Private Sub SetExcel()
 
         'Log出力
-        log(logLevel.DEBUG, "SetExcel", "Excel出力処理 Start")
+        log(logLevel.logDBG, "SetExcel", "Excel出力処理 Start")
 
         Dim posFrom As New XSP.clsExcel.PosInfo(1, 1) 'Excel貼り付け開始座標
 
@@ -404,7 +404,7 @@ Public Partial Class MAX070F010
                                    ByVal posHome As XSP.clsExcel.PosInfo, ByRef dt As DataTable)
 
         'Log出力
-        log(logLevel.DEBUG, "setSheetFormat", "データシートの書式設定 Start")
+        log(logLevel.logDBG, "setSheetFormat", "データシートの書式設定 Start")
 
         Dim kmkCnt As Integer = dt.Columns.Count 'カラム数取得
 
@@ -477,7 +477,7 @@ Public Partial Class MAX070F010
                                    ByVal format As String)
 
         'Log出力
-        log(logLevel.DEBUG, "setFormat", "書式設定 Start")
+        log(logLevel.logDBG, "setFormat", "書式設定 Start")
 
         Try
             xlRange.SetMultiFormat(xlOSheet.Worksheet, _
@@ -500,7 +500,7 @@ Public Partial Class MAX070F010
     Private Function cnvDt2Ary(ByRef dt As DataTable) As Object(,)
 
         'Log出力
-        log(logLevel.DEBUG, "cnvDt2Ary", "データテーブルを２次元配列化 Start")
+        log(logLevel.logDBG, "cnvDt2Ary", "データテーブルを２次元配列化 Start")
 
         ' These are upper bounds, not lengths. The array has Rows.Count+1 rows, with row 0 as the
         ' header, and Columns.Count+1 columns, the last of which is never filled.
@@ -548,7 +548,7 @@ Public Partial Class MAX070F010
     Private Sub SelData()
 
         'Log出力
-        log(logLevel.DEBUG, "SelData", "データ検索処理 Start")
+        log(logLevel.logDBG, "SelData", "データ検索処理 Start")
 
         Try
             '検索用SQL文
@@ -586,7 +586,7 @@ Public Partial Class MAX070F010
     Private Function SelChkData() As ArrayList
 
         'Log出力
-        log(logLevel.DEBUG, System.Reflection.MethodBase.GetCurrentMethod().Name, "排他用検索 Start")
+        log(logLevel.logDBG, System.Reflection.MethodBase.GetCurrentMethod().Name, "排他用検索 Start")
 
         ' Stays Nothing, not an empty list, when the query returns no rows.
         Dim chkArr As ArrayList = Nothing
@@ -629,7 +629,7 @@ Public Partial Class MAX070F010
     Private Function UpdData() As Boolean
 
         'Log出力
-        log(logLevel.DEBUG, System.Reflection.MethodBase.GetCurrentMethod().Name, "データ更新処理 Start")
+        log(logLevel.logDBG, System.Reflection.MethodBase.GetCurrentMethod().Name, "データ更新処理 Start")
 
         '更新用SQL
         Dim sql As String = Nothing
@@ -653,7 +653,7 @@ Public Partial Class MAX070F010
             Using uDb As New XCM.clsDB(XCM.clsSysMst.ctlConfigData, False)
                 Try
                     'トランザクション開始
-                    uDb.ctlTran(XCM.clsDB.TRAN_START, False)
+                    uDb.ctlTran(XCM.clsDB.Enum_TranCtl.tranStart, False)
 
                     '更新用SQLの取得を行う
                     Call GetSQL(Enum_PRCID.PRCID_UPD, sql)
@@ -696,7 +696,7 @@ Public Partial Class MAX070F010
                         ' Names and order must match the placeholders generated above, with one
                         ' CHAR parameter per excluded patient.
                         For wCnt As Integer = 0 To chkArr.Count - 1
-                            uDb.setParam("@EXCL_PATIENT_NO" & wCnt.ToString, XCM.datDB.TYPE_CHAR)
+                            uDb.setParam("@EXCL_PATIENT_NO" & wCnt.ToString, XCM.clsDB.Enum_dbType.STRING)
                             uDb.setVal("@EXCL_PATIENT_NO" & wCnt.ToString, chkArr(wCnt).ToString)
                         Next
                     End If
@@ -707,12 +707,12 @@ Public Partial Class MAX070F010
                     ' Only -1 counts as failure; an update that touches zero rows still commits.
                     If updCnt = -1 Then
                         'ロールバック
-                        uDb.ctlTran(XCM.clsDB.TRAN_ROLLBACK, False)
+                        uDb.ctlTran(XCM.clsDB.Enum_TranCtl.tranRollBack, False)
                         Return False
                     End If
 
                     'コミット
-                    uDb.ctlTran(XCM.clsDB.TRAN_COMMIT, False)
+                    uDb.ctlTran(XCM.clsDB.Enum_TranCtl.tranCom, False)
 
                     ' The commit has already happened, so the patients that were not locked stay
                     ' updated. Returning False only suppresses the completion message in UpdProc;
@@ -734,7 +734,7 @@ Public Partial Class MAX070F010
                     If uDb.statTran Then
                         ' Reached when an exception leaves the transaction open, so nothing is
                         ' committed after a failure.
-                        uDb.ctlTran(XCM.clsDB.TRAN_ROLLBACK, False)
+                        uDb.ctlTran(XCM.clsDB.Enum_TranCtl.tranRollBack, False)
                     End If
 
                 End Try
@@ -754,7 +754,7 @@ Public Partial Class MAX070F010
     Private Function ChkData(ByVal prcId As Integer) As Boolean
 
         'Log出力
-        log(logLevel.DEBUG, "ChkData", "入力チェック Start")
+        log(logLevel.logDBG, "ChkData", "入力チェック Start")
         Dim ret As Boolean = False
 
         Try
@@ -835,7 +835,7 @@ Public Partial Class MAX070F010
     Private Sub GetSQL(ByVal prcId As Integer, ByRef sql As String)
 
         'Log出力
-        log(logLevel.DEBUG, "GetSQL", "SQL文作成 Start")
+        log(logLevel.logDBG, "GetSQL", "SQL文作成 Start")
 
 
         Try
@@ -978,7 +978,7 @@ Public Partial Class MAX070F010
 
 
         'Log出力
-        Call log(logLevel.DEBUG, "SetSQLPara", "SQLパラメータ設定 Start")
+        Call log(logLevel.logDBG, "SetSQLPara", "SQLパラメータ設定 Start")
 
         Dim wFunc As XSP.clsCom = Nothing
         Dim buf() As String
@@ -994,15 +994,15 @@ Public Partial Class MAX070F010
                 Case Enum_SQLID.SQLID_SEL, Enum_SQLID.SQLID_CHK
                     Select Case True
                         Case Me.rdo004MAX070F010.Checked
-                            db.setParamDa("@AREA_CD", XCM.datDB.TYPE_CHAR)
+                            db.setParamDa("@AREA_CD", XCM.clsDB.Enum_dbType.STRING)
                             db.setValDa("@AREA_CD", Me.cmb005MAX070F010.Text)
                         Case Me.rdo007MAX070F010.Checked
                             ' Hyphens are removed, so a masked "123-4567" binds as "1234567".
                             ' buf(0) binds the lower bound and buf(1) the upper, and BETWEEN
                             ' includes both ends.
                             buf = wFunc.getFromToValue(Me.msk008MAX070F010.Text.Replace("-", Nothing), Me.msk010MAX070F010.Text.Replace("-", Nothing))
-                            db.setParamDa("@ZIP_CD_Frm", XCM.datDB.TYPE_CHAR)
-                            db.setParamDa("@ZIP_CD_To", XCM.datDB.TYPE_CHAR)
+                            db.setParamDa("@ZIP_CD_Frm", XCM.clsDB.Enum_dbType.STRING)
+                            db.setParamDa("@ZIP_CD_To", XCM.clsDB.Enum_dbType.STRING)
                             db.setValDa("@ZIP_CD_Frm", buf(0))
                             db.setValDa("@ZIP_CD_To", buf(1))
                         Case Me.rdo011MAX070F010.Checked
@@ -1011,8 +1011,8 @@ Public Partial Class MAX070F010
 
                     If Me.chk012MAX070F010.Checked Then
                         buf = wFunc.getFromToValue(Me.dte013MAX070F010.Text, Me.dte015MAX070F010.Text)
-                        db.setParamDa("@END_DT_Frm", XCM.datDB.TYPE_DATETIME)
-                        db.setParamDa("@END_DT_To", XCM.datDB.TYPE_DATETIME)
+                        db.setParamDa("@END_DT_Frm", XCM.clsDB.Enum_dbType.DATE)
+                        db.setParamDa("@END_DT_To", XCM.clsDB.Enum_dbType.DATE)
                         db.setValDa("@END_DT_Frm", buf(0))
                         db.setValDa("@END_DT_To", buf(1))
                     End If
@@ -1020,15 +1020,15 @@ Public Partial Class MAX070F010
                 Case Enum_SQLID.SQLID_UPD
                     Select Case True
                         Case Me.rdo004MAX070F010.Checked
-                            db.setParam("@AREA_CD_Bfr", XCM.datDB.TYPE_CHAR)
-                            db.setParam("@AREA_CD_Aft", XCM.datDB.TYPE_CHAR)
+                            db.setParam("@AREA_CD_Bfr", XCM.clsDB.Enum_dbType.STRING)
+                            db.setParam("@AREA_CD_Aft", XCM.clsDB.Enum_dbType.STRING)
                             db.setVal("@AREA_CD_Bfr", Me.cmb005MAX070F010.Text)
                             db.setVal("@AREA_CD_Aft", Me.cmb024MAX070F010.Text)
                         Case Me.rdo007MAX070F010.Checked
                             buf = wFunc.getFromToValue(Me.msk008MAX070F010.Text.Replace("-", Nothing), Me.msk010MAX070F010.Text.Replace("-", Nothing))
-                            db.setParam("@AREA_CD_Aft", XCM.datDB.TYPE_CHAR)
-                            db.setParam("@ZIP_CD_Frm", XCM.datDB.TYPE_CHAR)
-                            db.setParam("@ZIP_CD_To", XCM.datDB.TYPE_CHAR)
+                            db.setParam("@AREA_CD_Aft", XCM.clsDB.Enum_dbType.STRING)
+                            db.setParam("@ZIP_CD_Frm", XCM.clsDB.Enum_dbType.STRING)
+                            db.setParam("@ZIP_CD_To", XCM.clsDB.Enum_dbType.STRING)
                             db.setVal("@AREA_CD_Aft", Me.cmb024MAX070F010.Text)
                             db.setVal("@ZIP_CD_Frm", buf(0))
                             db.setVal("@ZIP_CD_To", buf(1))
@@ -1037,14 +1037,14 @@ Public Partial Class MAX070F010
 
                     If Me.chk012MAX070F010.Checked Then
                         buf = wFunc.getFromToValue(Me.dte013MAX070F010.Text, Me.dte015MAX070F010.Text)
-                        db.setParam("@END_DT_Frm", XCM.datDB.TYPE_DATETIME)
-                        db.setParam("@END_DT_To", XCM.datDB.TYPE_DATETIME)
+                        db.setParam("@END_DT_Frm", XCM.clsDB.Enum_dbType.DATE)
+                        db.setParam("@END_DT_To", XCM.clsDB.Enum_dbType.DATE)
                         db.setVal("@END_DT_Frm", buf(0))
                         db.setVal("@END_DT_To", buf(1))
                     End If
                     ' Set in every update mode, including rdo011, which binds no other parameter.
-                    db.setParam("@LASTUPDUSER_CD", XCM.datDB.TYPE_CHAR)
-                    db.setParam("@LASTUPD_DT", XCM.datDB.TYPE_CHAR)
+                    db.setParam("@LASTUPDUSER_CD", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@LASTUPD_DT", XCM.clsDB.Enum_dbType.STRING)
                     db.setVal("@LASTUPDUSER_CD", XCM.clsSysMst.getLoginId)
                     db.setVal("@LASTUPD_DT", Date.Now)
 
@@ -1065,7 +1065,7 @@ Public Partial Class MAX070F010
     Private Sub SetDspMode(ByVal prcId As Integer)
 
         'Log出力
-        log(logLevel.DEBUG, "SetDspMode", "画面モード切替 Start")
+        log(logLevel.logDBG, "SetDspMode", "画面モード切替 Start")
 
         Try
             ' Search mode enables only the search panel. Update mode disables it and enables the
@@ -1115,7 +1115,7 @@ Public Partial Class MAX070F010
     Private Sub ClearInput()
 
         'Log出力
-        log(logLevel.DEBUG, "ClearInput", "入力項目クリア Start")
+        log(logLevel.logDBG, "ClearInput", "入力項目クリア Start")
 
         Try
             Me.grp003MAX070F010.Enabled = True
@@ -1149,7 +1149,7 @@ Public Partial Class MAX070F010
     Public Overrides Sub rcvData(ByVal ret As XCM.frmBase.Enum_FormReturn, ByVal de As System.Collections.DictionaryEntry)
 
         'Log出力
-        log(logLevel.DEBUG, System.Reflection.MethodBase.GetCurrentMethod().Name, "戻り処理 Start")
+        log(logLevel.logDBG, System.Reflection.MethodBase.GetCurrentMethod().Name, "戻り処理 Start")
 
         Try
             Select Case de.Key
@@ -1175,7 +1175,7 @@ Public Partial Class MAX070F010
     Protected Overrides Sub SelProc()
 
         'Log出力
-        log(logLevel.DEBUG, "SelProc", "検索処理 Start")
+        log(logLevel.logDBG, "SelProc", "検索処理 Start")
 
 
         Try
@@ -1212,7 +1212,7 @@ Public Partial Class MAX070F010
     Protected Overrides Sub UpdProc()
 
         'Log出力
-        log(logLevel.DEBUG, "UpdProc", "更新処理 Start")
+        log(logLevel.logDBG, "UpdProc", "更新処理 Start")
 
         Try
             '入力チェックを行う
@@ -1251,7 +1251,7 @@ Public Partial Class MAX070F010
     ''' <remarks></remarks>
     Public Overrides Function F7KeyProc() As Boolean
 
-        Call log(logLevel.INFO, "F7KeyProc", "Ｆ７キー押下 Start")
+        Call log(logLevel.logNML, "F7KeyProc", "Ｆ７キー押下 Start")
 
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -1281,7 +1281,7 @@ Public Partial Class MAX070F010
     ''' <remarks></remarks>
     Public Overrides Function F11KeyProc() As Boolean
 
-        Call log(logLevel.INFO, "F11KeyProc", "Ｆ１１キー押下 Start")
+        Call log(logLevel.logNML, "F11KeyProc", "Ｆ１１キー押下 Start")
 
         Try
             Me.Cursor = Cursors.WaitCursor

@@ -37,7 +37,7 @@ Public Class MAX080F010
     ''' <remarks></remarks>
     Private Sub MAX080F010_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
 
-        Call log(logLevel.Info, "MAX080F010_Load", "患者番号変更画面＿初期設定 Start")
+        Call log(logLevel.logNML, "MAX080F010_Load", "患者番号変更画面＿初期設定 Start")
 
         Try
             '　初期表示処理
@@ -58,7 +58,7 @@ Public Class MAX080F010
     ''' <remarks></remarks>
     Private Sub MAX080F010_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        Call log(logLevel.Info, "MAX080F010_FormClosing", "患者番号変更画面＿閉じる Start")
+        Call log(logLevel.logNML, "MAX080F010_FormClosing", "患者番号変更画面＿閉じる Start")
 
         Try
 
@@ -86,7 +86,7 @@ Public Class MAX080F010
     ''' <remarks></remarks>
     Private Sub btn001MAX080F010_Click(sender As System.Object, e As System.EventArgs) Handles btn001MAX080F010.Click
 
-        Call log(logLevel.Info, "btn001MAX080F010_Click", "患者番号ボタンクリック Start")
+        Call log(logLevel.logNML, "btn001MAX080F010_Click", "患者番号ボタンクリック Start")
         Try
             Me.Cursor = Cursors.WaitCursor
 
@@ -114,7 +114,7 @@ Public Class MAX080F010
     ''' <remarks></remarks>
     Private Sub msk002MAX080F010_GotFocus(sender As System.Object, e As System.EventArgs) Handles msk002MAX080F010.GotFocus
 
-        Call log(logLevel.Info, "msk002MAX080F010_GotFocus", "患者番号（変更前）テキストボックスフォーカス Start")
+        Call log(logLevel.logNML, "msk002MAX080F010_GotFocus", "患者番号（変更前）テキストボックスフォーカス Start")
 
         Try
             '前回チェック時保持値更新
@@ -135,7 +135,7 @@ Public Class MAX080F010
     ''' <remarks></remarks>
     Private Sub msk002MAX080F010_Validated(sender As System.Object, e As System.EventArgs) Handles msk002MAX080F010.Validated
 
-        Call log(logLevel.Info, "msk002MAX080F010_Validated", "患者番号（変更前）テキストボックスフォーカス移動 Start")
+        Call log(logLevel.logNML, "msk002MAX080F010_Validated", "患者番号（変更前）テキストボックスフォーカス移動 Start")
 
         ' The lookup runs only when the text differs from the value held at focus entry. Tabbing
         ' through without an edit therefore leaves the label as it was.
@@ -165,7 +165,7 @@ Public Class MAX080F010
     ''' <remarks></remarks>
     Private Sub msk006MAX080F010_GotFocus(sender As System.Object, e As System.EventArgs) Handles msk006MAX080F010.GotFocus
 
-        Call log(logLevel.Info, "msk006MAX080F010_GotFocus", "患者番号（変更後）テキストボックスフォーカス Start")
+        Call log(logLevel.logNML, "msk006MAX080F010_GotFocus", "患者番号（変更後）テキストボックスフォーカス Start")
 
         Try
             '前回チェック時保持値更新
@@ -186,7 +186,7 @@ Public Class MAX080F010
     ''' <remarks></remarks>
     Private Sub msk006MAX080F010_Validated(sender As System.Object, e As System.EventArgs) Handles msk006MAX080F010.Validated
 
-        Call log(logLevel.Info, "msk006MAX080F010_Validated", "患者番号（変更後）テキストボックスフォーカス移動 Start")
+        Call log(logLevel.logNML, "msk006MAX080F010_Validated", "患者番号（変更後）テキストボックスフォーカス移動 Start")
 
         ' Same rule as the old-number box: the name is fetched only when the text has changed
         ' since focus entry.
@@ -219,7 +219,7 @@ Public Class MAX080F010
     ''' </summary>
     Private Function ChkData() As Boolean
 
-        Call log(logLevel.Debug, "ChkData", "入力チェック Start")
+        Call log(logLevel.logDBG, "ChkData", "入力チェック Start")
 
         ChkData = False
 
@@ -284,13 +284,13 @@ Public Class MAX080F010
 
     Private Sub UpdData()
 
-        Call log(logLevel.Debug, "UpdData", "データ更新処理 Start")
+        Call log(logLevel.logDBG, "UpdData", "データ更新処理 Start")
         Try
 
             Using db As New XCM.clsDB(ctlConfigData, False)
 
                 'トランザクション開始
-                db.ctlTran(clsDB.TranType.Tran_Begin, False)
+                db.ctlTran(clsDB.Enum_TranCtl.tranStart, False)
 
                 ' The rows under the new number are deleted before the old number's rows are
                 ' moved. This keeps moved rows from mixing with rows already under the new number.
@@ -301,7 +301,7 @@ Public Class MAX080F010
                     If Not Del_NEW_PATIENT_NO(db, msk006MAX080F010.Text) Then
                         ' A False result stops before any update runs. Rolling back here undoes
                         ' whatever deletes have already run, so nothing is committed.
-                        db.ctlTran(clsDB.TranType.Tran_Rollback, False)
+                        db.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                         Exit Sub
                     End If
 
@@ -310,13 +310,13 @@ Public Class MAX080F010
                     If Not Upd_NEW_PATIENT_NO(db, msk002MAX080F010.Text, msk006MAX080F010.Text) Then
                         ' Rolling back here also undoes every delete from the step before, so the
                         ' new number's old rows come back.
-                        db.ctlTran(clsDB.TranType.Tran_Rollback, False)
+                        db.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                         Exit Sub
                     End If
 
 
                     'トランザクション終了
-                    db.ctlTran(clsDB.TranType.Tran_Commit, False)
+                    db.ctlTran(clsDB.Enum_TranCtl.tranCom, False)
 
                 Catch ex As Exception
 
@@ -329,7 +329,7 @@ Public Class MAX080F010
                         ' This Finally runs on every exit from the Try, including a thrown
                         ' exception. A transaction that is still open is rolled back here before
                         ' the Using block disposes the connection.
-                        db.ctlTran(clsDB.TranType.Tran_Rollback, False)
+                        db.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                     End If
 
                 End Try
@@ -350,7 +350,7 @@ Public Class MAX080F010
     ''' after every table has run.
     ''' </summary>
     Private Function Del_NEW_PATIENT_NO(ByRef db As XCM.clsDB, patNo As String) As Boolean
-        Call log(logLevel.Debug, "Del_NEW_PATIENT_NO", "新患者番号での既存レコードを削除する Start")
+        Call log(logLevel.logDBG, "Del_NEW_PATIENT_NO", "新患者番号での既存レコードを削除する Start")
 
         Del_NEW_PATIENT_NO = False
         Dim retCnt As Integer = -1     'パラメータセット戻り値  
@@ -718,7 +718,7 @@ Public Class MAX080F010
     ''' to roll back.
     ''' </summary>
     Private Function Upd_NEW_PATIENT_NO(ByRef db As XCM.clsDB, patNoOld As String, patNoNew As String) As Boolean
-        Call log(logLevel.Debug, "Upd_NEW_PATIENT_NO", "旧患者番号を新患者番号に更新する Start")
+        Call log(logLevel.logDBG, "Upd_NEW_PATIENT_NO", "旧患者番号を新患者番号に更新する Start")
 
         Upd_NEW_PATIENT_NO = False
         Dim retCnt As Integer = -1     'パラメータセット戻り値  
@@ -1082,14 +1082,14 @@ Public Class MAX080F010
 
     Private Function SetDelParam(ByRef db As XCM.clsDB, patNo As String) As Integer
 
-        Call log(logLevel.Debug, "SetDelParam", "テーブル削除時パラメータセット Start")
+        Call log(logLevel.logDBG, "SetDelParam", "テーブル削除時パラメータセット Start")
 
         SetDelParam = -1
 
         Try
             '削除パラメータセット
 
-            db.setParam("@PATIENT_NO_AFT", clsDB.DbType.Type_NVarchar)
+            db.setParam("@PATIENT_NO_AFT", clsDB.Enum_dbType.STRING)
 
             '値オブジェクトセット
             db.setVal("@PATIENT_NO_AFT", patNo)
@@ -1110,20 +1110,20 @@ Public Class MAX080F010
     ''' </summary>
     Private Function SetUpdParam(ByRef db As XCM.clsDB, patNoOld As String, patNoNew As String) As Integer
 
-        Call log(logLevel.Debug, "SetUpdParam", "テーブル更新時パラメータセット Start")
+        Call log(logLevel.logDBG, "SetUpdParam", "テーブル更新時パラメータセット Start")
 
         SetUpdParam = -1
 
         Try
             '更新パラメータセット
 
-            db.setParam("@PATIENT_NO_AFT", clsDB.DbType.Type_NVarchar)
+            db.setParam("@PATIENT_NO_AFT", clsDB.Enum_dbType.STRING)
 
-            db.setParam("@PATIENT_NO_BFR", clsDB.DbType.Type_NVarchar)
+            db.setParam("@PATIENT_NO_BFR", clsDB.Enum_dbType.STRING)
 
-            db.setParam("@LASTUPDUSER_CD", clsDB.DbType.Type_NVarchar)
+            db.setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.STRING)
 
-            db.setParam("@LASTUPD_DT", clsDB.DbType.Type_NVarchar)
+            db.setParam("@LASTUPD_DT", clsDB.Enum_dbType.STRING)
 
             '値オブジェクトセット
             db.setVal("@PATIENT_NO_AFT", patNoNew)
@@ -1152,7 +1152,7 @@ Public Class MAX080F010
     ''' longer has records.
     ''' </summary>
     Private Sub ClearInput()
-        Call log(logLevel.Debug, "ClearInput", "入力項目クリア Start")
+        Call log(logLevel.logDBG, "ClearInput", "入力項目クリア Start")
 
         Try
             '患者番号(前)
@@ -1180,7 +1180,7 @@ Public Class MAX080F010
     ''' </summary>
     Private Function GetPatientName(prTxtCtrl As XCM.BT_Mask) As String
 
-        Call log(logLevel.Debug, "GetPatientName", "患者番号に対応する氏名取得 Start")
+        Call log(logLevel.logDBG, "GetPatientName", "患者番号に対応する氏名取得 Start")
 
         GetPatientName = Nothing
 
@@ -1218,7 +1218,7 @@ Public Class MAX080F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Function ChkUsePatient() As Integer
-        Call log(logLevel.Debug, "ChkUsePatient", "患者更新可チェック Start")
+        Call log(logLevel.logDBG, "ChkUsePatient", "患者更新可チェック Start")
 
         ' Returns 0 when chkStartStatus reports the records in use, 1 when the update may go
         ' ahead, and -1 when the query finds no row at all. UpdProc has no branch for -1, so
@@ -1267,8 +1267,8 @@ Public Class MAX080F010
 
 
                 'バインド変数定義
-                db.setParamDa("@PATIENT_NO_BFR", clsDB.DbType.Type_NVarchar)
-                db.setParamDa("@PATIENT_NO_AFT", clsDB.DbType.Type_NVarchar)
+                db.setParamDa("@PATIENT_NO_BFR", clsDB.Enum_dbType.STRING)
+                db.setParamDa("@PATIENT_NO_AFT", clsDB.Enum_dbType.STRING)
 
 
                 db.setValDa("@PATIENT_NO_BFR", msk002MAX080F010.Text)
@@ -1324,7 +1324,7 @@ Public Class MAX080F010
     ''' </remarks>
     Protected Overrides Sub UpdProc()
 
-        Call log(logLevel.Debug, "UpdProc", "更新処理 Start")
+        Call log(logLevel.logDBG, "UpdProc", "更新処理 Start")
 
         Try
             '入力チェック
@@ -1374,7 +1374,7 @@ Public Class MAX080F010
     ''' 子画面にて選択された値を返す。 
     ''' </remarks>
     Public Overrides Sub rcvData(ByVal ret As Enum_FormReturn, ByVal de As System.Collections.DictionaryEntry)
-        Call log(logLevel.Debug, "rcvData", "子画面処理後の処理 Start")
+        Call log(logLevel.logDBG, "rcvData", "子画面処理後の処理 Start")
 
         Try
             '各処理の振り分け
@@ -1416,7 +1416,7 @@ Public Class MAX080F010
     ''' <remarks></remarks>
     Public Overrides Function F1KeyProc() As Boolean
 
-        Call log(logLevel.Debug, "F1KeyProc", "Ｆ１キー押下処理 Start")
+        Call log(logLevel.logDBG, "F1KeyProc", "Ｆ１キー押下処理 Start")
 
         Try
             Me.Cursor = Cursors.WaitCursor

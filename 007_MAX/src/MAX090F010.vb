@@ -31,7 +31,7 @@ Public Class MAX090F010
     ''' <param name="sender">フォーム</param>
     ''' <param name="e">イベントクラス</param>
     Private Sub MAX090F010_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        log(clsSysMst.logLevel.I, "MAX090F010_Load", "患者番号統合画面＿初期設定 Start")
+        log(clsSysMst.logLevel.logNML, "MAX090F010_Load", "患者番号統合画面＿初期設定 Start")
 
         ' Nothing is set up on load. A failure in ErrorProc handling would cancel the screen.
         Try
@@ -52,7 +52,7 @@ Public Class MAX090F010
     ''' <remarks></remarks>
     Private Sub MAX090F010_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 
-        log(clsSysMst.logLevel.I, "MAX090F010_FormClosing", "患者番号統合画面＿閉じる Start")
+        log(clsSysMst.logLevel.logNML, "MAX090F010_FormClosing", "患者番号統合画面＿閉じる Start")
 
         Try
 
@@ -84,7 +84,7 @@ Public Class MAX090F010
     ''' <remarks></remarks>
     Private Sub btn001MAX090F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn001MAX090F010.Click
 
-        log(clsSysMst.logLevel.I, "btn001MAX090F010_Click", "統合元患者番号ボタンクリック Start")
+        log(clsSysMst.logLevel.logNML, "btn001MAX090F010_Click", "統合元患者番号ボタンクリック Start")
 
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -111,7 +111,7 @@ Public Class MAX090F010
     ''' <remarks></remarks>
     Private Sub btn005MAX090F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn005MAX090F010.Click
 
-        log(clsSysMst.logLevel.I, "btn005MAX090F010_Click", "統合先患者番号ボタンクリック Start")
+        log(clsSysMst.logLevel.logNML, "btn005MAX090F010_Click", "統合先患者番号ボタンクリック Start")
 
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -143,7 +143,7 @@ Public Class MAX090F010
     ''' <remarks></remarks>
     Private Sub msk002MAX090F010_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles msk002MAX090F010.GotFocus
 
-        log(clsSysMst.logLevel.I, "msk002MAX090F010_GotFocus", "患者番号（統合前）テキストボックスフォーカス Start")
+        log(clsSysMst.logLevel.logNML, "msk002MAX090F010_GotFocus", "患者番号（統合前）テキストボックスフォーカス Start")
 
         ' The value is saved on focus so Validated can tell whether the number changed. The name
         ' is looked up only on a real change.
@@ -166,7 +166,7 @@ Public Class MAX090F010
     ''' <remarks></remarks>
     Private Sub msk002MAX090F010_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles msk002MAX090F010.Validated
 
-        log(clsSysMst.logLevel.I, "msk002MAX090F010_Validated", "患者番号（統合前）テキストボックスフォーカス移動 Start")
+        log(clsSysMst.logLevel.logNML, "msk002MAX090F010_Validated", "患者番号（統合前）テキストボックスフォーカス移動 Start")
 
         Try
 
@@ -203,7 +203,7 @@ Public Class MAX090F010
     ''' <remarks></remarks>
     Private Sub msk006MAX090F010_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles msk006MAX090F010.GotFocus
 
-        log(clsSysMst.logLevel.I, "msk006MAX090F010_GotFocus", "患者番号（統合後）テキストボックスフォーカス Start")
+        log(clsSysMst.logLevel.logNML, "msk006MAX090F010_GotFocus", "患者番号（統合後）テキストボックスフォーカス Start")
 
         Try
 
@@ -224,7 +224,7 @@ Public Class MAX090F010
     ''' <remarks></remarks>
     Private Sub msk006MAX090F010_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles msk006MAX090F010.Validated
 
-        log(clsSysMst.logLevel.I, "msk006MAX090F010_Validated", "患者番号（統合後）テキストボックスフォーカス移動 Start")
+        log(clsSysMst.logLevel.logNML, "msk006MAX090F010_Validated", "患者番号（統合後）テキストボックスフォーカス移動 Start")
 
         Try
 
@@ -257,7 +257,7 @@ Public Class MAX090F010
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function ChkData() As Boolean
-        log(clsSysMst.logLevel.D, "ChkData", "入力チェック Start")
+        log(clsSysMst.logLevel.logDBG, "ChkData", "入力チェック Start")
         ChkData = False
 
         Try
@@ -341,7 +341,7 @@ Public Class MAX090F010
     ''' <remarks></remarks>
     Private Sub UpdData()
 
-        log(clsSysMst.logLevel.D, "UpdData", "データ更新処理 Start")
+        log(clsSysMst.logLevel.logDBG, "UpdData", "データ更新処理 Start")
 
         Dim rc As Integer = -1
         Try
@@ -354,19 +354,19 @@ Public Class MAX090F010
                     ' they are not moved onto the target. Cost details are moved after Upd_PATNO,
                     ' because that batch does not touch MTI_MED_COST_DETAILS. Temporary history
                     ' numbers are restored only once every row carries the target number.
-                    db.ctlTran(Enum_DB_TRN.BEGIN_TRN)
+                    db.ctlTran(clsDB.Enum_TranCtl.tranStart)
 
                     '（事前処理）入退院歴番号を更新する
                     If Not Upd_HSP_HISTORY_NO_PRE(db) Then
                         ' Every failed step rolls back the whole transaction and leaves the sub.
                         ' No partial merge is committed.
-                        db.ctlTran(Enum_DB_TRN.ROLLBACK_TRN)
+                        db.ctlTran(clsDB.Enum_TranCtl.tranRollBack)
                         Exit Sub
                     End If
 
                     '統合先の基本情報が存在しない場合、統合元の基本情報で更新する
                     If Not Upd_NEW_XTI_BASICINFO(db) Then
-                        db.ctlTran(Enum_DB_TRN.ROLLBACK_TRN)
+                        db.ctlTran(clsDB.Enum_TranCtl.tranRollBack)
                         Exit Sub
                     End If
 
@@ -374,19 +374,19 @@ Public Class MAX090F010
                     If Not Del_XTI_BASICINFO(db) Then
                         ' Reached when the source has no XTI_BASICINFO row, because
                         ' Del_XTI_BASICINFO needs at least one deleted row.
-                        db.ctlTran(Enum_DB_TRN.ROLLBACK_TRN)
+                        db.ctlTran(clsDB.Enum_TranCtl.tranRollBack)
                         Exit Sub
                     End If
 
                     '統合元の患者情報の基本情報に患者単位の貸出物を削除する
                     If Not Del_MTI_LENDITM(db) Then
-                        db.ctlTran(Enum_DB_TRN.ROLLBACK_TRN)
+                        db.ctlTran(clsDB.Enum_TranCtl.tranRollBack)
                         Exit Sub
                     End If
 
                     '統合元の患者情報の基本情報に患者単位の貸出を削除する
                     If Not Del_MTI_LEND(db) Then
-                        db.ctlTran(Enum_DB_TRN.ROLLBACK_TRN)
+                        db.ctlTran(clsDB.Enum_TranCtl.tranRollBack)
                         Exit Sub
                     End If
 
@@ -394,7 +394,7 @@ Public Class MAX090F010
                     If Not Upd_PATNO(db, msk002MAX090F010.Text, msk006MAX090F010.Text) Then
                         ' Upd_PATNO has already rewritten PATIENT_NO in the MTI_ tables when it
                         ' fails late. The rollback also undoes those rows.
-                        db.ctlTran(Enum_DB_TRN.ROLLBACK_TRN)
+                        db.ctlTran(clsDB.Enum_TranCtl.tranRollBack)
                         Exit Sub
                     End If
 
@@ -402,13 +402,13 @@ Public Class MAX090F010
                     If Not Upd_COST_SERIAL(db) Then
                         ' Reached when reading or moving a cost detail row returns -1. Rows moved
                         ' earlier are undone by this rollback.
-                        db.ctlTran(Enum_DB_TRN.ROLLBACK_TRN)
+                        db.ctlTran(clsDB.Enum_TranCtl.tranRollBack)
                         Exit Sub
                     End If
 
                     '入退院歴番号を更新する
                     If Not Upd_NEW_HSP_HISTORY_NO(db, msk006MAX090F010.Text) Then
-                        db.ctlTran(Enum_DB_TRN.ROLLBACK_TRN)
+                        db.ctlTran(clsDB.Enum_TranCtl.tranRollBack)
                         Exit Sub
                     End If
 
@@ -416,31 +416,31 @@ Public Class MAX090F010
                     If Not Del_MTI_LENDITM(db) Then
                         ' This second pair of deletes uses the source number after all its rows
                         ' were moved to the target. Zero deleted rows is accepted; only -1 fails.
-                        db.ctlTran(Enum_DB_TRN.ROLLBACK_TRN)
+                        db.ctlTran(clsDB.Enum_TranCtl.tranRollBack)
                         Exit Sub
                     End If
 
                     '統合元の患者単位の貸出を削除する
                     If Not Del_MTI_LEND(db) Then
-                        db.ctlTran(Enum_DB_TRN.ROLLBACK_TRN)
+                        db.ctlTran(clsDB.Enum_TranCtl.tranRollBack)
                         Exit Sub
                     End If
 
                     '貸出管理の管理物情報、貸出情報の統合をする
                     If Not Upd_LTI_LEND(db) Then
-                        db.ctlTran(Enum_DB_TRN.ROLLBACK_TRN)
+                        db.ctlTran(clsDB.Enum_TranCtl.tranRollBack)
                         Exit Sub
                     End If
 
                     ' Commits only after all ten steps return True.
-                    db.ctlTran(Enum_DB_TRN.COMMIT_TRN)
+                    db.ctlTran(clsDB.Enum_TranCtl.tranCom)
 
                 Catch ex As Exception
                     Throw
                 Finally
                     ' statTran is still True only when an exception left the transaction open.
                     ' Paths that already rolled back and exited do not roll back twice.
-                    If db.statTran() = True Then db.ctlTran(Enum_DB_TRN.ROLLBACK_TRN)
+                    If db.statTran() = True Then db.ctlTran(clsDB.Enum_TranCtl.tranRollBack)
                 End Try
             End Using
         Catch ex As Exception
@@ -457,7 +457,7 @@ Public Class MAX090F010
     ''' <remarks></remarks>
     Private Function Upd_HSP_HISTORY_NO_PRE(ByRef db As clsDB) As Boolean
 
-        log(clsSysMst.logLevel.D, "Upd_HSP_HISTORY_NO_PRE", "入退院歴番号を更新する（事前処理） Start")
+        log(clsSysMst.logLevel.logDBG, "Upd_HSP_HISTORY_NO_PRE", "入退院歴番号を更新する（事前処理） Start")
 
         Dim al As ArrayList                                 '入退院歴項目エンティティ
 
@@ -542,7 +542,7 @@ Public Class MAX090F010
     ''' <remarks></remarks>
     Private Function Upd_NEW_XTI_BASICINFO(ByRef db As clsDB) As Boolean
 
-        log(clsSysMst.logLevel.D, "Upd_NEW_XTI_BASICINFO", "統合先の基本情報が存在しない場合、統合元の基本情報で更新する Start")
+        log(clsSysMst.logLevel.logDBG, "Upd_NEW_XTI_BASICINFO", "統合先の基本情報が存在しない場合、統合元の基本情報で更新する Start")
 
         Dim daOld As DataTable = Nothing
         Dim daNew As DataTable = Nothing
@@ -605,48 +605,48 @@ Public Class MAX090F010
                               " DATA_CAPTURE_DT = @DATA_CAPTURE_DT," & _
                               "        LASTUPDUSER_CD = @LASTUPDUSER_CD, 	    LASTUPD_DT = @LASTUPD_DT" & _
                               " WHERE PATIENT_NO = @PATIENT_NO")
-                    db.setParam("@PATIENT_NO", DB_VARCHAR)
-                    db.setParam("@PATIENT_NM", DB_VARCHAR)
-                    db.setParam("@PATIENT_KNM", DB_VARCHAR)
-                    db.setParam("@PREVIOUS1_NM", DB_VARCHAR)
-                    db.setParam("@PREVIOUS1_KNM", DB_VARCHAR)
-                    db.setParam("@PREVIOUS2_NM", DB_VARCHAR)
-                    db.setParam("@PREVIOUS2_KNM", DB_VARCHAR)
-                    db.setParam("@GENDER_CD", DB_VARCHAR)
-                    db.setParam("@BIRTH_DT", DB_DATE)
-                    db.setParam("@BLOODTYPE_CD", DB_VARCHAR)
-                    db.setParam("@RH_CD", DB_VARCHAR)
-                    db.setParam("@BLOOD_TRAN_CHK", DB_VARCHAR)
-                    db.setParam("@RELATION_PATIENT_NO", DB_VARCHAR)
-                    db.setParam("@SMOKING_CHK", DB_VARCHAR)
-                    db.setParam("@SMOKING_START_AGE", DB_NUMERIC)
-                    db.setParam("@SMOKING_END_AGE", DB_NUMERIC)
-                    db.setParam("@SMOKING_COUNT", DB_NUMERIC)
-                    db.setParam("@SMOKING_AGE", DB_NUMERIC)
-                    db.setParam("@DRINKING_CHK", DB_VARCHAR)
-                    db.setParam("@PREGNANCY_CHK", DB_VARCHAR)
-                    db.setParam("@PREGNANCY_COUNT", DB_NUMERIC)
-                    db.setParam("@CB_CHK", DB_VARCHAR)
-                    db.setParam("@CB_COUNT", DB_NUMERIC)
-                    db.setParam("@MENARCHE_AGE", DB_NUMERIC)
-                    db.setParam("@MENOPAUSE_AGE", DB_NUMERIC)
-                    db.setParam("@REMARKS", DB_VARCHAR)
-                    db.setParam("@FIRSTHSPVST_DT", DB_DATE)
-                    db.setParam("@LASTHSPVST_DT", DB_DATE)
-                    db.setParam("@LASTDEPT_CD", DB_VARCHAR)
-                    db.setParam("@LASTLEFTHSP_DT", DB_DATE)
-                    db.setParam("@NATIONALITY_CD", DB_VARCHAR)
-                    db.setParam("@DOMICILE_ADDRESS_CD", DB_VARCHAR)
-                    db.setParam("@DOMICILE_ADDRESS", DB_VARCHAR)
-                    db.setParam("@CONTACT_PATIENT_NM", DB_VARCHAR)
-                    db.setParam("@CONTACT_RELATION", DB_VARCHAR)
-                    db.setParam("@CONTACT_ZIP_CD", DB_VARCHAR)
-                    db.setParam("@CONTACT_TELNUMBER", DB_VARCHAR)
-                    db.setParam("@CONTACT_ADDRESS", DB_VARCHAR)
-                    db.setParam("@NEW_REG_DT", DB_DATE)
-                    db.setParam("@DATA_CAPTURE_DT", DB_DATE)
-                    db.setParam("@LASTUPDUSER_CD", DB_VARCHAR)
-                    db.setParam("@LASTUPD_DT", DB_VARCHAR)
+                    db.setParam("@PATIENT_NO", clsDB.Enum_dbType.STRING)
+                    db.setParam("@PATIENT_NM", clsDB.Enum_dbType.STRING)
+                    db.setParam("@PATIENT_KNM", clsDB.Enum_dbType.STRING)
+                    db.setParam("@PREVIOUS1_NM", clsDB.Enum_dbType.STRING)
+                    db.setParam("@PREVIOUS1_KNM", clsDB.Enum_dbType.STRING)
+                    db.setParam("@PREVIOUS2_NM", clsDB.Enum_dbType.STRING)
+                    db.setParam("@PREVIOUS2_KNM", clsDB.Enum_dbType.STRING)
+                    db.setParam("@GENDER_CD", clsDB.Enum_dbType.STRING)
+                    db.setParam("@BIRTH_DT", clsDB.Enum_dbType.DATE)
+                    db.setParam("@BLOODTYPE_CD", clsDB.Enum_dbType.STRING)
+                    db.setParam("@RH_CD", clsDB.Enum_dbType.STRING)
+                    db.setParam("@BLOOD_TRAN_CHK", clsDB.Enum_dbType.STRING)
+                    db.setParam("@RELATION_PATIENT_NO", clsDB.Enum_dbType.STRING)
+                    db.setParam("@SMOKING_CHK", clsDB.Enum_dbType.STRING)
+                    db.setParam("@SMOKING_START_AGE", clsDB.Enum_dbType.INTEGER)
+                    db.setParam("@SMOKING_END_AGE", clsDB.Enum_dbType.INTEGER)
+                    db.setParam("@SMOKING_COUNT", clsDB.Enum_dbType.INTEGER)
+                    db.setParam("@SMOKING_AGE", clsDB.Enum_dbType.INTEGER)
+                    db.setParam("@DRINKING_CHK", clsDB.Enum_dbType.STRING)
+                    db.setParam("@PREGNANCY_CHK", clsDB.Enum_dbType.STRING)
+                    db.setParam("@PREGNANCY_COUNT", clsDB.Enum_dbType.INTEGER)
+                    db.setParam("@CB_CHK", clsDB.Enum_dbType.STRING)
+                    db.setParam("@CB_COUNT", clsDB.Enum_dbType.INTEGER)
+                    db.setParam("@MENARCHE_AGE", clsDB.Enum_dbType.INTEGER)
+                    db.setParam("@MENOPAUSE_AGE", clsDB.Enum_dbType.INTEGER)
+                    db.setParam("@REMARKS", clsDB.Enum_dbType.STRING)
+                    db.setParam("@FIRSTHSPVST_DT", clsDB.Enum_dbType.DATE)
+                    db.setParam("@LASTHSPVST_DT", clsDB.Enum_dbType.DATE)
+                    db.setParam("@LASTDEPT_CD", clsDB.Enum_dbType.STRING)
+                    db.setParam("@LASTLEFTHSP_DT", clsDB.Enum_dbType.DATE)
+                    db.setParam("@NATIONALITY_CD", clsDB.Enum_dbType.STRING)
+                    db.setParam("@DOMICILE_ADDRESS_CD", clsDB.Enum_dbType.STRING)
+                    db.setParam("@DOMICILE_ADDRESS", clsDB.Enum_dbType.STRING)
+                    db.setParam("@CONTACT_PATIENT_NM", clsDB.Enum_dbType.STRING)
+                    db.setParam("@CONTACT_RELATION", clsDB.Enum_dbType.STRING)
+                    db.setParam("@CONTACT_ZIP_CD", clsDB.Enum_dbType.STRING)
+                    db.setParam("@CONTACT_TELNUMBER", clsDB.Enum_dbType.STRING)
+                    db.setParam("@CONTACT_ADDRESS", clsDB.Enum_dbType.STRING)
+                    db.setParam("@NEW_REG_DT", clsDB.Enum_dbType.DATE)
+                    db.setParam("@DATA_CAPTURE_DT", clsDB.Enum_dbType.DATE)
+                    db.setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.STRING)
+                    db.setParam("@LASTUPD_DT", clsDB.Enum_dbType.STRING)
 
                     db.setVal("@PATIENT_NO", msk006MAX090F010.Text)
 
@@ -786,14 +786,14 @@ Public Class MAX090F010
     ''' <remarks></remarks>
     Private Function Del_XTI_BASICINFO(ByRef db As clsDB) As Boolean
 
-        log(clsSysMst.logLevel.D, "Del_XTI_BASICINFO", "統合元患者情報の基本情報削除処理 Start")
+        log(clsSysMst.logLevel.logDBG, "Del_XTI_BASICINFO", "統合元患者情報の基本情報削除処理 Start")
 
         Del_XTI_BASICINFO = False
 
         Try
             db.setSQL(" DELETE  FROM XTI_BASICINFO " & _
                       " WHERE PATIENT_NO = @PATIENT_NO")
-            db.setParam("@PATIENT_NO", DB_VARCHAR)
+            db.setParam("@PATIENT_NO", clsDB.Enum_dbType.STRING)
 
             '更新項目セット（患者番号）
             db.setVal("@PATIENT_NO", msk002MAX090F010.Text)
@@ -821,7 +821,7 @@ Public Class MAX090F010
     ''' <remarks></remarks>
     Private Function Del_MTI_LENDITM(ByRef db As clsDB) As Boolean
 
-        log(clsSysMst.logLevel.D, "Del_MTI_LENDITM", "統合元患者情報の患者単位の貸出物情報を削除 Start")
+        log(clsSysMst.logLevel.logDBG, "Del_MTI_LENDITM", "統合元患者情報の患者単位の貸出物情報を削除 Start")
 
         Del_MTI_LENDITM = False
 
@@ -834,7 +834,7 @@ Public Class MAX090F010
                       " AND HSP_HISTORY_NO	= 0 " & _
                       " AND CH_NO			= 0 ")
 
-            db.setParam("@PATIENT_NO", DB_VARCHAR)
+            db.setParam("@PATIENT_NO", clsDB.Enum_dbType.STRING)
 
             '更新項目セット（患者番号）
             db.setVal("@PATIENT_NO", msk002MAX090F010.Text)
@@ -860,7 +860,7 @@ Public Class MAX090F010
     ''' <remarks></remarks>
     Private Function Del_MTI_LEND(ByRef db As clsDB) As Boolean
 
-        log(clsSysMst.logLevel.D, "Del_MTI_LEND", "統合元患者情報の患者単位の貸出情報を削除 Start")
+        log(clsSysMst.logLevel.logDBG, "Del_MTI_LEND", "統合元患者情報の患者単位の貸出情報を削除 Start")
 
         Del_MTI_LEND = False
 
@@ -873,7 +873,7 @@ Public Class MAX090F010
                       " AND HSP_HISTORY_NO	= 0 " & _
                       " AND CH_NO			= 0 ")
 
-            db.setParam("@PATIENT_NO", DB_VARCHAR)
+            db.setParam("@PATIENT_NO", clsDB.Enum_dbType.STRING)
 
             '更新項目セット（患者番号）
             db.setVal("@PATIENT_NO", msk002MAX090F010.Text)
@@ -899,7 +899,7 @@ Public Class MAX090F010
     ''' <remarks></remarks>
     Private Function Upd_LTI_LEND(ByRef db As clsDB) As Boolean
         Dim rc As Integer
-        log(clsSysMst.logLevel.D, "Upd_LTI_LEND", "貸出管理 管理物情報、貸出情報の統合 Start")
+        log(clsSysMst.logLevel.logDBG, "Upd_LTI_LEND", "貸出管理 管理物情報、貸出情報の統合 Start")
 
         Upd_LTI_LEND = False
         ' Moves the source's LTI_LENDINFO rows to the target. SERIAL_NO is shifted past the
@@ -921,8 +921,8 @@ Public Class MAX090F010
                             "AND LTI_LENDINFO.MNGITEM_CD = TMP.MNGITEM_CD " & _
                           "WHERE LTI_LENDINFO.PATIENT_NO	= @PATIENT_NO_BFR")
 
-            db.setParam("@PATIENT_NO_BFR", DB_VARCHAR)
-            db.setParam("@PATIENT_NO_AFT", DB_VARCHAR)
+            db.setParam("@PATIENT_NO_BFR", clsDB.Enum_dbType.STRING)
+            db.setParam("@PATIENT_NO_AFT", clsDB.Enum_dbType.STRING)
 
             db.setVal("@PATIENT_NO_BFR", msk002MAX090F010.Text)
             db.setVal("@PATIENT_NO_AFT", msk006MAX090F010.Text)
@@ -947,8 +947,8 @@ Public Class MAX090F010
                             "AND LTI_MNGITEMINFO.MNGITEM_CD	= TMP.MNGITEM_CD " & _
                           "WHERE LTI_MNGITEMINFO.PATIENT_NO	= @PATIENT_NO_BFR")
 
-            db.setParam("@PATIENT_NO_BFR", DB_VARCHAR)
-            db.setParam("@PATIENT_NO_AFT", DB_VARCHAR)
+            db.setParam("@PATIENT_NO_BFR", clsDB.Enum_dbType.STRING)
+            db.setParam("@PATIENT_NO_AFT", clsDB.Enum_dbType.STRING)
 
             db.setVal("@PATIENT_NO_BFR", msk002MAX090F010.Text)
             db.setVal("@PATIENT_NO_AFT", msk006MAX090F010.Text)
@@ -977,7 +977,7 @@ Public Class MAX090F010
     ''' <remarks></remarks>
     Private Function Upd_COST_SERIAL(ByRef db As clsDB) As Boolean
 
-        log(clsSysMst.logLevel.D, "Upd_COST_SERIAL", "統合元患者の医療費明細連番を更新する Start")
+        log(clsSysMst.logLevel.logDBG, "Upd_COST_SERIAL", "統合元患者の医療費明細連番を更新する Start")
 
         Upd_COST_SERIAL = False
 
@@ -1002,7 +1002,7 @@ Public Class MAX090F010
                      " FROM MTI_MED_COST_DETAILS " & _
                      " WHERE PATIENT_NO = @PATIENT_NO" & _
                      " ORDER BY MED_COST_DATE ASC, SERIAL_NO ASC ")
-            db.setParam("@PATIENT_NO", DB_VARCHAR)
+            db.setParam("@PATIENT_NO", clsDB.Enum_dbType.STRING)
             db.setVal("@PATIENT_NO", msk002MAX090F010.Text)
             ' Returns -1 on query failure. An empty result leaves the loop unrun and returns True.
             rc = db.execQuery(GetType(datMAX090F010_GET_MTW_MED_COST_INFO_Rec), al)
@@ -1034,8 +1034,8 @@ Public Class MAX090F010
                               " WHERE PATIENT_NO = @PATIENT_NO  " & _
                               " AND MED_COST_DATE = @MED_COST_DATE" & _
                               " GROUP BY PATIENT_NO, MED_COST_DATE ")
-                    db.setParam("@PATIENT_NO", DB_VARCHAR)
-                    db.setParam("@MED_COST_DATE", DB_DATE)
+                    db.setParam("@PATIENT_NO", clsDB.Enum_dbType.STRING)
+                    db.setParam("@MED_COST_DATE", clsDB.Enum_dbType.DATE)
                     db.setVal("@PATIENT_NO", msk006MAX090F010.Text)
                     db.setVal("@MED_COST_DATE", dtmMed)
                     rc = db.execQuery(GetType(datMAX090F010_GET_MTW_MED_COST_INFO_Rec), dalmed)
@@ -1084,7 +1084,7 @@ Public Class MAX090F010
     ''' <remarks></remarks>
     Private Function Upd_NEW_HSP_HISTORY_NO(ByRef db As clsDB, ByVal patNo As String) As Boolean
 
-        log(clsSysMst.logLevel.D, "Upd_NEW_HSP_HISTORY_NO", "入退院歴番号を更新する Start")
+        log(clsSysMst.logLevel.logDBG, "Upd_NEW_HSP_HISTORY_NO", "入退院歴番号を更新する Start")
 
         Upd_NEW_HSP_HISTORY_NO = False
 
@@ -1402,7 +1402,7 @@ Public Class MAX090F010
     ''' <remarks></remarks>
     Private Function Upd_HSP_HISTORY_NO(ByRef db As clsDB, ByVal patNo As String, ByVal hstNoOld As Integer, ByVal hstNoNew As Integer) As Integer
 
-        log(clsSysMst.logLevel.D, "Upd_HSP_HISTORY_NO", "指定した番号での入退院歴番号更新 Start")
+        log(clsSysMst.logLevel.logDBG, "Upd_HSP_HISTORY_NO", "指定した番号での入退院歴番号更新 Start")
 
         ' Returns the total rows changed across all tables. The caller moves its counter only when
         ' this is above 0.
@@ -1781,7 +1781,7 @@ Public Class MAX090F010
     ''' <remarks></remarks>
     Private Function SetUpdParam(ByRef db As clsDB, ByVal patNo As String) As Integer
 
-        log(clsSysMst.logLevel.D, "SetUpdParam", "テーブル更新時パラメータセット Start")
+        log(clsSysMst.logLevel.logDBG, "SetUpdParam", "テーブル更新時パラメータセット Start")
 
         ' Returns execNonQuery's row count, or -1. Binds @PATIENT_NO, @LASTUPDUSER_CD and
         ' @LASTUPD_DT for whatever statement setSQL last set.
@@ -1789,9 +1789,9 @@ Public Class MAX090F010
 
         Try
             'パラメータ設定
-            db.setParam("@PATIENT_NO", DB_VARCHAR)
-            db.setParam("@LASTUPDUSER_CD", DB_VARCHAR)
-            db.setParam("@LASTUPD_DT", DB_VARCHAR)
+            db.setParam("@PATIENT_NO", clsDB.Enum_dbType.STRING)
+            db.setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.STRING)
+            db.setParam("@LASTUPD_DT", clsDB.Enum_dbType.STRING)
 
             'パラメータに値をセットする
             db.setVal("@PATIENT_NO", patNo)
@@ -1817,7 +1817,7 @@ Public Class MAX090F010
     ''' <remarks></remarks>
     Private Function SetUpdParamChgPatNo(ByRef db As clsDB, ByVal patNoOld As String, ByVal patNoNew As String) As Integer
 
-        log(clsSysMst.logLevel.D, "SetUpdParamChgPatNo", "テーブル更新時パラメータセット（患者番号新旧） Start")
+        log(clsSysMst.logLevel.logDBG, "SetUpdParamChgPatNo", "テーブル更新時パラメータセット（患者番号新旧） Start")
 
         ' Binds @PATIENT_NO_BFR and @PATIENT_NO_AFT for the statement last set. A multi-statement
         ' batch shares these values across all its statements.
@@ -1825,10 +1825,10 @@ Public Class MAX090F010
 
         Try
             'パラメータ設定
-            db.setParam("@PATIENT_NO_AFT", DB_VARCHAR)
-            db.setParam("@PATIENT_NO_BFR", DB_VARCHAR)
-            db.setParam("@LASTUPDUSER_CD", DB_VARCHAR)
-            db.setParam("@LASTUPD_DT", DB_VARCHAR)
+            db.setParam("@PATIENT_NO_AFT", clsDB.Enum_dbType.STRING)
+            db.setParam("@PATIENT_NO_BFR", clsDB.Enum_dbType.STRING)
+            db.setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.STRING)
+            db.setParam("@LASTUPD_DT", clsDB.Enum_dbType.STRING)
 
             'パラメータに値をセットする
             db.setVal("@PATIENT_NO_AFT", patNoNew)
@@ -1857,18 +1857,18 @@ Public Class MAX090F010
     Private Function SetUpdParamChgHstNo(ByRef db As clsDB, ByVal patNo As String, _
                                          ByVal hstNoOld As String, ByVal hstNoNew As String) As Integer
 
-        log(clsSysMst.logLevel.D, "SetUpdParamChgHstNo", "テーブル更新時パラメータセット（入退院歴番号新旧） Start")
+        log(clsSysMst.logLevel.logDBG, "SetUpdParamChgHstNo", "テーブル更新時パラメータセット（入退院歴番号新旧） Start")
 
         ' The history numbers arrive as strings here and are bound as numeric parameters.
         SetUpdParamChgHstNo = -1
 
         Try
             'パラメータ設定
-            db.setParam("@PATIENT_NO", DB_VARCHAR)
-            db.setParam("@HSP_HISTORY_NO_OLD", DB_NUMERIC)
-            db.setParam("@HSP_HISTORY_NO_NEW", DB_NUMERIC)
-            db.setParam("@LASTUPDUSER_CD", DB_VARCHAR)
-            db.setParam("@LASTUPD_DT", DB_VARCHAR)
+            db.setParam("@PATIENT_NO", clsDB.Enum_dbType.STRING)
+            db.setParam("@HSP_HISTORY_NO_OLD", clsDB.Enum_dbType.INTEGER)
+            db.setParam("@HSP_HISTORY_NO_NEW", clsDB.Enum_dbType.INTEGER)
+            db.setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.STRING)
+            db.setParam("@LASTUPD_DT", clsDB.Enum_dbType.STRING)
 
             'パラメータに値をセットする
             db.setVal("@PATIENT_NO", patNo)
@@ -1900,7 +1900,7 @@ Public Class MAX090F010
     Private Function Upd_SERIALNO(ByRef db As clsDB, ByVal patNoOld As String, ByVal patNoNew As String, _
                                   ByVal dat As Date, ByVal serNoOld As Integer, ByVal serNoNew As Integer) As Integer
 
-        log(clsSysMst.logLevel.D, "Upd_SERIALNO", "医療費明細連番の更新 Start")
+        log(clsSysMst.logLevel.logDBG, "Upd_SERIALNO", "医療費明細連番の更新 Start")
 
         Upd_SERIALNO = -1
 
@@ -1915,13 +1915,13 @@ Public Class MAX090F010
                       "  AND MED_COST_DATE = @MED_COST_DATE  " & _
                       " AND SERIAL_NO = @SERIAL_NO_OLD")
             'パラメータの設定
-            db.setParam("@PATIENT_NO_AFT", DB_VARCHAR)
-            db.setParam("@SERIAL_NO_NEW", DB_NUMERIC)
-            db.setParam("@PATIENT_NO_BFR", DB_VARCHAR)
-            db.setParam("@MED_COST_DATE", DB_VARCHAR)
-            db.setParam("@SERIAL_NO_OLD", DB_NUMERIC)
-            db.setParam("@LASTUPDUSER_CD", DB_VARCHAR)
-            db.setParam("@LASTUPD_DT", DB_VARCHAR)
+            db.setParam("@PATIENT_NO_AFT", clsDB.Enum_dbType.STRING)
+            db.setParam("@SERIAL_NO_NEW", clsDB.Enum_dbType.INTEGER)
+            db.setParam("@PATIENT_NO_BFR", clsDB.Enum_dbType.STRING)
+            db.setParam("@MED_COST_DATE", clsDB.Enum_dbType.STRING)
+            db.setParam("@SERIAL_NO_OLD", clsDB.Enum_dbType.INTEGER)
+            db.setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.STRING)
+            db.setParam("@LASTUPD_DT", clsDB.Enum_dbType.STRING)
 
             'パラメータに値をセットする
             db.setVal("@PATIENT_NO_AFT", patNoNew)
@@ -1951,7 +1951,7 @@ Public Class MAX090F010
     ''' <remarks></remarks>
     Private Function Upd_PATNO(ByRef db As clsDB, ByVal patNoOld As String, ByVal patNoNew As String) As Boolean
 
-        log(clsSysMst.logLevel.D, "Upd_PATNO", "基本情報の統合元患者番号を統合先患者番号に置き換え Start")
+        log(clsSysMst.logLevel.logDBG, "Upd_PATNO", "基本情報の統合元患者番号を統合先患者番号に置き換え Start")
 
         Upd_PATNO = False
 
@@ -2129,7 +2129,7 @@ Public Class MAX090F010
     ''' <remarks></remarks>
     Private Function GetMTI_HSP(ByRef db As clsDB, ByVal patNoOld As String, ByVal patNoNew As String, _
                                ByVal mode As Integer, ByRef rec As ArrayList) As Integer
-        log(clsSysMst.logLevel.D, "GetMTI_HSP", "入退院情報取得 Start")
+        log(clsSysMst.logLevel.logDBG, "GetMTI_HSP", "入退院情報取得 Start")
 
         GetMTI_HSP = -1
 
@@ -2155,8 +2155,8 @@ Public Class MAX090F010
                           "     HSP_HISTORY_NO ")
 
                 'パラメータの設定
-                db.setParam("@PATIENT_NO_BFR", DB_VARCHAR)
-                db.setParam("@PATIENT_NO_AFT", DB_VARCHAR)
+                db.setParam("@PATIENT_NO_BFR", clsDB.Enum_dbType.STRING)
+                db.setParam("@PATIENT_NO_AFT", clsDB.Enum_dbType.STRING)
 
                 'パラメータに値をセットする
                 db.setVal("@PATIENT_NO_BFR", patNoOld)
@@ -2181,8 +2181,8 @@ Public Class MAX090F010
                           "     HSP_HISTORY_NO ")
 
                 'パラメータの設定
-                db.setParam("@PATIENT_NO_BFR", DB_VARCHAR)
-                db.setParam("@PATIENT_NO_AFT", DB_VARCHAR)
+                db.setParam("@PATIENT_NO_BFR", clsDB.Enum_dbType.STRING)
+                db.setParam("@PATIENT_NO_AFT", clsDB.Enum_dbType.STRING)
 
                 'パラメータに値をセットする
                 db.setVal("@PATIENT_NO_BFR", patNoOld)
@@ -2207,7 +2207,7 @@ Public Class MAX090F010
     Private Sub SetValue(ByRef db As clsDB, ByVal basOld As DataTable, ByVal basNew As DataTable, _
                          ByVal prm As String, ByVal clm As String)
 
-        log(clsSysMst.logLevel.D, "SetValue", "DB項目セット Start")
+        log(clsSysMst.logLevel.logDBG, "SetValue", "DB項目セット Start")
 
         Try
 
@@ -2231,7 +2231,7 @@ Public Class MAX090F010
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function ChkDead(ByVal patNo As String) As Integer
-        log(clsSysMst.logLevel.D, "ChkDead", "死亡チェック Start")
+        log(clsSysMst.logLevel.logDBG, "ChkDead", "死亡チェック Start")
 
         ' Returns the number of MTI_DEATH rows for the number, or -1 when the query fails. It uses
         ' its own connection, outside any update transaction.
@@ -2248,7 +2248,7 @@ Public Class MAX090F010
                            " FROM MTI_DEATH " & _
                            " WHERE PATIENT_NO = @PATIENT_NO")
 
-                db.setParam("@PATIENT_NO", DB_VARCHAR)
+                db.setParam("@PATIENT_NO", clsDB.Enum_dbType.STRING)
                 db.setVal("@PATIENT_NO", patNo)
 
                 ' On -1 the count stays -1 and the connection is still disposed by the Using
@@ -2284,7 +2284,7 @@ END_PROC:
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function ChkDPC(ByVal patNoBfr As String, ByVal patNoAft As String) As Integer
-        log(clsSysMst.logLevel.D, "ChkDPC", "DPC情報チェック Start")
+        log(clsSysMst.logLevel.logDBG, "ChkDPC", "DPC情報チェック Start")
 
         Dim intCnt As Integer = -1
         Dim al As ArrayList = Nothing
@@ -2321,8 +2321,8 @@ END_PROC:
                           " HAVING COUNT(*) > 1 ")
 
                 'パラメータの設定
-                db.setParam("@PATIENT_NO_BFR", DB_VARCHAR)
-                db.setParam("@PATIENT_NO_AFT", DB_VARCHAR)
+                db.setParam("@PATIENT_NO_BFR", clsDB.Enum_dbType.STRING)
+                db.setParam("@PATIENT_NO_AFT", clsDB.Enum_dbType.STRING)
 
                 'パラメータに値をセットする
                 db.setVal("@PATIENT_NO_BFR", patNoBfr)
@@ -2358,7 +2358,7 @@ END_PROC:
     ''' <remarks></remarks>
     Private Sub ClearInput()
 
-        log(clsSysMst.logLevel.D, "ClearInput", "入力項目クリア Start")
+        log(clsSysMst.logLevel.logDBG, "ClearInput", "入力項目クリア Start")
 
         Try
 
@@ -2384,7 +2384,7 @@ END_PROC:
     ''' <remarks></remarks>
     Private Function GetPatientName(ByVal prTxtCtrl As XCM.BT_Mask) As String
 
-        log(clsSysMst.logLevel.D, "GetPatientName", "患者番号に対応する氏名取得 Start")
+        log(clsSysMst.logLevel.logDBG, "GetPatientName", "患者番号に対応する氏名取得 Start")
 
         ' Returns Nothing when no basic info row exists. The cleared label is what ChkData reports
         ' as a missing patient.
@@ -2413,7 +2413,7 @@ END_PROC:
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function ChkUsePatient() As Integer
-        log(clsSysMst.logLevel.D, "ChkUsePatient", "患者更新可チェック Start")
+        log(clsSysMst.logLevel.logDBG, "ChkUsePatient", "患者更新可チェック Start")
 
         ' Returns 0 when any affected patient is in use, 1 when none is, and -1 when the query
         ' finds no patient at all.
@@ -2460,8 +2460,8 @@ END_PROC:
                             "		) AS AL ")
 
 
-                db.setParamDa("@PATIENT_NO_BFR", DB_VARCHAR)
-                db.setParamDa("@PATIENT_NO_AFT", DB_VARCHAR)
+                db.setParamDa("@PATIENT_NO_BFR", clsDB.Enum_dbType.STRING)
+                db.setParamDa("@PATIENT_NO_AFT", clsDB.Enum_dbType.STRING)
 
                 db.setValDa("@PATIENT_NO_BFR", msk002MAX090F010.Text)
                 db.setValDa("@PATIENT_NO_AFT", msk006MAX090F010.Text)
@@ -2505,7 +2505,7 @@ END_PROC:
     ''' </summary>
     ''' <remarks></remarks>
     Protected Overrides Sub UpdProc()
-        log(clsSysMst.logLevel.D, "UpdProc", "更新処理 Start")
+        log(clsSysMst.logLevel.logDBG, "UpdProc", "更新処理 Start")
 
         Try
 
@@ -2552,7 +2552,7 @@ END_PROC:
     ''' <remarks></remarks>
     Public Overrides Sub rcvData(ByVal ret As XCM.frmBase.Enum_FormReturn, ByVal de As System.Collections.DictionaryEntry)
 
-        log(clsSysMst.logLevel.D, "rcvData", "子画面処理後の処理 Start")
+        log(clsSysMst.logLevel.logDBG, "rcvData", "子画面処理後の処理 Start")
 
         Try
 
@@ -2606,7 +2606,7 @@ END_PROC:
     ''' <remarks></remarks>
     Public Overrides Function F1KeyProc() As Boolean
 
-        log(clsSysMst.logLevel.D, "F1KeyProc", "Ｆ１キー押下処理 Start")
+        log(clsSysMst.logLevel.logDBG, "F1KeyProc", "Ｆ１キー押下処理 Start")
 
         Try
 

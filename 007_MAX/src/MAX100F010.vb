@@ -70,7 +70,7 @@ Public Class MAX100F010
     Private Sub MAX100F010_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Fills both staff combos from one staff query. If the query fails, the error is shown and
         ' CancelProc runs.
-        log(XCM.clsSysMst.logLevel.START, "MAX100F010_Load", "職員変更画面＿初期設定 Start")
+        log(XCM.clsSysMst.logLevel.logNML, "MAX100F010_Load", "職員変更画面＿初期設定 Start")
         'コンボデータセット
         Dim cli As XSP.clsComboCom = Nothing
         Dim dt As DataTable = Nothing
@@ -110,7 +110,7 @@ Public Class MAX100F010
     Private Sub MAX100F010_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' The references to the helper objects are released in Finally, even when the closing
         ' processing throws.
-        log(XCM.clsSysMst.logLevel.START, "MAX100F010_FormClosing", "職員変更画面＿閉じる Start")
+        log(XCM.clsSysMst.logLevel.logNML, "MAX100F010_FormClosing", "職員変更画面＿閉じる Start")
         Try
             'クローズ処理
             FormClosingProc(False)
@@ -135,7 +135,7 @@ Public Class MAX100F010
 
         ' Opens the staff search form with cmb012MAX100F010 and lbl013MAX100F010 named as its
         ' targets. A new clsStaff replaces the previous one on every click.
-        log(XCM.clsSysMst.logLevel.START, "btn011MAX100F010_Click", "現職員ボタンクリック Start")
+        log(XCM.clsSysMst.logLevel.logNML, "btn011MAX100F010_Click", "現職員ボタンクリック Start")
 
         Try
             'カーソルをビジー状態にする
@@ -161,7 +161,7 @@ Public Class MAX100F010
     Private Sub btn015MAX100F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn015MAX100F010.Click
 
         ' Same as the current-staff button, with cmb016MAX100F010 and lbl017MAX100F010 as targets.
-        log(XCM.clsSysMst.logLevel.START, "btn015MAX100F010_Click", "変更後職員ボタンクリック Start")
+        log(XCM.clsSysMst.logLevel.logNML, "btn015MAX100F010_Click", "変更後職員ボタンクリック Start")
 
         Try
             'カーソルをビジー状態にする
@@ -190,7 +190,7 @@ Public Class MAX100F010
         ' Returns True only when ValidateChildren passes and no error was registered. If
         ' ValidateChildren fails, it returns False without opening the error form. All input
         ' errors are collected first and then shown together.
-        log(XCM.clsSysMst.logLevel.NOMAL, "ChkData", "入力チェック Start")
+        log(XCM.clsSysMst.logLevel.logNML, "ChkData", "入力チェック Start")
         ChkData = False
         Try
             If ValidateChildren() Then
@@ -248,7 +248,7 @@ Public Class MAX100F010
         ' False when an UPDATE reports -1, after everything is rolled back. Also returns False
         ' when errors exist after the commit, in which case the updates are kept. Exceptions are
         ' rethrown once any open transaction is rolled back.
-        log(XCM.clsSysMst.logLevel.NOMAL, "UpdData", "データ更新処理 Start")
+        log(XCM.clsSysMst.logLevel.logNML, "UpdData", "データ更新処理 Start")
 
         Dim keyTableList As ArrayList = Nothing
         Dim keyTableList2 As ArrayList = Nothing
@@ -358,14 +358,14 @@ Public Class MAX100F010
                             ' including the tables already updated in this pass. The method then
                             ' returns False without showing any message.
                             If intCnt = -1 Then
-                                Call db.ctlTran(XCM.clsDB.Enum_CTL_TRAN.CTL_TRAN_ROLLBACK, False)
+                                Call db.ctlTran(XCM.clsDB.Enum_TranCtl.tranRollBack, False)
                                 Return False
                             End If
                         Next
                     Next
                     ' The commit comes before the error count is checked. Updates for patients
                     ' that were not excluded stay saved even when errors are shown next.
-                    db.ctlTran(XCM.clsDB.Enum_CTL_TRAN.CTL_TRAN_COMMIT, False)
+                    db.ctlTran(XCM.clsDB.Enum_TranCtl.tranCom, False)
 
                     ' エラーが0件の場合 True　/ 1件以上の場合、「条件エラーがありました」メッセージを表示（排他、期間外、同時実行中）
                     If Me.getErrCount > 0 Then
@@ -384,7 +384,7 @@ Public Class MAX100F010
                     ' Also reached after an exception in either pass. A transaction still open
                     ' here is rolled back, so no table keeps a partial reassignment.
                     If db.statTran() Then
-                        db.ctlTran(XCM.clsDB.Enum_CTL_TRAN.CTL_TRAN_ROLLBACK, False)
+                        db.ctlTran(XCM.clsDB.Enum_TranCtl.tranRollBack, False)
                     End If
                 End Try
             End Using
@@ -405,7 +405,7 @@ Public Class MAX100F010
         ' period conditions and staff conditions, so the SELECT finds exactly the patients the
         ' UPDATE would touch. The text is built in a fixed order: base statement, table names,
         ' staff condition and joins, period conditions, then the closing of the LTI subqueries.
-        log(XCM.clsSysMst.logLevel.NOMAL, "GetSQL", "SQL文作成 Start")
+        log(XCM.clsSysMst.logLevel.logNML, "GetSQL", "SQL文作成 Start")
         ' The arrays get one slot more than there are members, so the enum values 1 to 20 can be
         ' used directly as indices. Slot 0 stays Nothing, and the caller skips it.
         ReDim sql(System.Enum.GetNames(GetType(Enum_UPDID)).Length)
@@ -1259,15 +1259,15 @@ Public Class MAX100F010
         ' both passes, so each SELECT also receives parameters it does not reference. The date
         ' parameters are bound under exactly the tests GetSQL uses to add their conditions. If the
         ' two drift apart, a referenced parameter is left unbound or an unused one is bound.
-        log(XCM.clsSysMst.logLevel.NOMAL, "SetUpdPara", "更新用SQLパラメータ設定 Start")
+        log(XCM.clsSysMst.logLevel.logNML, "SetUpdPara", "更新用SQLパラメータ設定 Start")
         Dim cli As XSP.clsCom = Nothing
         Try
             cli = New XSP.clsCom
             'バインド設定
-            Call db.setParam("@STAFF_CD_BFR", DB_TYPE.STRING)
-            Call db.setParam("@STAFF_CD_AFT", DB_TYPE.STRING)
-            Call db.setParam("@LASTUPDUSER_CD", DB_TYPE.STRING)
-            Call db.setParam("@LASTUPD_DT", DB_TYPE.STRING)
+            Call db.setParam("@STAFF_CD_BFR", clsDB.Enum_dbType.STRING)
+            Call db.setParam("@STAFF_CD_AFT", clsDB.Enum_dbType.STRING)
+            Call db.setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.STRING)
+            Call db.setParam("@LASTUPD_DT", clsDB.Enum_dbType.STRING)
 
             '値設定
             Call db.setVal("@STAFF_CD_BFR", cmb012MAX100F010.Text)
@@ -1291,19 +1291,19 @@ Public Class MAX100F010
                     ' With both dates, the pair goes through getFromToValue and its two results
                     ' are used as from and to. A single date is bound as typed.
                     dates = cli.getFromToValue(dte004MAX100F010.Text, dte006MAX100F010.Text)
-                    Call db.setParam("@HSP_DT_FRM", DB_TYPE.DATE)
-                    Call db.setParam("@HSP_DT_To", DB_TYPE.DATE)
+                    Call db.setParam("@HSP_DT_FRM", clsDB.Enum_dbType.DATE)
+                    Call db.setParam("@HSP_DT_To", clsDB.Enum_dbType.DATE)
                     Call db.setVal("@HSP_DT_FRM", dates(0))
                     Call db.setVal("@HSP_DT_To", dates(1))
                 End If
 
                 If Not String.IsNullOrEmpty(dte004MAX100F010.Text) AndAlso String.IsNullOrEmpty(dte006MAX100F010.Text) Then
-                    Call db.setParam("@HSP_DT_FRM", DB_TYPE.DATE)
+                    Call db.setParam("@HSP_DT_FRM", clsDB.Enum_dbType.DATE)
                     Call db.setVal("@HSP_DT_FRM", dte004MAX100F010.Text)
                 End If
 
                 If String.IsNullOrEmpty(dte004MAX100F010.Text) AndAlso Not String.IsNullOrEmpty(dte006MAX100F010.Text) Then
-                    Call db.setParam("@HSP_DT_To", DB_TYPE.DATE)
+                    Call db.setParam("@HSP_DT_To", clsDB.Enum_dbType.DATE)
                     Call db.setVal("@HSP_DT_To", dte006MAX100F010.Text)
                 End If
 
@@ -1318,19 +1318,19 @@ Public Class MAX100F010
 
                 If Not String.IsNullOrEmpty(dte008MAX100F010.Text) AndAlso Not String.IsNullOrEmpty(dte010MAX100F010.Text) Then
                     dates = cli.getFromToValue(dte008MAX100F010.Text, dte010MAX100F010.Text)
-                    Call db.setParam("@OUT_HSP_DT_FRM", DB_TYPE.DATE)
-                    Call db.setParam("@OUT_HSP_DT_To", DB_TYPE.DATE)
+                    Call db.setParam("@OUT_HSP_DT_FRM", clsDB.Enum_dbType.DATE)
+                    Call db.setParam("@OUT_HSP_DT_To", clsDB.Enum_dbType.DATE)
                     Call db.setVal("@OUT_HSP_DT_FRM", dates(0))
                     Call db.setVal("@OUT_HSP_DT_To", dates(1))
                 End If
 
                 If Not String.IsNullOrEmpty(dte008MAX100F010.Text) AndAlso String.IsNullOrEmpty(dte010MAX100F010.Text) Then
-                    Call db.setParam("@OUT_HSP_DT_FRM", DB_TYPE.DATE)
+                    Call db.setParam("@OUT_HSP_DT_FRM", clsDB.Enum_dbType.DATE)
                     Call db.setVal("@OUT_HSP_DT_FRM", dte008MAX100F010.Text)
                 End If
 
                 If String.IsNullOrEmpty(dte008MAX100F010.Text) AndAlso Not String.IsNullOrEmpty(dte010MAX100F010.Text) Then
-                    Call db.setParam("@OUT_HSP_DT_To", DB_TYPE.DATE)
+                    Call db.setParam("@OUT_HSP_DT_To", clsDB.Enum_dbType.DATE)
                     Call db.setVal("@OUT_HSP_DT_To", dte010MAX100F010.Text)
                 End If
 
@@ -1352,7 +1352,7 @@ Public Class MAX100F010
     Private Sub ClearInput()
         ' Unchecking both period boxes means the next run reassigns every matching row, whatever
         ' its dates. The four dates are reset to Date.MinValue.
-        log(XCM.clsSysMst.logLevel.NOMAL, "ClearInput", "入力項目クリア Start")
+        log(XCM.clsSysMst.logLevel.logNML, "ClearInput", "入力項目クリア Start")
         Try
             chk003MAX100F010.Checked = False
             chk007MAX100F010.Checked = False
@@ -1380,7 +1380,7 @@ Public Class MAX100F010
 
         ' Called when a child form returns. Only the return of the error form opened with
         ' CST_RUNPROC_NAME shows the completion message; every other return is ignored.
-        log(XCM.clsSysMst.logLevel.NOMAL, System.Reflection.MethodBase.GetCurrentMethod().Name, "戻り処理 Start")
+        log(XCM.clsSysMst.logLevel.logNML, System.Reflection.MethodBase.GetCurrentMethod().Name, "戻り処理 Start")
         Try
             '戻りフォームにより処理分け
             Select Case de.Key
@@ -1410,7 +1410,7 @@ Public Class MAX100F010
         ' The order is input check, confirmation, update. A False from ChkData or any answer other
         ' than Yes stops before the database is touched. The input is cleared and the message
         ' shown only when UpdData returns True.
-        log(XCM.clsSysMst.logLevel.NOMAL, "UpdProc", "更新処理 Start")
+        log(XCM.clsSysMst.logLevel.logNML, "UpdProc", "更新処理 Start")
         Try
             'データを入力チェック
             If Not ChkData() Then
@@ -1448,7 +1448,7 @@ Public Class MAX100F010
     ''' Exceptions are passed to the caller, and the cursor is restored either way.
     ''' </summary>
     Public Overrides Function StaffFormProc() As Boolean
-        log(XCM.clsSysMst.logLevel.NOMAL, "StaffFormProc", "職員コンボＦ１キー押下処理 Start")
+        log(XCM.clsSysMst.logLevel.logNML, "StaffFormProc", "職員コンボＦ１キー押下処理 Start")
 
         Try
             ' A new clsStaff replaces any earlier instance on each call.

@@ -43,7 +43,7 @@ Public Class I01010F010
 
 #Region "画面(Form)イベント"
     Private Sub I01010F010_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        log(XCM.clsSysMst.logLevel.TRACE, "I01010F010_Load", "画面ロード START")
+        log(XCM.clsSysMst.logLevel.logDBG, "I01010F010_Load", "画面ロード START")
         Dim clsGridStyle As XSP.clsGridStyle = Nothing
         Dim clsLTI_MNGITEMINFO As XSP.clsLTI_MNGITEMINFO = Nothing
         Try
@@ -64,7 +64,7 @@ Public Class I01010F010
             If datLTI_MNGITEMINFO Is Nothing Then
                 showMsg("E0003", New String() {"管理物情報が存在しない", "表示", Nothing})
                 mFrm.setCancelFlg(True)
-                EndProc(XCM.frmBase.Enum_FormReturn.SUCCESS)
+                EndProc(XCM.frmBase.Enum_FormReturn.OK)
                 Exit Sub
             End If
             ' These colors are captured once, before any row styles are set, so repaint can give
@@ -86,7 +86,7 @@ Public Class I01010F010
     End Sub
 
     Private Sub I01010F010_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
-        log(XCM.clsSysMst.logLevel.TRACE, "I01010F010_Shown", "画面表示 START")
+        log(XCM.clsSysMst.logLevel.logDBG, "I01010F010_Shown", "画面表示 START")
         Try
             repaint()
 
@@ -95,7 +95,7 @@ Public Class I01010F010
         End Try
     End Sub
     Private Sub btn007PRINELIN000F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn007PRINELIN000F010.Click
-        log(XCM.clsSysMst.logLevel.TRACE, "btn007PRINELIN000F010_Click", "終了ボタンクリック START")
+        log(XCM.clsSysMst.logLevel.logDBG, "btn007PRINELIN000F010_Click", "終了ボタンクリック START")
         Try
             EndProc(XCM.frmBase.Enum_FormReturn.SUCCESS_NO_RET)
         Catch ex As Exception
@@ -104,7 +104,7 @@ Public Class I01010F010
     End Sub
 
     Private Sub I01010F010_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        log(XCM.clsSysMst.logLevel.TRACE, "I01010F010_FormClosing", "画面クローズ START")
+        log(XCM.clsSysMst.logLevel.logDBG, "I01010F010_FormClosing", "画面クローズ START")
         Dim de As New DictionaryEntry
         Try
             ' The owner receives this form's name as the key and the collected lookup results as
@@ -112,7 +112,7 @@ Public Class I01010F010
             de = New DictionaryEntry(Me.Name, retArData)
             Me.setCloseFlg()
             mFrm.Select()
-            If retStrExeFlg = XCM.frmBase.Enum_FormReturn.SUCCESS Then
+            If retStrExeFlg = XCM.frmBase.Enum_FormReturn.OK Then
                 mFrm.backForm(True, retStrExeFlg, de)
             Else
                 mFrm.backForm(False, retStrExeFlg, de)
@@ -150,7 +150,7 @@ Public Class I01010F010
     End Sub
 
     Private Sub btn001I01010F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn001I01010F010.Click
-        log(XCM.clsSysMst.logLevel.TRACE, "btn001I01010F010_Click", "患者番号クリック START")
+        log(XCM.clsSysMst.logLevel.logDBG, "btn001I01010F010_Click", "患者番号クリック START")
         Try
             Me.Cursor = Cursors.WaitCursor
             fXSP070F010 = Nothing
@@ -169,7 +169,7 @@ Public Class I01010F010
 
 #Region "DataGridViewイベント"
     Private Sub dgv004I01010F010_ColumnHeaderMouseClick(ByVal Sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgv004I01010F010.ColumnHeaderMouseClick
-        log(XCM.clsSysMst.logLevel.TRACE, "dgv_ColumnHeaderMouseClick", "ヘッダークリック START")
+        log(XCM.clsSysMst.logLevel.logDBG, "dgv_ColumnHeaderMouseClick", "ヘッダークリック START")
         Me.Cursor = Cursors.WaitCursor
         Dim list As ArrayList = Nothing
         Try
@@ -202,7 +202,7 @@ Public Class I01010F010
 
 #Region "プライベートメソッド"
     Private Function getLendinfoPatient() As DataTable
-        log(XCM.clsSysMst.logLevel.DEBUG, "getLendinfoPatient", "貸出情報を患者、管理物一件分を取得 START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getLendinfoPatient", "貸出情報を患者、管理物一件分を取得 START")
         Dim da As New DataTable
         Dim strJknserialNo As String
         Try
@@ -231,7 +231,7 @@ Public Class I01010F010
     End Function
 
     Private Function getLendSerialJkn() As String
-        log(XCM.clsSysMst.logLevel.DEBUG, "getLendSerialJkn", "特定の診療で表示される場合、グループで履歴を表示 START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getLendSerialJkn", "特定の診療で表示される場合、グループで履歴を表示 START")
 
         ' Each array is one group of DIV1 codes. An item whose DIV1_CD is in a group is shown
         ' together with the same patient's items whose DIV1_CD is in that same group.
@@ -331,14 +331,14 @@ Public Class I01010F010
     ''' <param name="pReturnValue"></param>
     ''' <remarks></remarks>
     Private Sub EndProc(ByVal pReturnValue As XCM.frmBase.Enum_FormReturn)
-        log(XCM.clsSysMst.logLevel.DEBUG, "EndProc", "終了処理 START")
+        log(XCM.clsSysMst.logLevel.logDBG, "EndProc", "終了処理 START")
         Try
             ' SUCCESS_NO_RET never overwrites an earlier SUCCESS. Any other value always
             ' overwrites. Example: rcvData records SUCCESS, then F12 passes SUCCESS_NO_RET, and
             ' the owner still gets backForm(True, ...).
-            If pReturnValue = XCM.frmBase.Enum_FormReturn.SUCCESS_NO_RET AndAlso Not retStrExeFlg = XCM.frmBase.Enum_FormReturn.SUCCESS Then
+            If pReturnValue = XCM.frmBase.Enum_FormReturn.SUCCESS_NO_RET AndAlso Not retStrExeFlg = XCM.frmBase.Enum_FormReturn.OK Then
                 retStrExeFlg = pReturnValue
-            ElseIf pReturnValue = XCM.frmBase.Enum_FormReturn.SUCCESS_NO_RET AndAlso retStrExeFlg = XCM.frmBase.Enum_FormReturn.SUCCESS Then
+            ElseIf pReturnValue = XCM.frmBase.Enum_FormReturn.SUCCESS_NO_RET AndAlso retStrExeFlg = XCM.frmBase.Enum_FormReturn.OK Then
 
             Else
                 retStrExeFlg = pReturnValue
@@ -361,7 +361,7 @@ Public Class I01010F010
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Overrides Function F12KeyProc() As Boolean
-        log(XCM.clsSysMst.logLevel.TRACE, "F12KeyProc", "F12キーイベント START")
+        log(XCM.clsSysMst.logLevel.logDBG, "F12KeyProc", "F12キーイベント START")
 
         Try
             EndProc(XCM.frmBase.Enum_FormReturn.SUCCESS_NO_RET)
@@ -379,7 +379,7 @@ Public Class I01010F010
     ''' <summary>画面再描画処理</summary>
     ''' <remarks>再表示時に呼ばれる</remarks>
     Public Overrides Sub repaint()
-        log(XCM.clsSysMst.logLevel.DEBUG, "repaint", "画面描画 START")
+        log(XCM.clsSysMst.logLevel.logDBG, "repaint", "画面描画 START")
         ' Layout is resumed in Finally even when loading fails.
         Me.SuspendLayout()
 
@@ -464,7 +464,7 @@ Public Class I01010F010
     ''' <param name="de">データパラメータ</param>
     ''' <remarks></remarks>
     Public Overrides Sub rcvData(ByVal ret As XCM.frmBase.Enum_FormReturn, ByVal de As DictionaryEntry)
-        log(XCM.clsSysMst.logLevel.DEBUG, "rcvData", "画面遷移から戻ってきたときの処理 START")
+        log(XCM.clsSysMst.logLevel.logDBG, "rcvData", "画面遷移から戻ってきたときの処理 START")
 
         Dim clsPRINELIN010 As PRINELIN.clsPRINELIN010 = Nothing
         Dim clsPRINELIN010_FLG As PRINELIN.clsPRINELIN010_FLG = Nothing
@@ -480,7 +480,7 @@ Public Class I01010F010
                     Case GetType(XSP.XSP070F010).Name
                         ' A SUCCESS already recorded is kept, and a later lookup result does not
                         ' replace it.
-                        If Not retStrExeFlg = XCM.frmBase.Enum_FormReturn.SUCCESS Then
+                        If Not retStrExeFlg = XCM.frmBase.Enum_FormReturn.OK Then
                             retStrExeFlg = ret
                         End If
                         ' Only a clsXSP000F030 result whose mode is not _0_DEFAULT is recorded.
@@ -551,7 +551,7 @@ Public Class I01010F010
 
                 ' The screen closes only after the lookup form has been disposed above.
                 If blnExe Then
-                    EndProc(XCM.frmBase.Enum_FormReturn.SUCCESS)
+                    EndProc(XCM.frmBase.Enum_FormReturn.OK)
                 End If
 
             End With

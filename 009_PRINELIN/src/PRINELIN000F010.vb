@@ -164,7 +164,7 @@ Public Class PRINELIN000F010
 
     Private Sub PRINELIN000F010_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
 
-        log(logLevel.INFO, "PRINELIN000F010_FormClosing", "フォームクローズ START")
+        log(logLevel.logNML, "PRINELIN000F010_FormClosing", "フォームクローズ START")
 
         Try
 
@@ -248,7 +248,7 @@ Public Class PRINELIN000F010
 
     Public Sub addPRINELIN_ErrList(ByVal pCode As String, ByVal pPatientNo As String, ByVal pMngCd As String, ByVal pDiv1_Rnm As String, ByVal pDiv2_Rnm As String, ByVal ParamArray pPrm() As String)
 
-        log(logLevel.DEBUG, "addPRINELIN_ErrList", "エラーメッセージArray追加 START")
+        log(logLevel.logDBG, "addPRINELIN_ErrList", "エラーメッセージArray追加 START")
 
         Dim mngschmst As XSP.datLTM_MNGITEM_OneRec = Nothing
         Dim dr As DataRow = Nothing
@@ -341,7 +341,7 @@ Public Class PRINELIN000F010
 
     Public Sub backPRINELIN_Err()
 
-        log(logLevel.DEBUG, "backPRINELIN_Err", "エラー画面から戻った時 START")
+        log(logLevel.logDBG, "backPRINELIN_Err", "エラー画面から戻った時 START")
 
         Try
 
@@ -358,7 +358,7 @@ Public Class PRINELIN000F010
     Public Sub nextPRINELIN_ErrForm()
 
 
-        log(logLevel.DEBUG, "nextPRINELIN_ErrForm", "エラー画面を表示する START")
+        log(logLevel.logDBG, "nextPRINELIN_ErrForm", "エラー画面を表示する START")
 
         Try
             ' Only one error form is kept. Any earlier one is disposed before a new one is

@@ -109,7 +109,7 @@ Public NotInheritable Class PRINELIN010E010
     '-------------------------------------------------------------------------------
     Public Function exePrint(ByVal pPrintFlg As Boolean) As Boolean
         '印刷準備処理
-        pFrm.log(XCM.clsSysMst.logLevel.Debug, "exePrint", "印刷・プレビュー処理（明細登録一覧） Start")
+        pFrm.log(XCM.clsSysMst.logLevel.logDBG, "exePrint", "印刷・プレビュー処理（明細登録一覧） Start")
 
 
         Dim prmExcelSheet As XSP.datXTM_PRINTSETTING_EXCEL_OneRec = Nothing                    'EXCEL設定情報
@@ -193,7 +193,7 @@ Public NotInheritable Class PRINELIN010E010
     End Function
 
     Public Sub SetPrmShtInfo()
-        pFrm.log(XCM.clsSysMst.logLevel.Debug, "SetPrmShtInfo", "パラメータシート情報設定 Start")
+        pFrm.log(XCM.clsSysMst.logLevel.logDBG, "SetPrmShtInfo", "パラメータシート情報設定 Start")
 
         Try
             'パラメータシート設定の作成

@@ -182,7 +182,7 @@ Partial Public NotInheritable Class PRINELIN010E020
                                                         ByVal pPrintFlg As Boolean, _
                                                             ByVal datLendUpd As datPRINELIN010F010_KasidasiUpd) As Boolean
 
-        pFrm.log(XCM.clsSysMst.logLevel.DEBUG, "exePrint_Kasidasi_Itiran", "印刷・プレビュー処理（貸出一覧） START")
+        pFrm.log(XCM.clsSysMst.logLevel.logDBG, "exePrint_Kasidasi_Itiran", "印刷・プレビュー処理（貸出一覧） START")
 
         Const CST_LENDFREEITEM As String = "貸出利用項目"
 
@@ -1058,7 +1058,7 @@ Partial Public NotInheritable Class PRINELIN010E020
                           , ByVal Fromx As XSP.clsExcelFunc.Enum_PosX, ByVal Tox As XSP.clsExcelFunc.Enum_PosX, ByVal Toy As Integer _
                           , ByVal strFormat As String)
 
-        pFrm.log(XCM.clsSysMst.logLevel.DEBUG, "SetFormat", "書式設定 START")
+        pFrm.log(XCM.clsSysMst.logLevel.logDBG, "SetFormat", "書式設定 START")
 
         Dim sFormat As String = Nothing
 

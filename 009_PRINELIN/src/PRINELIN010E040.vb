@@ -180,7 +180,7 @@ Public NotInheritable Class PRINELIN010E040
     Public Function exePrint(ByVal pPrintFlg As Boolean) As Boolean
         ' pFrm must have been passed to the constructor. A Nothing form fails here, before any
         ' work starts.
-        pFrm.log(logLevel.Debug, "exePrint", "印刷・プレビュー処理（返却一覧） Start")
+        pFrm.log(logLevel.logDBG, "exePrint", "印刷・プレビュー処理（返却一覧） Start")
 
         '印刷結果一覧帳票初期定義
         Dim datSettingPrn As XSP.datXTM_PRINTSETTING_EXCEL_OneRec = Nothing     '印刷設定取得
@@ -287,7 +287,7 @@ Public NotInheritable Class PRINELIN010E040
     Public Sub SetPrmShtInfo()
         ' Reads strCndInfo, so it must run after GetPrintParm in exePrint has filled it. Calling
         ' it on its own works from whatever strCndInfo was left by the last print.
-        pFrm.log(logLevel.Debug, "SetPrmShtInfo", "パラメータシート情報設定 Start")
+        pFrm.log(logLevel.logDBG, "SetPrmShtInfo", "パラメータシート情報設定 Start")
 
         ' Column B holds the name, C the short name and D, only for the four check items, a third
         ' title. Rows 1 to 5 hold the return details, rows 6 to 19 the management item titles and

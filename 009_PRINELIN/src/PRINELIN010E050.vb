@@ -208,7 +208,7 @@ Public NotInheritable Class PRINELIN010E050
     '戻値：True:成功　False:失敗
     '------------------------------------------------------------------------------------------------------
     Public Function exePrint(pPrintFlg As Boolean) As Boolean
-        pFrm.log(clsSysMst.logLevel.INFO, "exePrint", "印刷・プレビュー処理（更新一覧） Start")
+        pFrm.log(clsSysMst.logLevel.logNML, "exePrint", "印刷・プレビュー処理（更新一覧） Start")
 
         Dim stPSTEx As datXTM_PRINTSETTING_EXCEL_OneRec = Nothing  '帳票設定Excel
         Dim strLoc As String = Nothing
@@ -307,7 +307,7 @@ Public NotInheritable Class PRINELIN010E050
     Public Sub SetPrmShtInfo()
         ' This reads strCndInfo, so it is only meaningful after GetPrintParm has filled it.
         ' Calling it first would read the empty values.
-        pFrm.log(clsSysMst.logLevel.INFO, "SetPrmShtInfo", "パラメータシート情報設定 Start")
+        pFrm.log(clsSysMst.logLevel.logNML, "SetPrmShtInfo", "パラメータシート情報設定 Start")
 
         Try
             ' The layout is label titles in column B, short names (RNM) in column C, and extra

@@ -137,7 +137,7 @@ Public NotInheritable Class PRINELIN010E061
     ''' <param name="pPrintFlg">印刷(False:プレビュー or True:印刷（プリンター名指定）)</param>
     ''' <returns>True:正常終了、False:異常終了、エラーあり</returns>
     Public Function exePrint(ByVal pPrintFlg As Boolean) As Boolean
-        pFrm.log(XCM.clsSysMst.logLevel.DEBUG, "exePrint", "印刷・プレビュー処理（更新一覧） Start")
+        pFrm.log(XCM.clsSysMst.logLevel.logDBG, "exePrint", "印刷・プレビュー処理（更新一覧） Start")
 
         Dim objExceSheet As XSP.clsExcelFunc = Nothing      'Excel制御クラス
         Dim PrtMstList As XSP.datXTM_PRINTSETTING_EXCEL_OneRec = Nothing
@@ -226,7 +226,7 @@ Public NotInheritable Class PRINELIN010E061
     ''' パラメータシート情報設定
     ''' </summary>
     Public Sub SetPrmShtInfo()
-        pFrm.log(XCM.clsSysMst.logLevel.DEBUG, "SetPrmShtInfo", "パラメータシート情報設定 Start")
+        pFrm.log(XCM.clsSysMst.logLevel.logDBG, "SetPrmShtInfo", "パラメータシート情報設定 Start")
 
         Try
             ' Each entry names a column, a row, an Excel number format and a value, so moving a

@@ -15,7 +15,7 @@ Partial Public Class PRINELIN010F010
     ''' </history>
     '''----------------------------------------------------------------------------
     Private Sub PRINELIN010F010_Load(ByVal sender As Object, ByVal e As EventArgs)
-        log(XCM.clsSysMst.logLevel.logMethod, "PRINELIN010F010_Load", "フォームを開くイベント")
+        log(XCM.clsSysMst.logLevel.logNML, "PRINELIN010F010_Load", "フォームを開くイベント")
         ' cliGridStyle is declared outside the Try so the Finally can release it on every exit
         ' path, including the early Exit Subs.
         Dim cliGridStyle As XSP.clsGridStyle = Nothing

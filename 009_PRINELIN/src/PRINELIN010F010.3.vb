@@ -12,7 +12,7 @@ Partial Public Class PRINELIN010F010
     ''' （受領）固定コード設定チェック
     ''' </summary>
     Private Function ChkRcvFixCode() As Boolean
-        log(clsSysMst.logLevel.Information, "ChkRcvFixCode", "（受領）固定コード設定チェック")
+        log(clsSysMst.logLevel.logNML, "ChkRcvFixCode", "（受領）固定コード設定チェック")
 
         Dim rowRes As DataGridViewRow
         Dim ctlDatStatus As datLTM_MNGITEMMNGSTATUS_Kbn = Nothing
@@ -49,7 +49,7 @@ Partial Public Class PRINELIN010F010
     ''' <param name="pMngItemCd">管理事項コード</param>
     ''' <returns>（受領）管理状況コード</returns>
     Private Function GetRcvMngStatusCd(pMngItemCd As String) As String
-        log(clsSysMst.logLevel.Information, "GetRcvMngStatusCd", "（受領）固定コード３からの管理状況コード取得")
+        log(clsSysMst.logLevel.logNML, "GetRcvMngStatusCd", "（受領）固定コード３からの管理状況コード取得")
 
         Dim strRet As String = Nothing
         Dim ctlDatRcvStatus As datLTM_MNGITEMMNGSTATUS_Kbn = Nothing
@@ -73,7 +73,7 @@ Partial Public Class PRINELIN010F010
     ''' <param name="pMngItemCd">管理事項コード</param>
     ''' <returns>（受領）管理状況略称名</returns>
     Private Function GetRcvMngStatusRnm(pMngItemCd As String) As String
-        log(clsSysMst.logLevel.Information, "GetRcvMngStatusRnm", "（受領）固定コード３からの管理状況略称名取得")
+        log(clsSysMst.logLevel.logNML, "GetRcvMngStatusRnm", "（受領）固定コード３からの管理状況略称名取得")
 
         Dim strRet As String = Nothing
         Dim ctlDatRcvStatus As datLTM_MNGITEMMNGSTATUS_Kbn = Nothing
@@ -95,7 +95,7 @@ Partial Public Class PRINELIN010F010
     ''' <param name="pMngItemCd">管理事項コード</param>
     ''' <returns>（受領）保管場所コード</returns>
     Private Function GetRcvKeepLctCd(pMngItemCd As String) As String
-        log(clsSysMst.logLevel.Information, "GetRcvKeepLctCd", "（受領）固定コード２からの保管場所コード取得")
+        log(clsSysMst.logLevel.logNML, "GetRcvKeepLctCd", "（受領）固定コード２からの保管場所コード取得")
 
         Dim strRet As String = Nothing
         Dim dtbRcvKeepLct As DataTable = Nothing
@@ -125,7 +125,7 @@ Partial Public Class PRINELIN010F010
     ''' <param name="pMngItemCd">管理事項コード</param>
     ''' <returns>（受領）保管場所略称名</returns>
     Private Function GetRcvKeepLctRnm(pMngItemCd As String) As String
-        log(clsSysMst.logLevel.Information, "GetRcvKeepLctRnm", "（受領）固定コード２からの保管場所略称名取得")
+        log(clsSysMst.logLevel.logNML, "GetRcvKeepLctRnm", "（受領）固定コード２からの保管場所略称名取得")
 
         Dim strRet As String = Nothing
         Dim dtbRcvKeepLct As DataTable = Nothing
@@ -151,7 +151,7 @@ Partial Public Class PRINELIN010F010
     ''' （受領）受領一覧の管理状況整合性チェック
     ''' </summary>
     Private Function chkRcvIchiran() As Boolean
-        log(clsSysMst.logLevel.Information, "chkRcvIchiran", "（受領）受領一覧の管理状況整合性チェック")
+        log(clsSysMst.logLevel.logNML, "chkRcvIchiran", "（受領）受領一覧の管理状況整合性チェック")
 
         Dim FirstDate As String
         Dim LastDate As String
@@ -247,7 +247,7 @@ Partial Public Class PRINELIN010F010
     ''' 受領検索SQL処理
     ''' </summary>
     Public Function getRcv(SelType As clsPRINELIN010F020.Enum_SelType) As DataTable
-        log(clsSysMst.logLevel.Information, "getRcv", "（受領）検索処理")
+        log(clsSysMst.logLevel.logNML, "getRcv", "（受領）検索処理")
         Dim dtbRcv As DataTable = Nothing
         Try
             dtbRcv = New DataTable

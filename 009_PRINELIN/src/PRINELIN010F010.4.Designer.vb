@@ -97,7 +97,7 @@ Partial Class PRINELIN010F010
         DataGridViewCellStyle48.BackColor = System.Drawing.SystemColors.Control
         Me.c14420PRINELIN010F010.DefaultCellStyle = DataGridViewCellStyle48
         Me.c14420PRINELIN010F010.HeaderText = ""
-        Me.c14420PRINELIN010F010.ImageIdx = XCM.clsBmp.Enum_BmpType.Bmp10
+        Me.c14420PRINELIN010F010.ImageIdx = XCM.clsBmp.Enum_BmpType.TrushCan
         Me.c14420PRINELIN010F010.Name = COL_RECV_TRUSHCAN
         Me.c14420PRINELIN010F010.ReadOnly = True
         Me.c14420PRINELIN010F010.Resizable = System.Windows.Forms.DataGridViewTriState.[False]

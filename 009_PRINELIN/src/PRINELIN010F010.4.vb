@@ -13,7 +13,7 @@ Partial Public Class PRINELIN010F010
     ''' this must run before saving.
     ''' </summary>
     Private Sub setControlStyleRcv()
-        log(clsSysMst.logLevel.DEBUG, _
+        log(clsSysMst.logLevel.logDBG, _
         "setControlStyleRcv", "（受領）コントロールスタイル設定")
 
         Try
@@ -237,7 +237,7 @@ Partial Public Class PRINELIN010F010
     ''' several.
     ''' </summary>
     Private Function rcvMngItemInfo() As Boolean
-        log(clsSysMst.logLevel.DEBUG, _
+        log(clsSysMst.logLevel.logDBG, _
           "rcvMngItemInfo", "（受領）管理物情報更新処理")
 
         Dim bRtn As Boolean = False
@@ -269,7 +269,7 @@ Partial Public Class PRINELIN010F010
     ''' </summary>
     Private Function rcvMngItemInfo_Multi() As Boolean
 
-        log(clsSysMst.logLevel.DEBUG, _
+        log(clsSysMst.logLevel.logDBG, _
          "rcvMngItemInfo_Multi", "（受領）管理物情報更新処理（管理物複数用）")
 
         Dim rslt As Integer = 0

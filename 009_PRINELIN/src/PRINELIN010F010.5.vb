@@ -18,7 +18,7 @@ Partial Public Class PRINELIN010F010
     Private Function rcvMngItemInfo_Single() As Boolean
         ' Returns True only after the commit has gone through. A database error rolls everything
         ' back and returns False; any other exception is rethrown after the rollback.
-        log(XCM.clsSysMst.logLevel.Debug, "rcvMngItemInfo_Single", "（受領）管理物情報更新処理（管理物単数用）")
+        log(XCM.clsSysMst.logLevel.logDBG, "rcvMngItemInfo_Single", "（受領）管理物情報更新処理（管理物単数用）")
 
         Dim ret As Integer = 0
         rcvMngItemInfo_Single = False
@@ -43,7 +43,7 @@ Partial Public Class PRINELIN010F010
                 With ldb
 
                     Try
-                        .ctlTran(XCM.clsDB.enmTranCtl.Start)
+                        .ctlTran(XCM.clsDB.Enum_TranCtl.tranStart)
 
                         '-------------------------------------------------
                         '   選択されている管理物情報をすべて更新
@@ -78,11 +78,11 @@ Partial Public Class PRINELIN010F010
                                 ' already holds the row, SQL Server raises an error at once
                                 ' instead of waiting. That SqlException ends the whole pass and
                                 ' rolls it back.
-                                .setParam("@MNGITEM_CD", clsDBParam.enmDBntype.chr)
+                                .setParam("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
                                 .setVal("@MNGITEM_CD", tmpRow("MNGITEM_CD").ToString)
-                                .setParam("@PATIENT_NO", clsDBParam.enmDBntype.chr)
+                                .setParam("@PATIENT_NO", clsDB.Enum_dbType.STRING)
                                 .setVal("@PATIENT_NO", tmpRow("PATIENT_NO").ToString)
-                                .setParam("@SERIAL_NO", clsDBParam.enmDBntype.num)
+                                .setParam("@SERIAL_NO", clsDB.Enum_dbType.INTEGER)
                                 .setVal("@SERIAL_NO", tmpRow("SERIAL_NO").ToString)
 
                                 ret = .execQuery(GetType(datPRINELIN010F010_MNGITEMINFO), arrData)
@@ -129,20 +129,20 @@ Partial Public Class PRINELIN010F010
                                         "  AND SERIAL_NO = @SERIAL_NO")
                                 ' The UPDATE key comes from the locked row just read, not from the
                                 ' grid row.
-                                .setParam("@PATIENT_NO", clsDBParam.enmDBntype.chr)
+                                .setParam("@PATIENT_NO", clsDB.Enum_dbType.STRING)
                                 .setVal("@PATIENT_NO", rcvData.PATIENT_NO)
-                                .setParam("@MNGITEM_CD", clsDBParam.enmDBntype.chr)
+                                .setParam("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
                                 .setVal("@MNGITEM_CD", rcvData.MNGITEM_CD)
-                                .setParam("@SERIAL_NO", clsDBParam.enmDBntype.num)
+                                .setParam("@SERIAL_NO", clsDB.Enum_dbType.INTEGER)
                                 .setVal("@SERIAL_NO", rcvData.SERIAL_NO.ToString)
 
-                                .setParam("@BYOREKI_NO", clsDBParam.enmDBntype.chr)
+                                .setParam("@BYOREKI_NO", clsDB.Enum_dbType.STRING)
                                 ' A blank field is resolved through getRcvEmpty, using rdo475 and
                                 ' the stored value. Most fields below follow this same pattern.
                                 .setVal("@BYOREKI_NO", IIf(String.IsNullOrEmpty(Me.txt423PRINELIN010F010.Text), getRcvEmpty(Me.rdo475PRINELIN010F010, rcvData.BYOREKI_NO), Me.txt423PRINELIN010F010.Text))
 
                                 ' 初回確認日
-                                .setParam("@FIRSTRECEIVING_DT", clsDBParam.enmDBntype.dtm)
+                                .setParam("@FIRSTRECEIVING_DT", clsDB.Enum_dbType.DATE)
                                 ' The first receiving date is overwritten only when rdo489 is
                                 ' checked. Otherwise the stored date is written back unchanged.
                                 If Me.rdo489PRINELIN010F010.Checked Then
@@ -152,63 +152,63 @@ Partial Public Class PRINELIN010F010
                                 End If
 
                                 ' 最終確認日
-                                .setParam("@LASTRECEIVING_DT", clsDBParam.enmDBntype.dtm)
+                                .setParam("@LASTRECEIVING_DT", clsDB.Enum_dbType.DATE)
                                 ' The last receiving date is taken from the same date control as
                                 ' the first one, dte452.
                                 .setVal("@LASTRECEIVING_DT", IIf(Me.dte452PRINELIN010F010.Text Is Nothing, getRcvEmptyDate(Me.rdo475PRINELIN010F010, rcvData.LASTRECEIVING_DT), Me.dte452PRINELIN010F010.Text))
                                 ' 確認職員
-                                .setParam("@RECIPIENT_CD", clsDBParam.enmDBntype.chr)
+                                .setParam("@RECIPIENT_CD", clsDB.Enum_dbType.STRING)
                                 ' Unlike the other fields, a blank recipient always keeps the
                                 ' stored code and does not go through getRcvEmpty.
                                 .setVal("@RECIPIENT_CD", IIf(String.IsNullOrEmpty(Me.cmb456PRINELIN010F010.Text), rcvData.RECIPIENT_CD, Me.cmb456PRINELIN010F010.Text))
                                 ' 保管場所
-                                .setParam("@KEEPLCT_CD", clsDBParam.enmDBntype.chr)
+                                .setParam("@KEEPLCT_CD", clsDB.Enum_dbType.STRING)
                                 .setVal("@KEEPLCT_CD", IIf(String.IsNullOrEmpty(Me.cmb432PRINELIN010F010.Text), getRcvEmpty(Me.rdo475PRINELIN010F010, rcvData.KEEPLCT_CD), Me.cmb432PRINELIN010F010.Text))
                                 ' 状態
-                                .setParam("@MNGSTATUS_CD", clsDBParam.enmDBntype.chr)
+                                .setParam("@MNGSTATUS_CD", clsDB.Enum_dbType.STRING)
                                 .setVal("@MNGSTATUS_CD", IIf(String.IsNullOrEmpty(Me.cmb429PRINELIN010F010.Text), getRcvEmpty(Me.rdo475PRINELIN010F010, rcvData.MNGSTATUS_CD), Me.cmb429PRINELIN010F010.Text))
                                 ' 備考
-                                .setParam("@REMARKS", clsDBParam.enmDBntype.chr)
+                                .setParam("@REMARKS", clsDB.Enum_dbType.STRING)
                                 .setVal("@REMARKS", IIf(String.IsNullOrEmpty(Me.txt459PRINELIN010F010.Text), getRcvEmpty(Me.rdo475PRINELIN010F010, rcvData.REMARKS), Me.txt459PRINELIN010F010.Text))
                                 ' 出納日～
-                                .setParam("@DATE1", clsDBParam.enmDBntype.dtm)
+                                .setParam("@DATE1", clsDB.Enum_dbType.DATE)
                                 .setVal("@DATE1", IIf(String.IsNullOrEmpty(Me.dte425PRINELIN010F010.Text), getRcvEmptyDate(Me.rdo475PRINELIN010F010, rcvData.DATE1), Me.dte425PRINELIN010F010.Text))
-                                .setParam("@DATE2", clsDBParam.enmDBntype.dtm)
+                                .setParam("@DATE2", clsDB.Enum_dbType.DATE)
                                 .setVal("@DATE2", IIf(String.IsNullOrEmpty(Me.dte427PRINELIN010F010.Text), getRcvEmptyDate(Me.rdo475PRINELIN010F010, rcvData.DATE2), Me.dte427PRINELIN010F010.Text))
                                 ' 医師(依頼)
-                                .setParam("@DOCTOR_CD", clsDBParam.enmDBntype.chr)
+                                .setParam("@DOCTOR_CD", clsDB.Enum_dbType.STRING)
                                 .setVal("@DOCTOR_CD", IIf(String.IsNullOrEmpty(Me.cmb442PRINELIN010F010.Text), getRcvEmpty(Me.rdo475PRINELIN010F010, rcvData.DOCTOR_CD), Me.cmb442PRINELIN010F010.Text))
                                 ' 拡張項目
                                 ' 管理物コンボボックス１
-                                .setParam("@MNGITEMCMB1", clsDBParam.enmDBntype.chr)
+                                .setParam("@MNGITEMCMB1", clsDB.Enum_dbType.STRING)
                                 .setVal("@MNGITEMCMB1", IIf(String.IsNullOrEmpty(Me.cmb435PRINELIN010F010.Text), getRcvEmpty(Me.rdo475PRINELIN010F010, rcvData.MNGITEMCMB1), Me.cmb435PRINELIN010F010.Text))
                                 ' 管理物コンボボックス２
-                                .setParam("@MNGITEMCMB2", clsDBParam.enmDBntype.chr)
+                                .setParam("@MNGITEMCMB2", clsDB.Enum_dbType.STRING)
                                 .setVal("@MNGITEMCMB2", IIf(String.IsNullOrEmpty(Me.cmb449PRINELIN010F010.Text), getRcvEmpty(Me.rdo475PRINELIN010F010, rcvData.MNGITEMCMB2), Me.cmb449PRINELIN010F010.Text))
                                 ' 管理物テキストボックス１
-                                .setParam("@MNGITEMTEXT1", clsDBParam.enmDBntype.chr)
+                                .setParam("@MNGITEMTEXT1", clsDB.Enum_dbType.STRING)
                                 .setVal("@MNGITEMTEXT1", IIf(String.IsNullOrEmpty(Me.txt438PRINELIN010F010.Text), getRcvEmpty(Me.rdo475PRINELIN010F010, rcvData.MNGITEMTEXT1), Me.txt438PRINELIN010F010.Text))
                                 ' 管理物テキストボックス２
-                                .setParam("@MNGITEMTEXT2", clsDBParam.enmDBntype.chr)
+                                .setParam("@MNGITEMTEXT2", clsDB.Enum_dbType.STRING)
                                 .setVal("@MNGITEMTEXT2", IIf(String.IsNullOrEmpty(Me.txt440PRINELIN010F010.Text), getRcvEmpty(Me.rdo475PRINELIN010F010, rcvData.MNGITEMTEXT2), Me.txt440PRINELIN010F010.Text))
                                 ' 管理物テキストチェック１
-                                .setParam("@MNGITEMCHK1", clsDBParam.enmDBntype.chr)
+                                .setParam("@MNGITEMCHK1", clsDB.Enum_dbType.STRING)
                                 ' Check boxes are always written, even when hidden: -1 when
                                 ' checked and 0 when not, both as strings. In the grid below, they
                                 ' are stored as Boolean instead.
                                 .setVal("@MNGITEMCHK1", IIf(Me.chk444PRINELIN010F010.Checked, CStr(-1), CStr(0)))
                                 ' 管理物テキストチェック２
-                                .setParam("@MNGITEMCHK2", clsDBParam.enmDBntype.chr)
+                                .setParam("@MNGITEMCHK2", clsDB.Enum_dbType.STRING)
                                 .setVal("@MNGITEMCHK2", IIf(Me.chk445PRINELIN010F010.Checked, CStr(-1), CStr(0)))
                                 ' 管理物テキストチェック３
-                                .setParam("@MNGITEMCHK3", clsDBParam.enmDBntype.chr)
+                                .setParam("@MNGITEMCHK3", clsDB.Enum_dbType.STRING)
                                 .setVal("@MNGITEMCHK3", IIf(Me.chk446PRINELIN010F010.Checked, CStr(-1), CStr(0)))
                                 ' 管理物テキストチェック４
-                                .setParam("@MNGITEMCHK4", clsDBParam.enmDBntype.chr)
+                                .setParam("@MNGITEMCHK4", clsDB.Enum_dbType.STRING)
                                 .setVal("@MNGITEMCHK4", IIf(Me.chk447PRINELIN010F010.Checked, CStr(-1), CStr(0)))
-                                .setParam("@LASTUPDUSER_CD", clsDBParam.enmDBntype.chr)
+                                .setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.STRING)
                                 .setVal("@LASTUPDUSER_CD", _userID)
-                                .setParam("@LASTUPD_DT", clsDBParam.enmDBntype.dtm)
+                                .setParam("@LASTUPD_DT", clsDB.Enum_dbType.DATE)
                                 ' The timestamp comes from the client clock, not the database
                                 ' server.
                                 .setVal("@LASTUPD_DT", Now)
@@ -397,21 +397,21 @@ Partial Public Class PRINELIN010F010
                                                 "   AND SERIAL_NO = @SERIAL_NO" & _
                                                 "  ) " & _
                                             ") SEL ON MII.PATIENT_NO = SEL.PATIENT_NO AND MII.MNGITEM_CD = SEL.MNGITEM_CD AND MII.SERIAL_NO = SEL.SERIAL_NO")
-                                    .setParam("@PATIENT_NO", clsDBParam.enmDBntype.chr)
+                                    .setParam("@PATIENT_NO", clsDB.Enum_dbType.STRING)
                                     .setVal("@PATIENT_NO", rcvData.PATIENT_NO)
-                                    .setParam("@MNGITEM_CD", clsDBParam.enmDBntype.chr)
+                                    .setParam("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
                                     .setVal("@MNGITEM_CD", rcvData.MNGITEM_CD)
-                                    .setParam("@SERIAL_NO", clsDBParam.enmDBntype.num)
+                                    .setParam("@SERIAL_NO", clsDB.Enum_dbType.INTEGER)
                                     .setVal("@SERIAL_NO", rcvData.SERIAL_NO.ToString)
 
-                                    .setParam("@BYOREKI_NO", clsDBParam.enmDBntype.chr)
+                                    .setParam("@BYOREKI_NO", clsDB.Enum_dbType.STRING)
                                     ' This is the same expression as betsurekiNo, so the database
                                     ' and the grid receive an identical value.
                                     .setVal("@BYOREKI_NO", IIf(String.IsNullOrEmpty(Me.txt423PRINELIN010F010.Text), getEmpty(rcvData.BYOREKI_NO), Me.txt423PRINELIN010F010.Text))
 
-                                    .setParam("@LASTUPDUSER_CD", clsDBParam.enmDBntype.chr)
+                                    .setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.STRING)
                                     .setVal("@LASTUPDUSER_CD", _userID)
-                                    .setParam("@LASTUPD_DT", clsDBParam.enmDBntype.dtm)
+                                    .setParam("@LASTUPD_DT", clsDB.Enum_dbType.DATE)
                                     .setVal("@LASTUPD_DT", Now)
 
                                     ret = .execNonQuery()
@@ -423,7 +423,7 @@ Partial Public Class PRINELIN010F010
                         '-------------------------------------------------
                         '   終了処理
                         '-------------------------------------------------
-                        .ctlTran(XCM.clsDB.enmTranCtl.Commit)
+                        .ctlTran(XCM.clsDB.Enum_TranCtl.tranCom)
                         ' The commit runs just before this line, so accepting here makes the grid
                         ' edits permanent. Without it, a later RejectChanges could undo rows that
                         ' are already committed.
@@ -443,7 +443,7 @@ Partial Public Class PRINELIN010F010
                         ' transaction is open.
                         dtTgt.RejectChanges()
                         If ldb.statTran Then
-                            .ctlTran(XCM.clsDB.enmTranCtl.Rollback)
+                            .ctlTran(XCM.clsDB.Enum_TranCtl.tranRollBack)
                         End If
                         ' Database errors, including a NOWAIT lock conflict, end here. They are
                         ' reported and the function returns False instead of throwing.
@@ -451,7 +451,7 @@ Partial Public Class PRINELIN010F010
                     Catch ex As Exception
                         dtTgt.RejectChanges()
                         If ldb.statTran Then
-                            .ctlTran(XCM.clsDB.enmTranCtl.Rollback)
+                            .ctlTran(XCM.clsDB.Enum_TranCtl.tranRollBack)
                         End If
                         Throw
                     Finally

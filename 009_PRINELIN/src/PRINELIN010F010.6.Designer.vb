@@ -609,7 +609,7 @@ Partial Public Class PRINELIN010F010
         DataGridViewCellStyle55.BackColor = System.Drawing.SystemColors.Control
         c14104PRINELIN010F010.DefaultCellStyle = DataGridViewCellStyle55
         c14104PRINELIN010F010.HeaderText = ""
-        c14104PRINELIN010F010.ImageIdx = XCM.clsBmp.Enum_BmpType.Button
+        c14104PRINELIN010F010.ImageIdx = XCM.clsBmp.Enum_BmpType.TrushCan
         c14104PRINELIN010F010.Name = COL_LEND_TRUSHCAN
         c14104PRINELIN010F010.ReadOnly = True
         c14104PRINELIN010F010.Resizable = System.Windows.Forms.DataGridViewTriState.[False]

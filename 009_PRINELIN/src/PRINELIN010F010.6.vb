@@ -21,7 +21,7 @@ Partial Public Class PRINELIN010F010
     ''' </summary>
     Private Sub setUpdRequiredControl()
 
-        log(clsSysMst.logLevel.T_DEBUG, "setUpdRequiredControldControl", "（更新）必須コントロール項目設定")
+        log(clsSysMst.logLevel.logDBG, "setUpdRequiredControldControl", "（更新）必須コントロール項目設定")
 
         Dim datLTM_MNGITEMMNGSTATUS_Kbn As datLTM_MNGITEMMNGSTATUS_Kbn = Nothing
 

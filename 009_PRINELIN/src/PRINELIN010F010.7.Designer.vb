@@ -280,7 +280,7 @@ Partial Class PRINELIN010F010
         DataGridViewCellStyle14.BackColor = System.Drawing.SystemColors.Control
         Me.c15178PRINELIN010F010.DefaultCellStyle = DataGridViewCellStyle14
         Me.c15178PRINELIN010F010.HeaderText = ""
-        Me.c15178PRINELIN010F010.ImageIdx = XCM.clsBmp.Enum_BmpType.TrushCan21
+        Me.c15178PRINELIN010F010.ImageIdx = XCM.clsBmp.Enum_BmpType.TrushCan
         Me.c15178PRINELIN010F010.Name = COL_BACK_TRUSHCAN
         Me.c15178PRINELIN010F010.ReadOnly = True
         Me.c15178PRINELIN010F010.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
@@ -956,7 +956,7 @@ Partial Class PRINELIN010F010
         DataGridViewCellStyle31.BackColor = System.Drawing.SystemColors.Control
         Me.c14220PRINELIN010F010.DefaultCellStyle = DataGridViewCellStyle31
         Me.c14220PRINELIN010F010.HeaderText = ""
-        Me.c14220PRINELIN010F010.ImageIdx = XCM.clsBmp.Enum_BmpType.TrushCan21
+        Me.c14220PRINELIN010F010.ImageIdx = XCM.clsBmp.Enum_BmpType.TrushCan
         Me.c14220PRINELIN010F010.Name = COL_MUPD_TRUSHCAN
         Me.c14220PRINELIN010F010.ReadOnly = True
         Me.c14220PRINELIN010F010.Resizable = System.Windows.Forms.DataGridViewTriState.[False]

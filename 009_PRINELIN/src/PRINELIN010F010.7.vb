@@ -26,7 +26,7 @@ Partial Public Class PRINELIN010F010
     ''' </summary>
     Private Function updMngItemInfo() As Boolean
 
-        log(XCM.clsSysMst.logLevel.DEBUG_INFO, "updMngItemInfo", "（更新）管理物情報更新処理")
+        log(XCM.clsSysMst.logLevel.logDBG, "updMngItemInfo", "（更新）管理物情報更新処理")
 
         Dim intRtn As Integer = 0
         Dim blnRtn As Boolean = False
@@ -114,11 +114,11 @@ Partial Public Class PRINELIN010F010
                                             "FROM LTI_MNGITEMINFO AS MII  WITH(UPDLOCK,ROWLOCK,NOWAIT)  WHERE PATIENT_NO = @PATIENT_NO   AND " &
                                             "MNGITEM_CD = @MNGITEM_CD   AND " &
                                             "SERIAL_NO = @SERIAL_NO", False)
-                                .setParam("@MNGITEM_CD", XSQLTypeConst.sqlSTR)
+                                .setParam("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
                                 .setVal("@MNGITEM_CD", drwMngItemInfo("MNGITEM_CD").ToString())
-                                .setParam("@PATIENT_NO", XSQLTypeConst.sqlSTR)
+                                .setParam("@PATIENT_NO", clsDB.Enum_dbType.STRING)
                                 .setVal("@PATIENT_NO", drwMngItemInfo("PATIENT_NO").ToString())
-                                .setParam("@SERIAL_NO", XSQLTypeConst.sqlINT)
+                                .setParam("@SERIAL_NO", clsDB.Enum_dbType.INTEGER)
                                 .setVal("@SERIAL_NO", drwMngItemInfo("SERIAL_NO").ToString())
 
                                 'SQL実行
@@ -164,62 +164,62 @@ Partial Public Class PRINELIN010F010
                                                 "WHERE PATIENT_NO = @PATIENT_NO " &
                                                 "  AND MNGITEM_CD = @MNGITEM_CD " &
                                                 "  AND SERIAL_NO = @SERIAL_NO", False)
-                                    .setParam("@PATIENT_NO", XSQLTypeConst.sqlSTR)
+                                    .setParam("@PATIENT_NO", clsDB.Enum_dbType.STRING)
                                     .setVal("@PATIENT_NO", drwMngItemInfoUpd.PATIENT_NO)
-                                    .setParam("@MNGITEM_CD", XSQLTypeConst.sqlSTR)
+                                    .setParam("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
                                     .setVal("@MNGITEM_CD", drwMngItemInfoUpd.MNGITEM_CD)
-                                    .setParam("@SERIAL_NO", XSQLTypeConst.sqlINT)
+                                    .setParam("@SERIAL_NO", clsDB.Enum_dbType.INTEGER)
                                     .setVal("@SERIAL_NO", drwMngItemInfoUpd.SERIAL_NO.ToString())
-                                    .setParam("@BYOREKI_NO", XSQLTypeConst.sqlSTR)
+                                    .setParam("@BYOREKI_NO", clsDB.Enum_dbType.STRING)
                                     ' A blank entry writes back the value just read under lock, so
                                     ' leaving a field empty keeps its stored value rather than
                                     ' clearing it.
                                     .setVal("@BYOREKI_NO", IIf(String.IsNullOrEmpty(txt223PRINELIN010F010.Text), getEmpty(drwMngItemInfoUpd.BYOREKI_NO), txt223PRINELIN010F010.Text))
-                                    .setParam("@FIRSTRECEIVING_DT", XSQLTypeConst.sqlDTE)
+                                    .setParam("@FIRSTRECEIVING_DT", clsDB.Enum_dbType.DATE)
                                     ' Unlike the other fields, the two receiving dates fall back
                                     ' to the stored value only when Text is Nothing. An empty
                                     ' string is passed on as entered.
                                     .setVal("@FIRSTRECEIVING_DT", IIf(dte238PRINELIN010F010.Text Is Nothing, getEmptyDate(drwMngItemInfoUpd.FIRSTRECEIVING_DT), dte238PRINELIN010F010.Text))
-                                    .setParam("@LASTRECEIVING_DT", XSQLTypeConst.sqlDTE)
+                                    .setParam("@LASTRECEIVING_DT", clsDB.Enum_dbType.DATE)
                                     .setVal("@LASTRECEIVING_DT", IIf(dte240PRINELIN010F010.Text Is Nothing, getEmptyDate(drwMngItemInfoUpd.LASTRECEIVING_DT), dte240PRINELIN010F010.Text))
-                                    .setParam("@RECIPIENT_CD", XSQLTypeConst.sqlSTR)
+                                    .setParam("@RECIPIENT_CD", clsDB.Enum_dbType.STRING)
                                     .setVal("@RECIPIENT_CD", IIf(String.IsNullOrEmpty(cmb242PRINELIN010F010.Text), getEmpty(drwMngItemInfoUpd.RECIPIENT_CD), cmb242PRINELIN010F010.Text))
-                                    .setParam("@KEEPLCT_CD", XSQLTypeConst.sqlSTR)
+                                    .setParam("@KEEPLCT_CD", clsDB.Enum_dbType.STRING)
                                     .setVal("@KEEPLCT_CD", IIf(String.IsNullOrEmpty(cmb232PRINELIN010F010.Text), getEmpty(drwMngItemInfoUpd.KEEPLCT_CD), cmb232PRINELIN010F010.Text))
-                                    .setParam("@MNGSTATUS_CD", XSQLTypeConst.sqlSTR)
+                                    .setParam("@MNGSTATUS_CD", clsDB.Enum_dbType.STRING)
                                     .setVal("@MNGSTATUS_CD", IIf(String.IsNullOrEmpty(cmb229PRINELIN010F010.Text), getEmpty(drwMngItemInfoUpd.MNGSTATUS_CD), cmb229PRINELIN010F010.Text))
-                                    .setParam("@REMARKS", XSQLTypeConst.sqlSTR)
+                                    .setParam("@REMARKS", clsDB.Enum_dbType.STRING)
                                     .setVal("@REMARKS", IIf(String.IsNullOrEmpty(txt259PRINELIN010F010.Text), getEmpty(drwMngItemInfoUpd.REMARKS), txt259PRINELIN010F010.Text))
-                                    .setParam("@DATE1", XSQLTypeConst.sqlDTE)
+                                    .setParam("@DATE1", clsDB.Enum_dbType.DATE)
                                     .setVal("@DATE1", IIf(String.IsNullOrEmpty(dte225PRINELIN010F010.Text), getEmptyDate(drwMngItemInfoUpd.DATE1), dte225PRINELIN010F010.Text))
-                                    .setParam("@DATE2", XSQLTypeConst.sqlDTE)
+                                    .setParam("@DATE2", clsDB.Enum_dbType.DATE)
                                     .setVal("@DATE2", IIf(String.IsNullOrEmpty(dte227PRINELIN010F010.Text), getEmptyDate(drwMngItemInfoUpd.DATE2), dte227PRINELIN010F010.Text))
-                                    .setParam("@DOCTOR_CD", XSQLTypeConst.sqlSTR)
+                                    .setParam("@DOCTOR_CD", clsDB.Enum_dbType.STRING)
                                     .setVal("@DOCTOR_CD", IIf(String.IsNullOrEmpty(cmb235PRINELIN010F010.Text), getEmpty(drwMngItemInfoUpd.DOCTOR_CD), cmb235PRINELIN010F010.Text))
-                                    .setParam("@MNGITEMCMB1", XSQLTypeConst.sqlSTR)
+                                    .setParam("@MNGITEMCMB1", clsDB.Enum_dbType.STRING)
                                     .setVal("@MNGITEMCMB1", IIf(String.IsNullOrEmpty(cmb245PRINELIN010F010.Text), getEmpty(drwMngItemInfoUpd.MNGITEMCMB1), cmb245PRINELIN010F010.Text))
-                                    .setParam("@MNGITEMCMB2", XSQLTypeConst.sqlSTR)
+                                    .setParam("@MNGITEMCMB2", clsDB.Enum_dbType.STRING)
                                     .setVal("@MNGITEMCMB2", IIf(String.IsNullOrEmpty(cmb248PRINELIN010F010.Text), getEmpty(drwMngItemInfoUpd.MNGITEMCMB2), cmb248PRINELIN010F010.Text))
-                                    .setParam("@MNGITEMTEXT1", XSQLTypeConst.sqlSTR)
+                                    .setParam("@MNGITEMTEXT1", clsDB.Enum_dbType.STRING)
                                     .setVal("@MNGITEMTEXT1", IIf(String.IsNullOrEmpty(txt251PRINELIN010F010.Text), getEmpty(drwMngItemInfoUpd.MNGITEMTEXT1), txt251PRINELIN010F010.Text))
-                                    .setParam("@MNGITEMTEXT2", XSQLTypeConst.sqlSTR)
+                                    .setParam("@MNGITEMTEXT2", clsDB.Enum_dbType.STRING)
                                     .setVal("@MNGITEMTEXT2", IIf(String.IsNullOrEmpty(txt253PRINELIN010F010.Text), getEmpty(drwMngItemInfoUpd.MNGITEMTEXT2), txt253PRINELIN010F010.Text))
-                                    .setParam("@MNGITEMCHK1", XSQLTypeConst.sqlSTR)
+                                    .setParam("@MNGITEMCHK1", clsDB.Enum_dbType.STRING)
                                     ' Check boxes have no fallback. An unchecked box always stores
                                     ' "0", and a checked box stores "-1", whatever was stored
                                     ' before.
                                     .setVal("@MNGITEMCHK1", IIf(chk254PRINELIN010F010.Checked, CStr(-1), CStr(0)))
-                                    .setParam("@MNGITEMCHK2", XSQLTypeConst.sqlSTR)
+                                    .setParam("@MNGITEMCHK2", clsDB.Enum_dbType.STRING)
                                     .setVal("@MNGITEMCHK2", IIf(chk255PRINELIN010F010.Checked, CStr(-1), CStr(0)))
-                                    .setParam("@MNGITEMCHK3", XSQLTypeConst.sqlSTR)
+                                    .setParam("@MNGITEMCHK3", clsDB.Enum_dbType.STRING)
                                     .setVal("@MNGITEMCHK3", IIf(chk256PRINELIN010F010.Checked, CStr(-1), CStr(0)))
-                                    .setParam("@MNGITEMCHK4", XSQLTypeConst.sqlSTR)
+                                    .setParam("@MNGITEMCHK4", clsDB.Enum_dbType.STRING)
                                     .setVal("@MNGITEMCHK4", IIf(chk257PRINELIN010F010.Checked, CStr(-1), CStr(0)))
-                                    .setParam("@LASTUPDUSER_CD", XSQLTypeConst.sqlSTR)
+                                    .setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.STRING)
                                     ' The update time comes from this client's clock, not from the
                                     ' database server.
                                     .setVal("@LASTUPDUSER_CD", _userID)
-                                    .setParam("@LASTUPD_DT", XSQLTypeConst.sqlDTE)
+                                    .setParam("@LASTUPD_DT", clsDB.Enum_dbType.DATE)
                                     .setVal("@LASTUPD_DT", Now())
 
                                     'DataTableへ反映（更新者名称とか諸々ＤＢには存在しないもの、再描画を制御できる場合もあるモノは基本ここにて）
@@ -418,17 +418,17 @@ Partial Public Class PRINELIN010F010
                                                           "AND MII.MNGITEM_CD = SEL.MNGITEM_CD " &
                                                           "AND MII.SERIAL_NO = SEL.SERIAL_NO", False)
 
-                                            .setParam("@PATIENT_NO", XSQLTypeConst.sqlSTR)
+                                            .setParam("@PATIENT_NO", clsDB.Enum_dbType.STRING)
                                             .setVal("@PATIENT_NO", drwMngItemInfoUpd.PATIENT_NO)
-                                            .setParam("@MNGITEM_CD", XSQLTypeConst.sqlSTR)
+                                            .setParam("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
                                             .setVal("@MNGITEM_CD", drwMngItemInfoUpd.MNGITEM_CD)
-                                            .setParam("@SERIAL_NO", XSQLTypeConst.sqlINT)
+                                            .setParam("@SERIAL_NO", clsDB.Enum_dbType.INTEGER)
                                             .setVal("@SERIAL_NO", drwMngItemInfoUpd.SERIAL_NO.ToString())
-                                            .setParam("@BYOREKI_NO", XSQLTypeConst.sqlSTR)
+                                            .setParam("@BYOREKI_NO", clsDB.Enum_dbType.STRING)
                                             .setVal("@BYOREKI_NO", IIf(String.IsNullOrEmpty(txt223PRINELIN010F010.Text), getEmpty(drwMngItemInfoUpd.BYOREKI_NO), txt223PRINELIN010F010.Text))
-                                            .setParam("@LASTUPDUSER_CD", XSQLTypeConst.sqlSTR)
+                                            .setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.STRING)
                                             .setVal("@LASTUPDUSER_CD", _userID)
-                                            .setParam("@LASTUPD_DT", XSQLTypeConst.sqlDTE)
+                                            .setParam("@LASTUPD_DT", clsDB.Enum_dbType.DATE)
                                             .setVal("@LASTUPD_DT", Now())
 
                                             ' The row count is not checked. The current row always

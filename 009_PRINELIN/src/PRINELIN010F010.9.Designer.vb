@@ -523,7 +523,7 @@ Partial Class PRINELIN010F010
         DataGridViewCellStyle12.BackColor = System.Drawing.SystemColors.Control
         Me.c14297PRINELIN010F010.DefaultCellStyle = DataGridViewCellStyle12
         Me.c14297PRINELIN010F010.HeaderText = ""
-        Me.c14297PRINELIN010F010.ImageIdx = XCM.clsBmp.Enum_BmpType.img_trash
+        Me.c14297PRINELIN010F010.ImageIdx = XCM.clsBmp.Enum_BmpType.TrushCan
         Me.c14297PRINELIN010F010.Name = COL_LUPD_TRUSHCAN
         Me.c14297PRINELIN010F010.ReadOnly = True
         Me.c14297PRINELIN010F010.Resizable = System.Windows.Forms.DataGridViewTriState.[False]

@@ -41,7 +41,7 @@ Partial Public Class PRINELIN010F020
     Private Sub PRINELIN010F020_Load(sender As Object, e As EventArgs) _
                 Handles MyBase.Load
 
-        log(XCM.clsSysMst.logLevel.CST_LOG_INFO, _
+        log(XCM.clsSysMst.logLevel.logNML, _
             "PRINELIN010F020_Load", "フォームを開くイベント")
         Try
 
@@ -191,7 +191,7 @@ Partial Public Class PRINELIN010F020
                                    e As System.Windows.Forms.FormClosingEventArgs) _
                         Handles Me.FormClosing
 
-        log(XCM.clsSysMst.logLevel.CST_LOG_INFO, _
+        log(XCM.clsSysMst.logLevel.logNML, _
             "PRINELIN010F020_FormClosing", "フォームが閉じる時のイベント")
 
 
@@ -270,7 +270,7 @@ Partial Public Class PRINELIN010F020
     Private Sub btn007PRINELIN000F010_Click(sender As Object, e As EventArgs) _
                     Handles btn007PRINELIN000F010.Click
 
-        log(XCM.clsSysMst.logLevel.CST_LOG_INFO, _
+        log(XCM.clsSysMst.logLevel.logNML, _
             "btn007PRINELIN000F010_Click", "閉じるボタンクリックイベント")
         Try
 
@@ -294,7 +294,7 @@ Partial Public Class PRINELIN010F020
     Private Sub chk016PRINELIN010F020_Click(sender As Object, e As EventArgs) _
                     Handles chk016PRINELIN010F020.Click
 
-        log(XCM.clsSysMst.logLevel.CST_LOG_INFO, _
+        log(XCM.clsSysMst.logLevel.logNML, _
             "chk016PRINELIN010F020_Click", "管理物情報・管理物チェックボックス変更イベント")
         Try
 
@@ -319,10 +319,10 @@ Partial Public Class PRINELIN010F020
                                 cmb017PRINELIN010F020.SelectedIndexChanged
 
         If Me.cmb017PRINELIN010F020.CanFocus() Then
-            log(XCM.clsSysMst.logLevel.CST_LOG_INFO, _
+            log(XCM.clsSysMst.logLevel.logNML, _
                 "cmb017PRINELIN010F020_SelectedIndexChanged", "管理物情報・管理物コード変更イベント")
         Else
-            log(XCM.clsSysMst.logLevel.CST_LOG_TRACE, _
+            log(XCM.clsSysMst.logLevel.logDBG, _
                 "cmb017PRINELIN010F020_SelectedIndexChanged", "管理物情報・管理物コード変更イベント")
         End If
         Try
@@ -613,7 +613,7 @@ Partial Public Class PRINELIN010F020
     Private Sub cmb017PRINELIN010F020_TextUpdate(ByVal sender As System.Object, ByVal e As System.EventArgs) _
                             Handles cmb017PRINELIN010F020.TextUpdate
 
-        log(XCM.clsSysMst.logLevel.CST_LOG_INFO, _
+        log(XCM.clsSysMst.logLevel.logNML, _
             "cmb017PRINELIN010F020_TextUpdate", "管理物情報　管理物コンボ値変更イベント")
 
         Try
@@ -655,7 +655,7 @@ Partial Public Class PRINELIN010F020
     ''' <remarks></remarks>
     Private Sub btn044PRINELIN010F020_Click(sender As Object, e As EventArgs) _
                     Handles btn044PRINELIN010F020.Click
-        log(XCM.clsSysMst.logLevel.CST_LOG_INFO, _
+        log(XCM.clsSysMst.logLevel.logNML, _
             "btn044PRINELIN010F020_Click", "医師検索ボタンクリックイベント")
 
         Try

@@ -16,7 +16,7 @@ Partial Public Class PRINELIN010F020
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub btn068PRINELIN010F020_Click(sender As Object, e As System.EventArgs) Handles btn068PRINELIN010F020.Click
-        log(clsSysMst.logLevel.Info_L1, "btn068PRINELIN010F020_Click", "借用者検索ボタンクリックイベント")
+        log(clsSysMst.logLevel.logNML, "btn068PRINELIN010F020_Click", "借用者検索ボタンクリックイベント")
 
         Try
 
@@ -44,7 +44,7 @@ Partial Public Class PRINELIN010F020
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub btn006PRINELIN000F010_Click(sender As Object, e As EventArgs) Handles btn006PRINELIN000F010.Click
-        log(clsSysMst.logLevel.Info_L1, "btn006PRINELIN000F010_Click", "検索ボタンクリックイベント")
+        log(clsSysMst.logLevel.logNML, "btn006PRINELIN000F010_Click", "検索ボタンクリックイベント")
         Me.Cursor = Cursors.WaitCursor
         Dim strFrm As String
         Try
@@ -81,13 +81,13 @@ Partial Public Class PRINELIN010F020
                 If rdtSelect Is Nothing OrElse rdtSelect.Rows.Count < 1 Then
                     showMsg("E0004")
                     setFocus()
-                ElseIf rdtSelect.Rows.Count > CLng(clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.dataGrid_loadLimitRow)) Then
-                    showMsg("E0017", "表示件数が" & CLng(clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.dataGrid_loadLimitRow)) & "件を",
+                ElseIf rdtSelect.Rows.Count > CLng(clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.SEARCH_MAXCNT)) Then
+                    showMsg("E0017", "表示件数が" & CLng(clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.SEARCH_MAXCNT)) & "件を",
                                      "条件を見直し、再度検索してください。")
                 Else
                     ' The result is set before closing, so the caller can read rFormReturn and
                     ' rdtSelect once the dialog has closed.
-                    rFormReturn = Enum_FormReturn.Ok
+                    rFormReturn = Enum_FormReturn.OK
                     closeForm()
 
                 End If
@@ -102,11 +102,11 @@ Partial Public Class PRINELIN010F020
                 If rdtSelect Is Nothing OrElse rdtSelect.Rows.Count < 1 Then
                     showMsg("E0004")
                     setFocus()
-                ElseIf rdtSelect.Rows.Count > CLng(clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.dataGrid_loadLimitRow)) Then
-                    showMsg("E0017", "表示件数が" & CLng(clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.dataGrid_loadLimitRow)) & "件を",
+                ElseIf rdtSelect.Rows.Count > CLng(clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.SEARCH_MAXCNT)) Then
+                    showMsg("E0017", "表示件数が" & CLng(clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.SEARCH_MAXCNT)) & "件を",
                                      "条件を見直しし、再度検索をしてください。")
                 Else
-                    rFormReturn = Enum_FormReturn.Ok
+                    rFormReturn = Enum_FormReturn.OK
                     closeForm()
 
                 End If
@@ -129,7 +129,7 @@ Partial Public Class PRINELIN010F020
     ''' <param name="bMNGITEMINFO"></param>
     ''' <remarks></remarks>
     Private Sub setTabVsible(bBASICINFO As Boolean, bMNGITEMINFO As Boolean, bLENDINFO As Boolean)
-        log(clsSysMst.logLevel.Info_L2, "setTabVsible", "タブの表示切替処理")
+        log(clsSysMst.logLevel.logDBG, "setTabVsible", "タブの表示切替処理")
         Try
             ' Pages are only ever removed here. Passing True later does not bring back a page that
             ' was already taken out.
@@ -156,7 +156,7 @@ Partial Public Class PRINELIN010F020
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub setMngItem_Info()
-        log(clsSysMst.logLevel.Info_L2, "setMngItem_Info", "管理物コード変更時処理")
+        log(clsSysMst.logLevel.logDBG, "setMngItem_Info", "管理物コード変更時処理")
         Try
             '管理品目コードテキストに値が設定されていれば、項目すべてを表示する。
             If chk016PRINELIN010F020.Checked Then
@@ -223,7 +223,7 @@ Partial Public Class PRINELIN010F020
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function chkInputData() As Boolean
-        log(clsSysMst.logLevel.Info_L2, "chkInputData", "入力チェック処理")
+        log(clsSysMst.logLevel.logDBG, "chkInputData", "入力チェック処理")
         Try
             ' Field validation runs first. If it fails, the tick-box check is skipped.
             If Not ValidateChildren() Then Return False
@@ -257,7 +257,7 @@ Partial Public Class PRINELIN010F020
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub setFocus()
-        log(clsSysMst.logLevel.Info_L2, "setFocus", "アクティブタブのチェックボックスがチェックされている次のコントロールにフォーカスを設定する。")
+        log(clsSysMst.logLevel.logDBG, "setFocus", "アクティブタブのチェックボックスがチェックされている次のコントロールにフォーカスを設定する。")
         Try
             ' This walks the selected tab's controls backward and stops at the first checked box
             ' it finds. Focus moves to the control after that box in tab order.
@@ -319,7 +319,7 @@ Partial Public Class PRINELIN010F020
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function getWhereMngItemMngStatusMNGITEM_CD(strMngItem_Cd As String) As String
-        log(clsSysMst.logLevel.Info_L2, "getWhereMngItemMngStatusMNGITEM_CD", "管理物管理状況データテーブルWhere文作成（MNGITEM_CDのみ））")
+        log(clsSysMst.logLevel.logDBG, "getWhereMngItemMngStatusMNGITEM_CD", "管理物管理状況データテーブルWhere文作成（MNGITEM_CDのみ））")
         Try
             Dim strWhere As String = ""
             ' All four Where builders return the same filter. If getDtItmValue returns A01, the
@@ -338,7 +338,7 @@ Partial Public Class PRINELIN010F020
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function getWhereKeepLctMNGITEM_CD(strMngItem_Cd As String) As String
-        log(clsSysMst.logLevel.Info_L2, "getWhereKeepLctMNGITEM_CD", "管理物保管場所データテーブルWhere文作成（MNGITEM_CDのみ）")
+        log(clsSysMst.logLevel.logDBG, "getWhereKeepLctMNGITEM_CD", "管理物保管場所データテーブルWhere文作成（MNGITEM_CDのみ）")
         Try
             Dim strWhere As String = ""
             strWhere = "MNGITEM_CD = '" & cliCom.getDtItmValue(strMngItem_Cd) & "'"
@@ -355,7 +355,7 @@ Partial Public Class PRINELIN010F020
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function getWhereDiv1(strMngItem_Cd As String) As String
-        log(clsSysMst.logLevel.Info_L2, "getWhereDiv1", "区分１のWhere文作成")
+        log(clsSysMst.logLevel.logDBG, "getWhereDiv1", "区分１のWhere文作成")
         Try
             Dim strWhere As String = ""
             strWhere = "MNGITEM_CD = '" & cliCom.getDtItmValue(strMngItem_Cd) & "'"
@@ -372,7 +372,7 @@ Partial Public Class PRINELIN010F020
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function getWhereDiv2(strMngItem_Cd As String) As String
-        log(clsSysMst.logLevel.Info_L2, "getWhereDiv2", "区分２のWhere文作成")
+        log(clsSysMst.logLevel.logDBG, "getWhereDiv2", "区分２のWhere文作成")
         Try
             Dim strWhere As String = ""
             strWhere = "MNGITEM_CD = '" & cliCom.getDtItmValue(strMngItem_Cd) & "'"
@@ -390,7 +390,7 @@ Partial Public Class PRINELIN010F020
     ''' <returns>DataTable</returns>
     ''' <remarks></remarks>
     Private Function getTableFromRows(dtFrom As DataTable, row As DataRow()) As DataTable
-        log(clsSysMst.logLevel.Info_L2, "getTableFromRows", "DataRowsをDataTableに変換")
+        log(clsSysMst.logLevel.logDBG, "getTableFromRows", "DataRowsをDataTableに変換")
         ' Nothing in gives Nothing out.
         If dtFrom Is Nothing Then
             Return Nothing
@@ -416,7 +416,7 @@ Partial Public Class PRINELIN010F020
     ''' <remarks></remarks>
     Private Sub closeForm()
         ' Every close goes through here, and the caller decides what to do based on rFormReturn.
-        log(clsSysMst.logLevel.Info_L2, "closeForm", "フォームを閉じる")
+        log(clsSysMst.logLevel.logDBG, "closeForm", "フォームを閉じる")
         Try
             Me.Close()
         Catch ex As Exception
@@ -430,7 +430,7 @@ Partial Public Class PRINELIN010F020
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Overrides Function F10KeyProc() As Boolean
-        log(clsSysMst.logLevel.Info_L1, "F10KeyProc", "Ｆ１０キー押下処理")
+        log(clsSysMst.logLevel.logNML, "F10KeyProc", "Ｆ１０キー押下処理")
 
         Try
             ' The count is read every time because hidden tabs change it. With 3 visible tabs,
@@ -455,7 +455,7 @@ Partial Public Class PRINELIN010F020
     ''' <returns>True:正常終了　False：異常終了</returns>
     ''' <remarks></remarks>
     Public Overrides Function F12KeyProc() As Boolean
-        log(clsSysMst.logLevel.Info_L1, "F12KeyProc", "Ｆ１２キー押下処理")
+        log(clsSysMst.logLevel.logNML, "F12KeyProc", "Ｆ１２キー押下処理")
 
         Try
             ' Validation is turned off first so an invalid entry cannot keep the dialog from
@@ -475,7 +475,7 @@ Partial Public Class PRINELIN010F020
     ''' <returns>True:正常終了　False：異常終了</returns>
     ''' <remarks></remarks>
     Public Overrides Function StaffFormProc() As Boolean
-        log(clsSysMst.logLevel.Info_L1, "StaffFormProc", "職員検索処理（F1）")
+        log(clsSysMst.logLevel.logNML, "StaffFormProc", "職員検索処理（F1）")
         Try
             ' This requires a BT_MultiComboBox to hold focus. Otherwise CType throws
             ' InvalidCastException, which is rethrown.

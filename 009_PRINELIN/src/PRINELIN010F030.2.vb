@@ -59,7 +59,7 @@ Partial Public Class PRINELIN010F030
     ''' 2010.05.18 画面共通化対応
     ''' </history>
     Private Sub PRINELIN010F030_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.log(XCM.clsSysMst.logLevel.DEBUG_, "PRINELIN010F030_Load", "画面ロード START")
+        Me.log(XCM.clsSysMst.logLevel.logDBG, "PRINELIN010F030_Load", "画面ロード START")
         'データの取得
         Dim dtbDMng As DataTable = Nothing
         Dim dtbStaff As DataTable = Nothing
@@ -191,7 +191,7 @@ Partial Public Class PRINELIN010F030
     ''' 2010.01.26 終了時キャビネットヘ返却するリターンをキー管理IDからキー項目配列に変更
     ''' </history>
     Private Sub PRINELIN010F030_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        Me.log(XCM.clsSysMst.logLevel.DEBUG_, "PRINELIN010F030_FormClosing", "フォームクローズ START")
+        Me.log(XCM.clsSysMst.logLevel.logDBG, "PRINELIN010F030_FormClosing", "フォームクローズ START")
         Dim RetData As System.Collections.DictionaryEntry = Nothing
         Try
             ' The caller receives this form's Name as the key and retArData as the value.
@@ -259,7 +259,7 @@ Partial Public Class PRINELIN010F030
     ''' 2010.01.26 新規作成
     ''' </history>
     Private Sub PRINELIN010F030_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
-        Me.log(XCM.clsSysMst.logLevel.DEBUG_, "PRINELIN010F030_Shown", "画面表示 START")
+        Me.log(XCM.clsSysMst.logLevel.logDBG, "PRINELIN010F030_Shown", "画面表示 START")
         Try
             ' Runs after Load, so the lookup lists and cliLTI_MNGINFO are already in place.
             repaint()
@@ -279,15 +279,15 @@ Partial Public Class PRINELIN010F030
     ''' 2010.05.18 新規作成
     ''' </history>
     Private Sub btn007PRINELIN000F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn007PRINELIN000F010.Click
-        Me.log(XCM.clsSysMst.logLevel.DEBUG_, "btn007PRINELIN000F010_Click", "終了ボタンクリック START")
+        Me.log(XCM.clsSysMst.logLevel.logDBG, "btn007PRINELIN000F010_Click", "終了ボタンクリック START")
 
         Try
             Me.BackRepaintFlg = False
 
             ' An earlier RETURN_OK is never downgraded; any other value, including the initial
             ' Nothing, becomes RETURN_CANCEL.
-            If Me.retStrExeFlg <> XCM.frmBase.Enum_FormReturn.RETURN_OK Then
-                Me.retStrExeFlg = XCM.frmBase.Enum_FormReturn.RETURN_CANCEL
+            If Me.retStrExeFlg <> XCM.frmBase.Enum_FormReturn.OK Then
+                Me.retStrExeFlg = XCM.frmBase.Enum_FormReturn.CANCEL
             End If
             Me.Close()
         Catch ex As Exception
@@ -305,7 +305,7 @@ Partial Public Class PRINELIN010F030
     ''' 2010.05.18 新規作成
     ''' </history>
     Private Sub btn006PRINELIN000F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn006PRINELIN000F010.Click
-        Me.log(XCM.clsSysMst.logLevel.DEBUG_, "btn006PRINELIN000F010_Click", "登録ボタンクリック START")
+        Me.log(XCM.clsSysMst.logLevel.logDBG, "btn006PRINELIN000F010_Click", "登録ボタンクリック START")
 
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -323,7 +323,7 @@ Partial Public Class PRINELIN010F030
 
             ' Set before Close because FormClosing passes these values on to the calling screen.
             Me.BackRepaintFlg = True
-            Me.retStrExeFlg = XCM.frmBase.Enum_FormReturn.RETURN_OK
+            Me.retStrExeFlg = XCM.frmBase.Enum_FormReturn.OK
             Me.Close()
 
         Catch ex As Exception
@@ -343,7 +343,7 @@ Partial Public Class PRINELIN010F030
     ''' 2010.05.18 新規作成
     ''' </history>
     Private Sub btn037PRINELIN010F030_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn037PRINELIN010F030.Click
-        Me.log(XCM.clsSysMst.logLevel.DEBUG_, "btn037PRINELIN010F030_Click", "医師（分冊元）ボタンクリック START")
+        Me.log(XCM.clsSysMst.logLevel.logDBG, "btn037PRINELIN010F030_Click", "医師（分冊元）ボタンクリック START")
 
         Try
             'スピン処理(開始)
@@ -368,7 +368,7 @@ Partial Public Class PRINELIN010F030
     ''' 2010.05.18 新規作成
     ''' </history>
     Private Sub btn041PRINELIN010F030_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn041PRINELIN010F030.Click
-        Me.log(XCM.clsSysMst.logLevel.DEBUG_, "btn041PRINELIN010F030_Click", "受領者（分冊元）ボタンクリック START")
+        Me.log(XCM.clsSysMst.logLevel.logDBG, "btn041PRINELIN010F030_Click", "受領者（分冊元）ボタンクリック START")
 
         Try
             'スピン処理(開始)
@@ -393,7 +393,7 @@ Partial Public Class PRINELIN010F030
     ''' 2010.05.18 新規作成
     ''' </history>
     Private Sub btn076PRINELIN010F030_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn076PRINELIN010F030.Click
-        Me.log(XCM.clsSysMst.logLevel.DEBUG_, "btn076PRINELIN010F030_Click", "医師（分冊先）ボタンクリック START")
+        Me.log(XCM.clsSysMst.logLevel.logDBG, "btn076PRINELIN010F030_Click", "医師（分冊先）ボタンクリック START")
 
         Try
             'スピン処理(開始)
@@ -418,7 +418,7 @@ Partial Public Class PRINELIN010F030
     ''' 2010.05.18 新規作成
     ''' </history>
     Private Sub btn080PRINELIN010F030_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn080PRINELIN010F030.Click
-        Me.log(XCM.clsSysMst.logLevel.DEBUG_, "btn080PRINELIN010F030_Click", "受領者（分冊先）ボタンクリック START")
+        Me.log(XCM.clsSysMst.logLevel.logDBG, "btn080PRINELIN010F030_Click", "受領者（分冊先）ボタンクリック START")
 
         Try
             'スピン処理(開始)
@@ -444,7 +444,7 @@ Partial Public Class PRINELIN010F030
     ''' 2012.04.18 新規作成
     ''' </history>
     Private Sub btn002PRINELIN010F030_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles btn002PRINELIN010F030.Click
-        Me.log(XCM.clsSysMst.logLevel.DEBUG_, "btn002PRINELIN010F050_Click", "患者番号クリック START")
+        Me.log(XCM.clsSysMst.logLevel.logDBG, "btn002PRINELIN010F050_Click", "患者番号クリック START")
 
         Try
             'スピン処理(開始)
@@ -479,9 +479,9 @@ Partial Public Class PRINELIN010F030
             ' bound during Load, so those changes log at DETAIL. The setRequiredControl call below
             ' runs either way.
             If Me.cmb027PRINELIN010F030.CanFocus Then
-                Me.log(XCM.clsSysMst.logLevel.DEBUG_, "cmb027PRINELIN010F030_SelectedIndexChanged", "管理状況コード変更イベント（分冊元）")
+                Me.log(XCM.clsSysMst.logLevel.logDBG, "cmb027PRINELIN010F030_SelectedIndexChanged", "管理状況コード変更イベント（分冊元）")
             Else
-                Me.log(XCM.clsSysMst.logLevel.DETAIL, "cmb027PRINELIN010F030_SelectedIndexChanged", "管理状況コード変更イベント（分冊元）")
+                Me.log(XCM.clsSysMst.logLevel.logDBG, "cmb027PRINELIN010F030_SelectedIndexChanged", "管理状況コード変更イベント（分冊元）")
             End If
 
             ' Re-runs whenever the status selection changes, including changes made by binding,
@@ -505,9 +505,9 @@ Partial Public Class PRINELIN010F030
         Try
             ' Same rule as the original-volume handler: the focus test only chooses the log level.
             If cmb066PRINELIN010F030.CanFocus Then
-                Me.log(XCM.clsSysMst.logLevel.DEBUG_, "cmb066PRINELIN010F030_SelectedIndexChanged", "管理状況コード変更イベント（分冊先）")
+                Me.log(XCM.clsSysMst.logLevel.logDBG, "cmb066PRINELIN010F030_SelectedIndexChanged", "管理状況コード変更イベント（分冊先）")
             Else
-                Me.log(XCM.clsSysMst.logLevel.DETAIL, "cmb066PRINELIN010F030_SelectedIndexChanged", "管理状況コード変更イベント（分冊先）")
+                Me.log(XCM.clsSysMst.logLevel.logDBG, "cmb066PRINELIN010F030_SelectedIndexChanged", "管理状況コード変更イベント（分冊先）")
             End If
 
             Me.setRequiredControl()
@@ -525,7 +525,7 @@ Partial Public Class PRINELIN010F030
     ''' 2010.05.18 新規作成
     ''' </history>
     Private Sub setControlState(ByVal pState As Boolean)
-        Me.log(XCM.clsSysMst.logLevel.DETAIL, "setControlState", "コントロールの状態を設定 START")
+        Me.log(XCM.clsSysMst.logLevel.logDBG, "setControlState", "コントロールの状態を設定 START")
 
         Try
 
@@ -551,7 +551,7 @@ Partial Public Class PRINELIN010F030
     ''' 2010.05.18 新規作成
     ''' </history>
     Private Sub setControlText()
-        Me.log(XCM.clsSysMst.logLevel.DETAIL, "setControlText", "タイトルセット START")
+        Me.log(XCM.clsSysMst.logLevel.logDBG, "setControlText", "タイトルセット START")
         Try
 
             ' Titles keep their designer text when no item record was loaded.

@@ -28,7 +28,7 @@ Partial Public Class PRINELIN010F030
         '　　　　　　　　：操作マスタの分割、フェーズ２変更対応、応急対応分として追加（61246）
         '***************************************************************************************************
 
-        log(clsSysMst.logLevel.DEBUG, "setControl_Visible", "Visibleセット START")
+        log(clsSysMst.logLevel.logDBG, "setControl_Visible", "Visibleセット START")
 
         Try
             With Me
@@ -225,7 +225,7 @@ Partial Public Class PRINELIN010F030
     ''' </summary>
     Private Function getMaxMngInfo() As Integer
 
-        log(clsSysMst.logLevel.DEBUG, "getMaxLendInfo", "管理物MAX連番取得 START")
+        log(clsSysMst.logLevel.logDBG, "getMaxLendInfo", "管理物MAX連番取得 START")
 
         Dim list As ArrayList = Nothing
         Try
@@ -278,7 +278,7 @@ Partial Public Class PRINELIN010F030
                             Optional ByVal pSerial_no As Integer = -1,
                             Optional ByVal dat As datPRINELIN010F030_MngInfo = Nothing)
 
-        log(clsSysMst.logLevel.DEBUG, "setSqlParam", "SQLのパラメタセット START")
+        log(clsSysMst.logLevel.logDBG, "setSqlParam", "SQLのパラメタセット START")
 
         Dim date1 As Date
         Dim nul As String = Nothing

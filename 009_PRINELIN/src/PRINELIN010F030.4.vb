@@ -45,7 +45,7 @@ Partial Public Class PRINELIN010F030
     ' **********************************************************
     Private Function chkData() As Boolean
 
-        log(XCM.clsSysMst.logLevel.基本設計, "chkData", "画面チェック START")
+        log(XCM.clsSysMst.logLevel.logDBG, "chkData", "画面チェック START")
 
         ' Set when date item 1 has a title, whether or not it is required. pValueCheckBunData,
         ' despite its name, tracks date item 2 the same way.
@@ -271,7 +271,7 @@ Partial Public Class PRINELIN010F030
     ' **********************************************************
     Private Function getMngItem() As datPRINELIN010F030_MngInfo
 
-        log(XCM.clsSysMst.logLevel.基本設計, "getMngItem", "管理物情報取得 START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getMngItem", "管理物情報取得 START")
 
         Dim retData As datPRINELIN010F030_MngInfo = Nothing
         Dim arMainData As ArrayList = Nothing
@@ -364,7 +364,7 @@ Partial Public Class PRINELIN010F030
     ' **********************************************************
     Private Function chkLend_BackDtNull() As Boolean
 
-        log(XCM.clsSysMst.logLevel.基本設計, "chkLend_BackDtNull", "貸出中の情報があるかどうか START")
+        log(XCM.clsSysMst.logLevel.logDBG, "chkLend_BackDtNull", "貸出中の情報があるかどうか START")
 
         Dim Data As ArrayList = Nothing
 
@@ -417,7 +417,7 @@ Partial Public Class PRINELIN010F030
     ' **********************************************************
     Private Function exeFunc() As Boolean
 
-        log(XCM.clsSysMst.logLevel.基本設計, "exeFunc", "実行処理 START")
+        log(XCM.clsSysMst.logLevel.logDBG, "exeFunc", "実行処理 START")
 
         Dim pValueMaxSerialNo As Integer = Nothing '登録用最大SerialNo
         Dim cliPRINELIN010 As clsPRINELIN010 = Nothing
@@ -467,7 +467,7 @@ Partial Public Class PRINELIN010F030
                     Try
                         ' The insert of the new volume and the update of the source share one
                         ' transaction, so a failed update leaves no new row behind.
-                        db.ctlTran(XCM.clsDB.ctlTranMode.BEGIN_TRAN, False)
+                        db.ctlTran(XCM.clsDB.Enum_TranCtl.tranStart, False)
 
                         db.setSQL(" INSERT INTO LTI_MNGITEMINFO (" & _
                                   "PATIENT_NO," & _
@@ -567,14 +567,14 @@ Partial Public Class PRINELIN010F030
 
                         End If
 
-                        db.ctlTran(XCM.clsDB.ctlTranMode.COMMIT_TRAN, False)
+                        db.ctlTran(XCM.clsDB.Enum_TranCtl.tranCom, False)
 
                     Catch ex As SqlClient.SqlException
                         'ロールバック 
 
                         If db.statTran = True Then
 
-                            db.ctlTran(XCM.clsDB.ctlTranMode.ROLLBACK_TRAN, False)
+                            db.ctlTran(XCM.clsDB.Enum_TranCtl.tranRollBack, False)
 
                         End If
 
@@ -595,7 +595,7 @@ Partial Public Class PRINELIN010F030
                     Catch ex As Exception
                         'ロールバック 
                         If db.statTran = True Then
-                            db.ctlTran(XCM.clsDB.ctlTranMode.ROLLBACK_TRAN, False)
+                            db.ctlTran(XCM.clsDB.Enum_TranCtl.tranRollBack, False)
                         End If
                         ' Any other failure is rolled back before being rethrown to the caller.
                         Throw
@@ -658,7 +658,7 @@ Partial Public Class PRINELIN010F030
     ' **********************************************************
     Private Function chkFind_UpdMngInfo() As Boolean
 
-        log(XCM.clsSysMst.logLevel.基本設計, "chkFind_UpdMngInfo", "更新処理排他確認 START")
+        log(XCM.clsSysMst.logLevel.logDBG, "chkFind_UpdMngInfo", "更新処理排他確認 START")
 
         Dim arMainData As ArrayList = Nothing
 
@@ -728,7 +728,7 @@ Partial Public Class PRINELIN010F030
 
                     ' RUN is set along with the key so that the caller receives the deleted item
                     ' even though the form closes.
-                    retStrExeFlg = XCM.frmBase.Enum_FormReturn.RUN
+                    retStrExeFlg = XCM.frmBase.Enum_FormReturn.OK
                     retArData.Add(cliPRINELIN010_FLG.Copy)
 
                     Call showMsg("E0003", New String() {"他端末で分冊元情報が削除された", "分冊", "分冊元選択画面を再度開き直して、処理を行ってください。"})
@@ -769,7 +769,7 @@ Partial Public Class PRINELIN010F030
     ' **********************************************************
     Private Function getBunsatuCnt() As Integer
 
-        log(XCM.clsSysMst.logLevel.基本設計, "getBunsatuCnt", "分冊グループ数取得 START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getBunsatuCnt", "分冊グループ数取得 START")
 
         Dim Data As ArrayList = Nothing
 

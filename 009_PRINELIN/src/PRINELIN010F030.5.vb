@@ -36,7 +36,7 @@ Partial Public Class PRINELIN010F030
     ''' </summary>
     Private Function setExeWork() As Boolean
         Const THIS_METHOD_NAME As String = "setExeWork"
-        log(clsSysMst.logLevel.D, THIS_METHOD_NAME, "画面情報をメモリに退避 START")
+        log(clsSysMst.logLevel.logDBG, THIS_METHOD_NAME, "画面情報をメモリに退避 START")
 
         ' True only when a source field on screen differs from memory. The new-volume fields below
         ' are always overwritten and never affect the result.
@@ -155,7 +155,7 @@ Partial Public Class PRINELIN010F030
     ''' <remarks></remarks>
     Private Sub setComboValue(ByRef Combo As XCM.BT_MultiComboBox, pValue As String)
         Const THIS_METHOD_NAME As String = "setComboValue"
-        log(clsSysMst.logLevel.D, THIS_METHOD_NAME, "コンボボックスセット START")
+        log(clsSysMst.logLevel.logDBG, THIS_METHOD_NAME, "コンボボックスセット START")
 
         Try
             ' Nothing becomes "" so that none of the three properties below is ever given Nothing.
@@ -178,7 +178,7 @@ Partial Public Class PRINELIN010F030
     ''' </summary>
     Public Overrides Function StaffFormProc() As Boolean
         Const THIS_METHOD_NAME As String = "StaffFormProc"
-        log(clsSysMst.logLevel.I, THIS_METHOD_NAME, "職員F1キークリック START")
+        log(clsSysMst.logLevel.logNML, THIS_METHOD_NAME, "職員F1キークリック START")
 
         Dim fXSP030F010 As XSP.XSP030F010
 
@@ -206,7 +206,7 @@ Partial Public Class PRINELIN010F030
     Public Overrides Function F12KeyProc() As Boolean
         Const THIS_METHOD_NAME As String = "F12KeyProc"
 
-        log(clsSysMst.logLevel.I, THIS_METHOD_NAME, "F12キークリック START")
+        log(clsSysMst.logLevel.logNML, THIS_METHOD_NAME, "F12キークリック START")
 
         ' Auto validation is switched off before the menu click, so the focus changes it causes do
         ' not fire the controls' validation. This method does not turn it back on.
@@ -229,7 +229,7 @@ Partial Public Class PRINELIN010F030
     ''' <remarks></remarks>
     Public Overrides Function F7KeyProc() As Boolean
         Const THIS_METHOD_NAME As String = "F7KeyProc"
-        log(clsSysMst.logLevel.I, THIS_METHOD_NAME, "F7キークリック START")
+        log(clsSysMst.logLevel.logNML, THIS_METHOD_NAME, "F7キークリック START")
 
         ' Moving focus to the print button first lets the control being left run its validation.
         ' If focus does not move, printing is skipped but True is still returned.
@@ -255,7 +255,7 @@ Partial Public Class PRINELIN010F030
     ''' </summary>
     Public Overrides Sub repaint()
         Const THIS_METHOD_NAME As String = "repaint"
-        log(clsSysMst.logLevel.D, THIS_METHOD_NAME, "画面描画 START")
+        log(clsSysMst.logLevel.logDBG, THIS_METHOD_NAME, "画面描画 START")
 
         Me.SuspendLayout()
 
@@ -417,7 +417,7 @@ Partial Public Class PRINELIN010F030
         ' follows the source status combo and the new-volume label follows the new status combo,
         ' both under the screen's managed item code.
         Const THIS_METHOD_NAME As String = "setRequiredControl"
-        log(clsSysMst.logLevel.D, THIS_METHOD_NAME, "（更新）必須コントロール項目設定")
+        log(clsSysMst.logLevel.logDBG, THIS_METHOD_NAME, "（更新）必須コントロール項目設定")
 
         '必須コントロールの設定
         Try
@@ -450,7 +450,7 @@ Partial Public Class PRINELIN010F030
     ''' <remarks></remarks>
     Private Function ChkRequiredReceivingDt(ByVal pMngItem As String, ByVal pMngStatus As String) As Boolean
         Const THIS_METHOD_NAME As String = "ChkRequiredReceivingDt"
-        log(clsSysMst.logLevel.D, THIS_METHOD_NAME, "受領日の必須項目チェック")
+        log(clsSysMst.logLevel.logDBG, THIS_METHOD_NAME, "受領日の必須項目チェック")
         '戻り値初期化
         ChkRequiredReceivingDt = False
         'ローカル変数定義
@@ -484,7 +484,7 @@ Partial Public Class PRINELIN010F030
     '''<remarks></remarks>
     Private Function CmpReceivingDt(ByVal pFirstDT As String, ByVal pLastDT As String) As Integer
         Const THIS_METHOD_NAME As String = "CmpReceivingDt"
-        log(clsSysMst.logLevel.D, THIS_METHOD_NAME, "初回受領日と最終受領日の日付比較")
+        log(clsSysMst.logLevel.logDBG, THIS_METHOD_NAME, "初回受領日と最終受領日の日付比較")
         'ローカル変数定義
         Dim dateFirst As DateTime = Nothing
         Dim dateLast As DateTime = Nothing
@@ -517,7 +517,7 @@ Partial Public Class PRINELIN010F030
     ''' </summary>
     Public Overrides Sub rcvData(ByVal ret As XCM.frmBase.Enum_FormReturn, de As DictionaryEntry)
         Const THIS_METHOD_NAME As String = "rcvData"
-        log(clsSysMst.logLevel.D, THIS_METHOD_NAME, "画面遷移から戻ってきたときの処理 START")
+        log(clsSysMst.logLevel.logDBG, THIS_METHOD_NAME, "画面遷移から戻ってきたときの処理 START")
 
         Dim oClsPRINELIN010 As clsPRINELIN010 = Nothing
         Dim oClsPRINELIN010Flg As clsPRINELIN010_FLG = Nothing
@@ -528,7 +528,7 @@ Partial Public Class PRINELIN010F030
                 If .Key = CST_SHOW_XSP070F010 Then
                     ' Once the flag holds Continued it is kept; any other value is replaced by
                     ' this return's result.
-                    If retStrExeFlg <> XCM.frmBase.Enum_FormReturn.Continued Then  '叩き台の値を継続以外の時に上書き
+                    If retStrExeFlg <> XCM.frmBase.Enum_FormReturn.OK Then  '叩き台の値を継続以外の時に上書き
                         retStrExeFlg = ret
                     End If
                     If Not .Value Is Nothing AndAlso TypeOf (.Value) Is XSP.clsXSP000F030 Then

@@ -22,7 +22,7 @@ Partial Public Class PRINELIN010F050
     '別画面
 
     'フォーム間情報保持
-    Private retStrExeFlg As Enum_FormReturn = Enum_FormReturn.NORMAL
+    Private retStrExeFlg As Enum_FormReturn = Enum_FormReturn.NONE
 #End Region
 
 #Region "List、テーブル"
@@ -82,7 +82,7 @@ Partial Public Class PRINELIN010F050
     ''' <remarks></remarks>
     Private Sub frmPRINELIN010F050_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        log(logLevel.defMDebug, NameOf(frmPRINELIN010F050_Load), "画面ロード START")
+        log(logLevel.logDBG, NameOf(frmPRINELIN010F050_Load), "画面ロード START")
 
         ' Local to Load and released in the Finally. It is only used to set the grid heights.
         Dim cliGridStyle As XSP.clsGridStyle = Nothing              'グリッドスタイル設定用クラス
@@ -131,7 +131,7 @@ Partial Public Class PRINELIN010F050
                     ' delStartStatus, so a screen that never took its start status does not
                     ' release one on close.
                     pbExclusive = True
-                    EndProc(Enum_FormReturn.ERROR_END)
+                    EndProc(Enum_FormReturn.ERROR)
                     Exit Sub
                 End If
             Else
@@ -142,7 +142,7 @@ Partial Public Class PRINELIN010F050
                     mFrm.setCancelFlg(True)
                     'Closeメッセージ表示後閉じる
                     pbExclusive = True
-                    EndProc(Enum_FormReturn.ERROR_END)
+                    EndProc(Enum_FormReturn.ERROR)
                     Exit Sub
 
                 End If
@@ -208,7 +208,7 @@ Partial Public Class PRINELIN010F050
                 CType(Me.Owner, frmBase).setCancelFlg(True)
             End If
             'アラートメッセージ表示
-            EndProc(Enum_FormReturn.ERROR_END)
+            EndProc(Enum_FormReturn.ERROR)
         Finally
             'メモリ解放
             cliGridStyle = Nothing
@@ -227,7 +227,7 @@ Partial Public Class PRINELIN010F050
     ''' <remarks>クリックイベント</remarks>
     Private Sub btn002PRINELIN010F050_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn002PRINELIN010F050.Click
 
-        log(logLevel.defMDebug, NameOf(btn002PRINELIN010F050_Click), "患者番号クリック START")
+        log(logLevel.logDBG, NameOf(btn002PRINELIN010F050_Click), "患者番号クリック START")
 
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -260,7 +260,7 @@ Partial Public Class PRINELIN010F050
                                 Handles dgv013PRINELIN010F050.ColumnHeaderMouseClick,
                                         dgv017PRINELIN010F050.ColumnHeaderMouseClick
 
-        log(logLevel.defMDebug, NameOf(dgv_ColumnHeaderMouseClick), "ヘッダークリック START")
+        log(logLevel.logDBG, NameOf(dgv_ColumnHeaderMouseClick), "ヘッダークリック START")
 
         ' Set before the Try, so the Finally also restores it when a non-sortable header exits
         ' early.
@@ -372,7 +372,7 @@ Partial Public Class PRINELIN010F050
     Private Sub dgv013PRINELIN010F050_KeyDown(sender As Object, e As KeyEventArgs) _
                                    Handles dgv013PRINELIN010F050.KeyDown
         Try
-            log(logLevel.defMDebug, NameOf(dgv013PRINELIN010F050_KeyDown), "グリッドでの矢印キーイベント START")
+            log(logLevel.logDBG, NameOf(dgv013PRINELIN010F050_KeyDown), "グリッドでの矢印キーイベント START")
             Select Case e.KeyCode
                 Case Keys.Down,
                      Keys.Up,
@@ -398,7 +398,7 @@ Partial Public Class PRINELIN010F050
     ''' <remarks></remarks>
     Private Sub PRINELIN010F050_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
 
-        log(logLevel.defMDebug, NameOf(PRINELIN010F050_Shown), "画面表示 START")
+        log(logLevel.logDBG, NameOf(PRINELIN010F050_Shown), "画面表示 START")
         Try
             'フォーム再表示
             repaint()
@@ -432,7 +432,7 @@ Partial Public Class PRINELIN010F050
     ''' <remarks></remarks>
     Private Sub btn007PRINELIN000F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn007PRINELIN000F010.Click
 
-        log(logLevel.defMDebug, NameOf(btn007PRINELIN000F010_Click), "終了ボタン START")
+        log(logLevel.logDBG, NameOf(btn007PRINELIN000F010_Click), "終了ボタン START")
 
         Try
             'フォームを閉じる
@@ -447,7 +447,7 @@ Partial Public Class PRINELIN010F050
 #Region "画面クローズ"
     Private Sub PRINELIN010F050_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        log(logLevel.defMDebug, NameOf(PRINELIN010F050_FormClosing), "メモリ解放用 START")
+        log(logLevel.logDBG, NameOf(PRINELIN010F050_FormClosing), "メモリ解放用 START")
         Dim dnrFrmSet As New DictionaryEntry()                  'フォーム格納用
 
         Try
@@ -559,7 +559,7 @@ Partial Public Class PRINELIN010F050
             fXSP040F010 = Nothing
             retArData = Nothing
             ' Reset only after backForm has already received the value.
-            retStrExeFlg = Enum_FormReturn.NORMAL
+            retStrExeFlg = Enum_FormReturn.NONE
             pLoadFlg = False
             flgChecked = False
             ' Assigning Nothing to a Color gives Color.Empty.
@@ -584,7 +584,7 @@ Partial Public Class PRINELIN010F050
     ''' <remarks></remarks>
     Private Sub btn012PRINELIN010F050_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn012PRINELIN010F050.Click
 
-        log(logLevel.defMDebug, NameOf(btn012PRINELIN010F050_Click), "分冊ボタン START")
+        log(logLevel.logDBG, NameOf(btn012PRINELIN010F050_Click), "分冊ボタン START")
 
         Dim pSerial As String = Nothing               'シリアル№
         Dim pMngitem As String = Nothing               '管理項目ＣＤ
@@ -656,7 +656,7 @@ Partial Public Class PRINELIN010F050
                 Exit Sub
             End If
 
-            log(logLevel.defMDebug, NameOf(dgv013PRINELIN010F050_CellClick), "グリッドクリック（管理物情報表示） START")
+            log(logLevel.logDBG, NameOf(dgv013PRINELIN010F050_CellClick), "グリッドクリック（管理物情報表示） START")
 
             ' Header and row-header clicks arrive with index -1 and are ignored.
             If e.RowIndex <= -1 OrElse e.ColumnIndex <= -1 Then
@@ -763,7 +763,7 @@ Partial Public Class PRINELIN010F050
                 Exit Sub
             End If
 
-            log(logLevel.defMDebug, NameOf(spl008PRINELIN010F050_SplitterMoved), "スピリット制御 START")
+            log(logLevel.logDBG, NameOf(spl008PRINELIN010F050_SplitterMoved), "スピリット制御 START")
 
             'グリッドサイズは親のテーブルサイズと同じにすると操作に見栄えがよい
             If tlp009PRINELIN010F050.Controls.Count > 0 Then
@@ -790,7 +790,7 @@ Partial Public Class PRINELIN010F050
     Private Sub btn018PRINELIN010F050_Click(sender As Object, e As EventArgs) _
                                                 Handles btn018PRINELIN010F050.Click
 
-        log(logLevel.defMDebug, NameOf(btn018PRINELIN010F050_Click), "表示項目（明細一覧）ボタンクリック START")
+        log(logLevel.logDBG, NameOf(btn018PRINELIN010F050_Click), "表示項目（明細一覧）ボタンクリック START")
 
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -816,7 +816,7 @@ Partial Public Class PRINELIN010F050
     Private Sub btn019PRINELIN010F050_Click(sender As Object, e As EventArgs) _
                                                 Handles btn019PRINELIN010F050.Click
 
-        log(logLevel.defMDebug, NameOf(btn019PRINELIN010F050_Click), "表示項目（貸出一覧）ボタンクリック START")
+        log(logLevel.logDBG, NameOf(btn019PRINELIN010F050_Click), "表示項目（貸出一覧）ボタンクリック START")
 
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -835,7 +835,7 @@ Partial Public Class PRINELIN010F050
 
 #Region "グリッド行選択関連"
     Private Sub setSelRowValueSave()
-        log(logLevel.defDebug, NameOf(setSelRowValueSave), "行選択情報保持 START")
+        log(logLevel.logDBG, NameOf(setSelRowValueSave), "行選択情報保持 START")
         Dim drwPRINELIN010F050 As DataRow = Nothing  'list用データロー
         Try
             ' With no rows or no current cell, the values from the previous save are kept.
@@ -862,7 +862,7 @@ Partial Public Class PRINELIN010F050
     End Sub
 
     Private Sub setSelRowValueLoad()
-        log(logLevel.defDebug, NameOf(setSelRowValueLoad), "行選択情報復活 START")
+        log(logLevel.logDBG, NameOf(setSelRowValueLoad), "行選択情報復活 START")
         Dim drwPRINELIN010F050 As DataRow = Nothing  'list用データロー
         Try
             If dgv013PRINELIN010F050.Rows.Count > 0 Then

@@ -32,7 +32,7 @@ Partial Public Class PRINELIN010F050
                         Throw
                     Finally
                         If bError Then
-                            EndProc(Enum_FormReturn.eCancel)
+                            EndProc(Enum_FormReturn.CANCEL)
                         End If
                     End Try
                 End If
@@ -41,7 +41,7 @@ Partial Public Class PRINELIN010F050
                 InitData()
                 exeShownXSP170F010()
             Else
-                EndProc(Enum_FormReturn.eCancel)
+                EndProc(Enum_FormReturn.CANCEL)
             End If
         Catch ex As Exception
             Throw
@@ -422,8 +422,8 @@ Partial Public Class PRINELIN010F050
                             '誘導マーク２ = ツリー加算ＦＬＧ = 分冊関係誘導マーク
                             .setParamDa("@prmPARENTMARK", 5)
                             .setParamDa("@prmVALUMEMARK", 5)
-                            .setValDa("@prmPARENTMARK", XCM.clsSysMst.ctlEnvData.getEnv(XCM.datEnv.Enum_ENV.eUI_TREE_PARENT))
-                            .setValDa("@prmVALUMEMARK", XCM.clsSysMst.ctlEnvData.getEnv(XCM.datEnv.Enum_ENV.eUI_TREE_VALUME))
+                            .setValDa("@prmPARENTMARK", XCM.clsSysMst.ctlEnvData.getEnv(XCM.datEnv.Enum_ENV.VOLUMEKEY_PARENT))
+                            .setValDa("@prmVALUMEMARK", XCM.clsSysMst.ctlEnvData.getEnv(XCM.datEnv.Enum_ENV.VOLUMEKEY_CHILD))
                         End If
 
                         If idx = Enum_SqlIdx.sqlSel_MngInfo Then

@@ -20,7 +20,7 @@ Partial Public Class PRINELIN010F050
     ''' <remarks></remarks>
     Private Sub setCellColor(ByVal pRow As DataGridViewRow, ByVal BkColor As Color _
                                 , ByVal FoColor As Color)
-        log(clsSysMst.logLevel.FUNC_START, "setCellColor", "セルカラー設定 START")
+        log(clsSysMst.logLevel.logDBG, "setCellColor", "セルカラー設定 START")
         Try
             ' Selection colours are set to the same values so a selected row keeps its colour
             ' instead of the default highlight. A style set on a single cell overrides this row
@@ -45,7 +45,7 @@ Partial Public Class PRINELIN010F050
     ''' <remarks></remarks>
     Private Sub setHedderTitle()
 
-        log(clsSysMst.logLevel.FUNC_START, "setHedderTitle", "ヘッダータイトルセット START")
+        log(clsSysMst.logLevel.logDBG, "setHedderTitle", "ヘッダータイトルセット START")
         Try
             ' With no current cell, both grids get generic titles. Otherwise every title follows
             ' the current row's item master, and the titles change only when this is called again.
@@ -291,7 +291,7 @@ Partial Public Class PRINELIN010F050
     ''' <remarks></remarks>
     Private Function chkNull(ByVal pObj As Object) As String
 
-        log(clsSysMst.logLevel.FUNC_START, "chkNull", "NULLチェック START")
+        log(clsSysMst.logLevel.logDBG, "chkNull", "NULLチェック START")
 
         Try
 
@@ -319,7 +319,7 @@ Partial Public Class PRINELIN010F050
     ''' <remarks></remarks>
     Private Sub setSearchCurrent()
 
-        log(clsSysMst.logLevel.FUNC_START, "setSearchCurrent", "検索一覧モード時の初期表示時の行セェクト START")
+        log(clsSysMst.logLevel.logDBG, "setSearchCurrent", "検索一覧モード時の初期表示時の行セェクト START")
         Dim row As DataGridViewRow
         Try
             Dim data As DataRow
@@ -382,7 +382,7 @@ Partial Public Class PRINELIN010F050
     ''' <remarks></remarks>
     Private Function chkLend_BackDtNull(ByVal pMngInfo As String, ByVal pSerialNo As Integer) As Boolean
 
-        log(clsSysMst.logLevel.FUNC_START, "chkLend_BackDtNull", "貸出中の情報があるかどうか START")
+        log(clsSysMst.logLevel.logDBG, "chkLend_BackDtNull", "貸出中の情報があるかどうか START")
 
         Dim dt As ArrayList = Nothing
         Try
@@ -430,7 +430,7 @@ Partial Public Class PRINELIN010F050
     Private Function getLatest_MngitemInfo(ByVal pMngItem_CD As String, ByVal pSerial_No As Integer) As datPRINELIN010F050_MngInfo_Latest
 
 
-        log(clsSysMst.logLevel.FUNC_START, "getLatest_MngitemInfo", "貸出中の情報があるかどうか")
+        log(clsSysMst.logLevel.logDBG, "getLatest_MngitemInfo", "貸出中の情報があるかどうか")
 
 
         Dim dt As ArrayList = Nothing
@@ -481,7 +481,7 @@ Partial Public Class PRINELIN010F050
     ''' <remarks></remarks>
     Private Function getLendinfoPatient(ByVal pNo As String) As DataTable
 
-        log(clsSysMst.logLevel.FUNC_START, "getLendinfoPatient", "貸出情報を患者一件分を取得 START")
+        log(clsSysMst.logLevel.logDBG, "getLendinfoPatient", "貸出情報を患者一件分を取得 START")
 
         Dim lngCount As Long
         Dim dt As New DataTable

@@ -26,7 +26,7 @@ Partial Public Class PRINELIN010F050
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function getMnginfoPatient(ByVal pNo As String) As DataTable
-        log(clsSysMst.logLevel.TRACE, "getMnginfoPatient", "管理物情報を患者一件分を取得 START")
+        log(clsSysMst.logLevel.logDBG, "getMnginfoPatient", "管理物情報を患者一件分を取得 START")
         Dim lngCnt As Long
         Dim retDt As New DataTable
 
@@ -154,7 +154,7 @@ Partial Public Class PRINELIN010F050
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub setParentMark()
-        log(clsSysMst.logLevel.TRACE, "setParentMark", "親マークをセット START")
+        log(clsSysMst.logLevel.logDBG, "setParentMark", "親マークをセット START")
         Dim strPatientNoBefore As String = Nothing
         Dim strMngItemCdBefore As String = Nothing
         Dim intVolumeKeyBefore As Integer = Nothing
@@ -232,12 +232,12 @@ Partial Public Class PRINELIN010F050
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub EndProc(pReturnValue As XCM.frmBase.Enum_FormReturn)
-        log(clsSysMst.logLevel.TRACE, "EndProc", "終了処理 START")
+        log(clsSysMst.logLevel.logDBG, "EndProc", "終了処理 START")
         Try
             '返り値 終了ボタン押下以外は前面の値に重ね書きさせない
-            If pReturnValue = XCM.frmBase.Enum_FormReturn.Canceled AndAlso retStrExeFlg <> XCM.frmBase.Enum_FormReturn.Executed Then
+            If pReturnValue = XCM.frmBase.Enum_FormReturn.CANCEL AndAlso retStrExeFlg <> XCM.frmBase.Enum_FormReturn.OK Then
                 retStrExeFlg = pReturnValue
-            ElseIf pReturnValue = XCM.frmBase.Enum_FormReturn.Canceled AndAlso retStrExeFlg = XCM.frmBase.Enum_FormReturn.Executed Then
+            ElseIf pReturnValue = XCM.frmBase.Enum_FormReturn.CANCEL AndAlso retStrExeFlg = XCM.frmBase.Enum_FormReturn.OK Then
             Else
                 retStrExeFlg = pReturnValue
             End If
@@ -259,7 +259,7 @@ Partial Public Class PRINELIN010F050
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub exeShownXSP170F010()
-        log(clsSysMst.logLevel.TRACE, "exeShownXSP170F010", "患者番号入力遷移時処理")
+        log(clsSysMst.logLevel.logDBG, "exeShownXSP170F010", "患者番号入力遷移時処理")
 
         Try
             fXSP170F010 = Nothing
@@ -278,7 +278,7 @@ Partial Public Class PRINELIN010F050
     ''' </summary>
     ''' <remarks></remarks>
     Private Overloads Sub exeShownXSP040F010(ByVal pDgv As DataGridView, ByVal pArData As ArrayList)
-        log(clsSysMst.logLevel.TRACE, "exeShownXSP040F010", "表示項目選択遷移時処理")
+        log(clsSysMst.logLevel.logDBG, "exeShownXSP040F010", "表示項目選択遷移時処理")
 
         Try
             fXSP040F010 = Nothing
@@ -300,7 +300,7 @@ Partial Public Class PRINELIN010F050
     ''' </summary>
     ''' <remarks></remarks>
     Public Overrides Function F12KeyProc() As Boolean
-        log(clsSysMst.logLevel.DEBUG, "F12KeyProc", "F12キークリック START")
+        log(clsSysMst.logLevel.logDBG, "F12KeyProc", "F12キークリック START")
 
         Try
             closeForm()
@@ -320,7 +320,7 @@ Partial Public Class PRINELIN010F050
     ''' <remarks></remarks>
     Protected Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, _
                                       ByVal KeyData As System.Windows.Forms.Keys) As Boolean
-        log(clsSysMst.logLevel.TRACE, "ProcessCmdKey", "ファンクションキーイベント START")
+        log(clsSysMst.logLevel.logDBG, "ProcessCmdKey", "ファンクションキーイベント START")
 
         Dim keyCode As Keys
 
@@ -398,7 +398,7 @@ Partial Public Class PRINELIN010F050
 #End Region
 
     Public Overrides Sub repaint()
-        log(clsSysMst.logLevel.TRACE, "repaint", "画面描画 START")
+        log(clsSysMst.logLevel.logDBG, "repaint", "画面描画 START")
         Dim gendata As XSP.datXTM_GENDER_OneRec = Nothing
         Dim bdata As DataTable = Nothing
         Dim retDt As DataTable = Nothing
@@ -531,7 +531,7 @@ Partial Public Class PRINELIN010F050
                         If exeShownPRINELIN010F030(strMngItemCd, strSerialNo) = False Then
                             'APIエラーの場合
                             'フォームを閉じる
-                            Call EndProc(frmBase.Enum_FormReturn.Canceled)
+                            Call EndProc(frmBase.Enum_FormReturn.CANCEL)
                         End If
                     End If
                 End If

@@ -45,7 +45,7 @@ Partial Public Class PRINELIN010F050
     ''' </summary>
     Public Overrides Sub rcvData(ByVal ret As XCM.frmBase.Enum_FormReturn, ByVal de As DictionaryEntry)
 
-        log(XCM.clsSysMst.logLevel.eDebugMsg, "rcvData", "画面遷移から戻ってきたときの処理 START")
+        log(XCM.clsSysMst.logLevel.logDBG, "rcvData", "画面遷移から戻ってきたときの処理 START")
 
         Dim intIdxDtl_Upd As Integer = -1
         Dim clsADDInfo As clsPRINELIN010 = Nothing
@@ -123,7 +123,7 @@ Partial Public Class PRINELIN010F050
                      CST_SHOW_PRINELIN010F070_ID
                     ' Once eOK has been recorded it stays eOK; a later cancel or close from
                     ' another sub-screen cannot overwrite it.
-                    If retStrExeFlg <> Enum_FormReturn.eOK Then
+                    If retStrExeFlg <> Enum_FormReturn.OK Then
                         retStrExeFlg = ret
                     End If
                     If Not de.Value Is Nothing OrElse TypeOf de.Value Is ArrayList Then
@@ -243,7 +243,7 @@ Partial Public Class PRINELIN010F050
                     '前頁で選択された患者を取得
                     '------------------------------------------------------
                 Case CST_SHOW_XSP070F010_ID
-                    If retStrExeFlg <> Enum_FormReturn.eOK Then
+                    If retStrExeFlg <> Enum_FormReturn.OK Then
                         retStrExeFlg = ret
                     End If
                     ' XSP070F010 returns a clsXSP000F030; pExeMode eClose means no patient was
@@ -307,13 +307,13 @@ Partial Public Class PRINELIN010F050
                     End If
 
                 Case CST_SHOW_XSP170F010_ID
-                    If retStrExeFlg <> Enum_FormReturn.eOK Then
+                    If retStrExeFlg <> Enum_FormReturn.OK Then
                         retStrExeFlg = ret
                     End If
 
                     ' Only an OK result carrying a basic-info record starts the patient and
                     ' switches this screen to them.
-                    If ret = Enum_FormReturn.eOK AndAlso
+                    If ret = Enum_FormReturn.OK AndAlso
                         Not de.Value Is Nothing AndAlso
                         TypeOf de.Value Is XCM.datXTI_BASICINFO_OneRec Then
 
@@ -336,9 +336,9 @@ Partial Public Class PRINELIN010F050
                         Me.repaint()
                         dgv013PRINELIN010F050.Focus()
                         dgv013PRINELIN010F050.Select()
-                    ElseIf ret = Enum_FormReturn.eClose AndAlso
+                    ElseIf ret = Enum_FormReturn.CLOSE AndAlso
                            pValueMode = Enum_PRINELIN010F050_Mode.eSansyou Then
-                        Call EndProc(Enum_FormReturn.eClose)
+                        Call EndProc(Enum_FormReturn.CLOSE)
                     End If
 
             End Select
@@ -355,7 +355,7 @@ Partial Public Class PRINELIN010F050
 
             ' An eDelete record or entry ends this screen with eOK after all merging is done.
             If blnExitFlg = True Then
-                Me.EndProc(Enum_FormReturn.eOK)
+                Me.EndProc(Enum_FormReturn.OK)
                 Exit Sub
             End If
 

@@ -7,7 +7,7 @@ Partial Public Class PRINELIN010F060
     '　　備考   :
     ' -------------------------------------------------------------------------------
     Private Sub PRINELIN010F060_Load(sender As System.Object, e As System.EventArgs)
-        log(XCM.clsSysMst.logLevel.enmLogLevel1, "PRINELIN010F060_Load", "フォームを開くイベント")
+        log(XCM.clsSysMst.logLevel.logNML, "PRINELIN010F060_Load", "フォームを開くイベント")
         Dim dtblWork1 As DataTable = Nothing
         Dim dtblWork2 As DataTable = Nothing
         Dim dtblStatus As DataTable = Nothing
@@ -49,7 +49,7 @@ Partial Public Class PRINELIN010F060
             If flgStatus Then
                 If Not setStartStatus(pValuePatientNo) Then
                     pFrm.setCancelFlg(True)
-                    Call EndProc(XCM.frmBase.Enum_FormReturn.enmFormCancel)
+                    Call EndProc(XCM.frmBase.Enum_FormReturn.CANCEL)
                     Exit Sub
                 Else
                     ' pbExclusive is set only when setStartStatus succeeded, so FormClosing calls
@@ -74,7 +74,7 @@ Partial Public Class PRINELIN010F060
                 objPRINELIN010Flg.pArMngItem.Add(objPRINELIN010.Copy)
                 retArData.Add(objPRINELIN010Flg.Copy)
                 pFrm.setCancelFlg(True)
-                Call EndProc(XCM.frmBase.Enum_FormReturn.enmFormOK)
+                Call EndProc(XCM.frmBase.Enum_FormReturn.OK)
                 Exit Sub
             End If
             '患者基本情報
@@ -159,7 +159,7 @@ Partial Public Class PRINELIN010F060
             ' Me.Owner is used here instead of pFrm because the exception may have been thrown
             ' before pFrm was assigned.
             CType(Me.Owner, XCM.frmBase).setCancelFlg(True)
-            Call EndProc(XCM.frmBase.Enum_FormReturn.enmFormCancel)
+            Call EndProc(XCM.frmBase.Enum_FormReturn.CANCEL)
         Finally
             If Not objPRINELIN010 Is Nothing Then
                 objPRINELIN010.Dispose()
@@ -219,7 +219,7 @@ Partial Public Class PRINELIN010F060
     '　　備考   :
     ' -------------------------------------------------------------------------------
     Private Sub PRINELIN010F060_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
-        log(XCM.clsSysMst.logLevel.enmLogLevel1, "PRINELIN010F060_FormClosing", "フォームクローズ START")
+        log(XCM.clsSysMst.logLevel.logNML, "PRINELIN010F060_FormClosing", "フォームクローズ START")
         Dim dic As DictionaryEntry = Nothing
         Dim MngItemFlg As Boolean = False
         Try
@@ -241,7 +241,7 @@ Partial Public Class PRINELIN010F060
                 ' Only an PRINELIN010F050 owner is told that the item changed, and only when the form
                 ' ended with enmFormOK. Every other owner gets False.
                 If pFrm.Name = CST_FRM_PRINELIN010F050_ID Then
-                    If retStrExeFlg = XCM.frmBase.Enum_FormReturn.enmFormOK Then
+                    If retStrExeFlg = XCM.frmBase.Enum_FormReturn.OK Then
                         MngItemFlg = True
                     End If
                     pFrm.backForm(MngItemFlg, retStrExeFlg, dic)
@@ -308,7 +308,7 @@ Partial Public Class PRINELIN010F060
     '　　備考   :
     ' -------------------------------------------------------------------------------
     Private Sub PRINELIN010F060_Shown(sender As Object, e As System.EventArgs)
-        log(XCM.clsSysMst.logLevel.enmLogLevel1, "PRINELIN010F060_Shown", "画面表示 START")
+        log(XCM.clsSysMst.logLevel.logNML, "PRINELIN010F060_Shown", "画面表示 START")
         Try
             repaint()
             'サブクラス用：画面表示後の処理ここから-------------------------------------------------
@@ -326,7 +326,7 @@ Partial Public Class PRINELIN010F060
     '　　備考   :
     ' -------------------------------------------------------------------------------
     Private Sub btn003PRINELIN010F060_Click(sender As System.Object, e As System.EventArgs) Handles btn003PRINELIN010F060.Click
-        log(XCM.clsSysMst.logLevel.enmLogLevel1, "btn003PRINELIN010F060_Click", "患者番号クリック START")
+        log(XCM.clsSysMst.logLevel.logNML, "btn003PRINELIN010F060_Click", "患者番号クリック START")
         Try
             Me.Cursor = Cursors.WaitCursor
             fXSP070F010 = Nothing
@@ -346,7 +346,7 @@ Partial Public Class PRINELIN010F060
     '　　備考   :
     ' -------------------------------------------------------------------------------
     Private Sub btn004PRINELIN000F010_Click(sender As Object, e As System.EventArgs) Handles btn004PRINELIN000F010.Click
-        log(XCM.clsSysMst.logLevel.enmLogLevel1, "btn004PRINELIN000F010_Click", "履歴登録.削除ボタン START")
+        log(XCM.clsSysMst.logLevel.logNML, "btn004PRINELIN000F010_Click", "履歴登録.削除ボタン START")
         Try
             Me.Cursor = Cursors.WaitCursor
             ' btn004 deletes only in eHistoryIns. In every other mode it is hidden, and a click
@@ -368,7 +368,7 @@ Partial Public Class PRINELIN010F060
     '　　備考   :
     ' -------------------------------------------------------------------------------
     Private Sub btn005PRINELIN000F010_Click(sender As Object, e As System.EventArgs) Handles btn005PRINELIN000F010.Click
-        log(XCM.clsSysMst.logLevel.enmLogLevel1, "btn005PRINELIN000F010_Click", "履歴登録.更新ボタン、更新モード.削除ボタン START")
+        log(XCM.clsSysMst.logLevel.logNML, "btn005PRINELIN000F010_Click", "履歴登録.更新ボタン、更新モード.削除ボタン START")
         Try
             Me.Cursor = Cursors.WaitCursor
             ' In eIns this button deletes, and in eHistoryIns it updates. In both reference modes
@@ -394,7 +394,7 @@ Partial Public Class PRINELIN010F060
     '　　備考   :
     ' -------------------------------------------------------------------------------
     Private Sub btn006PRINELIN000F010_Click(sender As Object, e As System.EventArgs) Handles btn006PRINELIN000F010.Click
-        log(XCM.clsSysMst.logLevel.enmLogLevel1, "btn006PRINELIN000F010_Click", "履歴.貸出履歴ボタン、参照.貸出履歴ボタン、更新モード.更新ボタン" & vbTab & " START")
+        log(XCM.clsSysMst.logLevel.logNML, "btn006PRINELIN000F010_Click", "履歴.貸出履歴ボタン、参照.貸出履歴ボタン、更新モード.更新ボタン" & vbTab & " START")
         Try
             '　貸出ボタンクリック　処理関数クリック
             Me.Cursor = Cursors.WaitCursor
@@ -419,10 +419,10 @@ Partial Public Class PRINELIN010F060
     '　　備考   :
     ' -------------------------------------------------------------------------------
     Private Sub btn007PRINELIN000F010_Click(sender As Object, e As System.EventArgs) Handles btn007PRINELIN000F010.Click
-        log(XCM.clsSysMst.logLevel.enmLogLevel1, "btn007PRINELIN000F010_Click", "終了ボタンクリック START")
+        log(XCM.clsSysMst.logLevel.logNML, "btn007PRINELIN000F010_Click", "終了ボタンクリック START")
         Try
             ' Leaving through the end button always returns enmFormCancel.
-            EndProc(XCM.frmBase.Enum_FormReturn.enmFormCancel)
+            EndProc(XCM.frmBase.Enum_FormReturn.CANCEL)
         Catch ex As Exception
             Call ErrorProc(ex, True)
         End Try
@@ -433,7 +433,7 @@ Partial Public Class PRINELIN010F060
     '　　備考   :
     ' -------------------------------------------------------------------------------
     Private Sub btn044PRINELIN010F060_Click(sender As System.Object, e As System.EventArgs) Handles btn044PRINELIN010F060.Click
-        log(XCM.clsSysMst.logLevel.enmLogLevel1, "btn044PRINELIN010F060_Click", "医師ボタンクリック START")
+        log(XCM.clsSysMst.logLevel.logNML, "btn044PRINELIN010F060_Click", "医師ボタンクリック START")
         Try
             Me.Cursor = Cursors.WaitCursor
             ' cliStaff is created in Load, so this button depends on Load having completed.
@@ -451,7 +451,7 @@ Partial Public Class PRINELIN010F060
     '　　備考   :
     ' -------------------------------------------------------------------------------
     Private Sub btn048PRINELIN010F060_Click(sender As System.Object, e As System.EventArgs) Handles btn048PRINELIN010F060.Click
-        log(XCM.clsSysMst.logLevel.enmLogLevel1, "btn048PRINELIN010F060_Click", "受領者ボタンクリック START")
+        log(XCM.clsSysMst.logLevel.logNML, "btn048PRINELIN010F060_Click", "受領者ボタンクリック START")
         Try
             Me.Cursor = Cursors.WaitCursor
             ' The handler picker uses the same display mode as the doctor button, but it targets
@@ -474,9 +474,9 @@ Partial Public Class PRINELIN010F060
             ' CanFocus is False while the combo is hidden or disabled, for example while it is
             ' filled during load. Those changes log at level 2 instead of level 1.
             If cmb034PRINELIN010F060.CanFocus Then
-                log(XCM.clsSysMst.logLevel.enmLogLevel1, "cmb034PRINELIN010F060_SelectedIndexChanged", "管理状況コード変更イベント")
+                log(XCM.clsSysMst.logLevel.logNML, "cmb034PRINELIN010F060_SelectedIndexChanged", "管理状況コード変更イベント")
             Else
-                log(XCM.clsSysMst.logLevel.enmLogLevel2, "cmb034PRINELIN010F060_SelectedIndexChanged", "管理状況コード変更イベント")
+                log(XCM.clsSysMst.logLevel.logDBG, "cmb034PRINELIN010F060_SelectedIndexChanged", "管理状況コード変更イベント")
             End If
             '必須項目制御
             setRequiredControl()
@@ -492,7 +492,7 @@ Partial Public Class PRINELIN010F060
     '　　備考   :
     ' -------------------------------------------------------------------------------
     Private Sub exeShownPRINELIN010F070()
-        log(XCM.clsSysMst.logLevel.enmLogLevel2, "貸出履歴表示", "貸出履歴表示 START")
+        log(XCM.clsSysMst.logLevel.logDBG, "貸出履歴表示", "貸出履歴表示 START")
         Try
             fPRINELIN010F070 = Nothing
             '貸出履歴へ
@@ -515,7 +515,7 @@ Partial Public Class PRINELIN010F060
     '　　備考   :
     ' -------------------------------------------------------------------------------
     Private Sub exeUpd()
-        log(XCM.clsSysMst.logLevel.enmLogLevel2, "exeUpd", "更新処理 START")
+        log(XCM.clsSysMst.logLevel.logDBG, "exeUpd", "更新処理 START")
         Try
             'チェック
             If Not chkData(True) Then
@@ -525,7 +525,7 @@ Partial Public Class PRINELIN010F060
             If Not exeFunc(True) Then
                 Exit Sub
             End If
-            Call EndProc(XCM.frmBase.Enum_FormReturn.enmFormOK)
+            Call EndProc(XCM.frmBase.Enum_FormReturn.OK)
         Catch ex As Exception
             ' The exception is rethrown so the calling button handler reports it through ErrorProc
             ' and restores the cursor.
@@ -539,7 +539,7 @@ Partial Public Class PRINELIN010F060
     '　　備考   :
     ' -------------------------------------------------------------------------------
     Private Sub exeDel()
-        log(XCM.clsSysMst.logLevel.enmLogLevel2, "exeDel", "削除処理 START")
+        log(XCM.clsSysMst.logLevel.logDBG, "exeDel", "削除処理 START")
         Try
             'チェック
             If Not chkData(False) Then
@@ -548,7 +548,7 @@ Partial Public Class PRINELIN010F060
             If Not exeFunc(False) Then
                 Exit Sub
             End If
-            Call EndProc(XCM.frmBase.Enum_FormReturn.enmFormOK)
+            Call EndProc(XCM.frmBase.Enum_FormReturn.OK)
         Catch ex As Exception
             ' The exception is rethrown so the calling button handler reports it through ErrorProc
             ' and restores the cursor.
@@ -562,7 +562,7 @@ Partial Public Class PRINELIN010F060
     '　　備考   :
     ' -------------------------------------------------------------------------------
     Private Function getMngItem() As datPRINELIN010F060_MngInfo
-        log(XCM.clsSysMst.logLevel.enmLogLevel2, "getMngItem", "明細情報取得 START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getMngItem", "明細情報取得 START")
         getMngItem = Nothing
         Dim retAryMngInfo As ArrayList = Nothing
         Try

@@ -24,7 +24,7 @@ Partial Public Class PRINELIN010F060
     ''' </history>
     Private Function getBunsatuGrpInKu() As String
 
-        log(clsSysMst.logLevel.DEBUG, "getBunsatuGrpInKu", "分冊グループのIN句を返す START")
+        log(clsSysMst.logLevel.logDBG, "getBunsatuGrpInKu", "分冊グループのIN句を返す START")
 
         Dim arlDat As ArrayList = Nothing
         Dim ret As String = Nothing
@@ -107,7 +107,7 @@ Partial Public Class PRINELIN010F060
                                       , Optional ByVal pSerial_no As Integer = -1 _
                                       , Optional ByVal dat As datPRINELIN010F060_MngInfo = Nothing)
 
-        log(clsSysMst.logLevel.DEBUG, "setSqlParam", "SQLのパラメタセット START")
+        log(clsSysMst.logLevel.logDBG, "setSqlParam", "SQLのパラメタセット START")
 
         ' A Date declared as Nothing holds the Date default value, not a null reference. What
         ' setVal stores for it is decided inside setVal.
@@ -121,8 +121,8 @@ Partial Public Class PRINELIN010F060
 
                 ' Patient number and item code are bound for every index, from the form's values
                 ' rather than from dat.
-                .setParam("@PATIENT_NO", clsDB.Enum_DB_FIELDTYPE.DBVARCHAR)
-                .setParam("@MNGITEM_CD", clsDB.Enum_DB_FIELDTYPE.DBVARCHAR)
+                .setParam("@PATIENT_NO", clsDB.Enum_dbType.STRING)
+                .setParam("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
 
                 .setVal("@PATIENT_NO", pValuePatientNo)
                 .setVal("@MNGITEM_CD", pValueMngInfo)
@@ -131,7 +131,7 @@ Partial Public Class PRINELIN010F060
                 ' pSerial_no, it is -1.
                 If Not idx = Enum_SqlParamIndex.sqlSelMngInfo_ByorekiNo_Lock Then
 
-                    .setParam("@SERIAL_NO", clsDB.Enum_DB_FIELDTYPE.DBINT)
+                    .setParam("@SERIAL_NO", clsDB.Enum_dbType.INTEGER)
 
                     .setVal("@SERIAL_NO", pSerial_no, False)
 
@@ -141,7 +141,7 @@ Partial Public Class PRINELIN010F060
                 If idx = Enum_SqlParamIndex.sqlUpdMngInfo _
                         OrElse idx = Enum_SqlParamIndex.sqlUpdMngInfo_ByorekiNo Then
 
-                    .setParam("@BYOREKI_NO", clsDB.Enum_DB_FIELDTYPE.DBVARCHAR)
+                    .setParam("@BYOREKI_NO", clsDB.Enum_dbType.STRING)
 
                     .setVal("@BYOREKI_NO", dat.BYOREKI_NO)
 
@@ -151,26 +151,26 @@ Partial Public Class PRINELIN010F060
                 ' just BYOREKI_NO plus the audit columns.
                 If idx = Enum_SqlParamIndex.sqlUpdMngInfo Then
 
-                    .setParam("@LASTRECEIVING_DT", clsDB.Enum_DB_FIELDTYPE.DBDATETIME)
-                    .setParam("@FIRSTRECEIVING_DT", clsDB.Enum_DB_FIELDTYPE.DBDATETIME)
+                    .setParam("@LASTRECEIVING_DT", clsDB.Enum_dbType.DATE)
+                    .setParam("@FIRSTRECEIVING_DT", clsDB.Enum_dbType.DATE)
 
-                    .setParam("@RECIPIENT_CD", clsDB.Enum_DB_FIELDTYPE.DBVARCHAR)
-                    .setParam("@KEEPLCT_CD", clsDB.Enum_DB_FIELDTYPE.DBVARCHAR)
-                    .setParam("@MNGSTATUS_CD", clsDB.Enum_DB_FIELDTYPE.DBVARCHAR)
+                    .setParam("@RECIPIENT_CD", clsDB.Enum_dbType.STRING)
+                    .setParam("@KEEPLCT_CD", clsDB.Enum_dbType.STRING)
+                    .setParam("@MNGSTATUS_CD", clsDB.Enum_dbType.STRING)
 
-                    .setParam("@REMARKS", clsDB.Enum_DB_FIELDTYPE.DBVARCHAR)
-                    .setParam("@DATE1", clsDB.Enum_DB_FIELDTYPE.DBDATETIME)
-                    .setParam("@DATE2", clsDB.Enum_DB_FIELDTYPE.DBDATETIME)
-                    .setParam("@DOCTOR_CD", clsDB.Enum_DB_FIELDTYPE.DBVARCHAR)
+                    .setParam("@REMARKS", clsDB.Enum_dbType.STRING)
+                    .setParam("@DATE1", clsDB.Enum_dbType.DATE)
+                    .setParam("@DATE2", clsDB.Enum_dbType.DATE)
+                    .setParam("@DOCTOR_CD", clsDB.Enum_dbType.STRING)
 
-                    .setParam("@MNGITEMCMB1", clsDB.Enum_DB_FIELDTYPE.DBVARCHAR)
-                    .setParam("@MNGITEMCMB2", clsDB.Enum_DB_FIELDTYPE.DBVARCHAR)
-                    .setParam("@MNGITEMTEXT1", clsDB.Enum_DB_FIELDTYPE.DBVARCHAR)
-                    .setParam("@MNGITEMTEXT2", clsDB.Enum_DB_FIELDTYPE.DBVARCHAR)
-                    .setParam("@MNGITEMCHK1", clsDB.Enum_DB_FIELDTYPE.DBINT)
-                    .setParam("@MNGITEMCHK2", clsDB.Enum_DB_FIELDTYPE.DBINT)
-                    .setParam("@MNGITEMCHK3", clsDB.Enum_DB_FIELDTYPE.DBINT)
-                    .setParam("@MNGITEMCHK4", clsDB.Enum_DB_FIELDTYPE.DBINT)
+                    .setParam("@MNGITEMCMB1", clsDB.Enum_dbType.STRING)
+                    .setParam("@MNGITEMCMB2", clsDB.Enum_dbType.STRING)
+                    .setParam("@MNGITEMTEXT1", clsDB.Enum_dbType.STRING)
+                    .setParam("@MNGITEMTEXT2", clsDB.Enum_dbType.STRING)
+                    .setParam("@MNGITEMCHK1", clsDB.Enum_dbType.INTEGER)
+                    .setParam("@MNGITEMCHK2", clsDB.Enum_dbType.INTEGER)
+                    .setParam("@MNGITEMCHK3", clsDB.Enum_dbType.INTEGER)
+                    .setParam("@MNGITEMCHK4", clsDB.Enum_dbType.INTEGER)
 
                     .setVal("@FIRSTRECEIVING_DT", dat.FIRSTRECEIVING_DT)
                     .setVal("@LASTRECEIVING_DT", dat.LASTRECEIVING_DT)
@@ -302,8 +302,8 @@ Partial Public Class PRINELIN010F060
                 If idx = Enum_SqlParamIndex.sqlUpdMngInfo _
                         OrElse idx = Enum_SqlParamIndex.sqlUpdMngInfo_ByorekiNo Then
 
-                    .setParam("@LASTUPDUSER_CD", clsDB.Enum_DB_FIELDTYPE.DBVARCHAR)
-                    .setParam("@LASTUPD_DT", clsDB.Enum_DB_FIELDTYPE.DBDATETIME)
+                    .setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.STRING)
+                    .setParam("@LASTUPD_DT", clsDB.Enum_dbType.DATE)
 
                     .setVal("@LASTUPDUSER_CD", clsSysMst.getLoginId())
                     .setVal("@LASTUPD_DT", Now)
@@ -336,7 +336,7 @@ Partial Public Class PRINELIN010F060
 
         ' pState False means first display. Visibility is set only then, because
         ' setControl_Visible also reloads the loan data and resizes the form.
-        log(clsSysMst.logLevel.DEBUG, "setControlState", "コントロールの状態を設定 START")
+        log(clsSysMst.logLevel.logDBG, "setControlState", "コントロールの状態を設定 START")
 
         ' Titles go first and input locking follows the visibility step, so a read-only mode locks
         ' the controls whatever their visibility. The required marking runs last, and it reads the
@@ -379,7 +379,7 @@ Partial Public Class PRINELIN010F060
 
         ' Colors lbl031 for the required state based on the status now selected in cmb034.
         ' datMngInfo is read without a Nothing check, so it must already be loaded.
-        log(clsSysMst.logLevel.DEBUG, "setRequiredControl", "必須コントロール項目設定")
+        log(clsSysMst.logLevel.logDBG, "setRequiredControl", "必須コントロール項目設定")
 
         Try
 
@@ -416,7 +416,7 @@ Partial Public Class PRINELIN010F060
 
         ' Returns False when the master has no row for the item/status pair. Otherwise the result
         ' is True unless FIXED_CD2 is "1" and FIXED_CD1 is not "2".
-        log(clsSysMst.logLevel.DEBUG, "ChkRequiredReceivingDt", "受領日の必須項目チェック")
+        log(clsSysMst.logLevel.logDBG, "ChkRequiredReceivingDt", "受領日の必須項目チェック")
 
         Dim datLTM_MNGITEMMNGSTATUS As datLTM_MNGITEMMNGSTATUS_Kbn = Nothing
         Dim chk As Boolean = False
@@ -471,7 +471,7 @@ Partial Public Class PRINELIN010F060
         ' Returns 99 when either date is blank. Otherwise it returns the sign of
         ' Date.Compare(first, last): negative when the first receipt is earlier, zero when the
         ' values are equal, positive when it is later.
-        log(clsSysMst.logLevel.DEBUG, "CmpReceivingDt", "初回受領日と最終受領日の日付比較")
+        log(clsSysMst.logLevel.logDBG, "CmpReceivingDt", "初回受領日と最終受領日の日付比較")
 
         Dim FirstDt As Date = Nothing
         Dim LastDT As Date = Nothing
@@ -520,7 +520,7 @@ Partial Public Class PRINELIN010F060
 
         ' Only the two reference modes lock input. Other modes leave CanInput as it already is,
         ' because nothing here sets it back to True.
-        log(clsSysMst.logLevel.DEBUG, "setControl_Enabled", "参照の場合、コントロールをすべてEnabled設定する START")
+        log(clsSysMst.logLevel.logDBG, "setControl_Enabled", "参照の場合、コントロールをすべてEnabled設定する START")
 
         Try
 
@@ -578,7 +578,7 @@ Partial Public Class PRINELIN010F060
     Private Sub setControlText()
 
         ' When datMngInfo is Nothing, all labels keep their designer text.
-        log(clsSysMst.logLevel.DEBUG, "setControlText", "タイトルセット START")
+        log(clsSysMst.logLevel.logDBG, "setControlText", "タイトルセット START")
 
         Try
 
@@ -623,7 +623,7 @@ Partial Public Class PRINELIN010F060
 
         ' A field is shown only when its configured title is non-empty. This same rule decides in
         ' setSqlParam whether its value is saved or cleared.
-        log(clsSysMst.logLevel.DEBUG, "setControl_Visible", "Visibleセット START")
+        log(clsSysMst.logLevel.logDBG, "setControl_Visible", "Visibleセット START")
 
         Dim clsLTM_LENDFREEITEM As clsLTM_LENDFREEITEM = Nothing
         Dim datLTM_LENDFREEITEM As datLTM_LENDFREEITEMOneRec = Nothing

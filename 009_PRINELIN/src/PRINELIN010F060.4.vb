@@ -13,7 +13,7 @@ Partial Public Class PRINELIN010F060
     ''' <param name="pUpdFlg">「変更」の場合:true、「削除」の場合:false</param>
     ''' <returns>「実行処理」が終了した場合:True、それ以外:False</returns>
     Private Function exeFunc(ByVal pUpdFlg As Boolean) As Boolean
-        log(clsSysMst.logLevel.D, "exeFunc", "実行処理 START")
+        log(clsSysMst.logLevel.logDBG, "exeFunc", "実行処理 START")
 
         Dim wRtMode As Boolean = False
         Dim wWork As String = Nothing
@@ -50,7 +50,7 @@ Partial Public Class PRINELIN010F060
                                     ' The lock check can fail before BEGIN is issued, so rollback
                                     ' is attempted only when a transaction is open. Returning from
                                     ' inside Using still disposes db.
-                                    .ctlTran(clsPRINELIN010F060.Enum_Tran.ROLLBACK, False)
+                                    .ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                                 End If
                                 Return False
                             End If
@@ -60,7 +60,7 @@ Partial Public Class PRINELIN010F060
                             If Not .statTran Then
                                 ' BEGIN is issued only when no transaction is open yet. This runs
                                 ' after the lock check, so a failed check never starts one.
-                                .ctlTran(clsPRINELIN010F060.Enum_Tran.BEGIN, False)
+                                .ctlTran(clsDB.Enum_TranCtl.tranStart, False)
                             End If
 
                             'クエリをセット
@@ -85,7 +85,7 @@ Partial Public Class PRINELIN010F060
                             If chkFind_UpdMngInfo(db, pUpdFlg, wArr) = False Then
                                 ' トランザクション制御
                                 If .statTran = True Then
-                                    .ctlTran(clsPRINELIN010F060.Enum_Tran.ROLLBACK, False)
+                                    .ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                                 End If
                                 Return False
                             End If
@@ -99,7 +99,7 @@ Partial Public Class PRINELIN010F060
                                     ' The open-lending check failed or found a conflict, so both
                                     ' DELETEs are skipped and the item and lending rows stay
                                     ' together.
-                                    .ctlTran(clsPRINELIN010F060.Enum_Tran.ROLLBACK, False)
+                                    .ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                                 End If
                                 Return False
                             End If
@@ -108,7 +108,7 @@ Partial Public Class PRINELIN010F060
                             If Not .statTran Then
                                 ' Both DELETEs (item info first, then lending info) share this
                                 ' transaction and are committed together.
-                                .ctlTran(clsPRINELIN010F060.Enum_Tran.BEGIN, False)
+                                .ctlTran(clsDB.Enum_TranCtl.tranStart, False)
                             End If
 
                             'クエリをセット
@@ -134,7 +134,7 @@ Partial Public Class PRINELIN010F060
                         End If
 
                         ' トランザクション制御
-                        .ctlTran(clsPRINELIN010F060.Enum_Tran.COMMIT, False)
+                        .ctlTran(clsDB.Enum_TranCtl.tranCom, False)
 
                     Catch ex As Exception
                         ' トランザクション制御
@@ -142,7 +142,7 @@ Partial Public Class PRINELIN010F060
                             ' Any failure inside the transaction rolls back if one is open and
                             ' rethrows, so the caller sees the exception and db is still disposed
                             ' by Using.
-                            db.ctlTran(clsPRINELIN010F060.Enum_Tran.ROLLBACK, False)
+                            db.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                         End If
                         Throw
                     End Try
@@ -166,7 +166,7 @@ Partial Public Class PRINELIN010F060
     ''' <param name="db">SQLServerに対しての処理を実装するインスタンス</param>
     ''' <returns>排他エラーなしの場合:true、排他エラーの場合:false</returns>
     Private Function chkFind_LendInfoSelLock(ByRef db As clsDB) As Boolean
-        log(clsSysMst.logLevel.D, "chkFind_LendInfoSelLock", "貸出レコード存在チェック（レコードロックでの確認も行う） START")
+        log(clsSysMst.logLevel.logDBG, "chkFind_LendInfoSelLock", "貸出レコード存在チェック（レコードロックでの確認も行う） START")
 
         ' SELECT結果格納オブジェクト
         Dim wAlData As ArrayList = Nothing
@@ -195,7 +195,7 @@ Partial Public Class PRINELIN010F060
         Catch ex As Exception
             ' A query failure rolls back here and rethrows. exeFunc then tries another rollback
             ' only if statTran still reports an open transaction.
-            db.ctlTran(clsPRINELIN010F060.Enum_Tran.ROLLBACK)
+            db.ctlTran(clsDB.Enum_TranCtl.tranRollBack)
             Throw
         Finally
             'オブジェクトの破棄
@@ -225,7 +225,7 @@ Partial Public Class PRINELIN010F060
     Private Function chkFind_UpdMngInfo(ByRef db As clsDB, _
                                         ByVal pUpdFlg As Boolean, _
                                         Optional ByVal DelarData As ArrayList = Nothing) As Boolean
-        log(clsSysMst.logLevel.D, "chkFind_UpdMngInfo", "更新処理排他確認 START")
+        log(clsSysMst.logLevel.logDBG, "chkFind_UpdMngInfo", "更新処理排他確認 START")
 
         'SELECT結果格納オブジェクト
         Dim wAlData As ArrayList = Nothing
@@ -299,7 +299,7 @@ Partial Public Class PRINELIN010F060
 
                     wData.Dispose()
                     wData = Nothing
-                    EndProc(frmBase.Enum_FormReturn.BackData)
+                    EndProc(frmBase.Enum_FormReturn.BACK)
                     wRtMode = False
                 End If
                 wSQL = Nothing
@@ -378,7 +378,7 @@ Partial Public Class PRINELIN010F060
                     wData.Dispose()
                     wData = Nothing
                     ' 排他エラーのときは、検索に戻る
-                    EndProc(frmBase.Enum_FormReturn.BackData)
+                    EndProc(frmBase.Enum_FormReturn.BACK)
 
                     wRtMode = False
                 End If
@@ -415,7 +415,7 @@ Partial Public Class PRINELIN010F060
     ''' 画面に表示されている情報を一時退避します
     ''' </summary>
     Private Sub setExeWork()
-        log(clsSysMst.logLevel.D, "setExeWork", "画面情報をメモリに退避 START")
+        log(clsSysMst.logLevel.logDBG, "setExeWork", "画面情報をメモリに退避 START")
 
         Try
             ' exeFunc's parameter setup reads datMainMngInfo, so this copy must run before any SQL
@@ -462,7 +462,7 @@ Partial Public Class PRINELIN010F060
     Private Function chkData(ByVal pUpdFlg As Boolean) As Boolean
 
         ' ログ出力
-        log(clsSysMst.logLevel.D, "chkData", "画面チェック START")
+        log(clsSysMst.logLevel.logDBG, "chkData", "画面チェック START")
 
         Dim wStausConct As datLTM_MNGITEMMNGSTATUS_Kbn
         wStausConct = Nothing
@@ -613,7 +613,7 @@ Partial Public Class PRINELIN010F060
     ''' <param name="pValue">初期値に設定する値</param>
     Private Sub setComboValue(ByRef Combo As XCM.BT_MultiComboBox, ByVal pValue As String)
 
-        log(clsSysMst.logLevel.D, "setComboValue", "コンボボックスセット START")
+        log(clsSysMst.logLevel.logDBG, "setComboValue", "コンボボックスセット START")
 
         Try
             ' Nothing becomes "", so SelectedValue, FirstValue and Text all receive the same empty
@@ -634,7 +634,7 @@ Partial Public Class PRINELIN010F060
     ''' 貸出情報を表示します
     ''' </summary>
     Private Sub setLendInfo()
-        log(clsSysMst.logLevel.D, "setLendInfo", "貸出情報を表示 START")
+        log(clsSysMst.logLevel.logDBG, "setLendInfo", "貸出情報を表示 START")
         Try
             '取得できていれば
             If Not datLTI_LENDINFO Is Nothing Then

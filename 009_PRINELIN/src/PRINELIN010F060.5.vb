@@ -48,13 +48,13 @@ Partial Public Class PRINELIN010F060
     ''' <param name="pReturnValue"></param>
     ''' <remarks></remarks>
     Private Sub EndProc(ByVal pReturnValue As XCM.frmBase.Enum_FormReturn)
-        log(XCM.clsSysMst.logLevel.DEBUG_I, "EndProc", "終了処理 START")
+        log(XCM.clsSysMst.logLevel.logDBG, "EndProc", "終了処理 START")
 
         Try
             'A-1.終了ボタン、Escキー押下時
-            If pReturnValue = XCM.frmBase.Enum_FormReturn.Exit_Program AndAlso retStrExeFlg <> XCM.frmBase.Enum_FormReturn.Commit Then
+            If pReturnValue = XCM.frmBase.Enum_FormReturn.CLOSE AndAlso retStrExeFlg <> XCM.frmBase.Enum_FormReturn.OK Then
                 retStrExeFlg = pReturnValue
-            ElseIf pReturnValue = XCM.frmBase.Enum_FormReturn.Exit_Program AndAlso retStrExeFlg = XCM.frmBase.Enum_FormReturn.Commit Then
+            ElseIf pReturnValue = XCM.frmBase.Enum_FormReturn.CLOSE AndAlso retStrExeFlg = XCM.frmBase.Enum_FormReturn.OK Then
 
             Else
                 retStrExeFlg = pReturnValue
@@ -83,7 +83,7 @@ Partial Public Class PRINELIN010F060
     '               : False = 処理なし
     '*********************************************************************************************************************
     Public Overrides Function F5KeyProc() As Boolean
-        log(XCM.clsSysMst.logLevel.DEBUG_I_START, "F5KeyProc", "F5キークリック START")
+        log(XCM.clsSysMst.logLevel.logDBG, "F5KeyProc", "F5キークリック START")
 
         Try
             'A-1.[新規登録]表示モードの場合
@@ -110,10 +110,10 @@ Partial Public Class PRINELIN010F060
     '               : False = 処理なし
     '*********************************************************************************************************************
     Public Overrides Function F12KeyProc() As Boolean
-        log(XCM.clsSysMst.logLevel.DEBUG_I_START, "F12KeyProc", "F12キークリック START")
+        log(XCM.clsSysMst.logLevel.logDBG, "F12KeyProc", "F12キークリック START")
 
         Try
-            EndProc(XCM.frmBase.Enum_FormReturn.Exit_Program)
+            EndProc(XCM.frmBase.Enum_FormReturn.CLOSE)
             Return True
         Catch ex As Exception
             ErrorProc(ex, True)
@@ -131,7 +131,7 @@ Partial Public Class PRINELIN010F060
     '               : False = 処理なし
     '*********************************************************************************************************************
     Public Overrides Function StaffFormProc() As Boolean
-        log(XCM.clsSysMst.logLevel.DEBUG_I_START, "StaffFormProc", "職員F1キークリック START")
+        log(XCM.clsSysMst.logLevel.logDBG, "StaffFormProc", "職員F1キークリック START")
 
         Try
             fXSP030F010 = Nothing
@@ -163,7 +163,7 @@ Partial Public Class PRINELIN010F060
     '               : False = 処理なし
     '*********************************************************************************************************************
     Public Overrides Function F7KeyProc() As Boolean
-        log(XCM.clsSysMst.logLevel.DEBUG_I_START, "F7KeyProc", "F7キークリック START")
+        log(XCM.clsSysMst.logLevel.logDBG, "F7KeyProc", "F7キークリック START")
 
         Try
             'A-1.[新規登録]表示モードの場合
@@ -189,7 +189,7 @@ Partial Public Class PRINELIN010F060
     '	戻り値　　 : 
     '*********************************************************************************************************************
     Public Overrides Sub repaint()
-        log(XCM.clsSysMst.logLevel.DEBUG_I, "repaint", "画面描画 START")
+        log(XCM.clsSysMst.logLevel.logDBG, "repaint", "画面描画 START")
 
         Me.SuspendLayout()
 
@@ -350,7 +350,7 @@ Partial Public Class PRINELIN010F060
     Public Overrides Sub rcvData(ByVal ret As XCM.frmBase.Enum_FormReturn,
                            ByVal de As DictionaryEntry)
 
-        log(XCM.clsSysMst.logLevel.DEBUG_I, "rcvData", "画面遷移から戻ってきたときの処理 START")
+        log(XCM.clsSysMst.logLevel.logDBG, "rcvData", "画面遷移から戻ってきたときの処理 START")
 
         Dim i As Integer
         Dim k As Integer
@@ -371,7 +371,7 @@ Partial Public Class PRINELIN010F060
             Select Case de.Key
                 Case CST_FRM_PRINELIN010F070_ID
                     '5-4-1.リターンされた符号が既に追加済みの場合
-                    If retStrExeFlg <> XCM.frmBase.Enum_FormReturn.Commit Then retStrExeFlg = ret
+                    If retStrExeFlg <> XCM.frmBase.Enum_FormReturn.OK Then retStrExeFlg = ret
                     If Not de.Value Is Nothing OrElse TypeOf de.Value Is ArrayList Then
 
                         For Each clsPRINELIN010FlgItem As clsPRINELIN010_FLG In CType(de.Value, ArrayList)
@@ -496,7 +496,7 @@ Partial Public Class PRINELIN010F060
 
                 Case CST_FRM_XSP070F010_ID
                     '5-1-1.リターンされた患者番号の動作が有効だった場合(リターン用配列に要素があった場合)
-                    If retStrExeFlg <> XCM.frmBase.Enum_FormReturn.Commit Then retStrExeFlg = ret
+                    If retStrExeFlg <> XCM.frmBase.Enum_FormReturn.OK Then retStrExeFlg = ret
                     ' Nothing is merged when no result came back, the value is of another type, or
                     ' pExeMode is "0".
                     If de.Value Is Nothing OrElse Not TypeOf de.Value Is XSP.clsXSP000F030 OrElse CType(de.Value, XSP.clsXSP000F030).pExeMode = "0" Then Exit Select
@@ -549,20 +549,20 @@ Partial Public Class PRINELIN010F060
             If flgDelete Then
                 ' A DELETE result closes this screen with Commit before the record check or any
                 ' refresh runs.
-                EndProc(XCM.frmBase.Enum_FormReturn.Commit)
+                EndProc(XCM.frmBase.Enum_FormReturn.OK)
                 Return
             End If
 
             '4-2.符号画面から戻り、管理品目が存在しない場合
             If de.Key = CST_FRM_PRINELIN010F070_ID AndAlso Not cliLTI_MNGITEMINFO.chkMngItemFind(pValuePatientNo, pValueMngInfo, pValueSerialNo) Then
                 '自身を閉じる処理
-                EndProc(XCM.frmBase.Enum_FormReturn.Commit)
+                EndProc(XCM.frmBase.Enum_FormReturn.OK)
                 Return
             End If
 
             ' Controls and lending state are refreshed only when the sub-screen committed and a
             ' CHK_EDIT or ADD_FLG_DELETE result arrived.
-            If ret = XCM.frmBase.Enum_FormReturn.Commit AndAlso flgChg Then
+            If ret = XCM.frmBase.Enum_FormReturn.OK AndAlso flgChg Then
                 setControlState(False)
                 '貸出し区分ラベル状態セット
                 setLendInfo()

@@ -75,7 +75,7 @@ Partial Public Class PRINELIN010F070
     'フォームロード処理
     '****************************************
     Private Sub PRINELIN010F070_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        log(clsSysMst.logLevel.DEBUG, "PRINELIN010F070_Load", "画面ロード START")
+        log(clsSysMst.logLevel.logDBG, "PRINELIN010F070_Load", "画面ロード START")
 
         Dim cntindex As Integer = -1
         Dim cntPRINELIN010 As clsPRINELIN010 = Nothing
@@ -107,12 +107,12 @@ Partial Public Class PRINELIN010F070
             If datLTI_MNGITEMINFO Is Nothing Then    '該当する基本情報がない場合
                 showMsg("E0003", "管理物情報が存在しない", "表示", Nothing)
                 For cntLoop As Integer = 0 To Me.retArData.Count - 1
-                    If CStr(Enum_FormReturn.eNextFormOK) = CType(Me.retArData(cntLoop), clsPRINELIN010_FLG).pExeFlg Then
+                    If CStr(Enum_FormReturn.OK) = CType(Me.retArData(cntLoop), clsPRINELIN010_FLG).pExeFlg Then
                         cntindex = cntLoop
                         Exit For
                     End If
                 Next cntLoop
-                retFlg.pExeFlg = CStr(Enum_FormReturn.eNextFormOK)
+                retFlg.pExeFlg = CStr(Enum_FormReturn.OK)
 
                 cntPRINELIN010 = New clsPRINELIN010
                 cntPRINELIN010.PATIENT_NO = Me.pValuePkjid
@@ -125,7 +125,7 @@ Partial Public Class PRINELIN010F070
                     Me.retArData.Add(retFlg.Copy)
                 End If
                 Me.mFrm.setCancelFlg(True)
-                EndProc(Enum_FormReturn.eNextFormOK)
+                EndProc(Enum_FormReturn.OK)
                 Return
             End If
 
@@ -135,7 +135,7 @@ Partial Public Class PRINELIN010F070
             If Not chkLendInfoData() = True Then
                 showMsg("E0003", "返却済みの貸出情報が存在しない", "貸出履歴表示", Nothing)
                 Me.mFrm.setCancelFlg(True)
-                EndProc(Enum_FormReturn.ePrevFormCancel)
+                EndProc(Enum_FormReturn.CANCEL)
                 Exit Sub
             End If
 
@@ -150,7 +150,7 @@ Partial Public Class PRINELIN010F070
         Catch ex As Exception
             ErrorProc(ex, True)
             CType(Me.Owner, frmBase).setCancelFlg(True)
-            EndProc(Enum_FormReturn.ePrevFormCancel)
+            EndProc(Enum_FormReturn.CANCEL)
         Finally
             cntPRINELIN010 = Nothing
             cntindex = Nothing
@@ -163,7 +163,7 @@ Partial Public Class PRINELIN010F070
     ''' <remarks>主に非表示項目の設定に使用する</remarks>
     ''' -----------------------------------------------------------------------
     Private Sub PRINELIN010F070_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
-        log(clsSysMst.logLevel.DEBUG, "PRINELIN010F070_Shown", "画面表示 START")
+        log(clsSysMst.logLevel.logDBG, "PRINELIN010F070_Shown", "画面表示 START")
 
         Try
             ' Data is loaded when the form is first shown, after Load has set mFrm. repaint does
@@ -181,10 +181,10 @@ Partial Public Class PRINELIN010F070
     ''' </summary>
     ''' -----------------------------------------------------------------------
     Private Sub btn007PRINELIN000F010_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn007PRINELIN000F010.Click
-        log(clsSysMst.logLevel.DEBUG, "btn007PRINELIN000F010_Click", "終了ボタンクリック START")
+        log(clsSysMst.logLevel.logDBG, "btn007PRINELIN000F010_Click", "終了ボタンクリック START")
 
         Try
-            Me.EndProc(Enum_FormReturn.ePrevFormCancel)
+            Me.EndProc(Enum_FormReturn.CANCEL)
         Catch ex As Exception
             Me.ErrorProc(ex, True)
         End Try
@@ -194,7 +194,7 @@ Partial Public Class PRINELIN010F070
     ''' <summary>フォームクローズ前処理</summary>
     ''' -----------------------------------------------------------------------
     Private Sub PRINELIN010F070_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        log(clsSysMst.logLevel.DEBUG, "PRINELIN010F070_FormClosing", "画面クローズ START")
+        log(clsSysMst.logLevel.logDBG, "PRINELIN010F070_FormClosing", "画面クローズ START")
 
         Dim de As System.Collections.DictionaryEntry = Nothing
 
@@ -207,7 +207,7 @@ Partial Public Class PRINELIN010F070
             Me.mFrm.Select()
             ' Only eNextFormOK is reported to the caller as a successful return, and every other
             ' flag is passed with False.
-            If Me.retStrExeFlg = Enum_FormReturn.eNextFormOK Then
+            If Me.retStrExeFlg = Enum_FormReturn.OK Then
                 'フォーム遷移元に引数を渡す
                 Me.mFrm.backForm(True, Me.retStrExeFlg, de)
             Else
@@ -286,7 +286,7 @@ Partial Public Class PRINELIN010F070
                 Exit Sub
             End If
             'ログ出力
-            log(clsSysMst.logLevel.DEBUG, "dgv004PRINELIN010F070_CellClick", "伝票番号クリック START")
+            log(clsSysMst.logLevel.logDBG, "dgv004PRINELIN010F070_CellClick", "伝票番号クリック START")
 
             Me.Cursor = Cursors.WaitCursor
 
@@ -330,7 +330,7 @@ Partial Public Class PRINELIN010F070
 
     Private Sub btn001PRINELIN010F070_Click(sender As System.Object, e As System.EventArgs) Handles btn001PRINELIN010F070.Click
         'ログ出力
-        log(clsSysMst.logLevel.DEBUG, "btn001PRINELIN010F070_Click", "患者番号クリック START")
+        log(clsSysMst.logLevel.logDBG, "btn001PRINELIN010F070_Click", "患者番号クリック START")
 
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -355,7 +355,7 @@ Partial Public Class PRINELIN010F070
     ''' <returns>貸出情報</returns>
     ''' <remarks></remarks>
     Private Function getLendinfoPatient() As DataTable
-        log(clsSysMst.logLevel.STEP, "getLendinfoPatient", "貸出情報を患者、管理物一件分を取得 START")
+        log(clsSysMst.logLevel.logDBG, "getLendinfoPatient", "貸出情報を患者、管理物一件分を取得 START")
 
         Dim timeStart As Long = Nothing
         Dim tableRec As New DataTable
@@ -429,7 +429,7 @@ Partial Public Class PRINELIN010F070
 
     End Function
     Private Function chkLendInfoData() As Boolean
-        log(clsSysMst.logLevel.STEP, "chkLendInfoData", "貸出情報存在チェック START")
+        log(clsSysMst.logLevel.logDBG, "chkLendInfoData", "貸出情報存在チェック START")
 
         Dim tableRec As New DataTable
 
@@ -495,20 +495,20 @@ Partial Public Class PRINELIN010F070
     Private Sub EndProc(ByVal pReturnValue As Enum_FormReturn)
 
         ''ログ出力
-        log(clsSysMst.logLevel.STEP, "EndProc", "終了処理 START")
+        log(clsSysMst.logLevel.logDBG, "EndProc", "終了処理 START")
 
         ' The first branch is the only case where Cancel is stored. Once eNextFormOK has been
         ' stored, a later Cancel leaves it unchanged. For example, a slip update followed by the
         ' close button still reports OK, so the caller still applies the changes.
         Try
             ' 終了ボタンが２回連続でクリックされた場合は終了戻り値をキャンセルとしない
-            If pReturnValue = Enum_FormReturn.ePrevFormCancel AndAlso
-               Me.retStrExeFlg <> Enum_FormReturn.eNextFormOK Then
+            If pReturnValue = Enum_FormReturn.CANCEL AndAlso
+               Me.retStrExeFlg <> Enum_FormReturn.OK Then
                 Me.retStrExeFlg = pReturnValue
 
                 ' OKボタンが押下された後キャンセルに遷移した場合は終了戻り値をOKとする
-            ElseIf pReturnValue = Enum_FormReturn.ePrevFormCancel AndAlso
-                   Me.retStrExeFlg = Enum_FormReturn.eNextFormOK Then
+            ElseIf pReturnValue = Enum_FormReturn.CANCEL AndAlso
+                   Me.retStrExeFlg = Enum_FormReturn.OK Then
 
             Else
                 Me.retStrExeFlg = pReturnValue
@@ -538,10 +538,10 @@ Partial Public Class PRINELIN010F070
     ''' -----------------------------------------------------------------------
     Public Overrides Function F12KeyProc() As Boolean
         'Log
-        log(clsSysMst.logLevel.DEBUG, "F12KeyProc", "F12キーイベント START")
+        log(clsSysMst.logLevel.logDBG, "F12KeyProc", "F12キーイベント START")
 
         Try
-            Call EndProc(Enum_FormReturn.ePrevFormCancel)
+            Call EndProc(Enum_FormReturn.CANCEL)
 
         Catch ex As Exception
             Me.ErrorProc(ex, True)
@@ -558,7 +558,7 @@ Partial Public Class PRINELIN010F070
     Public Overrides Sub repaint()
 
         'ログ出力
-        log(clsSysMst.logLevel.STEP, "repaint", "画面描画 START")
+        log(clsSysMst.logLevel.logDBG, "repaint", "画面描画 START")
 
         Me.SuspendLayout()
         Dim dgvRowsDefaultCellStyle As DataGridViewCellStyle = Nothing
@@ -663,7 +663,7 @@ Partial Public Class PRINELIN010F070
         End Try
     End Sub
     Public Overrides Sub rcvData(ByVal ret As Enum_FormReturn, ByVal de As System.Collections.DictionaryEntry)
-        log(clsSysMst.logLevel.STEP, "rcvData", "画面遷移から戻ってきたときの処理 START")
+        log(clsSysMst.logLevel.logDBG, "rcvData", "画面遷移から戻ってきたときの処理 START")
 
         Dim retCloseFlg As Boolean = False
         Dim cntidx As Integer = -1
@@ -681,7 +681,7 @@ Partial Public Class PRINELIN010F070
             Select Case de.Key
                 Case CST_PRINELIN010F080_ID
                     'データ返却されている場合
-                    If Me.retStrExeFlg <> Enum_FormReturn.eNextFormOK Then
+                    If Me.retStrExeFlg <> Enum_FormReturn.OK Then
                         '実行フラグ退避
                         Me.retStrExeFlg = ret
                     End If
@@ -700,21 +700,21 @@ Partial Public Class PRINELIN010F070
                             Next
                             ' A cancel flag returned from the slip screen makes this screen close
                             ' afterwards with eNextFormOK.
-                            If item.pExeFlg = CStr(Enum_FormReturn.eNextFormCancel) Then
+                            If item.pExeFlg = CStr(Enum_FormReturn.CANCEL) Then
                                 cancelflg = True
                             End If
 
                             ' A patient change made further down is shown in the header here at
                             ' once, taken from the patient data of the first managed item.
-                            If item.pExeFlg = CStr(Enum_FormReturn.eNextFormExit) Then
+                            If item.pExeFlg = CStr(Enum_FormReturn.CLOSE) Then
                                 patientflg = True
                                 Me.datPRINELIN_BASICINFO = CType(item.pArMngItem(0), clsPRINELIN010).datPATIENT.Copy
                                 Me.btn001PRINELIN010F070.Text = Me.datPRINELIN_BASICINFO.PATIENT_NO
                                 Me.lbl002PRINELIN010F070.Text = Me.datPRINELIN_BASICINFO.PATIENT_NM
                             End If
 
-                            If item.pExeFlg = CStr(Enum_FormReturn.eNextFormUpdate) OrElse _
-                               item.pExeFlg = CStr(Enum_FormReturn.eNextFormDelete) Then
+                            If item.pExeFlg = CStr(Enum_FormReturn.UPDATE) OrElse _
+                               item.pExeFlg = CStr(Enum_FormReturn.DELETE) Then
                                 kasiflg = True
                             End If
                             If cntidx <> -1 Then
@@ -742,7 +742,7 @@ Partial Public Class PRINELIN010F070
                                                     ' stored lend data replaced by a copy of the
                                                     ' returned record.
                                                     For cntLendSerial As Integer = 0 To item2.arLendSerialNo.Count - 1
-                                                        If item.pExeFlg = CStr(Enum_FormReturn.eNextFormUpdate) Then
+                                                        If item.pExeFlg = CStr(Enum_FormReturn.UPDATE) Then
                                                             If item3.arLendSerialNo.Contains(item2.arLendSerialNo(cntLendSerial)) = False Then
                                                                 item3.arLendSerialNo.Add(item2.arLendSerialNo(cntLendSerial))
                                                                 item3.arLendData.Add(CType(item2.arLendData(cntLendSerial), datLTI_LENDINFO_OneRec).Copy)
@@ -790,7 +790,7 @@ Partial Public Class PRINELIN010F070
                 ' refreshes the header.
                 Case CST_XSP070F010_ID
                     'データ返却されている場合
-                    If Me.retStrExeFlg <> Enum_FormReturn.eNextFormOK Then
+                    If Me.retStrExeFlg <> Enum_FormReturn.OK Then
                         '実行フラグ退避
                         Me.retStrExeFlg = ret
                     End If
@@ -803,11 +803,11 @@ Partial Public Class PRINELIN010F070
                             cntPRINELIN010.PATIENT_NO = CType(de.Value, clsXSP000F030).pPatientNo
                             Dim ExeMode As String = CType(de.Value, clsXSP000F030).pExeMode
                             If ExeMode = CStr(Enum_DifferentExeType.eDelete) Then
-                                retFlg.pExeFlg = CStr(Enum_FormReturn.eNextFormCancel)
+                                retFlg.pExeFlg = CStr(Enum_FormReturn.CANCEL)
                                 cancelflg = True
                             ElseIf ExeMode = CStr(Enum_DifferentExeType.eUpdate) Then
                                 patientflg = True
-                                retFlg.pExeFlg = CStr(Enum_FormReturn.eNextFormExit)
+                                retFlg.pExeFlg = CStr(Enum_FormReturn.CLOSE)
 
                                 ' The patient is read again from the database, so the header shows
                                 ' the stored values and not the child's copy.
@@ -862,7 +862,7 @@ Partial Public Class PRINELIN010F070
             ' After a patient delete, this screen closes with eNextFormOK so the caller still
             ' receives the gathered changes.
             If cancelflg = True Then
-                Me.EndProc(Enum_FormReturn.eNextFormOK)
+                Me.EndProc(Enum_FormReturn.OK)
             Else
                 ' After the slip screen, the check runs again because that screen may have changed
                 ' the loans. If no returned loan is left, the screen closes with the flag kept so

@@ -121,7 +121,7 @@ Public Class PRINELIN010F080
     ''' 2, and closes the form. Only the patient case leaves BackRepaintFlg False.
     ''' </summary>
     Private Sub PRINELIN010F080_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        log(clsSysMst.logLevel.Fine, "PRINELIN010F080_Load", "画面ロード START")
+        log(clsSysMst.logLevel.logDBG, "PRINELIN010F080_Load", "画面ロード START")
 
         Dim retBoolData As clsPRINELIN010_FLG = Nothing
         Dim retData As clsPRINELIN010 = Nothing
@@ -164,7 +164,7 @@ Public Class PRINELIN010F080
                 ' mFrm comes from Me.Owner, so the form must be shown with a frmBase owner;
                 ' FormClosing also reports back through it.
                 mFrm.setCancelFlg(True)
-                Me.EndProc(frmBase.Enum_FormReturn.RET_UPDATE)
+                Me.EndProc(frmBase.Enum_FormReturn.UPDATE)
                 Exit Sub
             End If
 
@@ -186,7 +186,7 @@ Public Class PRINELIN010F080
                 retArData.Add(retBoolData.Copy)
                 BackRepaintFlg = True
                 mFrm.setCancelFlg(True)
-                Me.EndProc(frmBase.Enum_FormReturn.RET_UPDATE)
+                Me.EndProc(frmBase.Enum_FormReturn.UPDATE)
                 Exit Sub
             End If
 
@@ -208,7 +208,7 @@ Public Class PRINELIN010F080
                 retArData.Add(retBoolData.Copy)
                 BackRepaintFlg = True
                 mFrm.setCancelFlg(True)
-                Me.EndProc(frmBase.Enum_FormReturn.RET_UPDATE)
+                Me.EndProc(frmBase.Enum_FormReturn.UPDATE)
                 Exit Sub
             End If
 
@@ -218,7 +218,7 @@ Public Class PRINELIN010F080
             ' Me.Owner is used here instead of mFrm because the error may occur before mFrm is
             ' assigned.
             CType(Me.Owner, frmBase).setCancelFlg(True)
-            EndProc(frmBase.Enum_FormReturn.RET_BACK)
+            EndProc(frmBase.Enum_FormReturn.BACK)
 
         Finally
             If Not retData Is Nothing Then
@@ -236,7 +236,7 @@ Public Class PRINELIN010F080
 
 #Region "フォームが表示された時の処理"
     Private Sub PRINELIN010F080_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
-        log(clsSysMst.logLevel.Fine, "PRINELIN010F080_Shown", "画面表示 START")
+        log(clsSysMst.logLevel.logDBG, "PRINELIN010F080_Shown", "画面表示 START")
 
         Try
             ' repaint runs here, after the existence checks in Load, and fills strKoteiCd2 that
@@ -251,10 +251,10 @@ Public Class PRINELIN010F080
 
 #Region "終了ボタン"
     Private Sub btn007PRINELIN000F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn007PRINELIN000F010.Click
-        log(clsSysMst.logLevel.Fine, "btn007PRINELIN000F010_Click", "終了ボタンクリック START")
+        log(clsSysMst.logLevel.logDBG, "btn007PRINELIN000F010_Click", "終了ボタンクリック START")
 
         Try
-            Me.EndProc(frmBase.Enum_FormReturn.RET_BACK)
+            Me.EndProc(frmBase.Enum_FormReturn.BACK)
         Catch ex As Exception
             ErrorProc(ex, True)
         End Try
@@ -264,7 +264,7 @@ Public Class PRINELIN010F080
 
 #Region "削除"
     Private Sub btn005PRINELIN000F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn005PRINELIN000F010.Click
-        log(clsSysMst.logLevel.Fine, "btn005PRINELIN000F010_Click", "削除ボタン START")
+        log(clsSysMst.logLevel.logDBG, "btn005PRINELIN000F010_Click", "削除ボタン START")
         Try
             Me.Cursor = Cursors.WaitCursor
             FuncDel()
@@ -280,7 +280,7 @@ Public Class PRINELIN010F080
 
 #Region "更新"
     Private Sub btn006PRINELIN000F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn006PRINELIN000F010.Click
-        log(clsSysMst.logLevel.Fine, "btn006PRINELIN000F010_Click", "更新ボタン START")
+        log(clsSysMst.logLevel.logDBG, "btn006PRINELIN000F010_Click", "更新ボタン START")
         Try
             Me.Cursor = Cursors.WaitCursor
             FuncUpd()
@@ -294,7 +294,7 @@ Public Class PRINELIN010F080
 
 #Region "詳細情報の表示 患者選択画面を表示"
     Private Sub btn002PRINELIN010F080_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn002PRINELIN010F080.Click
-        log(clsSysMst.logLevel.Fine, "btn002PRINELIN010F080_Click", "患者番号クリック START")
+        log(clsSysMst.logLevel.logDBG, "btn002PRINELIN010F080_Click", "患者番号クリック START")
 
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -314,7 +314,7 @@ Public Class PRINELIN010F080
 
 #Region "返却取消"
     Private Sub btn004PRINELIN000F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn004PRINELIN000F010.Click
-        log(clsSysMst.logLevel.Fine, "btn004PRINELIN000F010_Click", "返却取消ボタン START")
+        log(clsSysMst.logLevel.logDBG, "btn004PRINELIN000F010_Click", "返却取消ボタン START")
         Try
             Me.Cursor = Cursors.WaitCursor
             FuncHenkyakuTorikesi()
@@ -328,7 +328,7 @@ Public Class PRINELIN010F080
 
 #Region "画面破棄時処理"
     Private Sub PRINELIN010F080_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        log(clsSysMst.logLevel.Fine, "PRINELIN010F080_FormClosing", "画面クローズ START")
+        log(clsSysMst.logLevel.logDBG, "PRINELIN010F080_FormClosing", "画面クローズ START")
 
         Dim retData As New DictionaryEntry
 
@@ -387,7 +387,7 @@ Public Class PRINELIN010F080
     ''' </remarks>
     ''' -----------------------------------------------------------------------
     Private Sub FuncUpd()
-        log(clsSysMst.logLevel.Debug, "FuncUpd", "貸出更新処理 START")
+        log(clsSysMst.logLevel.logDBG, "FuncUpd", "貸出更新処理 START")
         Dim retBoolData As clsPRINELIN010_FLG = Nothing
         Dim retData As clsPRINELIN010 = Nothing
         Try
@@ -432,7 +432,7 @@ Public Class PRINELIN010F080
 
                 retArData.Add(retBoolData.Copy)
 
-                Me.EndProc(frmBase.Enum_FormReturn.RET_UPDATE)
+                Me.EndProc(frmBase.Enum_FormReturn.UPDATE)
             End If
 
         Catch ex As Exception
@@ -449,7 +449,7 @@ Public Class PRINELIN010F080
 
 #Region "返却取消処理"
     Private Sub FuncHenkyakuTorikesi()
-        log(clsSysMst.logLevel.Debug, "FuncHenkyakuTorikesi", "返却取消処理 START")
+        log(clsSysMst.logLevel.logDBG, "FuncHenkyakuTorikesi", "返却取消処理 START")
 
         Dim datKbn As XSP.datLTM_MNGITEMMNGSTATUS_Kbn = Nothing
 
@@ -480,7 +480,7 @@ Public Class PRINELIN010F080
                 ' closed inside exeHenkyakuTorikesi.
                 If exeHenkyakuTorikesi(datKbn) Then
                     BackRepaintFlg = True
-                    Call Me.EndProc(frmBase.Enum_FormReturn.RET_UPDATE)
+                    Call Me.EndProc(frmBase.Enum_FormReturn.UPDATE)
 
                 End If
             End With
@@ -497,7 +497,7 @@ Public Class PRINELIN010F080
 
 #Region "貸出情報の削除処理"
     Private Sub FuncDel()
-        log(clsSysMst.logLevel.Debug, "FuncDel", "貸出情報削除処理 START")
+        log(clsSysMst.logLevel.logDBG, "FuncDel", "貸出情報削除処理 START")
 
         Dim retBoolData As clsPRINELIN010_FLG = Nothing
         Dim retData As clsPRINELIN010 = Nothing
@@ -531,7 +531,7 @@ Public Class PRINELIN010F080
                 '呼出しもとに渡す配列を保存
                 retArData.Add(retBoolData.Copy)
 
-                Me.EndProc(frmBase.Enum_FormReturn.RET_UPDATE)
+                Me.EndProc(frmBase.Enum_FormReturn.UPDATE)
             End If
 
         Catch ex As Exception
@@ -556,7 +556,7 @@ Public Class PRINELIN010F080
         ' LEFT JOINs keep the lend row when a master entry is missing, leaving that name empty.
         ' FIXED_CD1 and FIXED_CD2 come from the status master through the item's current
         ' MNGSTATUS_CD. Returns Nothing when the record is gone.
-        log(clsSysMst.logLevel.Debug, "getLendInfo", "貸出情報取得 START")
+        log(clsSysMst.logLevel.logDBG, "getLendInfo", "貸出情報取得 START")
         Dim datWork As ArrayList = Nothing
         Try
             '作業用DataSet生成
@@ -663,7 +663,7 @@ Public Class PRINELIN010F080
 
 #Region "削除処理"
     Private Function exeDel() As Boolean
-        log(clsSysMst.logLevel.Debug, "exeDel", "削除処理 START")
+        log(clsSysMst.logLevel.logDBG, "exeDel", "削除処理 START")
 
         Try
             Using db As New XCM.clsDB(XCM.clsSysMst.ctlConfigData, False)
@@ -733,7 +733,7 @@ Public Class PRINELIN010F080
                           , Optional ByVal NullDate As Boolean = False _
                           , Optional ByVal datStatsu As XSP.datLTM_MNGITEMMNGSTATUS_Kbn = Nothing _
                            )
-        log(clsSysMst.logLevel.Debug, "setSqlParam", "SQLのパラメタセット START")
+        log(clsSysMst.logLevel.logDBG, "setSqlParam", "SQLのパラメタセット START")
 
         Try
             With db
@@ -838,7 +838,7 @@ Public Class PRINELIN010F080
     ''' </remarks>
     ''' -----------------------------------------------------------------------
     Private Function exeUpd() As Boolean
-        log(clsSysMst.logLevel.Debug, "exeUpd", "更新処理 START")
+        log(clsSysMst.logLevel.logDBG, "exeUpd", "更新処理 START")
 
         Try
             Using db As New XCM.clsDB(XCM.clsSysMst.ctlConfigData, False)
@@ -915,7 +915,7 @@ Public Class PRINELIN010F080
     ''' the screen again.
     ''' </summary>
     Private Function chkFindLendInfo_SelLock(ByRef db As XCM.clsDB, ByVal idx As Enum_Syori) As Boolean
-        log(clsSysMst.logLevel.Debug, "chkFind_SelLock", "貸出レコード存在チェック（レコードロックでの確認も行う） START")
+        log(clsSysMst.logLevel.logDBG, "chkFind_SelLock", "貸出レコード存在チェック（レコードロックでの確認も行う） START")
 
         Dim list As ArrayList = Nothing
         Dim retBoolData As clsPRINELIN010_FLG = Nothing
@@ -973,7 +973,7 @@ Public Class PRINELIN010F080
                     Call db.ctlTran(2, False)
                 End If
 
-                Call Me.EndProc(frmBase.Enum_FormReturn.RET_UPDATE)
+                Call Me.EndProc(frmBase.Enum_FormReturn.UPDATE)
             End If
 
         Catch ex As Exception
@@ -1006,7 +1006,7 @@ Public Class PRINELIN010F080
     ''' closed.
     ''' </summary>
     Private Function chkData(ByVal idx As Enum_Syori) As Boolean
-        log(clsSysMst.logLevel.Debug, "chkData", "画面データチェック START")
+        log(clsSysMst.logLevel.logDBG, "chkData", "画面データチェック START")
         Dim iMaxLendInfo As Integer = 0
         Dim retBoolData As clsPRINELIN010_FLG = Nothing
         Dim retData As clsPRINELIN010 = Nothing
@@ -1043,7 +1043,7 @@ Public Class PRINELIN010F080
                         retArData.Add(retBoolData.Copy)
 
                         BackRepaintFlg = True
-                        Call Me.EndProc(frmBase.Enum_FormReturn.RET_UPDATE)
+                        Call Me.EndProc(frmBase.Enum_FormReturn.UPDATE)
                         Return False
                     End If
                     '連番が最大ではない
@@ -1104,7 +1104,7 @@ Public Class PRINELIN010F080
     ''' </remarks>
     ''' -----------------------------------------------------------------------
     Private Function exeHenkyakuTorikesi(ByVal datMngStatus As XSP.datLTM_MNGITEMMNGSTATUS_Kbn) As Boolean
-        log(clsSysMst.logLevel.Debug, "exeHenkyakuTorikesi", "返却取消 START")
+        log(clsSysMst.logLevel.logDBG, "exeHenkyakuTorikesi", "返却取消 START")
 
         Dim flag As Boolean = False
         Dim retData As clsPRINELIN010 = Nothing
@@ -1214,7 +1214,7 @@ Public Class PRINELIN010F080
                         retBoolData.pExeFlg = CStr(6)
                         retArData.Add(retBoolData.Copy)
 
-                        retStrExeFlg = frmBase.Enum_FormReturn.RET_UPDATE
+                        retStrExeFlg = frmBase.Enum_FormReturn.UPDATE
 
                         BackRepaintFlg = True
                         'トランザクション確定
@@ -1246,7 +1246,7 @@ Public Class PRINELIN010F080
     Private Function chkFindMngInfo_SelLock(ByRef db As XCM.clsDB, ByVal datStatus As XSP.datLTM_MNGITEMMNGSTATUS_Kbn) As Boolean
         ' Locks the management info row with UPDLOCK, ROWLOCK and NOWAIT, on the same db that
         ' exeHenkyakuTorikesi then updates.
-        log(clsSysMst.logLevel.Debug, "chkFindMngInfo_SelLock", "管理物レコード存在チェック（レコードロックでの確認も行う） START")
+        log(clsSysMst.logLevel.logDBG, "chkFindMngInfo_SelLock", "管理物レコード存在チェック（レコードロックでの確認も行う） START")
 
         Dim list As ArrayList = Nothing
         Dim flag As Boolean = False
@@ -1315,7 +1315,7 @@ Public Class PRINELIN010F080
                 retArData.Add(retBoolData.Copy)
 
                 BackRepaintFlg = True
-                Call Me.EndProc(frmBase.Enum_FormReturn.RET_UPDATE)
+                Call Me.EndProc(frmBase.Enum_FormReturn.UPDATE)
             End If
 
         Catch ex As Exception
@@ -1346,16 +1346,16 @@ Public Class PRINELIN010F080
     ''' </remarks>
     ''' -----------------------------------------------------------------------
     Private Sub EndProc(ByVal pReturnValue As XCM.frmBase.Enum_FormReturn)
-        log(clsSysMst.logLevel.Debug, "EndProc", "終了処理 START")
+        log(clsSysMst.logLevel.logDBG, "EndProc", "終了処理 START")
 
         Try
             '２回目以降、戻り値が変わるケース
-            If pReturnValue = frmBase.Enum_FormReturn.RET_BACK AndAlso retStrExeFlg <> frmBase.Enum_FormReturn.RET_UPDATE Then
+            If pReturnValue = frmBase.Enum_FormReturn.BACK AndAlso retStrExeFlg <> frmBase.Enum_FormReturn.UPDATE Then
                 ' Once RET_UPDATE is recorded, a later RET_BACK from the close button or F12 keeps
                 ' it, so the caller still learns that data changed. Example: after a return cancel
                 ' or rcvData stored RET_UPDATE, closing with F12 still returns RET_UPDATE.
                 retStrExeFlg = pReturnValue
-            ElseIf pReturnValue = frmBase.Enum_FormReturn.RET_BACK AndAlso retStrExeFlg = frmBase.Enum_FormReturn.RET_UPDATE Then
+            ElseIf pReturnValue = frmBase.Enum_FormReturn.BACK AndAlso retStrExeFlg = frmBase.Enum_FormReturn.UPDATE Then
                 '何もしない
             Else
                 '始めて戻り値を設定するケース
@@ -1386,7 +1386,7 @@ Public Class PRINELIN010F080
     ''' </remarks>
     ''' -----------------------------------------------------------------------
     Private Function getMaxLendInfo() As Integer
-        log(clsSysMst.logLevel.Debug, "getMaxLendInfo", "貸出情報MAX連番取得 START")
+        log(clsSysMst.logLevel.logDBG, "getMaxLendInfo", "貸出情報MAX連番取得 START")
 
         Dim datWork As ArrayList = Nothing
         Dim retVal As Integer
@@ -1444,7 +1444,7 @@ Public Class PRINELIN010F080
     ''' </remarks>
     ''' -----------------------------------------------------------------------
     Public Overrides Sub repaint()
-        log(clsSysMst.logLevel.Debug, "repaint", "画面描画 START")
+        log(clsSysMst.logLevel.logDBG, "repaint", "画面描画 START")
 
         Dim retLendFreeItemOneRec As XSP.datLTM_LENDFREEITEMOneRec = Nothing
         Dim retLendInfo As datPRINELIN010F080_LendInfo = Nothing
@@ -1668,11 +1668,11 @@ Public Class PRINELIN010F080
 
 #Region "F12キー押下時に実行される関数"
     Public Overrides Function F12KeyProc() As Boolean
-        log(clsSysMst.logLevel.Fine, "F12KeyProc", "F12キーイベント START")
+        log(clsSysMst.logLevel.logDBG, "F12KeyProc", "F12キーイベント START")
 
         Try
             '終了ボタン押下処理へ
-            EndProc(frmBase.Enum_FormReturn.RET_BACK)
+            EndProc(frmBase.Enum_FormReturn.BACK)
 
         Catch ex As Exception
             ErrorProc(ex, True)
@@ -1682,7 +1682,7 @@ Public Class PRINELIN010F080
 
 #Region "F7キー押下時に実行される関数"
     Public Overrides Function F7KeyProc() As Boolean
-        log(clsSysMst.logLevel.Fine, "F7KeyProc", "F7キーイベント START")
+        log(clsSysMst.logLevel.logDBG, "F7KeyProc", "F7キーイベント START")
 
         Try
             '起動モード
@@ -1698,7 +1698,7 @@ Public Class PRINELIN010F080
 
 #Region "F5キー押下時に実行される関数"
     Public Overrides Function F5KeyProc() As Boolean
-        log(clsSysMst.logLevel.Fine, "F5KeyProc", "F5キークリック START")
+        log(clsSysMst.logLevel.logDBG, "F5KeyProc", "F5キークリック START")
 
         Try
             '起動モード
@@ -1725,7 +1725,7 @@ Public Class PRINELIN010F080
     ''' </remarks>
     ''' -----------------------------------------------------------------------
     Public Overrides Sub rcvData(ByVal ret As XCM.frmBase.Enum_FormReturn, ByVal de As System.Collections.DictionaryEntry)
-        log(clsSysMst.logLevel.Debug, "rcvData", "画面遷移から戻ってきたときの処理 START")
+        log(clsSysMst.logLevel.logDBG, "rcvData", "画面遷移から戻ってきたときの処理 START")
         Dim iIndex As Integer = -1
         Dim retBoolData As clsPRINELIN010_FLG = Nothing
         Dim retData As clsPRINELIN010 = Nothing
@@ -1739,7 +1739,7 @@ Public Class PRINELIN010F080
                 Case CST_SHOW_XSP070F010
 
                     ' A RET_UPDATE already recorded is kept, as in EndProc.
-                    If retStrExeFlg <> frmBase.Enum_FormReturn.RET_UPDATE Then
+                    If retStrExeFlg <> frmBase.Enum_FormReturn.UPDATE Then
                         retStrExeFlg = ret
                     End If
 
@@ -1806,7 +1806,7 @@ Public Class PRINELIN010F080
 
             End Select
             If (flg) Then
-                Call EndProc(frmBase.Enum_FormReturn.RET_UPDATE)
+                Call EndProc(frmBase.Enum_FormReturn.UPDATE)
             End If
 
         Catch ex As Exception

@@ -70,7 +70,7 @@ Public Class PRINELIN010F100
         ByVal e As System.EventArgs) _
             Handles btn007PRINELIN000F010.Click
 
-        log(clsSysMst.logLevel.DEBUG, _
+        log(clsSysMst.logLevel.logDBG, _
             "btn007PRINELIN000F010_Click", "終了ボタン START")
 
         Try
@@ -99,7 +99,7 @@ Public Class PRINELIN010F100
         ByVal e As System.Windows.Forms.FormClosingEventArgs) _
             Handles MyBase.FormClosing
 
-        log(clsSysMst.logLevel.DEBUG, _
+        log(clsSysMst.logLevel.logDBG, _
             "PRINELIN010F100_FormClosing", "終了ボタン START")
 
         Try
@@ -145,7 +145,7 @@ Public Class PRINELIN010F100
         ByVal e As System.EventArgs) _
             Handles MyBase.Load
 
-        log(clsSysMst.logLevel.DEBUG, _
+        log(clsSysMst.logLevel.logDBG, _
             "PRINELIN010F100_Load", "終了ボタン START")
 
         Dim clsGridStyle As XSP.clsGridStyle = Nothing
@@ -182,7 +182,7 @@ Public Class PRINELIN010F100
         ByVal e As System.EventArgs) _
             Handles MyBase.Shown
 
-        log(clsSysMst.logLevel.DEBUG, _
+        log(clsSysMst.logLevel.logDBG, _
             "PRINELIN010F100_Shown", "終了ボタン START")
 
         Try
@@ -219,10 +219,10 @@ Public Class PRINELIN010F100
         If Not (sender Is Nothing) AndAlso TypeOf sender Is Control _
             AndAlso CType(sender, Control).CanFocus = True Then
 
-            log(clsSysMst.logLevel.DEBUG, _
+            log(clsSysMst.logLevel.logDBG, _
                 "dgv001PRINELIN010F100_SelectionChanged", "グリッドセレクションチェンジ START")
         Else
-            log(clsSysMst.logLevel.TRACE, _
+            log(clsSysMst.logLevel.logDBG, _
                 "dgv001PRINELIN010F100_SelectionChanged", "グリッドセレクションチェンジ START")
         End If
 
@@ -300,7 +300,7 @@ Public Class PRINELIN010F100
     ''' <remarks></remarks>
     Public Overrides Function F12KeyProc() As Boolean
 
-        log(clsSysMst.logLevel.DEBUG, _
+        log(clsSysMst.logLevel.logDBG, _
             "F12KeyProc", "F12キークリック START")
 
         Try
@@ -334,7 +334,7 @@ Public Class PRINELIN010F100
     ''' <remarks></remarks>
     Public Overrides Sub repaint()
 
-        log(clsSysMst.logLevel.TRACE, _
+        log(clsSysMst.logLevel.logDBG, _
             "repaint", "画面描画 START")
 
         Me.SuspendLayout()

@@ -66,7 +66,7 @@ Public Class PRINELIN010F110
     ''' <remarks></remarks>
     Private Sub PRINELIN010F110_Load(sender As Object, e As System.EventArgs) Handles Me.Load
 
-        log(clsSysMst.logLevel.dbgInfo, "PRINELIN010F110_Load", "画面ロード START")
+        log(clsSysMst.logLevel.logDBG, "PRINELIN010F110_Load", "画面ロード START")
 
         '画面配置クラス
         Dim clsGridStyle As clsGridStyle = Nothing
@@ -97,7 +97,7 @@ Public Class PRINELIN010F110
     ''' <remarks></remarks>
     Private Sub PRINELIN010F110_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
 
-        log(clsSysMst.logLevel.dbgInfo, "PRINELIN010F110_Shown", "画面表示 START")
+        log(clsSysMst.logLevel.logDBG, "PRINELIN010F110_Shown", "画面表示 START")
 
         Dim dtrEntry As DataRow = Nothing
         Dim dtrRow As DataRow = Nothing
@@ -125,7 +125,7 @@ Public Class PRINELIN010F110
                 With dtrRow
                     ' A stored SAVE_FLG of "-1" shows the item checked; any other value shows it
                     ' unchecked.
-                    .Item(dgv010PRINELIN010F110.Columns(CST_CLM_SELECT).DataPropertyName) = IIf(datMngItem_RetValue.SAVE_FLG = (-1).ToString, clsConst.Enum_CheckBox_Flg.flgOn, clsConst.Enum_CheckBox_Flg.flgOff)
+                    .Item(dgv010PRINELIN010F110.Columns(CST_CLM_SELECT).DataPropertyName) = IIf(datMngItem_RetValue.SAVE_FLG = (-1).ToString, clsConst.Enum_CheckBox_Flg.Checked, clsConst.Enum_CheckBox_Flg.Non_Checked)
                     .Item(dgv010PRINELIN010F110.Columns(CST_CLM_CLMCD).DataPropertyName) = datMngItem_RetValue.OBJECT_NM
                     .Item(dgv010PRINELIN010F110.Columns(CST_CLM_CLMNM).DataPropertyName) = datMngItem_RetValue.OBJECT_NM_TITLE
                 End With
@@ -186,7 +186,7 @@ Public Class PRINELIN010F110
     Private Sub PRINELIN010F110_FormClosing(ByVal sender As Object, _
                                             ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        log(clsSysMst.logLevel.dbgInfo, "PRINELIN010F110_FormClosing", "画面クローズ START")
+        log(clsSysMst.logLevel.logDBG, "PRINELIN010F110_FormClosing", "画面クローズ START")
 
         Try
 
@@ -230,7 +230,7 @@ Public Class PRINELIN010F110
     Private Sub btn007PRINELIN000F010_Click(sender As System.Object, _
                                        e As System.EventArgs) Handles btn007PRINELIN000F010.Click
 
-        log(clsSysMst.logLevel.dbgInfo, "btn007PRINELIN000F010_Click", "終了ボタン START")
+        log(clsSysMst.logLevel.logDBG, "btn007PRINELIN000F010_Click", "終了ボタン START")
 
 
         Try
@@ -252,7 +252,7 @@ Public Class PRINELIN010F110
     Private Sub btn001PRINELIN010F110_Click(sender As System.Object, _
                                        e As System.EventArgs) Handles btn008PRINELIN010F110.Click
 
-        log(clsSysMst.logLevel.dbgInfo, "btn001PRINELIN010F110_Click", "全選択ボタン START")
+        log(clsSysMst.logLevel.logDBG, "btn001PRINELIN010F110_Click", "全選択ボタン START")
 
 
         Try
@@ -273,7 +273,7 @@ Public Class PRINELIN010F110
     Private Sub btn002PRINELIN010F110_Click(sender As System.Object, _
                                        e As System.EventArgs) Handles btn009PRINELIN010F110.Click
 
-        log(clsSysMst.logLevel.dbgInfo, "btn002PRINELIN010F110_Click", "全解除ボタン START")
+        log(clsSysMst.logLevel.logDBG, "btn002PRINELIN010F110_Click", "全解除ボタン START")
 
 
         Try
@@ -295,7 +295,7 @@ Public Class PRINELIN010F110
     Private Sub btn006PRINELIN000F010_Click(sender As System.Object, _
                                        e As System.EventArgs) Handles btn006PRINELIN000F010.Click
 
-        log(clsSysMst.logLevel.dbgInfo, "btn006PRINELIN000F010_Click", "確定ボタンクリック START")
+        log(clsSysMst.logLevel.logDBG, "btn006PRINELIN000F010_Click", "確定ボタンクリック START")
 
         Try
             FuncEnd(False)
@@ -313,7 +313,7 @@ Public Class PRINELIN010F110
     ''' <remarks></remarks>
     Private Sub dgv010PRINELIN010F110_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv010PRINELIN010F110.CellContentClick
 
-        log(clsSysMst.logLevel.dbgInfo, "dgv010PRINELIN010F110_CellContentClick", "チェックボックスクリック START")
+        log(clsSysMst.logLevel.logDBG, "dgv010PRINELIN010F110_CellContentClick", "チェックボックスクリック START")
 
         Try
 
@@ -339,9 +339,9 @@ Public Class PRINELIN010F110
 
         If Not pbShown Then
 
-            log(clsSysMst.logLevel.dbgInfo, "rdo011PRINELIN010F110_CheckedChanged", "患者番号の次に移動するコントロールの設定 START")
+            log(clsSysMst.logLevel.logDBG, "rdo011PRINELIN010F110_CheckedChanged", "患者番号の次に移動するコントロールの設定 START")
         Else
-            log(clsSysMst.logLevel.dbgDetail, "rdo011PRINELIN010F110_CheckedChanged", "患者番号の次に移動するコントロールの設定 START")
+            log(clsSysMst.logLevel.logDBG, "rdo011PRINELIN010F110_CheckedChanged", "患者番号の次に移動するコントロールの設定 START")
         End If
 
         Try
@@ -370,7 +370,7 @@ Public Class PRINELIN010F110
     ''' <remarks></remarks>
     Private Function setGrid() As DataTable
 
-        log(clsSysMst.logLevel.dbgDetail, "setGrid", "グリッド用のデータテーブル作成 START")
+        log(clsSysMst.logLevel.logDBG, "setGrid", "グリッド用のデータテーブル作成 START")
 
         Dim dt As DataTable = Nothing
 
@@ -402,7 +402,7 @@ Public Class PRINELIN010F110
     ''' <remarks></remarks>
     Private Sub FuncEnd(pEndFlg As Boolean)
 
-        log(clsSysMst.logLevel.dbgDetail, "FuncEnd", "終了処理 START")
+        log(clsSysMst.logLevel.logDBG, "FuncEnd", "終了処理 START")
 
         Try
 
@@ -456,7 +456,7 @@ Public Class PRINELIN010F110
     ''' <remarks></remarks>
     Private Function chkData() As Boolean
 
-        log(clsSysMst.logLevel.dbgDetail, "chkData", "入力チェック")
+        log(clsSysMst.logLevel.logDBG, "chkData", "入力チェック")
 
         Try
 
@@ -489,7 +489,7 @@ Public Class PRINELIN010F110
     ''' <remarks></remarks>
     Private Sub setValueOrd()
 
-        log(clsSysMst.logLevel.dbgDetail, "setValueOrd", "入力項目情報の再設定 START")
+        log(clsSysMst.logLevel.logDBG, "setValueOrd", "入力項目情報の再設定 START")
 
         Try
             If rdo005PRINELIN010F110.Checked Then
@@ -535,7 +535,7 @@ Public Class PRINELIN010F110
     ''' <remarks></remarks>
     Private Sub exeUpdTbl()
 
-        log(clsSysMst.logLevel.dbgDetail, "exeUpdTbl", "保持項目選択の更新 START")
+        log(clsSysMst.logLevel.logDBG, "exeUpdTbl", "保持項目選択の更新 START")
 
         Dim intResult As Integer
         Dim bError As Boolean
@@ -553,15 +553,15 @@ Public Class PRINELIN010F110
                 With db
                     ' One transaction deletes this user's rows for the screen and managed item,
                     ' then inserts one row per entry in pValueOrd, not just per grid row.
-                    .ctlTran(clsDB.enmCtlTran.Start, False)
+                    .ctlTran(clsDB.Enum_TranCtl.tranStart, False)
 
                     '删除LTI_MNGITEM_RETVALUE  
                     .setSQL("DELETE FROM LTI_MNGITEM_RETVALUE WHERE USER_CD=@USER_CD AND SCREEN_CD=@SCREEN_CD AND MNGITEM_CD=@MNGITEM_CD", False)
-                    .setParam("@USER_CD", clsDB.enmDbType.NVarChar)
+                    .setParam("@USER_CD", clsDB.Enum_dbType.STRING)
                     .setVal("@USER_CD", _userID)
-                    .setParam("@SCREEN_CD", clsDB.enmDbType.NVarChar)
+                    .setParam("@SCREEN_CD", clsDB.Enum_dbType.STRING)
                     .setVal("@SCREEN_CD", pValueUpdScreenCd)
-                    .setParam("@MNGITEM_CD", clsDB.enmDbType.NVarChar)
+                    .setParam("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
                     .setVal("@MNGITEM_CD", pValueMngItem_CD)
 
                     intResult = .execNonQuery(False)
@@ -575,21 +575,21 @@ Public Class PRINELIN010F110
                             datMngItem_RetValue = CType(ordEntry.Value, datLTI_MNGITEM_RETVALUE)
 
                             .setSQL("INSERT INTO LTI_MNGITEM_RETVALUE (USER_CD ,SCREEN_CD ,MNGITEM_CD ,OBJECT_NM ,SAVE_FLG ,START_FLG ,LASTUPDUSER_CD ,LASTUPD_DT) VALUES (@USER_CD ,@SCREEN_CD ,@MNGITEM_CD ,@OBJECT_NM ,@SAVE_FLG ,@START_FLG ,@LASTUPDUSER_CD ,@LASTUPD_DT)", False)
-                            .setParam("@USER_CD", clsDB.enmDbType.NVarChar)
+                            .setParam("@USER_CD", clsDB.Enum_dbType.STRING)
                             .setVal("@USER_CD", _userID)
-                            .setParam("@SCREEN_CD", clsDB.enmDbType.NVarChar)
+                            .setParam("@SCREEN_CD", clsDB.Enum_dbType.STRING)
                             .setVal("@SCREEN_CD", pValueUpdScreenCd)
-                            .setParam("@MNGITEM_CD", clsDB.enmDbType.NVarChar)
+                            .setParam("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
                             .setVal("@MNGITEM_CD", pValueMngItem_CD)
-                            .setParam("@OBJECT_NM", clsDB.enmDbType.NVarChar)
+                            .setParam("@OBJECT_NM", clsDB.Enum_dbType.STRING)
                             .setVal("@OBJECT_NM", datMngItem_RetValue.OBJECT_NM)
-                            .setParam("@SAVE_FLG", clsDB.enmDbType.Decimal)
+                            .setParam("@SAVE_FLG", clsDB.Enum_dbType.INTEGER)
                             .setVal("@SAVE_FLG", datMngItem_RetValue.SAVE_FLG)
-                            .setParam("@START_FLG", clsDB.enmDbType.NVarChar)
+                            .setParam("@START_FLG", clsDB.Enum_dbType.STRING)
                             .setVal("@START_FLG", datMngItem_RetValue.START_FLG)
-                            .setParam("@LASTUPDUSER_CD", clsDB.enmDbType.NVarChar)
+                            .setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.STRING)
                             .setVal("@LASTUPDUSER_CD", _userID)
-                            .setParam("@LASTUPD_DT", clsDB.enmDbType.DbDate)
+                            .setParam("@LASTUPD_DT", clsDB.Enum_dbType.DATE)
                             ' Local time from Now.
                             .setVal("@LASTUPD_DT", Now)
 
@@ -610,9 +610,9 @@ Public Class PRINELIN010F110
 
                 If bError Then
                     '更新でエラーの場合処理を中止し、ロールバックをかけ処理終了
-                    db.ctlTran(clsDB.enmCtlTran.Rollback, False)
+                    db.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                 Else
-                    db.ctlTran(clsDB.enmCtlTran.Commit, False)
+                    db.ctlTran(clsDB.Enum_TranCtl.tranCom, False)
                     ' "1" goes back to the owner only after a commit; after a rollback the dialog
                     ' still closes and returns "0".
                     pRetStrData = CStr(1)
@@ -632,7 +632,7 @@ Public Class PRINELIN010F110
     ''' <remarks></remarks>
     Private Sub EndProc()
 
-        log(clsSysMst.logLevel.dbgDetail, "EndProc", "終了処理 START")
+        log(clsSysMst.logLevel.logDBG, "EndProc", "終了処理 START")
 
         Try
             ' Turns off validation so a failing Validating handler on the focused control cannot
@@ -647,7 +647,7 @@ Public Class PRINELIN010F110
 
     Private Sub setGridSelect(pSelected As Boolean)
 
-        log(clsSysMst.logLevel.dbgDetail, "setGridSelect", "項目選択 START")
+        log(clsSysMst.logLevel.logDBG, "setGridSelect", "項目選択 START")
 
         Dim dtrPrice As DataRow = Nothing
 
@@ -656,7 +656,7 @@ Public Class PRINELIN010F110
                 ' Writes to the bound DataRow so the grid refreshes from the data instead of from
                 ' cell edits.
                 dtrPrice = CType(dgvRow.DataBoundItem, DataRowView).Row
-                dtrPrice.Item(dgv010PRINELIN010F110.Columns(CST_CLM_SELECT).DataPropertyName) = IIf(pSelected, clsConst.Enum_CheckBox_Flg.flgOn, clsConst.Enum_CheckBox_Flg.flgOff)
+                dtrPrice.Item(dgv010PRINELIN010F110.Columns(CST_CLM_SELECT).DataPropertyName) = IIf(pSelected, clsConst.Enum_CheckBox_Flg.Checked, clsConst.Enum_CheckBox_Flg.Non_Checked)
             Next
             dgv010PRINELIN010F110.Select()
 
@@ -673,7 +673,7 @@ Public Class PRINELIN010F110
     ''' <remarks></remarks>
     Public Overrides Function F7KeyProc() As Boolean
 
-        log(clsSysMst.logLevel.dbgInfo, "F7KeyProc", "F7キークリック START")
+        log(clsSysMst.logLevel.logDBG, "F7KeyProc", "F7キークリック START")
 
         Try
             FuncEnd(False)
@@ -691,7 +691,7 @@ Public Class PRINELIN010F110
     ''' <remarks></remarks>
     Public Overrides Function F12KeyProc() As Boolean
 
-        log(clsSysMst.logLevel.dbgInfo, "F12KeyProc", "F12キークリック START")
+        log(clsSysMst.logLevel.logDBG, "F12KeyProc", "F12キークリック START")
 
         Try
             ' No return value is set, so this always returns False.

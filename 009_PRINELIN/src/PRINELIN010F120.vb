@@ -27,7 +27,7 @@ Public Class PRINELIN010F120
     ''' Any close that does not pass through EndProc, such as the window's close box, reports
     ''' cancel.
     ''' </summary>
-    Private m_OutValueReturn As XCM.frmBase.Enum_FormReturn = XCM.frmBase.Enum_FormReturn.RTN_CANCEL
+    Private m_OutValueReturn As XCM.frmBase.Enum_FormReturn = XCM.frmBase.Enum_FormReturn.CANCEL
     Private m_cliGridSort As XSP.clsGridSort = Nothing
     ''' <summary>
     ''' These values are compared in SQL with the slip type CASE, which gives 1 when the slip code
@@ -87,7 +87,7 @@ Public Class PRINELIN010F120
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub PRINELIN010F120_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        log(clsSysMst.logLevel.PROC, "PRINELIN010F120_Load", "画面ロード START")
+        log(clsSysMst.logLevel.logNML, "PRINELIN010F120_Load", "画面ロード START")
         Dim clsPRINELIN010 As clsPRINELIN010 = Nothing          '画面用クラスインスタンス
         Dim dbClass As clsPRINELIN010_FLG = Nothing       'DBアクセス用クラスインスタンス
         Dim dbKind As Integer = -1                  '処理条件 0:Select / 1:Update / 2:Insert / 9:SubClass実行
@@ -112,7 +112,7 @@ Public Class PRINELIN010F120
             ErrorProc(ex)
             ' A failed load tells the owner to cancel and closes this form with a cancel result.
             CType(Me.Owner, XCM.frmBase).setCancelFlg(True)
-            EndProc(XCM.frmBase.Enum_FormReturn.RTN_CANCEL)
+            EndProc(XCM.frmBase.Enum_FormReturn.CANCEL)
         Finally
             clsPRINELIN010 = Nothing
             dbKind = Nothing
@@ -127,7 +127,7 @@ Public Class PRINELIN010F120
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub PRINELIN010F120_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
-        log(clsSysMst.logLevel.PROC, "PRINELIN010F120_Shown", "画面表示 START")
+        log(clsSysMst.logLevel.logNML, "PRINELIN010F120_Shown", "画面表示 START")
         Try
             Me.repaint()
         Catch ex As Exception
@@ -142,9 +142,9 @@ Public Class PRINELIN010F120
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn007PRINELIN000F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn007PRINELIN000F010.Click
-        log(clsSysMst.logLevel.PROC, "btn007PRINELIN000F010_Click", "閉じるボタンクリック START")
+        log(clsSysMst.logLevel.logNML, "btn007PRINELIN000F010_Click", "閉じるボタンクリック START")
         Try
-            EndProc(XCM.frmBase.Enum_FormReturn.RTN_CANCEL)
+            EndProc(XCM.frmBase.Enum_FormReturn.CANCEL)
         Catch ex As Exception
             ErrorProc(ex)
         End Try
@@ -157,7 +157,7 @@ Public Class PRINELIN010F120
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub PRINELIN010F120_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        log(clsSysMst.logLevel.PROC, "PRINELIN010F120_FormClosing", "画面クローズ START")
+        log(clsSysMst.logLevel.logNML, "PRINELIN010F120_FormClosing", "画面クローズ START")
         Dim rtnvalue As DictionaryEntry = New DictionaryEntry()
         Try
             ' The key is this form's Name. The value stays Nothing unless fncExecEnter stored a
@@ -198,7 +198,7 @@ Public Class PRINELIN010F120
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub dgv004PRINELIN010F120_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv004PRINELIN010F120.CellDoubleClick
-        log(clsSysMst.logLevel.PROC, "dgv004PRINELIN010F120_CellDoubleClick", "グリッドダブルクリック Start")
+        log(clsSysMst.logLevel.logNML, "dgv004PRINELIN010F120_CellDoubleClick", "グリッドダブルクリック Start")
         Try
             ' A double-click on the column header, row -1, does not select a slip.
             If e.RowIndex = -1 Then Exit Sub
@@ -229,7 +229,7 @@ Public Class PRINELIN010F120
             ' and is ignored.
             If e.ColumnIndex <> 0 Then Exit Sub
             If e.RowIndex = -1 Then Exit Sub
-            log(clsSysMst.logLevel.PROC, "dgv004PRINELIN010F070_CellClick", "伝票番号クリック START")
+            log(clsSysMst.logLevel.logNML, "dgv004PRINELIN010F070_CellClick", "伝票番号クリック START")
             Cursor = Cursors.WaitCursor
 
             If Not dgv004PRINELIN010F120 Is Nothing AndAlso dgv004PRINELIN010F120.Rows.Count > e.RowIndex AndAlso _
@@ -269,7 +269,7 @@ Public Class PRINELIN010F120
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub dgv004PRINELIN010F120_ColumnHeaderMouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgv004PRINELIN010F120.ColumnHeaderMouseClick
-        log(clsSysMst.logLevel.PROC, "dgv004PRINELIN010F120_ColumnHeaderMouseClick", "カラムヘッダークリック")
+        log(clsSysMst.logLevel.logNML, "dgv004PRINELIN010F120_ColumnHeaderMouseClick", "カラムヘッダークリック")
         Try
             If CType(sender, DataGridView).Rows.Count <= 0 Then Exit Sub
             ' Only columns with Programmatic sort mode are sorted. Every column here is set that
@@ -300,7 +300,7 @@ Public Class PRINELIN010F120
             ' CheckedChanged fires for the button being unchecked as well as the one being
             ' checked. Reloading only on the checked one keeps each switch to a single reload.
             If CType(sender, RadioButton).Checked = True Then
-                log(clsSysMst.logLevel.PROC, "rdoHyoujiJouken_CheckedChanged", "表示条件変更（準備、予約、すべて）")
+                log(clsSysMst.logLevel.logNML, "rdoHyoujiJouken_CheckedChanged", "表示条件変更（準備、予約、すべて）")
                 Me.Cursor = Cursors.WaitCursor
                 Me.repaint()
             End If
@@ -318,7 +318,7 @@ Public Class PRINELIN010F120
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn006PRINELIN000F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn006PRINELIN000F010.Click
-        log(clsSysMst.logLevel.PROC, "btn006PRINELIN000F010_Click", "確定ボタンクリック START")
+        log(clsSysMst.logLevel.logNML, "btn006PRINELIN000F010_Click", "確定ボタンクリック START")
         Cursor = Cursors.WaitCursor
         Try
             fncExecEnter()
@@ -336,7 +336,7 @@ Public Class PRINELIN010F120
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn005PRINELIN000F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn005PRINELIN000F010.Click
-        log(clsSysMst.logLevel.PROC, "btn005PRINELIN000F010_Click", "削除ボタンクリック START")
+        log(clsSysMst.logLevel.logNML, "btn005PRINELIN000F010_Click", "削除ボタンクリック START")
         Cursor = Cursors.WaitCursor
         Try
             fncExecDel()
@@ -355,7 +355,7 @@ Public Class PRINELIN010F120
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub fncExecEnter()
-        log(clsSysMst.logLevel.INFO, "fncExecEnter", "確定処理 START")
+        log(clsSysMst.logLevel.logNML, "fncExecEnter", "確定処理 START")
         Dim dbKind As Integer = -1                          '処理条件 0:Select / 1:Update / 2:Insert / 9:SubClass実行
         Dim bindingManager As BindingManagerBase = Nothing
         Dim dgvRowData As DataRow = Nothing
@@ -381,7 +381,7 @@ Public Class PRINELIN010F120
             ' This must be set before EndProc. Closing reads it in FormClosing and passes it to
             ' the owner.
             m_OutValueSlipCode = slipcode
-            EndProc(XCM.frmBase.Enum_FormReturn.RTN_OK)
+            EndProc(XCM.frmBase.Enum_FormReturn.OK)
         Catch ex As Exception
             Throw
         End Try
@@ -392,7 +392,7 @@ Public Class PRINELIN010F120
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub fncExecDel()
-        log(clsSysMst.logLevel.INFO, "fncExecDel", "削除処理 START")
+        log(clsSysMst.logLevel.logNML, "fncExecDel", "削除処理 START")
         Dim dbKind As Integer = -1                          '処理条件 0:Select / 1:Update / 2:Insert / 9:SubClass実行
         Dim bindingManager As BindingManagerBase = Nothing
         Dim dgvRowData As DataRow = Nothing
@@ -418,7 +418,7 @@ Public Class PRINELIN010F120
                 Using db As New XCM.clsDB(ctlConfigData)
                     With db
                         Try
-                            .ctlTran(clsConst.CST_TRAN.BEGIN)
+                            .ctlTran(clsDB.Enum_TranCtl.tranStart)
                             ' The update marks every detail row of the slip, even in the
                             ' one-patient mode. The header row in LTI_LENDPREPARE is left as is.
                             .setSQL(" UPDATE LTI_LENDPREPARE_DETAIL" & _
@@ -431,12 +431,12 @@ Public Class PRINELIN010F120
                             .setVal("@SLIP_CD", slipcode)
                             .setVal("@DEL_FLG", CST_FLG_ON)
                             .execNonQuery()
-                            .ctlTran(clsConst.CST_TRAN.COMMIT)
+                            .ctlTran(clsDB.Enum_TranCtl.tranCom)
                         Catch ex As Exception
                             ' Rolls back only while a transaction is open, so a failure during
                             ' BEGIN is rethrown without a second error. The rethrown exception
                             ' reaches ErrorProc in the button or key handler.
-                            If .statTran() Then .ctlTran(clsConst.CST_TRAN.ROLLBACK)
+                            If .statTran() Then .ctlTran(clsDB.Enum_TranCtl.tranRollBack)
                             Throw
                         End Try
                     End With
@@ -454,7 +454,7 @@ Public Class PRINELIN010F120
     ''' </summary>
     ''' <remarks></remarks>
     Private Function getPrepareData() As DataTable
-        log(clsSysMst.logLevel.INFO, "getPrepareData", "準備情報を取得 START")
+        log(clsSysMst.logLevel.logNML, "getPrepareData", "準備情報を取得 START")
         Dim prepareType As Long
         getPrepareData = New DataTable
         Try
@@ -620,7 +620,7 @@ Public Class PRINELIN010F120
     ''' <remarks></remarks>
     Private Sub EndProc(ByVal pReturnValue As XCM.frmBase.Enum_FormReturn)
 
-        log(clsSysMst.logLevel.INFO, "EndProc", "終了処理 START")
+        log(clsSysMst.logLevel.logNML, "EndProc", "終了処理 START")
         Try
             '戻り値設定
             m_OutValueReturn = pReturnValue
@@ -645,7 +645,7 @@ Public Class PRINELIN010F120
     ''' <remarks></remarks>
     Private Sub setGridSortCriteria()
 
-        log(clsSysMst.logLevel.INFO, "setGridSortCriteria", "ソート配列設定処理")
+        log(clsSysMst.logLevel.logNML, "setGridSortCriteria", "ソート配列設定処理")
 
         Dim arysort As ArrayList = Nothing
         Try
@@ -698,7 +698,7 @@ Public Class PRINELIN010F120
     ''' through to False.
     ''' </summary>
     Public Overrides Function F7KeyProc() As Boolean
-        log(clsSysMst.logLevel.PROC, "F7KeyProc", "F7キーイベント START")
+        log(clsSysMst.logLevel.logNML, "F7KeyProc", "F7キーイベント START")
         Try
             fncExecEnter()
             Return True
@@ -708,7 +708,7 @@ Public Class PRINELIN010F120
     End Function
 
     Public Overrides Function F5KeyProc() As Boolean
-        log(clsSysMst.logLevel.PROC, "F5KeyProc", "F7キーイベント START")
+        log(clsSysMst.logLevel.logNML, "F5KeyProc", "F7キーイベント START")
         Try
             fncExecDel()
             Return True
@@ -718,9 +718,9 @@ Public Class PRINELIN010F120
     End Function
 
     Public Overrides Function F12KeyProc() As Boolean
-        log(clsSysMst.logLevel.PROC, "F12KeyProc", "F12キーイベント START")
+        log(clsSysMst.logLevel.logNML, "F12KeyProc", "F12キーイベント START")
         Try
-            EndProc(XCM.frmBase.Enum_FormReturn.RTN_CANCEL)
+            EndProc(XCM.frmBase.Enum_FormReturn.CANCEL)
         Catch ex As Exception
             ErrorProc(ex)
         Finally
@@ -734,7 +734,7 @@ Public Class PRINELIN010F120
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Overrides Function EnterProc() As Boolean
-        log(clsSysMst.logLevel.PROC, "EnterProc", "ＥＮＴＥＲキー押下 Start")
+        log(clsSysMst.logLevel.logNML, "EnterProc", "ＥＮＴＥＲキー押下 Start")
         Try
             'コントロールごとの処理
             With Me.ActiveControl
@@ -766,7 +766,7 @@ Public Class PRINELIN010F120
     ''' 再描画<br></br>
     ''' </remarks>
     Public Overrides Sub repaint()
-        log(clsSysMst.logLevel.INFO, "repaint", "画面描画 START")
+        log(clsSysMst.logLevel.logNML, "repaint", "画面描画 START")
         Me.SuspendLayout()
         Dim clsStyle As DataGridViewCellStyle = Nothing '行の高さ変更用style
         Try
@@ -809,7 +809,7 @@ Public Class PRINELIN010F120
     ''' <param name="ret">戻り値</param>
     ''' <remarks></remarks>
     Public Overrides Sub rcvData(ByVal ret As XCM.frmBase.Enum_FormReturn, ByVal de As System.Collections.DictionaryEntry)
-        log(clsSysMst.logLevel.INFO, "rcvData", "画面遷移から戻ってきたときの処理 START")
+        log(clsSysMst.logLevel.logNML, "rcvData", "画面遷移から戻ってきたときの処理 START")
 
         Try
             Select Case de.Key

@@ -80,7 +80,7 @@ Partial Public Class PRINELIN010F130
     ''' </summary>
     Public Overrides Function F12KeyProc() As Boolean
 
-        Call log(XCM.clsSysMst.logLevel.DBGINFO, "F12KeyProc", "F12キークリック START")
+        Call log(XCM.clsSysMst.logLevel.logDBG, "F12KeyProc", "F12キークリック START")
 
         Try
             Call closeForm()
@@ -103,7 +103,7 @@ Partial Public Class PRINELIN010F130
     ''' </summary>
     Public Overrides Sub repaint()
 
-        Call log(XCM.clsSysMst.logLevel.TRCINFO, "repaint", "画面描画 START")
+        Call log(XCM.clsSysMst.logLevel.logDBG, "repaint", "画面描画 START")
 
         Dim dt_Main As DataTable = Nothing
         Dim pBango_Div1 As String = Nothing
@@ -173,7 +173,7 @@ Partial Public Class PRINELIN010F130
 
     Public Overrides Sub rcvData(ByVal ret As XCM.frmBase.Enum_FormReturn, ByVal de As System.Collections.DictionaryEntry)
 
-        Call log(XCM.clsSysMst.logLevel.TRCINFO, "rcvData", "画面遷移から戻ってきたときの処理 START")
+        Call log(XCM.clsSysMst.logLevel.logDBG, "rcvData", "画面遷移から戻ってきたときの処理 START")
 
         Try
 
@@ -207,7 +207,7 @@ Partial Public Class PRINELIN010F130
         ' division and item-number titles are applied to the default column list. Then the user's
         ' saved columns (or else the defaults) are applied, and setColumns hides unused fields
         ' last. No data is loaded here; Shown calls repaint.
-        Call log(XCM.clsSysMst.logLevel.DBGINFO, "PRINELIN010F130_Load", "画面ロード START")
+        Call log(XCM.clsSysMst.logLevel.logDBG, "PRINELIN010F130_Load", "画面ロード START")
 
         Dim cliGridStyle As XSP.clsGridStyle = Nothing              'グリッドスタイルクラス
 
@@ -285,7 +285,7 @@ Partial Public Class PRINELIN010F130
             If Not (Me.Owner Is Nothing) Then
                 CType(Me.Owner, XCM.frmBase).setCancelFlg(True)
             End If
-            Call EndProc(XCM.frmBase.Enum_FormReturn.ESCAPE)
+            Call EndProc(XCM.frmBase.Enum_FormReturn.CANCEL)
 
         Finally
             cliGridStyle = Nothing
@@ -309,7 +309,7 @@ Partial Public Class PRINELIN010F130
         ' Each click replaces the whole sort spec. The clicked column's field comes first, then
         ' item display order, item number, patient number and serial number as tie-breakers. A
         ' tie-breaker equal to the clicked field is skipped so no key appears twice.
-        Call log(XCM.clsSysMst.logLevel.DBGINFO, "dgv_ColumnHeaderMouseClick", "ヘッダークリック START")
+        Call log(XCM.clsSysMst.logLevel.logDBG, "dgv_ColumnHeaderMouseClick", "ヘッダークリック START")
 
         ' Restored in Finally even when sorting fails.
         Me.Cursor = Cursors.WaitCursor
@@ -376,7 +376,7 @@ Partial Public Class PRINELIN010F130
 
     Private Sub PRINELIN010F130_Shown(sender As System.Object, e As System.EventArgs) Handles Me.Shown
 
-        Call log(XCM.clsSysMst.logLevel.DBGINFO, "PRINELIN010F130_Shown", "画面表示 START")
+        Call log(XCM.clsSysMst.logLevel.logDBG, "PRINELIN010F130_Shown", "画面表示 START")
 
         Try
 
@@ -401,7 +401,7 @@ Partial Public Class PRINELIN010F130
 
     Private Sub btn007PRINELIN000F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn007PRINELIN000F010.Click
 
-        Call log(XCM.clsSysMst.logLevel.DBGINFO, "btn007PRINELIN000F010_Click", "終了ボタン START")
+        Call log(XCM.clsSysMst.logLevel.logDBG, "btn007PRINELIN000F010_Click", "終了ボタン START")
 
         Try
 
@@ -426,7 +426,7 @@ Partial Public Class PRINELIN010F130
         ' hand-back to the owner sits in Finally, so it happens even when saving fails: ESCAPE
         ' with an entry keyed by this form's Name. The outer Try catches errors from that
         ' hand-back.
-        Call log(XCM.clsSysMst.logLevel.DBGINFO, "PRINELIN010F130_FormClosing", "メモリ解放用 START")
+        Call log(XCM.clsSysMst.logLevel.logDBG, "PRINELIN010F130_FormClosing", "メモリ解放用 START")
 
         Dim returnDe As New DictionaryEntry()
         Try
@@ -453,7 +453,7 @@ Partial Public Class PRINELIN010F130
                     m_Frm.Select()
                     ' The return entry is keyed by this form's Name, the same way rcvData here
                     ' matches the selection form by type name.
-                    m_Frm.backForm(False, XCM.frmBase.Enum_FormReturn.ESCAPE, returnDe)
+                    m_Frm.backForm(False, XCM.frmBase.Enum_FormReturn.CANCEL, returnDe)
                 End If
 
             End Try
@@ -482,7 +482,7 @@ Partial Public Class PRINELIN010F130
     Private Sub btn003PRINELIN010F130_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn007PRINELIN010F130.Click
 
         ' The selection form receives the master default list, not the user's saved list.
-        Call log(XCM.clsSysMst.logLevel.DBGINFO, "btn003PRINELIN010F130_Click", "表示項目（明細一覧）ボタンクリック START")
+        Call log(XCM.clsSysMst.logLevel.logDBG, "btn003PRINELIN010F130_Click", "表示項目（明細一覧）ボタンクリック START")
 
         Try
 
@@ -508,10 +508,10 @@ Partial Public Class PRINELIN010F130
 
     Private Sub closeForm()
 
-        Call log(XCM.clsSysMst.logLevel.TRCINFO, "closeForm", "終了処理 START")
+        Call log(XCM.clsSysMst.logLevel.logDBG, "closeForm", "終了処理 START")
 
         Try
-            Call EndProc(XCM.frmBase.Enum_FormReturn.ESCAPE)
+            Call EndProc(XCM.frmBase.Enum_FormReturn.CANCEL)
 
         Catch ex As Exception
             Throw
@@ -532,7 +532,7 @@ Partial Public Class PRINELIN010F130
     ''' </summary>
     Private Sub setColumns()
 
-        Call log(XCM.clsSysMst.logLevel.TRCINFO, "setColumns", "表示列の制御 START")
+        Call log(XCM.clsSysMst.logLevel.logDBG, "setColumns", "表示列の制御 START")
 
         Dim dt_LTM_MNGITEM As DataTable = Nothing
         Dim arrDataRow() As DataRow = Nothing
@@ -634,7 +634,7 @@ Partial Public Class PRINELIN010F130
     ''' </summary>
     Private Sub setSqlParam(ByVal db As XCM.clsDB)
 
-        Call log(XCM.clsSysMst.logLevel.TRCINFO, "setSqlParam", "SQLパラメタ START")
+        Call log(XCM.clsSysMst.logLevel.logDBG, "setSqlParam", "SQLパラメタ START")
 
         Try
 
@@ -642,17 +642,17 @@ Partial Public Class PRINELIN010F130
 
                 'パラメタ型、サイズ定義
                 'WHERE
-                Call .setParamDa("@SLIP_CD", XCM.datZok.Enum_TYP.datSTR)        '伝票コード
-                Call .setParamDa("@DEL_FLG", XCM.datZok.Enum_TYP.datSTR)        '削除フラグ
-                Call .setParamDa("@LENDCMB1", XCM.datZok.Enum_TYP.datSTR)               'LENDCMB1
-                Call .setParamDa("@LENDCMB2", XCM.datZok.Enum_TYP.datSTR)               'LENDCMB2
-                Call .setParamDa("@LENDCMB3", XCM.datZok.Enum_TYP.datSTR)               'LENDCMB3
-                Call .setParamDa("@LENDCMB4", XCM.datZok.Enum_TYP.datSTR)               'LENDCMB4
+                Call .setParamDa("@SLIP_CD", XCM.clsDB.Enum_dbType.STRING)        '伝票コード
+                Call .setParamDa("@DEL_FLG", XCM.clsDB.Enum_dbType.STRING)        '削除フラグ
+                Call .setParamDa("@LENDCMB1", XCM.clsDB.Enum_dbType.STRING)               'LENDCMB1
+                Call .setParamDa("@LENDCMB2", XCM.clsDB.Enum_dbType.STRING)               'LENDCMB2
+                Call .setParamDa("@LENDCMB3", XCM.clsDB.Enum_dbType.STRING)               'LENDCMB3
+                Call .setParamDa("@LENDCMB4", XCM.clsDB.Enum_dbType.STRING)               'LENDCMB4
 
-                Call .setParamDa("@DivText", XCM.datZok.Enum_TYP.datSTR)       'テキストでの入力
-                Call .setParamDa("@DivTextDate", XCM.datZok.Enum_TYP.datSTR)   'テキスト日付での入力
-                Call .setParamDa("@VolumeParent", XCM.datZok.Enum_TYP.datSTR)        '分冊（親）
-                Call .setParamDa("@VolumeChildren", XCM.datZok.Enum_TYP.datSTR)      '分冊（子）
+                Call .setParamDa("@DivText", XCM.clsDB.Enum_dbType.STRING)       'テキストでの入力
+                Call .setParamDa("@DivTextDate", XCM.clsDB.Enum_dbType.STRING)   'テキスト日付での入力
+                Call .setParamDa("@VolumeParent", XCM.clsDB.Enum_dbType.STRING)        '分冊（親）
+                Call .setParamDa("@VolumeChildren", XCM.clsDB.Enum_dbType.STRING)      '分冊（子）
 
 
                 'パラメタ値
@@ -672,8 +672,8 @@ Partial Public Class PRINELIN010F130
                 Call .setValDa("@DivTextDate", CStr(XCM.clsLTM_DIV.Enum_DIVTEXT_FLG.DIV_2)) 'テキスト日付での入力
                 ' These environment values are the literal labels written into VOLUMEKEY_NM for
                 ' parent and child volumes.
-                Call .setValDa("@VolumeParent", XCM.clsSysMst.ctlEnvData.getEnv(XCM.datEnv.Enum_ENV.VOLUME_PARENT))     '分冊（親）
-                Call .setValDa("@VolumeChildren", XCM.clsSysMst.ctlEnvData.getEnv(XCM.datEnv.Enum_ENV.VOLUME_CHILDREN)) '分冊（子）
+                Call .setValDa("@VolumeParent", XCM.clsSysMst.ctlEnvData.getEnv(XCM.datEnv.Enum_ENV.VOLUMEKEY_PARENT))     '分冊（親）
+                Call .setValDa("@VolumeChildren", XCM.clsSysMst.ctlEnvData.getEnv(XCM.datEnv.Enum_ENV.VOLUMEKEY_CHILD)) '分冊（子）
 
             End With
 
@@ -693,7 +693,7 @@ Partial Public Class PRINELIN010F130
     ''' </summary>
     Private Sub setBackColorGrd(ByVal pRowSet As Boolean)
 
-        Call log(XCM.clsSysMst.logLevel.TRCINFO, "setBackColorGrdKasidai", "貸出履歴のバックカラーをセット START")
+        Call log(XCM.clsSysMst.logLevel.logDBG, "setBackColorGrdKasidai", "貸出履歴のバックカラーをセット START")
 
         Dim pRed As String = Nothing
         Dim pGreen As String = Nothing
@@ -796,7 +796,7 @@ Partial Public Class PRINELIN010F130
     ''' </summary>
     Private Sub setCellForeColor(ByVal pCell As System.Windows.Forms.DataGridViewCell, ByVal FoColor As System.Drawing.Color)
 
-        Call log(XCM.clsSysMst.logLevel.TRCINFO, "setCellForeColor", "セルカラー設定（管理状況の文字色を変更） START")
+        Call log(XCM.clsSysMst.logLevel.logDBG, "setCellForeColor", "セルカラー設定（管理状況の文字色を変更） START")
 
         Try
 
@@ -823,7 +823,7 @@ Partial Public Class PRINELIN010F130
     ''' </summary>
     Private Sub setCellColor(ByVal pRow As DataGridViewRow, ByVal BkColor As System.Drawing.Color, ByVal FoColor As System.Drawing.Color)
 
-        Call log(XCM.clsSysMst.logLevel.TRCINFO, "setCellColor", "セルカラー設定 START")
+        Call log(XCM.clsSysMst.logLevel.logDBG, "setCellColor", "セルカラー設定 START")
 
         Try
             '文字色設定
@@ -854,7 +854,7 @@ Partial Public Class PRINELIN010F130
     ''' </summary>
     Private Sub setHedderTitle()
 
-        Call log(XCM.clsSysMst.logLevel.TRCINFO, "setHedderTitle", "ヘッダータイトルセット START")
+        Call log(XCM.clsSysMst.logLevel.logDBG, "setHedderTitle", "ヘッダータイトルセット START")
 
         Try
 
@@ -1132,7 +1132,7 @@ Partial Public Class PRINELIN010F130
     ''' </summary>
     Private Function chkNull(ByVal pObj As Object) As String
 
-        Call log(XCM.clsSysMst.logLevel.TRCINFO, "chkNull", "NULLチェック START")
+        Call log(XCM.clsSysMst.logLevel.logDBG, "chkNull", "NULLチェック START")
 
         Try
             If System.Convert.DBNull.Equals(pObj) Then Return ""
@@ -1172,7 +1172,7 @@ Partial Public Class PRINELIN010F130
     ''' </summary>
     Private Sub EndProc(ByVal pReturnValue As XCM.frmBase.Enum_FormReturn)
 
-        Call log(XCM.clsSysMst.logLevel.TRCINFO, "EndProc", "終了処理 START")
+        Call log(XCM.clsSysMst.logLevel.logDBG, "EndProc", "終了処理 START")
 
         Try
             Me.AutoValidate = System.Windows.Forms.AutoValidate.Disable
@@ -1196,7 +1196,7 @@ Partial Public Class PRINELIN010F130
     ''' <remarks></remarks>
     Private Sub exeShownXSP040F010(ByVal pDgv As DataGridView, ByVal pArData As ArrayList)
 
-        Call log(XCM.clsSysMst.logLevel.TRCINFO, "exeShownXSP040F010", "表示項目選択遷移時処理")
+        Call log(XCM.clsSysMst.logLevel.logDBG, "exeShownXSP040F010", "表示項目選択遷移時処理")
 
         Try
 
@@ -1233,7 +1233,7 @@ Partial Public Class PRINELIN010F130
         ' other table is LEFT JOINed, so a detail row whose item or master record is missing still
         ' appears, with NULLs in the joined columns. Dates come back as yyyy/mm/dd strings (style
         ' 111): year first and fixed-width parts, so a string sort on them matches date order.
-        Call log(XCM.clsSysMst.logLevel.TRCINFO, "getData", "一覧情報を取得 START")
+        Call log(XCM.clsSysMst.logLevel.logDBG, "getData", "一覧情報を取得 START")
 
         Dim dt As DataTable = New DataTable()
 

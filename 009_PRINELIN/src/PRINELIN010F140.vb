@@ -74,7 +74,7 @@ Public Class PRINELIN010F140
     ''' <param name="e"></param>
     Private Sub PRINELIN010F140_Load(sender As Object, e As System.EventArgs) Handles Me.Load
 
-        log(XCM.clsSysMst.logLevel.INFO, "PRINELIN010F140_Load", "画面ロード時イベント Start")
+        log(XCM.clsSysMst.logLevel.logNML, "PRINELIN010F140_Load", "画面ロード時イベント Start")
 
         Dim cliGridStyle As XSP.clsGridStyle
         Dim paramName As String = Nothing
@@ -205,7 +205,7 @@ Public Class PRINELIN010F140
     ''' <param name="e"></param>
     Private Sub MEN040F020_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
 
-        log(XCM.clsSysMst.logLevel.INFO, "MEN040F020_Shown", "画面オープン時イベント Start")
+        log(XCM.clsSysMst.logLevel.logNML, "MEN040F020_Shown", "画面オープン時イベント Start")
 
         Try
 
@@ -232,7 +232,7 @@ Public Class PRINELIN010F140
     ''' <param name="e"> </param>
     Private Sub dgv002PRINELIN010F140_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv002PRINELIN010F140.SelectionChanged
 
-        log(XCM.clsSysMst.logLevel.DEBUG, System.Reflection.MethodBase.GetCurrentMethod().Name, "「入退院歴情報」行変更時イベント Start")
+        log(XCM.clsSysMst.logLevel.logDBG, System.Reflection.MethodBase.GetCurrentMethod().Name, "「入退院歴情報」行変更時イベント Start")
 
         Try
 
@@ -271,7 +271,7 @@ Public Class PRINELIN010F140
     ''' <param name="e"></param>
     Private Sub dgv_ColumnHeaderMouseClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgv002PRINELIN010F140.ColumnHeaderMouseClick, dgv006PRINELIN010F140.ColumnHeaderMouseClick
 
-        log(XCM.clsSysMst.logLevel.INFO, "dgv_ColumnHeaderMouseClick", "ヘッダークリック START")
+        log(XCM.clsSysMst.logLevel.logNML, "dgv_ColumnHeaderMouseClick", "ヘッダークリック START")
 
         Me.Cursor = Cursors.WaitCursor
 
@@ -322,7 +322,7 @@ Public Class PRINELIN010F140
     ''' <param name="e"> </param>
     Private Sub dgv_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv002PRINELIN010F140.DoubleClick, dgv006PRINELIN010F140.DoubleClick
 
-        log(XCM.clsSysMst.logLevel.INFO, "dgv_DoubleClick", "「一覧」ダブルクリック時イベント Start")
+        log(XCM.clsSysMst.logLevel.logNML, "dgv_DoubleClick", "「一覧」ダブルクリック時イベント Start")
 
         Try
             With DirectCast(sender, DataGridView)
@@ -373,7 +373,7 @@ Public Class PRINELIN010F140
     ''' <param name="e"></param>
     Private Sub btn007PRINELIN000F010_Click(sender As Object, e As System.EventArgs) Handles btn007PRINELIN000F010.Click
 
-        log(XCM.clsSysMst.logLevel.INFO, "btn007PRINELIN000F010_Click", "閉じる処理 START")
+        log(XCM.clsSysMst.logLevel.logNML, "btn007PRINELIN000F010_Click", "閉じる処理 START")
 
         Try
 
@@ -394,7 +394,7 @@ Public Class PRINELIN010F140
     ''' <param name="e"></param>
     Private Sub PRINELIN010F140_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        log(XCM.clsSysMst.logLevel.INFO, System.Reflection.MethodBase.GetCurrentMethod().Name, "画面クローズ START")
+        log(XCM.clsSysMst.logLevel.logNML, System.Reflection.MethodBase.GetCurrentMethod().Name, "画面クローズ START")
 
         Dim ReturnValue As New DictionaryEntry
 
@@ -441,7 +441,7 @@ Public Class PRINELIN010F140
     '確定
     Private Sub btn002PRINELIN010F140_Click(sender As System.Object, e As System.EventArgs) Handles btn005PRINELIN010F140.Click, btn002PRINELIN010F140.Click
 
-        log(XCM.clsSysMst.logLevel.INFO, "btn002PRINELIN010F140_Click", "確定ボタン START")
+        log(XCM.clsSysMst.logLevel.logNML, "btn002PRINELIN010F140_Click", "確定ボタン START")
 
         Try
             '確定処理
@@ -466,7 +466,7 @@ Public Class PRINELIN010F140
     ''' </summary>
     Private Sub setChListCursor()
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "setChListCursor", "データ種別を判断して、デフォルトカーソル位置を設定する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "setChListCursor", "データ種別を判断して、デフォルトカーソル位置を設定する START")
 
         Dim dgvrow As DataGridViewRow
         Dim flg As Integer
@@ -526,7 +526,7 @@ Public Class PRINELIN010F140
     ''' </summary>
     Private Sub setHistoryList()
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "setHistoryList", "入退院歴情報一覧表示 Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "setHistoryList", "入退院歴情報一覧表示 Start")
 
         Try
 
@@ -562,7 +562,7 @@ Public Class PRINELIN010F140
     ''' <param name="allFlg">入院si選択のflg</param>
     Private Sub setChList(ByVal allFlg As Boolean)
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "setChList", "科歴情報一覧表示 Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "setChList", "科歴情報一覧表示 Start")
 
         '全科歴情報入力データテーブル
         Dim pdtChBuff As New DataTable
@@ -621,7 +621,7 @@ Public Class PRINELIN010F140
     ''' </summary>
     Private Function execEnter() As Boolean
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "execEnter", "確定処理 Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "execEnter", "確定処理 Start")
 
         Dim flg As Boolean = True
 
@@ -694,7 +694,7 @@ Public Class PRINELIN010F140
     ''' </summary>
     Private Sub EndProc()
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "EndProc", "終了処理 START")
+        log(XCM.clsSysMst.logLevel.logDBG, "EndProc", "終了処理 START")
 
         Try
 
@@ -724,7 +724,7 @@ Public Class PRINELIN010F140
     ''' <returns></returns>
     ''' <remarks>り登録処理にて行う</remarks>
     Public Overrides Function F7KeyProc() As Boolean
-        log(XCM.clsSysMst.logLevel.INFO, "F7KeyProc", "Ｆ７キー（確定）押下処理 Start")
+        log(XCM.clsSysMst.logLevel.logNML, "F7KeyProc", "Ｆ７キー（確定）押下処理 Start")
 
         Try
 
@@ -748,7 +748,7 @@ Public Class PRINELIN010F140
     ''' Ｆ１２キー押下処理
     ''' </summary>
     Public Overrides Function F12KeyProc() As Boolean
-        log(XCM.clsSysMst.logLevel.INFO, "F12KeyProc", "Ｆ１２キー押下処理 Start")
+        log(XCM.clsSysMst.logLevel.logNML, "F12KeyProc", "Ｆ１２キー押下処理 Start")
         Dim cliGrid As ArrayList
         Try
             EndProc()
@@ -774,7 +774,7 @@ Public Class PRINELIN010F140
             ' Enter confirms only while the department grid is active. In admission-only mode that
             ' grid is hidden, so Enter always goes to the base handling.
             If Me.ActiveControl.Name = dgv006PRINELIN010F140.Name Then
-                log(XCM.clsSysMst.logLevel.INFO, "EnterProc", "ＥＮＴＥＲキー押下処理 Start")
+                log(XCM.clsSysMst.logLevel.logNML, "EnterProc", "ＥＮＴＥＲキー押下処理 Start")
 
                 If Me.execEnter Then
 
@@ -784,7 +784,7 @@ Public Class PRINELIN010F140
                 End If
 
             Else
-                log(XCM.clsSysMst.logLevel.DEBUG, "EnterProc", "ＥＮＴＥＲキー押下処理 Start")
+                log(XCM.clsSysMst.logLevel.logDBG, "EnterProc", "ＥＮＴＥＲキー押下処理 Start")
                 Return MyBase.EnterProc
             End If
         Catch ex As Exception

@@ -27,62 +27,62 @@ Public Class PRINELIN010R010
     ''' named cases in setParm.
     ''' </summary>
     Private strParm() As clsPRINELIN010F010.RptPrmInfo = { _
-           New clsPRINELIN010F010.RptPrmInfo("@HOST_NM", Nothing, clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@PRT_ID", Nothing, clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@SORTKEY1", "SORTKEY1", clsDB.Enum_dbType.db_numeric) _
-           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEM_CD", "MNGITEM_CD", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEM_NM", "MNGITEM_NM", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEM_RNM", "MNGITEM_RNM", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@BYOREKI_NO", "BYOREKI_NO", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@PATIENT_NO", "PATIENT_NO", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@PATIENT_NM", "PATIENT_NM", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@PATIENT_KNM", "PATIENT_KNM", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@GENDER_NM", "GENDER_NM", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@DIV1_NM", "DIV1_NM", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@DIV1_RNM", "DIV1_RNM", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@DIV2_NM", "DIV2_NM", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@DIV2_RNM", "DIV2_RNM", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@DATE1", "DATE1", clsDB.Enum_dbType.db_date) _
-           , New clsPRINELIN010F010.RptPrmInfo("@DATE2", "DATE2", clsDB.Enum_dbType.db_date) _
-           , New clsPRINELIN010F010.RptPrmInfo("@DOC_STAFF_NM", "DOC_STAFF_NM", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@FIRSTRECEIVING_DT", "FIRSTRECEIVING_DT", clsDB.Enum_dbType.db_date) _
-           , New clsPRINELIN010F010.RptPrmInfo("@LASTRECEIVING_DT", "LASTRECEIVING_DT", clsDB.Enum_dbType.db_date) _
-           , New clsPRINELIN010F010.RptPrmInfo("@RECIPIENT_NM", "RECIPIENT_NM", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@MNGSTATUS_NM", "MNGSTATUS_NM", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@MNGSTATUS_RNM", "MNGSTATUS_RNM", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@KEEPLCT_NM", "KEEPLCT_NM", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@KEEPLCT_RNM", "KEEPLCT_RNM", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@VOLUMEKEY_NM", "VOLUMEKEY_NM", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCMB1_NM", "MNGITEMCMB1_NM", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCMB1_RNM", "MNGITEMCMB1_RNM", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCMB2_NM", "MNGITEMCMB2_NM", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCMB2_RNM", "MNGITEMCMB2_RNM", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEMTEXT1", "MNGITEMTEXT1", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEMTEXT2", "MNGITEMTEXT2", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCHK1_NM", "MNGITEMCHK1_NM", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCHK2_NM", "MNGITEMCHK2_NM", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCHK3_NM", "MNGITEMCHK3_NM", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCHK4_NM", "MNGITEMCHK4_NM", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@REMARKS", "REMARKS", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@USER_NM", "USER_NM", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@UPDMODE", "UPDMODE", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@DIV1TITLE", "DIV1TITLE", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@DIV2TITLE", "DIV2TITLE", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@BYOREKITITLE", "BYOREKITITLE", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@DATE1TITLE", "DATE1TITLE", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@DATE2TITLE", "DATE2TITLE", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@DOCTORTITLE", "DOCTORTITLE", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCMB1TITLE", "MNGITEMCMB1TITLE", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCMB2TITLE", "MNGITEMCMB2TITLE", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEMTEXT1TITLE", "MNGITEMTEXT1TITLE", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEMTEXT2TITLE", "MNGITEMTEXT2TITLE", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCHK1TITLE", "MNGITEMCHK1TITLE", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCHK2TITLE", "MNGITEMCHK2TITLE", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCHK3TITLE", "MNGITEMCHK3TITLE", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCHK4TITLE", "MNGITEMCHK4TITLE", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEMTEXT3TITLE", "MNGITEMTEXT3TITLE", clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@LASTUPDUSER_CD", Nothing, clsDB.Enum_dbType.db_char) _
-           , New clsPRINELIN010F010.RptPrmInfo("@LASTUPD_DT", Nothing, clsDB.Enum_dbType.db_date) _
+           New clsPRINELIN010F010.RptPrmInfo("@HOST_NM", Nothing, clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@PRT_ID", Nothing, clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@SORTKEY1", "SORTKEY1", clsDB.Enum_dbType.INTEGER) _
+           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEM_CD", "MNGITEM_CD", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEM_NM", "MNGITEM_NM", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEM_RNM", "MNGITEM_RNM", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@BYOREKI_NO", "BYOREKI_NO", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@PATIENT_NO", "PATIENT_NO", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@PATIENT_NM", "PATIENT_NM", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@PATIENT_KNM", "PATIENT_KNM", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@GENDER_NM", "GENDER_NM", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@DIV1_NM", "DIV1_NM", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@DIV1_RNM", "DIV1_RNM", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@DIV2_NM", "DIV2_NM", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@DIV2_RNM", "DIV2_RNM", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@DATE1", "DATE1", clsDB.Enum_dbType.DATE) _
+           , New clsPRINELIN010F010.RptPrmInfo("@DATE2", "DATE2", clsDB.Enum_dbType.DATE) _
+           , New clsPRINELIN010F010.RptPrmInfo("@DOC_STAFF_NM", "DOC_STAFF_NM", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@FIRSTRECEIVING_DT", "FIRSTRECEIVING_DT", clsDB.Enum_dbType.DATE) _
+           , New clsPRINELIN010F010.RptPrmInfo("@LASTRECEIVING_DT", "LASTRECEIVING_DT", clsDB.Enum_dbType.DATE) _
+           , New clsPRINELIN010F010.RptPrmInfo("@RECIPIENT_NM", "RECIPIENT_NM", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@MNGSTATUS_NM", "MNGSTATUS_NM", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@MNGSTATUS_RNM", "MNGSTATUS_RNM", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@KEEPLCT_NM", "KEEPLCT_NM", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@KEEPLCT_RNM", "KEEPLCT_RNM", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@VOLUMEKEY_NM", "VOLUMEKEY_NM", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCMB1_NM", "MNGITEMCMB1_NM", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCMB1_RNM", "MNGITEMCMB1_RNM", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCMB2_NM", "MNGITEMCMB2_NM", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCMB2_RNM", "MNGITEMCMB2_RNM", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEMTEXT1", "MNGITEMTEXT1", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEMTEXT2", "MNGITEMTEXT2", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCHK1_NM", "MNGITEMCHK1_NM", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCHK2_NM", "MNGITEMCHK2_NM", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCHK3_NM", "MNGITEMCHK3_NM", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCHK4_NM", "MNGITEMCHK4_NM", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@REMARKS", "REMARKS", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@USER_NM", "USER_NM", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@UPDMODE", "UPDMODE", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@DIV1TITLE", "DIV1TITLE", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@DIV2TITLE", "DIV2TITLE", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@BYOREKITITLE", "BYOREKITITLE", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@DATE1TITLE", "DATE1TITLE", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@DATE2TITLE", "DATE2TITLE", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@DOCTORTITLE", "DOCTORTITLE", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCMB1TITLE", "MNGITEMCMB1TITLE", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCMB2TITLE", "MNGITEMCMB2TITLE", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEMTEXT1TITLE", "MNGITEMTEXT1TITLE", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEMTEXT2TITLE", "MNGITEMTEXT2TITLE", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCHK1TITLE", "MNGITEMCHK1TITLE", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCHK2TITLE", "MNGITEMCHK2TITLE", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCHK3TITLE", "MNGITEMCHK3TITLE", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCHK4TITLE", "MNGITEMCHK4TITLE", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@MNGITEMTEXT3TITLE", "MNGITEMTEXT3TITLE", clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@LASTUPDUSER_CD", Nothing, clsDB.Enum_dbType.STRING) _
+           , New clsPRINELIN010F010.RptPrmInfo("@LASTUPD_DT", Nothing, clsDB.Enum_dbType.DATE) _
         }
 
     ''' <summary> シート名定義 </summary>
@@ -144,7 +144,7 @@ Public Class PRINELIN010R010
     Public Function exeReport(ByVal pValuePrint As Boolean) As Boolean
         ' Returns False when nothing is selected, when no print setting exists, or when printing
         ' fails. Exceptions propagate to the caller.
-        pFrm.log(clsSysMst.logLevel.Detail, "exeReport", "印刷・プレビュー処理（明細登録一覧） Start")
+        pFrm.log(clsSysMst.logLevel.logDBG, "exeReport", "印刷・プレビュー処理（明細登録一覧） Start")
 
         Dim sPrtPath As String = Nothing
         Dim acSetting As XSP.clsXTM_PRINTSETTING_ACCESS = Nothing
@@ -226,11 +226,11 @@ Public Class PRINELIN010R010
                                 setParm(db, iRow)
                                 .execNonQuery(False)
                             Next
-                            .ctlTran(1, False)
+                            .ctlTran(clsDB.Enum_TranCtl.tranCom, False)
                         Catch ex As Exception
                             ' ctlTran(2) is called only when statTran reports an open transaction.
                             ' The exception is then rethrown so the report is not printed.
-                            If db.statTran() Then db.ctlTran(2, False)
+                            If db.statTran() Then db.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                             Throw
                         End Try
                     End With
@@ -262,7 +262,7 @@ Public Class PRINELIN010R010
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function getHeaderData(ByVal strCondInfo As clsPRINELIN010F010.UpdInfo) As XSP.datHeader
-        pFrm.log(clsSysMst.logLevel.Detail, "getHeaderData", "ヘッダーデータ取得 Start")
+        pFrm.log(clsSysMst.logLevel.logDBG, "getHeaderData", "ヘッダーデータ取得 Start")
         Dim datHeader As XSP.datHeader = Nothing
         Try
             datHeader = New XSP.datHeader
@@ -290,7 +290,7 @@ Public Class PRINELIN010R010
     ''' <param name="iRow">対象行数</param>
     ''' <remarks></remarks>
     Private Sub setParm(ByVal db As clsDB, ByVal iRow As Integer)
-        pFrm.log(clsSysMst.logLevel.Detail, "setParm", "MDB登録パラメータセット Start")
+        pFrm.log(clsSysMst.logLevel.logDBG, "setParm", "MDB登録パラメータセット Start")
         Dim dateTemp As Date
         Dim sysname As String = Nothing
         Dim row As DataRow = Nothing
@@ -306,7 +306,7 @@ Public Class PRINELIN010R010
                             row = dtMngItemAdd.Rows(iRow)
                         End If
 
-                        .setParam(p.PrmNm_To, CInt(p.DbType))
+                        .setParam(p.PrmNm_To, p.DbType)
 
                         ' sysname is never assigned, so a DBNull source value, and an empty
                         ' numeric or date value below, are all sent as Nothing.
@@ -316,7 +316,7 @@ Public Class PRINELIN010R010
                         End If
 
                         Select Case CInt(p.DbType)
-                            Case clsDB.Enum_dbType.db_numeric
+                            Case clsDB.Enum_dbType.INTEGER
                                 If String.IsNullOrEmpty(row.Item(p.ColNm_From).ToString) Then
                                     .setVal(p.PrmNm_To, sysname)
                                 Else
@@ -326,7 +326,7 @@ Public Class PRINELIN010R010
                                     .setVal(p.PrmNm_To, CInt(row.Item(p.ColNm_From).ToString), False)
                                 End If
 
-                            Case clsDB.Enum_dbType.db_date
+                            Case clsDB.Enum_dbType.DATE
                                 If String.IsNullOrEmpty(row.Item(p.ColNm_From).ToString) Then
                                     .setVal(p.PrmNm_To, sysname)
                                 Else
@@ -347,17 +347,17 @@ Public Class PRINELIN010R010
                         ' case.
                         Select Case p.PrmNm_To
                             Case "@HOST_NM"
-                                .setParam(p.PrmNm_To, CInt(p.DbType))
+                                .setParam(p.PrmNm_To, p.DbType)
                                 .setVal(p.PrmNm_To, clsConst.CST_HOST_NM)
                             Case "@PRT_ID"
-                                .setParam(p.PrmNm_To, CInt(p.DbType))
+                                .setParam(p.PrmNm_To, p.DbType)
                                 .setVal(p.PrmNm_To, strCndInfo.PrtId_Report)
                             Case "@LASTUPDUSER_CD"
-                                .setParam(p.PrmNm_To, CInt(p.DbType))
+                                .setParam(p.PrmNm_To, p.DbType)
                                 .setVal(p.PrmNm_To, pFrm._userID)
 
                             Case "@LASTUPD_DT"
-                                .setParam(p.PrmNm_To, CInt(p.DbType))
+                                .setParam(p.PrmNm_To, p.DbType)
                                 ' This stamp is taken per row, so rows written in one run can
                                 ' differ from each other and from the header's LASTUPD_DT.
                                 .setVal(p.PrmNm_To, Now)

@@ -278,7 +278,7 @@ Public NotInheritable Class PRINELIN010R020
     ''' </summary>
     Public Function exePrint_Kasidasi_Itiran(ByVal da As DataGridView, ByVal pValuePrint As Boolean, ByVal datLendUpd As datPRINELIN010F010_KasidasiUpd) As Boolean
 
-        pFrm.log(clsSysMst.logLevel.DEBUG, "exePrint_Kasidasi_Itiran", "印刷・プレビュー処理（貸出一覧） START")
+        pFrm.log(clsSysMst.logLevel.logDBG, "exePrint_Kasidasi_Itiran", "印刷・プレビュー処理（貸出一覧） START")
 
         Dim cliAcPrin As clsXTM_PRINTSETTING_ACCESS     'プリンタ設定データクラス定義
         Dim cliAcDat As clsCom                          'データ抜き出しクラス定義
@@ -697,7 +697,7 @@ Public NotInheritable Class PRINELIN010R020
         ' Builds the header from datLendUpd, which the caller guarantees is not Nothing,
         ' together with staff, lending purpose, selection item and free item masters. Any code
         ' not found in its master leaves the matching STR field unset.
-        clsSysMst.logEx(clsSysMst.logLevel.DEBUG, "PRINELIN", Me.GetType.Name, "getHedderData", "貸出管理", "貸出一覧（Report）", "ヘッダーデータ取得 START")
+        clsSysMst.logEx(clsSysMst.logLevel.logDBG, "PRINELIN", Me.GetType.Name, "getHedderData", "貸出管理", "貸出一覧（Report）", "ヘッダーデータ取得 START")
 
         Dim datPre As datPremises_OneRec = Nothing  '医療機関データクラス定義
         Dim cliPre As clsXTM_PREMISES               '医療機関マスタクラス定義
@@ -983,7 +983,7 @@ Public NotInheritable Class PRINELIN010R020
 
         ' Binds all strParm parameters from the first row of pRow. pMeiNo is the sort number
         ' and pblnNamePut controls name masking.
-        clsSysMst.logEx(clsSysMst.logLevel.DEBUG, "PRINELIN", Me.GetType.Name, "setParm", "貸出管理", "貸出一覧（Report）", "MDB登録パラメータセット START")
+        clsSysMst.logEx(clsSysMst.logLevel.logDBG, "PRINELIN", Me.GetType.Name, "setParm", "貸出管理", "貸出一覧（Report）", "MDB登録パラメータセット START")
 
         Dim intcnt As Integer
         Dim DateValue As String = Nothing
@@ -1077,12 +1077,12 @@ Public NotInheritable Class PRINELIN010R020
                                             ' row.
                                             pel = cliMngItemInfo.chkMngItem_Children(pRow(0)("PATIENT_NO").ToString, pRow(0)("MNGITEM_CD").ToString, CInt(pRow(0)("SERIAL_NO").ToString))
                                             If pel = True Then
-                                                .setVal(strParm(intcnt), clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.MNGITEMLIST_PARENT))
+                                                .setVal(strParm(intcnt), clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.VOLUMEKEY_PARENT))
                                             Else
                                                 .setVal(strParm(intcnt), DateValue)
                                             End If
                                         Else
-                                            .setVal(strParm(intcnt), clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.MNGITEMLIST_CHILD))
+                                            .setVal(strParm(intcnt), clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.VOLUMEKEY_CHILD))
                                         End If
                                     Case "@LASTUPDUSER_CD"
                                         .setVal(strParm(intcnt), clsSysMst.getLoginId)  'ログインIDセット

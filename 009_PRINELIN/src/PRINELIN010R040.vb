@@ -183,7 +183,7 @@ Public Class PRINELIN010R040
     ''' <param name="pValuePrint">[IN]プレビューか印刷か</param>
     ''' <returns>Boolean:成否（True:成功、False:失敗）</returns>
     Public Function exeReport(ByVal pValuePrint As Boolean) As Boolean
-        Call Me.pFrm.log(XCM.clsSysMst.logLevel.DEBUG, "exeReport", "印刷・プレビュー処理（返却一覧） Start")
+        Call Me.pFrm.log(XCM.clsSysMst.logLevel.logDBG, "exeReport", "印刷・プレビュー処理（返却一覧） Start")
 
         Dim strPrtID As String = Nothing                'プリントID
         Dim db As clsDB = Nothing                       'DBオブジェクト
@@ -473,7 +473,7 @@ Public Class PRINELIN010R040
     ''' <param name="strCondInfo">[IN ]UpdInfo</param>
     ''' <returns>datHeader型のインスタンス</returns>
     Private Function getHeaderData(ByVal strCondInfo As clsPRINELIN010F010.UpdInfo) As datHeader
-        pFrm.log(XCM.clsSysMst.logLevel.DEBUG, "getHeaderData", "ヘッダーデータ取得 Start")
+        pFrm.log(XCM.clsSysMst.logLevel.logDBG, "getHeaderData", "ヘッダーデータ取得 Start")
         Dim datHead As datHeader = Nothing
 
         Try
@@ -520,7 +520,7 @@ Public Class PRINELIN010R040
     ''' <param name="db">DBオブジェクト</param>
     ''' <param name="iRow">データ取得行</param>
     Private Sub setParm(ByVal db As clsDB, iRow As Integer)
-        pFrm.log(XCM.clsSysMst.logLevel.DEBUG, "setParm", "MDB登録パラメータセット Start")
+        pFrm.log(XCM.clsSysMst.logLevel.logDBG, "setParm", "MDB登録パラメータセット Start")
         Dim dr As DataRow = Nothing
         Dim strNull As String = Nothing
 

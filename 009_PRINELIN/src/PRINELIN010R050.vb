@@ -83,7 +83,7 @@ Public Class PRINELIN010R050 : Inherits System.Runtime.ConstrainedExecution.Crit
     Private strParm() As X.RptPrmInfo = _
      {New X.RptPrmInfo("@HOST_NM") _
       , New X.RptPrmInfo("@PRT_ID") _
-      , New X.RptPrmInfo("@SORTKEY1", "SORTKEY1", XCM.clsDB.Enum_dbType.DB_Int_0) _
+      , New X.RptPrmInfo("@SORTKEY1", "SORTKEY1", XCM.clsDB.Enum_dbType.INTEGER) _
       , New X.RptPrmInfo("@MNGITEM_CD", "MNGITEM_CD") _
       , New X.RptPrmInfo("@MNGITEM_NM", "MNGITEM_NM") _
       , New X.RptPrmInfo("@MNGITEM_RNM", "MNGITEM_RNM") _
@@ -96,11 +96,11 @@ Public Class PRINELIN010R050 : Inherits System.Runtime.ConstrainedExecution.Crit
       , New X.RptPrmInfo("@DIV1_RNM", "DIV1_RNM") _
       , New X.RptPrmInfo("@DIV2_NM", "DIV2_NM") _
       , New X.RptPrmInfo("@DIV2_RNM", "DIV2_RNM") _
-      , New X.RptPrmInfo("@DATE1", "DATE1", XCM.clsDB.Enum_dbType.DB_Date) _
-      , New X.RptPrmInfo("@DATE2", "DATE2", XCM.clsDB.Enum_dbType.DB_Date) _
+      , New X.RptPrmInfo("@DATE1", "DATE1", XCM.clsDB.Enum_dbType.DATE) _
+      , New X.RptPrmInfo("@DATE2", "DATE2", XCM.clsDB.Enum_dbType.DATE) _
       , New X.RptPrmInfo("@DOC_STAFF_NM", "DOC_STAFF_NM") _
-      , New X.RptPrmInfo("@FIRSTRECEIVING_DT", "FIRSTRECEIVING_DT", XCM.clsDB.Enum_dbType.DB_Date) _
-      , New X.RptPrmInfo("@LASTRECEIVING_DT", "LASTRECEIVING_DT", XCM.clsDB.Enum_dbType.DB_Date) _
+      , New X.RptPrmInfo("@FIRSTRECEIVING_DT", "FIRSTRECEIVING_DT", XCM.clsDB.Enum_dbType.DATE) _
+      , New X.RptPrmInfo("@LASTRECEIVING_DT", "LASTRECEIVING_DT", XCM.clsDB.Enum_dbType.DATE) _
       , New X.RptPrmInfo("@RECIPIENT_NM", "RECIPIENT_NM") _
       , New X.RptPrmInfo("@MNGSTATUS_NM", "MNGSTATUS_NM") _
       , New X.RptPrmInfo("@MNGSTATUS_RNM", "MNGSTATUS_RNM") _
@@ -120,7 +120,7 @@ Public Class PRINELIN010R050 : Inherits System.Runtime.ConstrainedExecution.Crit
       , New X.RptPrmInfo("@REMARKS", "REMARKS") _
       , New X.RptPrmInfo("@USER_NM", "USER_NM") _
       , New X.RptPrmInfo("@LASTUPDUSER_CD") _
-      , New X.RptPrmInfo("@LASTUPD_DT", Nothing, XCM.clsDB.Enum_dbType.DB_Date) _
+      , New X.RptPrmInfo("@LASTUPD_DT", Nothing, XCM.clsDB.Enum_dbType.DATE) _
 }
 
     ''' <summary>
@@ -130,7 +130,7 @@ Public Class PRINELIN010R050 : Inherits System.Runtime.ConstrainedExecution.Crit
     ''' <remarks></remarks>
     Public Function exeReport(ByVal pValuePrint As Boolean) As Boolean
 
-        pFrm.log(XCM.clsSysMst.logLevel.INFO, "exeReport", "印刷・プレビュー処理（更新一覧） Start")
+        pFrm.log(XCM.clsSysMst.logLevel.logNML, "exeReport", "印刷・プレビュー処理（更新一覧） Start")
 
         Dim ctlAccSetting As XSP.clsXTM_PRINTSETTING_ACCESS = Nothing
         Dim datAccSetting As XSP.datXTM_PRINTSETTING_ACCESS_OneRec = Nothing
@@ -212,7 +212,7 @@ Public Class PRINELIN010R050 : Inherits System.Runtime.ConstrainedExecution.Crit
                     Try
                         ' All rows go in one transaction, so the work table never holds a partial
                         ' list from this run.
-                        .ctlTran(clsDB.Enum_ctlTran.cTran_begin)
+                        .ctlTran(clsDB.Enum_TranCtl.tranStart)
 
                         ' dtMngItemAdd is indexed by the same iRow, so it needs at least as many
                         ' rows as dtMngItem. With zero rows, the header is still inserted and the
@@ -235,13 +235,13 @@ Public Class PRINELIN010R050 : Inherits System.Runtime.ConstrainedExecution.Crit
                             .execNonQuery()
 
                         Next
-                        .ctlTran(clsDB.Enum_ctlTran.cTran_commit)
+                        .ctlTran(clsDB.Enum_TranCtl.tranCom)
 
                     Catch ex As Exception
                         ' A rollback is attempted only while a transaction is open, for example
                         ' not when the begin call itself failed. The exception is always rethrown.
                         If .statTran = True Then
-                            Call .ctlTran(clsDB.Enum_ctlTran.cTran_rollback)
+                            Call .ctlTran(clsDB.Enum_TranCtl.tranRollBack)
                         End If
 
                         Throw
@@ -281,7 +281,7 @@ Public Class PRINELIN010R050 : Inherits System.Runtime.ConstrainedExecution.Crit
     ''' <returns>datHeader</returns>
     ''' <remarks></remarks>
     Private Function getHeaderData(ByVal strCondInfo As X.UpdInfo) As XSP.datHeader
-        pFrm.log(XCM.clsSysMst.logLevel.INFO, "getHeaderData", "ヘッダーデータ取得 Start")
+        pFrm.log(XCM.clsSysMst.logLevel.logNML, "getHeaderData", "ヘッダーデータ取得 Start")
 
         Dim datHd As XSP.datHeader = Nothing
         Try
@@ -357,7 +357,7 @@ Public Class PRINELIN010R050 : Inherits System.Runtime.ConstrainedExecution.Crit
     ''' <param name="db">DBアクセサー</param>
     ''' <remarks></remarks>
     Private Sub setParm(ByVal db As clsDB, ByVal iRow As Integer)
-        pFrm.log(XCM.clsSysMst.logLevel.INFO, "setParm", "MDB登録パラメータセット Start")
+        pFrm.log(XCM.clsSysMst.logLevel.logNML, "setParm", "MDB登録パラメータセット Start")
         Dim strNullStr As String = Nothing
         Dim drow As DataRow = Nothing
 
@@ -382,7 +382,7 @@ Public Class PRINELIN010R050 : Inherits System.Runtime.ConstrainedExecution.Crit
 
                         Else
                             Select Case strPInfo.DbType
-                                Case XCM.clsDB.Enum_dbType.DB_Int_0    'INT NOT NULL
+                                Case XCM.clsDB.Enum_dbType.INTEGER    'INT NOT NULL
                                     ' An empty string is written as null here, the same as DBNull,
                                     ' even for the int and date types.
                                     If String.IsNullOrEmpty(drow(strPInfo.ColNm_From).ToString) Then
@@ -394,7 +394,7 @@ Public Class PRINELIN010R050 : Inherits System.Runtime.ConstrainedExecution.Crit
                                         .setVal(strPInfo.PrmNm_To, CType(drow(strPInfo.ColNm_From).ToString, Integer))
                                     End If
 
-                                Case XCM.clsDB.Enum_dbType.DB_Date
+                                Case XCM.clsDB.Enum_dbType.DATE
                                     If String.IsNullOrEmpty(drow(strPInfo.ColNm_From).ToString) Then
                                         .setVal(strPInfo.PrmNm_To, strNullStr)
                                     Else

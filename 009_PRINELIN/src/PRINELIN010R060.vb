@@ -76,46 +76,46 @@ Public Class PRINELIN010R060
         ' Each entry maps an INSERT placeholder to a source column. Entries whose column is
         ' Nothing get a fixed value chosen by name in setParm. Every name here must match a
         ' placeholder in the INSERT statement in exeReport.
-        strParm = {New clsPRINELIN010F010.RptPrmInfo("@HOST_NM", Nothing, clsDB.Enum_dbType.dbTypeVarChar),
-                   New clsPRINELIN010F010.RptPrmInfo("@PRT_ID", Nothing, clsDB.Enum_dbType.dbTypeVarChar),
-                   New clsPRINELIN010F010.RptPrmInfo("@SORTKEY1", "SORTKEY1", clsDB.Enum_dbType.dbTypeInteger),
-                   New clsPRINELIN010F010.RptPrmInfo("@MNGITEM_CD", "MNGITEM_CD", clsDB.Enum_dbType.dbTypeVarChar),
-                   New clsPRINELIN010F010.RptPrmInfo("@MNGITEM_NM", "MNGITEM_NM", clsDB.Enum_dbType.dbTypeVarChar),
-                   New clsPRINELIN010F010.RptPrmInfo("@MNGITEM_RNM", "MNGITEM_RNM", clsDB.Enum_dbType.dbTypeVarChar),
-                   New clsPRINELIN010F010.RptPrmInfo("@BYOREKI_NO", "BYOREKI_NO", clsDB.Enum_dbType.dbTypeVarChar),
-                   New clsPRINELIN010F010.RptPrmInfo("@PATIENT_NO", "PATIENT_NO", clsDB.Enum_dbType.dbTypeVarChar),
-                   New clsPRINELIN010F010.RptPrmInfo("@PATIENT_NM", "PATIENT_NM", clsDB.Enum_dbType.dbTypeVarChar),
-                   New clsPRINELIN010F010.RptPrmInfo("@PATIENT_KNM", "PATIENT_KNM", clsDB.Enum_dbType.dbTypeVarChar),
-                   New clsPRINELIN010F010.RptPrmInfo("@GENDER_NM", "GENDER_NM", clsDB.Enum_dbType.dbTypeVarChar),
-                   New clsPRINELIN010F010.RptPrmInfo("@DIV1_NM", "DIV1_NM", clsDB.Enum_dbType.dbTypeVarChar),
-                   New clsPRINELIN010F010.RptPrmInfo("@DIV1_RNM", "DIV1_RNM", clsDB.Enum_dbType.dbTypeVarChar),
-                   New clsPRINELIN010F010.RptPrmInfo("@DIV2_NM", "DIV2_NM", clsDB.Enum_dbType.dbTypeVarChar),
-                   New clsPRINELIN010F010.RptPrmInfo("@DIV2_RNM", "DIV2_RNM", clsDB.Enum_dbType.dbTypeVarChar),
-                   New clsPRINELIN010F010.RptPrmInfo("@DATE1", "DATE1", clsDB.Enum_dbType.dbTypeDate),
-                   New clsPRINELIN010F010.RptPrmInfo("@DATE2", "DATE2", clsDB.Enum_dbType.dbTypeDate),
-                   New clsPRINELIN010F010.RptPrmInfo("@DOC_STAFF_NM", "DOC_STAFF_NM", clsDB.Enum_dbType.dbTypeVarChar),
-                   New clsPRINELIN010F010.RptPrmInfo("@FIRSTRECEIVING_DT", "FIRSTRECEIVING_DT", clsDB.Enum_dbType.dbTypeDate),
-                   New clsPRINELIN010F010.RptPrmInfo("@LASTRECEIVING_DT", "LASTRECEIVING_DT", clsDB.Enum_dbType.dbTypeDate),
-                   New clsPRINELIN010F010.RptPrmInfo("@RECIPIENT_NM", "RECIPIENT_NM", clsDB.Enum_dbType.dbTypeVarChar),
-                   New clsPRINELIN010F010.RptPrmInfo("@MNGSTATUS_NM", "MNGSTATUS_NM", clsDB.Enum_dbType.dbTypeVarChar),
-                   New clsPRINELIN010F010.RptPrmInfo("@MNGSTATUS_RNM", "MNGSTATUS_RNM", clsDB.Enum_dbType.dbTypeVarChar),
-                   New clsPRINELIN010F010.RptPrmInfo("@KEEPLCT_NM", "KEEPLCT_NM", clsDB.Enum_dbType.dbTypeVarChar),
-                   New clsPRINELIN010F010.RptPrmInfo("@KEEPLCT_RNM", "KEEPLCT_RNM", clsDB.Enum_dbType.dbTypeVarChar),
-                   New clsPRINELIN010F010.RptPrmInfo("@VOLUMEKEY_NM", "VOLUMEKEY_NM", clsDB.Enum_dbType.dbTypeVarChar),
-                   New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCMB1_NM", "MNGITEMCMB1_NM", clsDB.Enum_dbType.dbTypeVarChar),
-                   New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCMB1_RNM", "MNGITEMCMB1_RNM", clsDB.Enum_dbType.dbTypeVarChar),
-                   New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCMB2_NM", "MNGITEMCMB2_NM", clsDB.Enum_dbType.dbTypeVarChar),
-                   New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCMB2_RNM", "MNGITEMCMB2_RNM", clsDB.Enum_dbType.dbTypeVarChar),
-                   New clsPRINELIN010F010.RptPrmInfo("@MNGITEMTEXT1", "MNGITEMTEXT1", clsDB.Enum_dbType.dbTypeVarChar),
-                   New clsPRINELIN010F010.RptPrmInfo("@MNGITEMTEXT2", "MNGITEMTEXT2", clsDB.Enum_dbType.dbTypeVarChar),
-                   New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCHK1_NM", "MNGITEMCHK1_NM", clsDB.Enum_dbType.dbTypeVarChar),
-                   New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCHK2_NM", "MNGITEMCHK2_NM", clsDB.Enum_dbType.dbTypeVarChar),
-                   New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCHK3_NM", "MNGITEMCHK3_NM", clsDB.Enum_dbType.dbTypeVarChar),
-                   New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCHK4_NM", "MNGITEMCHK4_NM", clsDB.Enum_dbType.dbTypeVarChar),
-                   New clsPRINELIN010F010.RptPrmInfo("@REMARKS", "REMARKS", clsDB.Enum_dbType.dbTypeVarChar),
-                   New clsPRINELIN010F010.RptPrmInfo("@USER_NM", "USER_NM", clsDB.Enum_dbType.dbTypeVarChar),
-                   New clsPRINELIN010F010.RptPrmInfo("@LASTUPDUSER_CD", Nothing, clsDB.Enum_dbType.dbTypeVarChar),
-                   New clsPRINELIN010F010.RptPrmInfo("@LASTUPD_DT", Nothing, clsDB.Enum_dbType.dbTypeDate)}
+        strParm = {New clsPRINELIN010F010.RptPrmInfo("@HOST_NM", Nothing, clsDB.Enum_dbType.STRING),
+                   New clsPRINELIN010F010.RptPrmInfo("@PRT_ID", Nothing, clsDB.Enum_dbType.STRING),
+                   New clsPRINELIN010F010.RptPrmInfo("@SORTKEY1", "SORTKEY1", clsDB.Enum_dbType.INTEGER),
+                   New clsPRINELIN010F010.RptPrmInfo("@MNGITEM_CD", "MNGITEM_CD", clsDB.Enum_dbType.STRING),
+                   New clsPRINELIN010F010.RptPrmInfo("@MNGITEM_NM", "MNGITEM_NM", clsDB.Enum_dbType.STRING),
+                   New clsPRINELIN010F010.RptPrmInfo("@MNGITEM_RNM", "MNGITEM_RNM", clsDB.Enum_dbType.STRING),
+                   New clsPRINELIN010F010.RptPrmInfo("@BYOREKI_NO", "BYOREKI_NO", clsDB.Enum_dbType.STRING),
+                   New clsPRINELIN010F010.RptPrmInfo("@PATIENT_NO", "PATIENT_NO", clsDB.Enum_dbType.STRING),
+                   New clsPRINELIN010F010.RptPrmInfo("@PATIENT_NM", "PATIENT_NM", clsDB.Enum_dbType.STRING),
+                   New clsPRINELIN010F010.RptPrmInfo("@PATIENT_KNM", "PATIENT_KNM", clsDB.Enum_dbType.STRING),
+                   New clsPRINELIN010F010.RptPrmInfo("@GENDER_NM", "GENDER_NM", clsDB.Enum_dbType.STRING),
+                   New clsPRINELIN010F010.RptPrmInfo("@DIV1_NM", "DIV1_NM", clsDB.Enum_dbType.STRING),
+                   New clsPRINELIN010F010.RptPrmInfo("@DIV1_RNM", "DIV1_RNM", clsDB.Enum_dbType.STRING),
+                   New clsPRINELIN010F010.RptPrmInfo("@DIV2_NM", "DIV2_NM", clsDB.Enum_dbType.STRING),
+                   New clsPRINELIN010F010.RptPrmInfo("@DIV2_RNM", "DIV2_RNM", clsDB.Enum_dbType.STRING),
+                   New clsPRINELIN010F010.RptPrmInfo("@DATE1", "DATE1", clsDB.Enum_dbType.DATE),
+                   New clsPRINELIN010F010.RptPrmInfo("@DATE2", "DATE2", clsDB.Enum_dbType.DATE),
+                   New clsPRINELIN010F010.RptPrmInfo("@DOC_STAFF_NM", "DOC_STAFF_NM", clsDB.Enum_dbType.STRING),
+                   New clsPRINELIN010F010.RptPrmInfo("@FIRSTRECEIVING_DT", "FIRSTRECEIVING_DT", clsDB.Enum_dbType.DATE),
+                   New clsPRINELIN010F010.RptPrmInfo("@LASTRECEIVING_DT", "LASTRECEIVING_DT", clsDB.Enum_dbType.DATE),
+                   New clsPRINELIN010F010.RptPrmInfo("@RECIPIENT_NM", "RECIPIENT_NM", clsDB.Enum_dbType.STRING),
+                   New clsPRINELIN010F010.RptPrmInfo("@MNGSTATUS_NM", "MNGSTATUS_NM", clsDB.Enum_dbType.STRING),
+                   New clsPRINELIN010F010.RptPrmInfo("@MNGSTATUS_RNM", "MNGSTATUS_RNM", clsDB.Enum_dbType.STRING),
+                   New clsPRINELIN010F010.RptPrmInfo("@KEEPLCT_NM", "KEEPLCT_NM", clsDB.Enum_dbType.STRING),
+                   New clsPRINELIN010F010.RptPrmInfo("@KEEPLCT_RNM", "KEEPLCT_RNM", clsDB.Enum_dbType.STRING),
+                   New clsPRINELIN010F010.RptPrmInfo("@VOLUMEKEY_NM", "VOLUMEKEY_NM", clsDB.Enum_dbType.STRING),
+                   New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCMB1_NM", "MNGITEMCMB1_NM", clsDB.Enum_dbType.STRING),
+                   New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCMB1_RNM", "MNGITEMCMB1_RNM", clsDB.Enum_dbType.STRING),
+                   New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCMB2_NM", "MNGITEMCMB2_NM", clsDB.Enum_dbType.STRING),
+                   New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCMB2_RNM", "MNGITEMCMB2_RNM", clsDB.Enum_dbType.STRING),
+                   New clsPRINELIN010F010.RptPrmInfo("@MNGITEMTEXT1", "MNGITEMTEXT1", clsDB.Enum_dbType.STRING),
+                   New clsPRINELIN010F010.RptPrmInfo("@MNGITEMTEXT2", "MNGITEMTEXT2", clsDB.Enum_dbType.STRING),
+                   New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCHK1_NM", "MNGITEMCHK1_NM", clsDB.Enum_dbType.STRING),
+                   New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCHK2_NM", "MNGITEMCHK2_NM", clsDB.Enum_dbType.STRING),
+                   New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCHK3_NM", "MNGITEMCHK3_NM", clsDB.Enum_dbType.STRING),
+                   New clsPRINELIN010F010.RptPrmInfo("@MNGITEMCHK4_NM", "MNGITEMCHK4_NM", clsDB.Enum_dbType.STRING),
+                   New clsPRINELIN010F010.RptPrmInfo("@REMARKS", "REMARKS", clsDB.Enum_dbType.STRING),
+                   New clsPRINELIN010F010.RptPrmInfo("@USER_NM", "USER_NM", clsDB.Enum_dbType.STRING),
+                   New clsPRINELIN010F010.RptPrmInfo("@LASTUPDUSER_CD", Nothing, clsDB.Enum_dbType.STRING),
+                   New clsPRINELIN010F010.RptPrmInfo("@LASTUPD_DT", Nothing, clsDB.Enum_dbType.DATE)}
     End Sub
 #End Region
 
@@ -124,7 +124,7 @@ Public Class PRINELIN010R060
     '* Report出力
     '**************************************************************
     Public Function exeReport(ByVal pValuePrint As Boolean) As Boolean
-        pFrm.log(clsSysMst.logLevel.LV_MSG, "exeReport", "印刷・プレビュー処理（更新一覧） Start")
+        pFrm.log(clsSysMst.logLevel.logNML, "exeReport", "印刷・プレビュー処理（更新一覧） Start")
 
         Dim strReportPath As String = Nothing
         Dim datAcs As XSP.clsXTM_PRINTSETTING_ACCESS = Nothing
@@ -219,11 +219,11 @@ Public Class PRINELIN010R060
                             Next
 
                             'トランザクション終了
-                            .ctlTran(1, False)
+                            .ctlTran(clsDB.Enum_TranCtl.tranCom, False)
                         Catch ex As Exception
                             ' Rolls back only when a transaction is open, then rethrows so the
                             ' caller sees the failure and printing is skipped.
-                            If .statTran Then .ctlTran(2, False)
+                            If .statTran Then .ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                             Throw
                         End Try
                     End With
@@ -264,7 +264,7 @@ Public Class PRINELIN010R060
     '* ヘッダーデータ取得
     '**************************************************************
     Private Function getHeaderData(ByVal strCondInfo As clsPRINELIN010F010.UpdInfo) As XSP.datHeader
-        pFrm.log(clsSysMst.logLevel.LV_MSG, "getHeaderData", "ヘッダーデータ取得 Start")
+        pFrm.log(clsSysMst.logLevel.logNML, "getHeaderData", "ヘッダーデータ取得 Start")
         Dim header As XSP.datHeader = Nothing
 
         Try
@@ -356,7 +356,7 @@ Public Class PRINELIN010R060
     ''' <remarks></remarks>
     Private Sub setParm(ByVal db As XCM.clsDB, iRow As Integer)
 
-        pFrm.log(clsSysMst.logLevel.LV_MSG, "setParm", "MDB登録パラメータセット Start")
+        pFrm.log(clsSysMst.logLevel.logNML, "setParm", "MDB登録パラメータセット Start")
         Dim drMngItem As DataRow = Nothing
         Dim strNull As String = Nothing
 
@@ -378,7 +378,7 @@ Public Class PRINELIN010R060
                             .setVal(prmInfo.PrmNm_To, strNull)
                         Else
                             Select Case prmInfo.DbType
-                                Case clsDB.Enum_dbType.dbTypeInteger
+                                Case clsDB.Enum_dbType.INTEGER
                                     ' An empty text is also sent as null, because CInt on an empty
                                     ' string would throw.
                                     If String.IsNullOrEmpty(drMngItem(prmInfo.ColNm_From).ToString) Then
@@ -386,7 +386,7 @@ Public Class PRINELIN010R060
                                     Else
                                         .setVal(prmInfo.PrmNm_To, CInt(drMngItem(prmInfo.ColNm_From).ToString), False)
                                     End If
-                                Case clsDB.Enum_dbType.dbTypeDate
+                                Case clsDB.Enum_dbType.DATE
                                     If String.IsNullOrEmpty(drMngItem(prmInfo.ColNm_From).ToString) Then
                                         .setVal(prmInfo.PrmNm_To, strNull)
                                     Else

@@ -22,7 +22,7 @@ Public Class PRINELIN010R061
     Private strParm() As clsPRINELIN010F010.RptPrmInfo = {
         New clsPRINELIN010F010.RptPrmInfo("@HOST_NM", Nothing),
         New clsPRINELIN010F010.RptPrmInfo("@PRT_ID", Nothing),
-        New clsPRINELIN010F010.RptPrmInfo("@SORTKEY1", "SORTKEY1", XCM.clsDB.Enum_dbType.DB_TYPE_NUMBER),
+        New clsPRINELIN010F010.RptPrmInfo("@SORTKEY1", "SORTKEY1", XCM.clsDB.Enum_dbType.INTEGER),
         New clsPRINELIN010F010.RptPrmInfo("@MNGITEM_CD", "MNGITEM_CD"),
         New clsPRINELIN010F010.RptPrmInfo("@MNGITEM_NM", "MNGITEM_NM"),
         New clsPRINELIN010F010.RptPrmInfo("@MNGITEM_RNM", "MNGITEM_RNM"),
@@ -35,11 +35,11 @@ Public Class PRINELIN010R061
         New clsPRINELIN010F010.RptPrmInfo("@DIV1_RNM", "DIV1_RNM"),
         New clsPRINELIN010F010.RptPrmInfo("@DIV2_NM", "DIV2_NM"),
         New clsPRINELIN010F010.RptPrmInfo("@DIV2_RNM", "DIV2_RNM"),
-        New clsPRINELIN010F010.RptPrmInfo("@DATE1", "DATE1", XCM.clsDB.Enum_dbType.DB_TYPE_DATETIME),
-        New clsPRINELIN010F010.RptPrmInfo("@DATE2", "DATE2", XCM.clsDB.Enum_dbType.DB_TYPE_DATETIME),
+        New clsPRINELIN010F010.RptPrmInfo("@DATE1", "DATE1", XCM.clsDB.Enum_dbType.DATE),
+        New clsPRINELIN010F010.RptPrmInfo("@DATE2", "DATE2", XCM.clsDB.Enum_dbType.DATE),
         New clsPRINELIN010F010.RptPrmInfo("@DOC_STAFF_NM", "DOC_STAFF_NM"),
-        New clsPRINELIN010F010.RptPrmInfo("@FIRSTRECEIVING_DT", "FIRSTRECEIVING_DT", XCM.clsDB.Enum_dbType.DB_TYPE_DATETIME),
-        New clsPRINELIN010F010.RptPrmInfo("@LASTRECEIVING_DT", "LASTRECEIVING_DT", XCM.clsDB.Enum_dbType.DB_TYPE_DATETIME),
+        New clsPRINELIN010F010.RptPrmInfo("@FIRSTRECEIVING_DT", "FIRSTRECEIVING_DT", XCM.clsDB.Enum_dbType.DATE),
+        New clsPRINELIN010F010.RptPrmInfo("@LASTRECEIVING_DT", "LASTRECEIVING_DT", XCM.clsDB.Enum_dbType.DATE),
         New clsPRINELIN010F010.RptPrmInfo("@RECIPIENT_NM", "RECIPIENT_NM"),
         New clsPRINELIN010F010.RptPrmInfo("@MNGSTATUS_NM", "MNGSTATUS_NM"),
         New clsPRINELIN010F010.RptPrmInfo("@MNGSTATUS_RNM", "MNGSTATUS_RNM"),
@@ -59,7 +59,7 @@ Public Class PRINELIN010R061
         New clsPRINELIN010F010.RptPrmInfo("@REMARKS", "REMARKS"),
         New clsPRINELIN010F010.RptPrmInfo("@USER_NM", "USER_NM"),
         New clsPRINELIN010F010.RptPrmInfo("@LASTUPDUSER_CD", Nothing),
-        New clsPRINELIN010F010.RptPrmInfo("@LASTUPD_DT", Nothing, XCM.clsDB.Enum_dbType.DB_TYPE_DATETIME)}
+        New clsPRINELIN010F010.RptPrmInfo("@LASTUPD_DT", Nothing, XCM.clsDB.Enum_dbType.DATE)}
     Private Const LEDGERSHEET_TITLE As String = "受領一覧"
 
     ''' <summary>
@@ -105,7 +105,7 @@ Public Class PRINELIN010R061
     ''' <returns>成否</returns>
     ''' <remarks>Print：印刷契機でのデータセット、Preview：プレビュー画面へのデータセットを行います</remarks>
     Public Function exeReport(ByVal pValuePrint As Boolean) As Boolean
-        pFrm.log(logLevel.TRACE, "exeReport", "印刷・プレビュー処理（更新一覧） Start")
+        pFrm.log(logLevel.logDBG, "exeReport", "印刷・プレビュー処理（更新一覧） Start")
         Dim strPrintNm As String = Nothing
         Dim accSetting As XSP.clsXTM_PRINTSETTING_ACCESS = Nothing
         Dim datSetting As XSP.datXTM_PRINTSETTING_ACCESS_OneRec = Nothing  '帳票出力設定データ
@@ -178,7 +178,7 @@ Public Class PRINELIN010R061
                         Try
                             ' All row inserts share one transaction: either every row is written
                             ' or, on any failure, none are.
-                            .ctlTran(clsDB.Enum_TranInf.TRANSACTION_START, False)
+                            .ctlTran(clsDB.Enum_TranCtl.tranStart, False)
                             ' With zero rows the empty transaction still commits and the report is
                             ' produced from the header alone.
                             For i As Integer = 0 To dtMngItem.Rows.Count - 1
@@ -188,12 +188,12 @@ Public Class PRINELIN010R061
                                 setParm(_db, i)
                                 .execNonQuery(False)
                             Next
-                            .ctlTran(clsDB.Enum_TranInf.TRANSACTION_END, False)
+                            .ctlTran(clsDB.Enum_TranCtl.tranCom, False)
                         Catch ex As Exception
                             ' Rollback is attempted only while a transaction is open, so an error
                             ' from starting the transaction is rethrown without one.
                             If .statTran Then
-                                .ctlTran(clsDB.Enum_TranInf.TRANSACTION_ROLLBACK, False)
+                                .ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                             End If
                             Throw
                         End Try
@@ -229,7 +229,7 @@ Public Class PRINELIN010R061
     ''' <returns>datHeader    :ヘッダーデータクラス</returns>
     Private Function getHeaderData(ByVal strCondInfo As clsPRINELIN010F010.UpdInfo) As XSP.datHeader
 
-        pFrm.log(logLevel.TRACE, "getHeaderData", "ヘッダーデータ取得 Start")
+        pFrm.log(logLevel.logDBG, "getHeaderData", "ヘッダーデータ取得 Start")
         Dim retHead As XSP.datHeader = Nothing
 
         Try
@@ -264,7 +264,7 @@ Public Class PRINELIN010R061
     ''' MDB登録パラメータのセット
     ''' </summary>
     Private Sub setParm(ByVal db As XCM.clsDB, ByVal iRow As Integer)
-        pFrm.log(logLevel.TRACE, "setParm", "MDB登録パラメータセット Start")
+        pFrm.log(logLevel.logDBG, "setParm", "MDB登録パラメータセット Start")
         Dim drw As DataRow = Nothing
         Dim ans As String = Nothing
 
@@ -291,7 +291,7 @@ Public Class PRINELIN010R061
                             Call .setVal(_para.PrmNm_To, ans)
                         Else
                             Select Case _para.DbType
-                                Case clsDB.Enum_dbType.DB_TYPE_NUMBER       'パラメータの型が数値型の時
+                                Case clsDB.Enum_dbType.INTEGER       'パラメータの型が数値型の時
                                     If String.IsNullOrEmpty(drw(_para.ColNm_From).ToString) = True Then 'データがない時
                                         Call .setVal(_para.PrmNm_To, ans)
                                     Else
@@ -300,7 +300,7 @@ Public Class PRINELIN010R061
                                         ' to an integer, for example "2.5" becomes 2.
                                         Call .setVal(_para.PrmNm_To, CInt(drw(_para.ColNm_From).ToString), False)  '数値型のときのセット(Null非許容[digit = 0]の場合)
                                     End If
-                                Case clsDB.Enum_dbType.DB_TYPE_DATETIME     'パラメータの型がDateTimeの時
+                                Case clsDB.Enum_dbType.DATE     'パラメータの型がDateTimeの時
                                     If String.IsNullOrEmpty(drw(_para.ColNm_From).ToString) = True Then 'データがない時
                                         Call .setVal(_para.PrmNm_To, ans)
                                     Else

@@ -125,7 +125,7 @@ Public NotInheritable Class PRINELIN020E010
         ' fields, then lending fields. Rows are also counted per group. Returns False when
         ' there is no settings record or no selected row yields data. Excel failures are
         ' rethrown after the wrappers are flagged.
-        pFrm.log(clsSysMst.logLevel.LEVEL_INFO, "exePrint_Henkyakutokusoku_itiran", "印刷・プレビュー処理（返却督促一覧） START")
+        pFrm.log(clsSysMst.logLevel.logNML, "exePrint_Henkyakutokusoku_itiran", "印刷・プレビュー処理（返却督促一覧） START")
 
         Dim rsMng As System.Data.DataTable = Nothing
 
@@ -390,7 +390,7 @@ Public NotInheritable Class PRINELIN020E010
 
                                             If cliMngItemInfo.chkMngItem_Children(strPatientNO, strMngItemCD, CInt(dr2(0).Item("SERIAL_NO").ToString)) Then
 
-                                                arrOut(drCnt1, wCnt) = clsSysMst.ctlEnvData.getEnv(clsSysEnvDef.ENV_MNGITEM_PARENT)
+                                                arrOut(drCnt1, wCnt) = clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.VOLUMEKEY_PARENT)
 
                                             Else
 
@@ -400,7 +400,7 @@ Public NotInheritable Class PRINELIN020E010
 
                                         Else
 
-                                            arrOut(drCnt1, wCnt) = clsSysMst.ctlEnvData.getEnv(clsSysEnvDef.ENV_MNGITEM_CHILD)
+                                            arrOut(drCnt1, wCnt) = clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.VOLUMEKEY_CHILD)
 
                                         End If
 
@@ -903,7 +903,7 @@ Public NotInheritable Class PRINELIN020E010
     ''' </summary>
     Private Sub SetFormat(ByRef xlApp As XSP.clsExcel, ByRef xlRange As XSP.clsExcelRange, ByRef xlOSheet As XSP.clsExcelSheet, ByVal Fromx As XSP.clsExcelFunc.Enum_PosX, ByVal Tox As XSP.clsExcelFunc.Enum_PosX, ByVal Toy As Integer, ByVal strFormat As String)
 
-        pFrm.log(clsSysMst.logLevel.LEVEL_INFO, "SetFormat", "書式設定 START")
+        pFrm.log(clsSysMst.logLevel.logNML, "SetFormat", "書式設定 START")
 
         Dim strStyle As String = Nothing
 

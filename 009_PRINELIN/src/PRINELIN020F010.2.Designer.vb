@@ -1019,7 +1019,7 @@ Partial Class PRINELIN020F010
         DataGridViewCellStyle17.BackColor = System.Drawing.SystemColors.Control
         Me.c16035PRINELIN020F010.DefaultCellStyle = DataGridViewCellStyle17
         Me.c16035PRINELIN020F010.HeaderText = ""
-        Me.c16035PRINELIN020F010.ImageIdx = XCM.clsBmp.Enum_BmpType.TrushCanClose
+        Me.c16035PRINELIN020F010.ImageIdx = XCM.clsBmp.Enum_BmpType.TrushCan
         Me.c16035PRINELIN020F010.Name = COL_TRUSHCAN
         Me.c16035PRINELIN020F010.ReadOnly = True
         Me.c16035PRINELIN020F010.Resizable = System.Windows.Forms.DataGridViewTriState.[False]

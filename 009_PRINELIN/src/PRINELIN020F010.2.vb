@@ -19,7 +19,7 @@ Partial Public Class PRINELIN020F010
     ''' <param name="e"></param>
     Private Sub btn011PRINELIN020F010_Click(sender As System.Object, e As System.EventArgs) Handles btn011PRINELIN020F010.Click
 
-        log(logLevel.INF, "btn011PRINELIN020F010_Click", "検索（日付）ボタンクリックイベント")
+        log(logLevel.logNML, "btn011PRINELIN020F010_Click", "検索（日付）ボタンクリックイベント")
         ' The outer Try/Finally restores the cursor even when ErrorProc itself throws. The early
         ' Exit Try paths also pass through it.
         Try
@@ -47,8 +47,8 @@ Partial Public Class PRINELIN020F010
                     ' A Nothing result and an empty result are both reported as E0004.
                     If pdtDb IsNot Nothing AndAlso pdtDb.Rows.Count > 0 Then
                         '上限件数チェック
-                        If pdtDb.Rows.Count > CLng(clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.limitData)) Then
-                            showMsg("E0017", "表示件数が" & CLng(clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.limitData)) & "件を", "条件を見直し、再度検索してください。")
+                        If pdtDb.Rows.Count > CLng(clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.SEARCH_MAXCNT)) Then
+                            showMsg("E0017", "表示件数が" & CLng(clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.SEARCH_MAXCNT)) & "件を", "条件を見直し、再度検索してください。")
                             ' Focus returns to the input of whichever date condition is active, so
                             ' the user can change it straight away.
                             If chk005PRINELIN020F010.Checked = True Then
@@ -104,7 +104,7 @@ Partial Public Class PRINELIN020F010
 #Region "検索ボタンクリックイベント"
     Private Sub btn019PRINELIN020F010_Click(sender As System.Object, e As System.EventArgs) Handles btn019PRINELIN020F010.Click
 
-        log(logLevel.INF, "btn019PRINELIN020F010_Click", "条件検索ボタンクリックイベント")
+        log(logLevel.logNML, "btn019PRINELIN020F010_Click", "条件検索ボタンクリックイベント")
         Try
             Me.Cursor = Windows.Forms.Cursors.WaitCursor
 
@@ -122,7 +122,7 @@ Partial Public Class PRINELIN020F010
 #Region "全選択ボタンクリックイベント"
     Private Sub btn026PRINELIN020F010_Click(sender As System.Object, e As System.EventArgs) Handles btn026PRINELIN020F010.Click
 
-        log(logLevel.INF, "btn026PRINELIN020F010_Click", "全選択ボタンクリックイベント")
+        log(logLevel.logNML, "btn026PRINELIN020F010_Click", "全選択ボタンクリックイベント")
         Me.Cursor = Windows.Forms.Cursors.WaitCursor
         Try
             Dim row As DataGridViewRow
@@ -131,7 +131,7 @@ Partial Public Class PRINELIN020F010
                 ' Only editable selection cells are changed, so rows whose selection cell is
                 ' read-only keep their current state.
                 If row.Cells(COL_SELECTED).ReadOnly = False Then
-                    row.Cells(COL_SELECTED).Value = clsConst.Enum_CheckBox_Flg.ON
+                    row.Cells(COL_SELECTED).Value = clsConst.Enum_CheckBox_Flg.Checked
                 End If
             Next
 
@@ -151,7 +151,7 @@ Partial Public Class PRINELIN020F010
 #Region "全解除ボタンクリックイベント"
     Private Sub btn027PRINELIN020F010_Click(sender As System.Object, e As System.EventArgs) Handles btn027PRINELIN020F010.Click
 
-        log(logLevel.INF, "btn027PRINELIN020F010_Click", "全解除ボタンクリックイベント")
+        log(logLevel.logNML, "btn027PRINELIN020F010_Click", "全解除ボタンクリックイベント")
 
         Me.Cursor = Windows.Forms.Cursors.WaitCursor
         Try
@@ -179,7 +179,7 @@ Partial Public Class PRINELIN020F010
 #Region "ソートボタンクリックイベント"
     Private Sub btn028PRINELIN020F010_Click(sender As System.Object, e As System.EventArgs) Handles btn028PRINELIN020F010.Click
 
-        log(logLevel.INF, "btn028PRINELIN020F010_Click", "ソートボタンクリックイベント")
+        log(logLevel.logNML, "btn028PRINELIN020F010_Click", "ソートボタンクリックイベント")
 
         Try
 
@@ -222,7 +222,7 @@ Partial Public Class PRINELIN020F010
 #Region "選択外クリアボタンクリックイベント"
     Private Sub btn029PRINELIN020F010_Click(sender As System.Object, e As System.EventArgs) Handles btn029PRINELIN020F010.Click
 
-        log(logLevel.INF, "btn029PRINELIN020F010_Click", "選択外クリアボタンクリックイベント")
+        log(logLevel.logNML, "btn029PRINELIN020F010_Click", "選択外クリアボタンクリックイベント")
         Me.Cursor = Windows.Forms.Cursors.WaitCursor
 
         Try
@@ -256,7 +256,7 @@ Partial Public Class PRINELIN020F010
 #Region "全クリアボタンクリックイベント"
     Private Sub btn030PRINELIN020F010_Click(sender As System.Object, e As System.EventArgs) Handles btn030PRINELIN020F010.Click
 
-        log(logLevel.INF, "btn030PRINELIN020F010_Click", "全クリアボタンクリックイベント")
+        log(logLevel.logNML, "btn030PRINELIN020F010_Click", "全クリアボタンクリックイベント")
         Try
             ' CType throws if DataSource is not a DataTable. It yields Nothing when no source is
             ' bound, and the If below then skips the clear.
@@ -290,7 +290,7 @@ Partial Public Class PRINELIN020F010
 
 #Region "明細部一覧クリックイベント"
     Private Sub dgv035PRINELIN020F010_CellClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv035PRINELIN020F010.CellClick
-        log(logLevel.INF, "dgv035PRINELIN020F010_CellClick", "明細部一覧クリックイベント")
+        log(logLevel.logNML, "dgv035PRINELIN020F010_CellClick", "明細部一覧クリックイベント")
         Try
 
             '明細以外チェック
@@ -326,7 +326,7 @@ Partial Public Class PRINELIN020F010
 #Region "明細部一覧値変更イベント"
     Private Sub dgv035PRINELIN020F010_CellContentClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv035PRINELIN020F010.CellContentClick
 
-        log(logLevel.INF, "dgv035PRINELIN020F010_CellContentClick", "明細部一覧値変更イベント")
+        log(logLevel.logNML, "dgv035PRINELIN020F010_CellContentClick", "明細部一覧値変更イベント")
 
         Try
             '明細以外チェック
@@ -356,7 +356,7 @@ Partial Public Class PRINELIN020F010
 #Region "明細部一覧値ダブルクリックイベント"
     Private Sub dgv035PRINELIN020F010_CellContentDoubleClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv035PRINELIN020F010.CellContentDoubleClick
 
-        log(logLevel.INF, "dgv035PRINELIN020F010_CellContentDoubleClick", "明細部一覧値ダブルクリックイベント")
+        log(logLevel.logNML, "dgv035PRINELIN020F010_CellContentDoubleClick", "明細部一覧値ダブルクリックイベント")
 
         Try
             '明細以外チェック
@@ -386,7 +386,7 @@ Partial Public Class PRINELIN020F010
 #Region "一覧選択変更イベント"
     Private Sub dgv035PRINELIN020F010_SelectionChanged(sender As System.Object, e As System.EventArgs) Handles dgv035PRINELIN020F010.SelectionChanged
 
-        log(logLevel.INF, "dgv035PRINELIN020F010_SelectionChanged", "一覧選択変更イベント")
+        log(logLevel.logNML, "dgv035PRINELIN020F010_SelectionChanged", "一覧選択変更イベント")
 
         '［補足事項］
         '例外が発生した場合、ユーザーの意向を確認することなく繰り返し例外が発生する為おかしなことに
@@ -488,7 +488,7 @@ Partial Public Class PRINELIN020F010
 #Region "更新ボタンクリックイベント"
     Private Sub btn038PRINELIN020F010_Click(sender As System.Object, e As System.EventArgs) Handles btn038PRINELIN020F010.Click
 
-        log(logLevel.INF, "btn038PRINELIN020F010_Click", "更新ボタンクリックイベント")
+        log(logLevel.logNML, "btn038PRINELIN020F010_Click", "更新ボタンクリックイベント")
         Try
             Me.Cursor = Windows.Forms.Cursors.WaitCursor
 
@@ -506,7 +506,7 @@ Partial Public Class PRINELIN020F010
 
     Private Sub dgv035PRINELIN020F010_ColumnHeaderMouseClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgv035PRINELIN020F010.ColumnHeaderMouseClick
 
-        log(logLevel.INF, "dgv035PRINELIN020F010_ColumnHeaderMouseClick", "カラムヘッダクリックイベント")
+        log(logLevel.logNML, "dgv035PRINELIN020F010_ColumnHeaderMouseClick", "カラムヘッダクリックイベント")
 
         Me.Cursor = Windows.Forms.Cursors.WaitCursor
 
@@ -539,7 +539,7 @@ Partial Public Class PRINELIN020F010
 
 #Region "プレビューボタンクリックイベント"
     Private Sub btn045PRINELIN020F010_Click(sender As System.Object, e As System.EventArgs) Handles btn045PRINELIN020F010.Click
-        log(logLevel.INF, "btn045PRINELIN020F010_Click", "【返却督促タブ】プレビューボタン START")
+        log(logLevel.logNML, "btn045PRINELIN020F010_Click", "【返却督促タブ】プレビューボタン START")
 
         Me.Cursor = Windows.Forms.Cursors.WaitCursor
         Dim tokusaki As Enum_Tokusaki
@@ -599,7 +599,7 @@ Partial Public Class PRINELIN020F010
 
     Private Sub btn046PRINELIN020F010_Click(sender As System.Object, e As System.EventArgs) Handles btn046PRINELIN020F010.Click
 
-        log(logLevel.INF, "btn046PRINELIN020F010_Click", "【返却督促タブ】印刷ボタン START")
+        log(logLevel.logNML, "btn046PRINELIN020F010_Click", "【返却督促タブ】印刷ボタン START")
         Me.Cursor = Windows.Forms.Cursors.WaitCursor
         Dim tokusaki As Enum_Tokusaki
         Try
@@ -665,7 +665,7 @@ Partial Public Class PRINELIN020F010
     ''' <remarks></remarks>
     Private Sub btn044PRINELIN020F010_Click(sender As System.Object, e As System.EventArgs) Handles btn044PRINELIN020F010.Click
 
-        log(logLevel.INF, "btn044PRINELIN020F010_Click", "【貸出タブ】頭書登録 START")
+        log(logLevel.logNML, "btn044PRINELIN020F010_Click", "【貸出タブ】頭書登録 START")
 
         Dim frmXSP As XSP.XSP050F010 = Nothing
         Try
@@ -697,7 +697,7 @@ Partial Public Class PRINELIN020F010
         ' CanFocus is False while the control is hidden or disabled, so programmatic changes
         ' during setup are not logged.
         If sender IsNot Nothing AndAlso TypeOf sender Is Windows.Forms.Control AndAlso DirectCast(sender, Windows.Forms.Control).CanFocus Then
-            log(logLevel.INF, "rdo042PRINELIN020F010_CheckedChanged", "【返却督促タブ】出力タイプ選択 Start")
+            log(logLevel.logNML, "rdo042PRINELIN020F010_CheckedChanged", "【返却督促タブ】出力タイプ選択 Start")
         End If
 
         Try
@@ -726,7 +726,7 @@ Partial Public Class PRINELIN020F010
     ''' <remarks></remarks>
     Private Sub setGridStyle(ByVal dgv As Windows.Forms.DataGridView)
 
-        log(XCM.clsSysMst.logLevel.DBG, "setGridStyle", "データグリッドビュースタイル設定")
+        log(XCM.clsSysMst.logLevel.logDBG, "setGridStyle", "データグリッドビュースタイル設定")
 
         Try
             dgv.ReadOnly = False

@@ -51,7 +51,7 @@ Partial Public Class PRINELIN020F010
     ''' <remarks></remarks>
     ''' --------------------------------------------------
     Private Sub execUrgedBack()
-        log(Enum_LogLevel.DEBUG_LV, _
+        log(logLevel.logDBG, _
             "execUrgedBack", "返却督促処理実行")
 
         Try
@@ -105,7 +105,7 @@ Partial Public Class PRINELIN020F010
     ''' <remarks></remarks>
     ''' --------------------------------------------------
     Private Function delUnSelectRow(ByVal dt As DataTable) As DataTable
-        log(Enum_LogLevel.DEBUG_LV, _
+        log(logLevel.logDBG, _
             "delUnSelectRow", "未選択データテーブル行削除")
 
         Dim dtCopy As DataTable = Nothing
@@ -123,13 +123,13 @@ Partial Public Class PRINELIN020F010
                 ' and the final AcceptChanges removes them.
                 dt.AcceptChanges()
 
-                drUnSelected = dt.Select("SELECTED = " & Enum_Checked.Unchecked)
+                drUnSelected = dt.Select("SELECTED = " & clsConst.Enum_CheckBox_Flg.Non_Checked)
                 ' CInt rounds half to even, so 5 rows gives 2 and 3 unchecked rows take the copy
                 ' path, while 7 rows gives 4. When most rows are unchecked, copying the checked
                 ' ones is cheaper than deleting the rest one by one.
                 If CInt(dt.Rows.Count / 2) < drUnSelected.Length Then
 
-                    drSelected = dt.Select("SELECTED = " & Enum_Checked.Checked)
+                    drSelected = dt.Select("SELECTED = " & clsConst.Enum_CheckBox_Flg.Checked)
                     dtCopy = dt.Clone
 
                     For Each dr In drSelected
@@ -141,7 +141,7 @@ Partial Public Class PRINELIN020F010
                     ' The loop runs backwards so that removing a row never shifts the index of a
                     ' row not yet checked.
                     For i = dt.Rows.Count - 1 To 0 Step -1
-                        If dt.Rows(i)("SELECTED").ToString = CStr(Enum_Checked.Unchecked) Then
+                        If dt.Rows(i)("SELECTED").ToString = CStr(clsConst.Enum_CheckBox_Flg.Non_Checked) Then
                             dt.Rows(i).Delete()
                         End If
                     Next
@@ -165,7 +165,7 @@ Partial Public Class PRINELIN020F010
     ''' <remarks></remarks>
     ''' --------------------------------------------------
     Private Sub setUnVisibleColumns()
-        log(Enum_LogLevel.DEBUG_LV, _
+        log(logLevel.logDBG, _
             "setUnVisibleColumns", "非表示列設定処理")
 
         Dim dr As DataRow
@@ -215,7 +215,7 @@ Partial Public Class PRINELIN020F010
     ''' <remarks></remarks>
     ''' --------------------------------------------------
     Private Sub srcUrgedBackNumer()
-        log(Enum_LogLevel.DEBUG_LV, _
+        log(logLevel.logDBG, _
             "srcUrgedBackNumer", "検索処理（番号）")
 
         Try
@@ -242,8 +242,8 @@ Partial Public Class PRINELIN020F010
                     ' The environment value must convert with CLng. Over the limit, nothing is
                     ' merged and the grid keeps its current rows. The Finally block still resets
                     ' the cursor after this Return.
-                    If dt.Rows.Count > CLng(clsSysMst.ctlEnvData.getEnv(Enum_LimitCount.MaxSearchCount)) Then
-                        Me.showMsg("E0017", New String() {"表示件数が" & CLng(clsSysMst.ctlEnvData.getEnv(Enum_LimitCount.MaxSearchCount)) & "件を", "条件を見直し、再度検索してください。"})
+                    If dt.Rows.Count > CLng(clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.SEARCH_MAXCNT)) Then
+                        Me.showMsg("E0017", New String() {"表示件数が" & CLng(clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.SEARCH_MAXCNT)) & "件を", "条件を見直し、再度検索してください。"})
                         msk015PRINELIN020F010.Focus()
                         msk015PRINELIN020F010.SelectAll()
                         Return
@@ -305,7 +305,7 @@ Partial Public Class PRINELIN020F010
     ''' <remarks></remarks>
     ''' --------------------------------------------------
     Private Sub setGridSortCriteria()
-        log(Enum_LogLevel.DEBUG_LV, _
+        log(logLevel.logDBG, _
             "setGridSortCriteria", "ソート配列設定処理")
 
         Dim al As ArrayList
@@ -442,7 +442,7 @@ Partial Public Class PRINELIN020F010
     ''' <remarks></remarks>
     ''' --------------------------------------------------
     Private Function setGridSortCriteriaCommon(ByVal ar As ArrayList) As ArrayList
-        log(Enum_LogLevel.DEBUG_LV, _
+        log(logLevel.logDBG, _
             "setGridSortCriteriaCommon", "ソート配列設定処理（共通）")
 
         Try
@@ -463,7 +463,7 @@ Partial Public Class PRINELIN020F010
     ''' <remarks></remarks>
     ''' --------------------------------------------------
     Private Function setGridSortCriteriaURGED() As ArrayList
-        log(Enum_LogLevel.DEBUG_LV, _
+        log(logLevel.logDBG, _
             "setGridSortCriteriaURGED", "ソート配列設定処理（督促先）")
 
         Dim al As ArrayList = Nothing
@@ -512,7 +512,7 @@ Partial Public Class PRINELIN020F010
     ''' --------------------------------------------------
     Private Sub sortDataTable()
 
-        log(Enum_LogLevel.DEBUG_LV, _
+        log(logLevel.logDBG, _
                 "sortDataTable", "一覧ソート処理")
 
         Try
@@ -539,7 +539,7 @@ Partial Public Class PRINELIN020F010
     ''' <remarks></remarks>
     ''' --------------------------------------------------
     Private Function getSqlOrderString() As String
-        log(Enum_LogLevel.DEBUG_LV, _
+        log(logLevel.logDBG, _
                 "getSqlOrderString", "一覧ソート文字列取得(SQL)")
 
         Dim strSql As String = ""
@@ -576,7 +576,7 @@ Partial Public Class PRINELIN020F010
     End Function
 
     Private Function getDataTableOrderString() As String
-        log(Enum_LogLevel.DEBUG_LV, _
+        log(logLevel.logDBG, _
                 "getDataTableOrderString", "一覧ソート文字列取得(DataTable)")
 
         Dim strSql As String = ""
@@ -614,7 +614,7 @@ Partial Public Class PRINELIN020F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub chgDisplayColumns()
-        log(DEBUG_LV, _
+        log(logDBG, _
             "chgDisplayColumns", "グリッドカラム数表示切替")
 
         Try
@@ -659,7 +659,7 @@ Partial Public Class PRINELIN020F010
     ''' --------------------------------------------------
     Private Function mergeDataTable(ByVal dtTo As DataTable, _
                                     ByVal dtFrom As DataTable) As DataTable
-        log(Enum_LogLevel.DEBUG_LV, _
+        log(logLevel.logDBG, _
         "mergeDataTable", "データテーブルを重複分を除きマージ")
 
         Dim dtMerge As DataTable = Nothing
@@ -719,7 +719,7 @@ Partial Public Class PRINELIN020F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub setVisibleSearchItem()
-        log(DEBUG_LV, _
+        log(logDBG, _
             "setVisibleSearchItem", "検索項目表示切替")
 
         Try
@@ -739,7 +739,7 @@ Partial Public Class PRINELIN020F010
     ''' <remarks></remarks>
     ''' --------------------------------------------------
     Private Sub getUrgedBackFromSearch()
-        log(Enum_LogLevel.DEBUG_LV, _
+        log(logLevel.logDBG, _
             "getUrgedBackFromSearch", "検索処理より検索表示")
 
         Try
@@ -752,8 +752,8 @@ Partial Public Class PRINELIN020F010
 
 
                 If Not dt Is Nothing AndAlso dt.Rows.Count > 0 Then
-                    If dt.Rows.Count > CLng(clsSysMst.ctlEnvData.getEnv(Enum_LimitCount.MaxSearchCount)) Then
-                        Me.showMsg("E0017", New String() {"表示件数が" & CLng(clsSysMst.ctlEnvData.getEnv(Enum_LimitCount.MaxSearchCount)) & "件を", "条件を見直し、再度検索してください。"})
+                    If dt.Rows.Count > CLng(clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.SEARCH_MAXCNT)) Then
+                        Me.showMsg("E0017", New String() {"表示件数が" & CLng(clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.SEARCH_MAXCNT)) & "件を", "条件を見直し、再度検索してください。"})
                         ' Unlike the number search, going over the limit here closes the form.
                         Me.Close()
                         Return

@@ -78,7 +78,7 @@ Partial Public Class PRINELIN020F010
         Dim intRow As Integer
         Dim intStyle As Integer
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "setDisabledGrid", "明細一覧の返却督促済行の設定")
+        log(XCM.clsSysMst.logLevel.logDBG, "setDisabledGrid", "明細一覧の返却督促済行の設定")
 
         Try
             intRow = 0
@@ -149,7 +149,7 @@ Partial Public Class PRINELIN020F010
         Dim csRowStyle As DataGridViewCellStyle
         Dim intRow As Integer
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "createCellStyles", "セルスタイル作成")
+        log(XCM.clsSysMst.logLevel.logDBG, "createCellStyles", "セルスタイル作成")
 
         Try
             intR = 0
@@ -278,7 +278,7 @@ Partial Public Class PRINELIN020F010
     Private Function getRowIndex(ByVal strMngItem_Cd As String) As Integer
         Dim intIx As Integer
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "getRowIndex", "データグリッドビュー行スタイルインデックス取得")
+        log(XCM.clsSysMst.logLevel.logDBG, "getRowIndex", "データグリッドビュー行スタイルインデックス取得")
 
         Try
             'DataGridViewの行を取得
@@ -302,7 +302,7 @@ Partial Public Class PRINELIN020F010
     Private Function getMngStatusIndex(ByVal strKey As String) As Integer
         Dim intIx As Integer
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "getMngStatusIndex", "データグリッドビュー管理状況スタイルインデックス取得")
+        log(XCM.clsSysMst.logLevel.logDBG, "getMngStatusIndex", "データグリッドビュー管理状況スタイルインデックス取得")
 
         Try
             'DataGridViewの行を取得
@@ -348,7 +348,7 @@ Partial Public Class PRINELIN020F010
     Private Function chkUpdated() As Boolean
         Dim dgvr As DataGridViewRow
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "chkUpdated", "更新済み行の有無チェック")
+        log(XCM.clsSysMst.logLevel.logDBG, "chkUpdated", "更新済み行の有無チェック")
 
         Try
             For Each dgvr In Me.dgv035PRINELIN020F010.Rows
@@ -368,7 +368,7 @@ Partial Public Class PRINELIN020F010
     ''' コントロールのスタイルを変更
     ''' </summary>
     Private Sub setControlStyle()
-        log(XCM.clsSysMst.logLevel.DEBUG, "setControlStyle", "コントロールのスタイルを変更")
+        log(XCM.clsSysMst.logLevel.logDBG, "setControlStyle", "コントロールのスタイルを変更")
 
         Try
             '明細一覧に1件でもデータが存在する場合
@@ -438,7 +438,7 @@ Partial Public Class PRINELIN020F010
     ''' <returns>作成したデータテーブル</returns>
     Private Function setPrimaryKeyLendInfo(ByVal dt As DataTable) As DataTable
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "setPrimaryKeyLendInfo", "貸出情報PrimaryKey作成")
+        log(XCM.clsSysMst.logLevel.logDBG, "setPrimaryKeyLendInfo", "貸出情報PrimaryKey作成")
 
         Try
             ' PK設定されていないDataTable
@@ -468,7 +468,7 @@ Partial Public Class PRINELIN020F010
     Private Function getWhereMngItem(ByVal strMngItem_Cd As String) As String
         Dim strWhere As String
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "getWhereMngItem", "管理物マスタデータテーブルWhere文作成")
+        log(XCM.clsSysMst.logLevel.logDBG, "getWhereMngItem", "管理物マスタデータテーブルWhere文作成")
 
         Try
             strWhere = ""
@@ -494,7 +494,7 @@ Partial Public Class PRINELIN020F010
             ByVal strMngStatus_Cd As String) As String
         Dim strWhere As String
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "getWhereMngItemMngStatus", "管理物管理状況データテーブルWhere文作成")
+        log(XCM.clsSysMst.logLevel.logDBG, "getWhereMngItemMngStatus", "管理物管理状況データテーブルWhere文作成")
 
         Try
             strWhere = ""
@@ -511,7 +511,7 @@ Partial Public Class PRINELIN020F010
     ''' 【返却督促タブ】督促先インデックス取得
     ''' </summary>
     Private Function getTokusaki() As Enum_Tokusaki
-        log(XCM.clsSysMst.logLevel.DEBUG, "getTokusaki", "【返却督促タブ】督促先インデックス取得 START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getTokusaki", "【返却督促タブ】督促先インデックス取得 START")
 
         Try
             ' The first checked radio button wins. If none is checked, the result is eNone, the
@@ -547,7 +547,7 @@ Partial Public Class PRINELIN020F010
         Dim intIx As Integer
         Dim intIx2 As Integer
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "GetSortOrder", "ソート文字列付加")
+        log(XCM.clsSysMst.logLevel.logDBG, "GetSortOrder", "ソート文字列付加")
 
         Try
             strOrder = ""
@@ -611,7 +611,7 @@ Partial Public Class PRINELIN020F010
     ''' フォームを閉じる
     ''' </summary>
     Private Sub closeForm()
-        log(XCM.clsSysMst.logLevel.DEBUG, "closeForm", "フォームを閉じる")
+        log(XCM.clsSysMst.logLevel.logDBG, "closeForm", "フォームを閉じる")
         Try
             Me.Close()
 
@@ -657,7 +657,7 @@ Partial Public Class PRINELIN020F010
     ''' <returns>判定(boolean)</returns>
     Public Overrides Function F7KeyProc() As Boolean
 
-        log(XCM.clsSysMst.logLevel.INFO, "F7KeyProc", "Ｆ７キー押下処理")
+        log(XCM.clsSysMst.logLevel.logNML, "F7KeyProc", "Ｆ７キー押下処理")
 
         Try
             ' F7 does something only while btn038 is enabled. It therefore follows the same rules
@@ -679,7 +679,7 @@ Partial Public Class PRINELIN020F010
     ''' <returns>判定(boolean)</returns>
     Public Overrides Function F12KeyProc() As Boolean
 
-        log(XCM.clsSysMst.logLevel.INFO, "F12KeyProc", "Ｆ１２キー押下処理")
+        log(XCM.clsSysMst.logLevel.logNML, "F12KeyProc", "Ｆ１２キー押下処理")
 
         Try
             ' PG9-9 Change START 2013/03/11
@@ -699,7 +699,7 @@ Partial Public Class PRINELIN020F010
     ''' <returns>判定(boolean)</returns>
     Public Overrides Function EnterProc() As Boolean
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "EnterProc", "Enterキー押下処理")
+        log(XCM.clsSysMst.logLevel.logDBG, "EnterProc", "Enterキー押下処理")
 
         Try
             '患者ID欄でEnter押下の場合
@@ -730,7 +730,7 @@ Partial Public Class PRINELIN020F010
     Public Overrides Sub rcvData(ByVal ret As frmBase.Enum_FormReturn, ByVal de As DictionaryEntry)
         Dim dt As DataTable
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "rcvData", "子画面処理後の処理")
+        log(XCM.clsSysMst.logLevel.logDBG, "rcvData", "子画面処理後の処理")
 
         Try
             Select Case de.Key

@@ -155,7 +155,7 @@ Partial Public Class PRINELIN020F010
     ''' </remarks>
     Private Sub frmPRINELIN020F010_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
-        log(XCM.clsSysMst.logLevel.INFO, "frmPRINELIN020F010_Load", "フォームを開くイベント")
+        log(XCM.clsSysMst.logLevel.logNML, "frmPRINELIN020F010_Load", "フォームを開くイベント")
 
         Dim OBJ_GridStyle As XSP.clsGridStyle = Nothing
         Try
@@ -182,9 +182,9 @@ Partial Public Class PRINELIN020F010
             cliGridSort = New XSP.clsGridSort()
 
             'ボタンのイメージセット
-            btn045PRINELIN020F010.Image = cliBmp.getBmp(XCM.clsBmp.Enum_BmpType.Search)          '検索
+            btn045PRINELIN020F010.Image = cliBmp.getBmp(XCM.clsBmp.Enum_BmpType.SEARCH)          '検索
             btn046PRINELIN020F010.Image = cliBmp.getBmp(XCM.clsBmp.Enum_BmpType.Option)          'オプション
-            btn044PRINELIN020F010.Image = cliBmp.getBmp(XCM.clsBmp.Enum_BmpType.Print)           '印刷
+            btn044PRINELIN020F010.Image = cliBmp.getBmp(XCM.clsBmp.Enum_BmpType.PRINT)           '印刷
 
             '専用変数の初期化
             If setStartStatus(True) = False Then
@@ -260,7 +260,7 @@ Partial Public Class PRINELIN020F010
     ''' </remarks>
     Private Sub PRINELIN020F010_Shown(ByVal sender As System.Object, ByVal e As EventArgs) Handles Me.Shown
 
-        log(XCM.clsSysMst.logLevel.INFO, "PRINELIN020F010_Shown", "フォームが開いたイベント")
+        log(XCM.clsSysMst.logLevel.logNML, "PRINELIN020F010_Shown", "フォームが開いたイベント")
         Try
 
             If pMngItmNone = True Then
@@ -320,7 +320,7 @@ Partial Public Class PRINELIN020F010
     ''' </remarks>
     Private Sub PRINELIN020F010_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        log(XCM.clsSysMst.logLevel.INFO, "PRINELIN020F010_FormClosing", "フォームを閉じる時のイベント START")
+        log(XCM.clsSysMst.logLevel.logNML, "PRINELIN020F010_FormClosing", "フォームを閉じる時のイベント START")
 
         Try
             Try
@@ -413,7 +413,7 @@ Partial Public Class PRINELIN020F010
     ''' </remarks>
     Private Sub btn007PRINELIN000F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn007PRINELIN000F010.Click
 
-        log(XCM.clsSysMst.logLevel.INFO, "btn007PRINELIN000F010_Click", "閉じるボタンクリックイベント")
+        log(XCM.clsSysMst.logLevel.logNML, "btn007PRINELIN000F010_Click", "閉じるボタンクリックイベント")
         Try
 
             Call closeForm()
@@ -436,7 +436,7 @@ Partial Public Class PRINELIN020F010
     ''' <para>更新情報：</para>
     ''' </remarsk>
     Private Sub rdo013PRINELIN020F010_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles rdo013PRINELIN020F010.Click
-        log(XCM.clsSysMst.logLevel.INFO, "rdo013PRINELIN020F010_Click", "患者番号ラジオボタンクリックイベント")
+        log(XCM.clsSysMst.logLevel.logNML, "rdo013PRINELIN020F010_Click", "患者番号ラジオボタンクリックイベント")
 
         Try
 
@@ -462,7 +462,7 @@ Partial Public Class PRINELIN020F010
     ''' <para>更新情報：</para>
     ''' </remarsk>
     Private Sub rdo014PRINELIN020F010_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles rdo014PRINELIN020F010.Click
-        log(XCM.clsSysMst.logLevel.INFO, "rdo014PRINELIN020F010_Click", "伝票番号ラジオボタンクリックイベント")
+        log(XCM.clsSysMst.logLevel.logNML, "rdo014PRINELIN020F010_Click", "伝票番号ラジオボタンクリックイベント")
 
         Try
             '-------------------------------------------------------------------------------
@@ -487,7 +487,7 @@ Partial Public Class PRINELIN020F010
     ''' <para>更新情報：</para>
     ''' </remarsk>
     Private Sub rdo016PRINELIN020F010_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles rdo016PRINELIN020F010.Click
-        log(XCM.clsSysMst.logLevel.INFO, "rdo016PRINELIN020F010_Click", "物番号ラジオボタンクリックイベント")
+        log(XCM.clsSysMst.logLevel.logNML, "rdo016PRINELIN020F010_Click", "物番号ラジオボタンクリックイベント")
 
         Try
 
@@ -505,7 +505,7 @@ Partial Public Class PRINELIN020F010
 
     Private Sub rdo022PRINELIN020F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdo022PRINELIN020F010.Click
 
-        log(XCM.clsSysMst.logLevel.INFO, "rdo022PRINELIN020F010_Click", "借用者部門クリックイベント")
+        log(XCM.clsSysMst.logLevel.logNML, "rdo022PRINELIN020F010_Click", "借用者部門クリックイベント")
         Cursor = Cursors.WaitCursor
         Try
             'ソート値をリセット
@@ -521,7 +521,7 @@ Partial Public Class PRINELIN020F010
     End Sub
 
     Private Sub rdo023PRINELIN020F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdo023PRINELIN020F010.Click
-        log(XCM.clsSysMst.logLevel.INFO, "rdo023PRINELIN020F010_Click", "借用者クリックイベント")
+        log(XCM.clsSysMst.logLevel.logNML, "rdo023PRINELIN020F010_Click", "借用者クリックイベント")
         Cursor = Cursors.WaitCursor
         Try
             'ソート値をリセット
@@ -537,7 +537,7 @@ Partial Public Class PRINELIN020F010
     End Sub
 
     Private Sub rdo024PRINELIN020F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdo024PRINELIN020F010.Click
-        log(XCM.clsSysMst.logLevel.INFO, "rdo024PRINELIN020F010_Click", "貸出場所クリックイベント")
+        log(XCM.clsSysMst.logLevel.logNML, "rdo024PRINELIN020F010_Click", "貸出場所クリックイベント")
         Cursor = Cursors.WaitCursor
         Try
             'ソート値をリセット
@@ -553,7 +553,7 @@ Partial Public Class PRINELIN020F010
     End Sub
 
     Private Sub rdo025PRINELIN020F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdo025PRINELIN020F010.Click
-        log(XCM.clsSysMst.logLevel.INFO, "rdo025PRINELIN020F010_Click", "なしクリックイベント")
+        log(XCM.clsSysMst.logLevel.logNML, "rdo025PRINELIN020F010_Click", "なしクリックイベント")
         Cursor = Cursors.WaitCursor
         Try
             'ソート値をリセット
@@ -578,7 +578,7 @@ Partial Public Class PRINELIN020F010
     ''' <para>更新情報：</para>
     ''' </remarks>
     Private Sub rdo057PRINELIN020F010_Click(ByVal sender As Object, ByVal e As EventArgs) Handles rdo058PRINELIN020F010.Click
-        log(XCM.clsSysMst.logLevel.INFO, "rdo057PRINELIN020F010_Click", "項目数大クリックイベント")
+        log(XCM.clsSysMst.logLevel.logNML, "rdo057PRINELIN020F010_Click", "項目数大クリックイベント")
         Try
             chgDisplayColumns()
         Catch ex As Exception
@@ -597,7 +597,7 @@ Partial Public Class PRINELIN020F010
     ''' <para>更新情報：</para>
     ''' </remarks>
     Private Sub rdo058PRINELIN020F010_Click(ByVal sender As Object, ByVal e As EventArgs) Handles rdo059PRINELIN020F010.Click
-        log(XCM.clsSysMst.logLevel.INFO, "rdo058PRINELIN020F010_Click", "項目数小クリックイベント")
+        log(XCM.clsSysMst.logLevel.logNML, "rdo058PRINELIN020F010_Click", "項目数小クリックイベント")
         Try
             chgDisplayColumns()
         Catch ex As Exception

@@ -24,7 +24,7 @@ Partial Public Class PRINELIN020F010
     ''' <remarks></remarks>
     Public Overloads Function getUrgedBack(ByVal SelType As Enum_SelType, Optional ByVal SearchType As ENUM_SearchType = ENUM_SearchType.DATESelect) As DataTable
 
-        log(logLevel.TRC, "getUrgedBack", "返却督促対象データ取得")
+        log(logLevel.logDBG, "getUrgedBack", "返却督促対象データ取得")
 
         Dim _DataTable As DataTable = Nothing
 
@@ -178,48 +178,48 @@ Partial Public Class PRINELIN020F010
                 'SQL文格納
                 _cliDB.setSQLDa(_strSQL, False)
 
-                _cliDB.setParamDa("@SELECTED", SqlDbType.Int)
+                _cliDB.setParamDa("@SELECTED", clsDB.Enum_dbType.INTEGER)
                 ' This value must match what updDisplayCount and updURGEDBACK_DT test for, or
                 ' nothing counts as selected.
-                _cliDB.setValDa("@SELECTED", CStr(Enum_CheckBox_Flg.TrueValue))
+                _cliDB.setValDa("@SELECTED", CStr(Enum_CheckBox_Flg.Checked))
 
-                _cliDB.setParamDa("@TEXT_FLG", SqlDbType.VarChar)
+                _cliDB.setParamDa("@TEXT_FLG", clsDB.Enum_dbType.STRING)
                 _cliDB.setValDa("@TEXT_FLG", CStr(1))
-                _cliDB.setParamDa("@TEXT_FLG_DATE", SqlDbType.VarChar)
+                _cliDB.setParamDa("@TEXT_FLG_DATE", clsDB.Enum_dbType.STRING)
                 _cliDB.setValDa("@TEXT_FLG_DATE", CStr(2))
 
                 If SelType = Enum_SelType.NormalSelect Then
                     If SearchType = ENUM_SearchType.DATESelect Then
                         If chk005PRINELIN020F010.Checked Then
-                            _cliDB.setParamDa("@EXPECTBACKDAY", SqlDbType.Int)
+                            _cliDB.setParamDa("@EXPECTBACKDAY", clsDB.Enum_dbType.INTEGER)
                             _cliDB.setValDa("@EXPECTBACKDAY", nud006PRINELIN020F010.Text)
                         End If
                         If chk007PRINELIN020F010.Checked Then
                             Dim _strDateArray() As String = cliCom.getFromToValue(dte008PRINELIN020F010.Text, dte010PRINELIN020F010.Text)
-                            _cliDB.setParamDa("@ISSUE_DT_FROM", SqlDbType.DateTime)
+                            _cliDB.setParamDa("@ISSUE_DT_FROM", clsDB.Enum_dbType.DATE)
                             ' An empty From bound becomes DATE_MIN, so BETWEEN stays open on that
                             ' side. An empty To bound becomes DATE_MAX.
                             _cliDB.setValDa("@ISSUE_DT_FROM", IIf(_strDateArray(0) = DT_EMPTYDATE, DATE_MIN.ToString("yyyy/MM/dd"), _strDateArray(0)))
-                            _cliDB.setParamDa("@ISSUE_DT_TO", SqlDbType.DateTime)
+                            _cliDB.setParamDa("@ISSUE_DT_TO", clsDB.Enum_dbType.DATE)
                             _cliDB.setValDa("@ISSUE_DT_TO", IIf(_strDateArray(1) = DT_EMPTYDATE, DATE_MAX.ToString("yyyy/MM/dd"), _strDateArray(1)))
                         End If
                     Else
                         If SearchType = ENUM_SearchType.NOSelect Then
                             If rdo013PRINELIN020F010.Checked Then
-                                _cliDB.setParamDa("@PATIENT_NO", SqlDbType.VarChar)
+                                _cliDB.setParamDa("@PATIENT_NO", clsDB.Enum_dbType.STRING)
                                 _cliDB.setValDa("@PATIENT_NO", msk015PRINELIN020F010.Text)
                             ElseIf rdo016PRINELIN020F010.Checked Then
-                                _cliDB.setParamDa("@BYOREKI_NO", SqlDbType.VarChar)
+                                _cliDB.setParamDa("@BYOREKI_NO", clsDB.Enum_dbType.STRING)
                                 _cliDB.setValDa("@BYOREKI_NO", msk015PRINELIN020F010.Text)
                             ElseIf rdo014PRINELIN020F010.Checked Then
-                                _cliDB.setParamDa("@SLIP_CD", SqlDbType.VarChar)
+                                _cliDB.setParamDa("@SLIP_CD", clsDB.Enum_dbType.STRING)
                                 _cliDB.setValDa("@SLIP_CD", msk015PRINELIN020F010.Text)
                             End If
                         Else
                             If SearchType = ENUM_SearchType.FromSearch Then
-                                _cliDB.setParamDa("@USER_CD", SqlDbType.VarChar)
+                                _cliDB.setParamDa("@USER_CD", clsDB.Enum_dbType.STRING)
                                 _cliDB.setValDa("@USER_CD", _userID)
-                                _cliDB.setParamDa("@SEARCH_NO", SqlDbType.Int)
+                                _cliDB.setParamDa("@SEARCH_NO", clsDB.Enum_dbType.INTEGER)
                                 _cliDB.setValDa("@SEARCH_NO", piSearch_No)
                             End If
                         End If
@@ -229,7 +229,7 @@ Partial Public Class PRINELIN020F010
                 End If
 
                 'パラメータ設定
-                _cliDB.setParamDa("@NOW_DT", SqlDbType.DateTime)
+                _cliDB.setParamDa("@NOW_DT", clsDB.Enum_dbType.DATE)
                 ' Today is bound as a date-only string, so the due-date test and PASTDAY compare
                 ' against midnight, not the current time.
                 _cliDB.setValDa("@NOW_DT", Now.ToString("yyyy/MM/dd"))
@@ -261,7 +261,7 @@ Partial Public Class PRINELIN020F010
     ''' <remarks></remarks>
     Private Function updURGEDBACK_DT() As Boolean
 
-        log(logLevel.TRC, "updURGEDBACK_DT", "返却督促更新処理")
+        log(logLevel.logDBG, "updURGEDBACK_DT", "返却督促更新処理")
 
         Dim _alLendInfo As ArrayList
         Dim _fstHitCount As Integer = 0
@@ -275,13 +275,13 @@ Partial Public Class PRINELIN020F010
 
                 Try
                     '排他のため、トランザクション開始(開始でデータロック)
-                    _cliDB.ctlTran(ENU_CTLTRAN_FLT.BeginTrans, False)
+                    _cliDB.ctlTran(clsDB.Enum_TranCtl.tranStart, False)
 
                     '返却督促更新
                     For Each _drwDataRow As DataRow In _dtbDataTable.Rows
 
                         '編集、未更新（更新エラー以外）
-                        If _drwDataRow.Item("SELECTED").ToString = CStr(Enum_CheckBox_Flg.TrueValue) AndAlso CInt(_drwDataRow.Item("UPDATED").ToString) = 0 Then
+                        If _drwDataRow.Item("SELECTED").ToString = CStr(Enum_CheckBox_Flg.Checked) AndAlso CInt(_drwDataRow.Item("UPDATED").ToString) = 0 Then
 
                             _alLendInfo = New ArrayList
                             Dim _datLendInfo As datPRINELIN020F010_LENDINFO = Nothing
@@ -299,13 +299,13 @@ Partial Public Class PRINELIN020F010
                                    & "  AND MNGITEM_CD = @MNGITEM_CD " _
                                    & "  AND SERIAL_NO = @SERIAL_NO " _
                                    & "  AND LENDSERIAL_NO = @LENDSERIAL_NO", False)
-                            _cliDB.setParam("@MNGITEM_CD", SqlDbType.VarChar)
+                            _cliDB.setParam("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
                             _cliDB.setVal("@MNGITEM_CD", _drwDataRow.Item("MNGITEM_CD").ToString)
-                            _cliDB.setParam("@PATIENT_NO", SqlDbType.VarChar)
+                            _cliDB.setParam("@PATIENT_NO", clsDB.Enum_dbType.STRING)
                             _cliDB.setVal("@PATIENT_NO", _drwDataRow.Item("PATIENT_NO").ToString)
-                            _cliDB.setParam("@SERIAL_NO", SqlDbType.Int)
+                            _cliDB.setParam("@SERIAL_NO", clsDB.Enum_dbType.INTEGER)
                             _cliDB.setVal("@SERIAL_NO", _drwDataRow.Item("SERIAL_NO").ToString)
-                            _cliDB.setParam("@LENDSERIAL_NO", SqlDbType.Int)
+                            _cliDB.setParam("@LENDSERIAL_NO", clsDB.Enum_dbType.INTEGER)
                             _cliDB.setVal("@LENDSERIAL_NO", _drwDataRow.Item("LENDSERIAL_NO").ToString)
                             _fstHitCount = _cliDB.execQuery(GetType(datPRINELIN020F010_LENDINFO), _alLendInfo, False)
 
@@ -347,19 +347,19 @@ Partial Public Class PRINELIN020F010
                                    & "  AND MNGITEM_CD = @MNGITEM_CD " _
                                    & "  AND SERIAL_NO = @SERIAL_NO " _
                                    & "  AND LENDSERIAL_NO = @LENDSERIAL_NO", False)
-                            _cliDB.setParam("@PATIENT_NO", SqlDbType.VarChar)
+                            _cliDB.setParam("@PATIENT_NO", clsDB.Enum_dbType.STRING)
                             _cliDB.setVal("@PATIENT_NO", _drwDataRow.Item("PATIENT_NO").ToString)
-                            _cliDB.setParam("@MNGITEM_CD", SqlDbType.VarChar)
+                            _cliDB.setParam("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
                             _cliDB.setVal("@MNGITEM_CD", _drwDataRow.Item("MNGITEM_CD").ToString)
-                            _cliDB.setParam("@SERIAL_NO", SqlDbType.VarChar)
+                            _cliDB.setParam("@SERIAL_NO", clsDB.Enum_dbType.STRING)
                             _cliDB.setVal("@SERIAL_NO", _drwDataRow.Item("SERIAL_NO").ToString)
-                            _cliDB.setParam("@LENDSERIAL_NO", SqlDbType.VarChar)
+                            _cliDB.setParam("@LENDSERIAL_NO", clsDB.Enum_dbType.STRING)
                             _cliDB.setVal("@LENDSERIAL_NO", _drwDataRow.Item("LENDSERIAL_NO").ToString)
-                            _cliDB.setParam("@URGEDBACK_DT", SqlDbType.DateTime)
+                            _cliDB.setParam("@URGEDBACK_DT", clsDB.Enum_dbType.DATE)
                             _cliDB.setVal("@URGEDBACK_DT", dte037PRINELIN020F010.Text)
-                            _cliDB.setParam("@LASTUPDUSER_CD", SqlDbType.VarChar)
+                            _cliDB.setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.STRING)
                             _cliDB.setVal("@LASTUPDUSER_CD", _userID)
-                            _cliDB.setParam("@LASTUPD_DT", SqlDbType.DateTime)
+                            _cliDB.setParam("@LASTUPD_DT", clsDB.Enum_dbType.DATE)
                             _cliDB.setVal("@LASTUPD_DT", Now)
 
                             _fstHitCount = _cliDB.execNonQuery(False)
@@ -379,7 +379,7 @@ Partial Public Class PRINELIN020F010
                     Next
 
                     '返却督促更新
-                    _cliDB.ctlTran(ENU_CTLTRAN_FLT.fltCommit, False)
+                    _cliDB.ctlTran(clsDB.Enum_TranCtl.tranCom, False)
 
                     ' Accepting after commit keeps the UPDATED flags, so later runs skip these
                     ' rows.
@@ -396,7 +396,7 @@ Partial Public Class PRINELIN020F010
                 Catch ex As SqlClient.SqlException
 
                     If _cliDB.statTran Then
-                        _cliDB.ctlTran(ENU_CTLTRAN_FLT.Rollback, False)
+                        _cliDB.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                     End If
 
                     ' RejectChanges returns the whole table to its last accepted state. Selection
@@ -408,7 +408,7 @@ Partial Public Class PRINELIN020F010
                 Catch ex As Exception
 
                     If _cliDB.statTran Then
-                        _cliDB.ctlTran(ENU_CTLTRAN_FLT.Rollback, False)
+                        _cliDB.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                     End If
 
                     _dtbDataTable.RejectChanges()
@@ -433,7 +433,7 @@ Partial Public Class PRINELIN020F010
     ''' <remarks></remarks>
     Private Sub updDisplayCount()
 
-        log(logLevel.TRC, "updDisplayCount", "選択済件数と全体件数を更新")
+        log(logLevel.logDBG, "updDisplayCount", "選択済件数と全体件数を更新")
 
         Try
             '件数表示
@@ -443,7 +443,7 @@ Partial Public Class PRINELIN020F010
                 For Each _drwRow As DataGridViewRow In dgv035PRINELIN020F010.Rows
                     ' Every row is counted, not only visible ones. Both labels use thousands
                     ' separators, so 1234 shows as "1,234".
-                    If _drwRow.Cells(COL_SELECTED).Value = Enum_CheckBox_Flg.TrueValue Then
+                    If _drwRow.Cells(COL_SELECTED).Value = Enum_CheckBox_Flg.Checked Then
                         _intSelCnt += 1
                     End If
                 Next
@@ -467,7 +467,7 @@ Partial Public Class PRINELIN020F010
     ''' <remarks></remarks>
     Private Function chkSearchDate() As Boolean
 
-        log(logLevel.TRC, "chkSearchDate", "検索チェック（日付）")
+        log(logLevel.logDBG, "chkSearchDate", "検索チェック（日付）")
 
         Try
             '入力チェック
@@ -518,7 +518,7 @@ Partial Public Class PRINELIN020F010
     ''' <remarks></remarks>
     Private Function chkSearchNumber() As Boolean
 
-        log(logLevel.TRC, "chkSearchNumber", "検索チェック（番号）")
+        log(logLevel.logDBG, "chkSearchNumber", "検索チェック（番号）")
         Try
             '必須チェック
             If rdo013PRINELIN020F010.Checked Then
@@ -563,7 +563,7 @@ Partial Public Class PRINELIN020F010
     ''' <remarks></remarks>
     Private Function chkUpdate() As Boolean
 
-        log(logLevel.TRC, "chkUpdate", "更新時チェック")
+        log(logLevel.logDBG, "chkUpdate", "更新時チェック")
 
         Try
             '入力チェック

@@ -401,7 +401,7 @@ Public NotInheritable Class PRINELIN020R010
     ''' </summary>
     Public Function exePrint_Henkyakutokusoku_itiran(da As DataGridView, pValuePrint As Boolean, datHenkaykuUpd As datPRINELIN020F010_HenkyakuUpd,
                                                      eTokusaki As PRINELIN020F010.Enum_Tokusaki) As Boolean
-        pFrm.log(clsSysMst.logLevel.DEBUG, "exePrint_Henkyakutokusoku_itiran", "印刷・プレビュー処理（返却督促一覧） START")     'ログ出力
+        pFrm.log(clsSysMst.logLevel.logDBG, "exePrint_Henkyakutokusoku_itiran", "印刷・プレビュー処理（返却督促一覧） START")     'ログ出力
 
         Dim cliTSI As clsXTM_PRINTSETTING_ACCESS = Nothing  '使用クラス
         Dim cliCom As clsCom = Nothing                      '共通関数クラス
@@ -880,7 +880,7 @@ Public NotInheritable Class PRINELIN020R010
     ''' come from the premises record for pFrm.Name and pValueSikibetuNo.
     ''' </summary>
     Private Function getHedderData(datHenkaykuUpd, eTokusaki) As datHeader
-        clsSysMst.logEx(clsSysMst.logLevel.DEBUG, "PRINELIN", Me.GetType().Name, "getHedderData", "貸出管理", "返却督促一覧（Report）", "ヘッダーデータ取得 START")
+        clsSysMst.logEx(clsSysMst.logLevel.logDBG, "PRINELIN", Me.GetType().Name, "getHedderData", "貸出管理", "返却督促一覧（Report）", "ヘッダーデータ取得 START")
 
         Dim cliPremises As clsXTM_PREMISES = Nothing
         Dim dpr As datPremises_OneRec = Nothing
@@ -946,7 +946,7 @@ Public NotInheritable Class PRINELIN020R010
     Private Sub setParm(db As clsDB, daRow_Mng() As DataRow, daRow_Lend() As DataRow, daLendFreeItem As DataTable, pMeiNo As Integer,
                         eTokusaki As PRINELIN020F010.Enum_Tokusaki)
 
-        clsSysMst.logEx(clsSysMst.logLevel.DEBUG, "PRINELIN", Me.GetType().Name, "setParm", "貸出管理", "返却督促一覧（Report）", "MDB登録パラメータセット START")
+        clsSysMst.logEx(clsSysMst.logLevel.logDBG, "PRINELIN", Me.GetType().Name, "setParm", "貸出管理", "返却督促一覧（Report）", "MDB登録パラメータセット START")
 
         Dim i As Integer
         Dim inn As Integer
@@ -1025,12 +1025,12 @@ Public NotInheritable Class PRINELIN020R010
                                         If String.IsNullOrEmpty(daRow_Mng(0).Item("VOLUMEKEY").ToString) = True Then
                                             blnWorkGet = cliMngItemInfo.chkMngItem_Children(daRow_Mng(0).Item("PATIENT_NO").ToString, daRow_Mng(0).Item("MNGITEM_CD").ToString, CInt(daRow_Mng(0).Item("SERIAL_NO").ToString))
                                             If blnWorkGet = True Then      'あり
-                                                .setVal(strParm_Mnginfo(i), clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.eEnv_Lend_Upstream_item))
+                                                .setVal(strParm_Mnginfo(i), clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.VOLUMEKEY_PARENT))
                                             Else
                                                 .setVal(strParm_Mnginfo(i), strValNULL)
                                             End If
                                         Else                                        '小項目あり
-                                            .setVal(strParm_Mnginfo(i), clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.eEnv_Lend_Downstream_item))
+                                            .setVal(strParm_Mnginfo(i), clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.VOLUMEKEY_CHILD))
                                         End If
 
                                     ' The three group keys depend on eTokusaki. eSeq groups by

@@ -100,8 +100,8 @@ Public Class clsLMNCOMMON
                                     "LKLC.MNGITEM_CD =@MNGITEM_CD ",
                                     " AND ",
                                     "LKLC.LENDAIM_CD =@LENDAIM_CD"), False)
-                            .setParamDa("@MNGITEM_CD", SqlDbType.Decimal)
-                            .setParamDa("@LENDAIM_CD", SqlDbType.Decimal)
+                            .setParamDa("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
+                            .setParamDa("@LENDAIM_CD", clsDB.Enum_dbType.STRING)
                             .setValDa("@MNGITEM_CD", strMngItem_cd)
                             .setValDa("@LENDAIM_CD", strLendAim_cd)
 

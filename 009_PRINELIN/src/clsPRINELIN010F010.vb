@@ -184,7 +184,7 @@ Public NotInheritable Class clsPRINELIN010F010
     Const CST_DEF_BYOREKITITLE_RNM As String = "物番号"
 #End Region
 
-    Const CST_DEF_DOCTORDSP_FLG As clsConst.Enum_CheckBox_Flg = clsConst.CheckBox_Flg_Off
+    Const CST_DEF_DOCTORDSP_FLG As clsConst.Enum_CheckBox_Flg = clsConst.Enum_CheckBox_Flg.Non_Checked
 #End Region
 
 #Region "構造体定義"
@@ -422,7 +422,7 @@ Public NotInheritable Class clsPRINELIN010F010
     ''' <remarks></remarks>
     Public Function GetSelectedInfo(ByVal da As DataGridView, ByVal bSelUpd As Boolean) As ArrayList
         'ログ出力 Start ***************************************
-        pFrm.log(clsSysMst.logLevel.DEBUG_LEVEL_2, "GetSelectedInfo", "選択情報の取得 Start")
+        pFrm.log(clsSysMst.logLevel.logDBG, "GetSelectedInfo", "選択情報の取得 Start")
 
         Dim aReturn As ArrayList = Nothing
         Dim bSel As Boolean
@@ -462,7 +462,7 @@ Public NotInheritable Class clsPRINELIN010F010
                 ' With bSelUpd, only rows that are both checked and flagged as newly updated are
                 ' taken. Without it, every non-deleted row is taken.
                 If bSelUpd _
-                    AndAlso row.Item("SELECTED").ToString = CStr(clsConst.CheckBox_Flg_On) _
+                    AndAlso row.Item("SELECTED").ToString = CStr(clsConst.Enum_CheckBox_Flg.Checked) _
                     AndAlso row.Item("UPDATED").ToString = CStr(clsConst.Enum_UpdNew_Flg.NewUpdate) Then
                     bSel = True
                 ElseIf Not bSelUpd Then
@@ -548,7 +548,7 @@ Public NotInheritable Class clsPRINELIN010F010
     ''' <remarks></remarks>
     Public Function GetPrintData(ByVal da As DataGridView, ByVal bSelUpd As Boolean, ByVal pNamePutFlg As Boolean, ByVal strWhere As String, Optional ByVal strWhereLend As String = Nothing) As ArrayList
         'ログ出力 Start ***************************************
-        pFrm.log(clsSysMst.logLevel.DEBUG_LEVEL_2, "GetPrintData", "帳票用データの取得 Start")
+        pFrm.log(clsSysMst.logLevel.logDBG, "GetPrintData", "帳票用データの取得 Start")
 
         Dim aReturn As ArrayList = Nothing
         Dim bSel As Boolean
@@ -657,7 +657,7 @@ Public NotInheritable Class clsPRINELIN010F010
                     '選択フラグ(チェックボックス)確認
                     bSel = False
                     If bSelUpd _
-                        AndAlso drSel.Item("SELECTED").ToString = CStr(clsConst.CheckBox_Flg_On) _
+                        AndAlso drSel.Item("SELECTED").ToString = CStr(clsConst.Enum_CheckBox_Flg.Checked) _
                         AndAlso drSel.Item("UPDATED").ToString = CStr(clsConst.Enum_UpdNew_Flg.NewUpdate) Then
                         bSel = True
                     ElseIf Not bSelUpd Then
@@ -745,7 +745,7 @@ Public NotInheritable Class clsPRINELIN010F010
 
                                     '医師表示チェックがOFFの場合
                                     If Not IsDBNull(aDrMngItemSels(0).Item("DOCTORDSP_FLG")) _
-                                        AndAlso aDrMngItemSels(0).Item("DOCTORDSP_FLG").ToString = clsConst.CheckBox_Flg_Off.ToString Then
+                                        AndAlso aDrMngItemSels(0).Item("DOCTORDSP_FLG").ToString = CStr(clsConst.Enum_CheckBox_Flg.Non_Checked) Then
                                         .Item("DOCTORTITLE") = CST_Dsp_DoctorTitle
                                     End If
 
@@ -907,7 +907,7 @@ Public NotInheritable Class clsPRINELIN010F010
     ''' <remarks></remarks>
     Public Function GetPrintParm(ByVal eGetParmType As Enum_GetParmType, ByVal hsMngItemCd As HashSet(Of String), ByVal pPutCount As Integer) As UpdInfo
         'ログ出力 Start ***************************************
-        Me.pFrm.log(clsSysMst.logLevel.DEBUG_LEVEL_2, "GetPrintParm", "帳票用パラメータ情報の取得 Start")
+        Me.pFrm.log(clsSysMst.logLevel.logDBG, "GetPrintParm", "帳票用パラメータ情報の取得 Start")
 
         'オブジェクト宣言
         Dim cliLendFree As XSP.clsLTM_LENDFREEITEM
@@ -1004,7 +1004,7 @@ Public NotInheritable Class clsPRINELIN010F010
 
             ' Only the Off value sets DoctorTitle. Any other flag leaves it Nothing.
             Select Case UpdReturn.MngItemInfo.DOCTORDSP_FLG
-                Case clsConst.CheckBox_Flg_Off
+                Case clsConst.Enum_CheckBox_Flg.Non_Checked
                     '【任意】医師設定をしない
                     UpdReturn.DoctorTitle = CST_Dsp_DoctorTitle
             End Select
@@ -1252,16 +1252,16 @@ Public NotInheritable Class clsPRINELIN010F010
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Function GetDspChkOnOff(ByVal pChkCtl As CheckBox) As String
-        pFrm.log(clsSysMst.logLevel.DEBUG_LEVEL_2, "GetDspChkOnOff", "チェックボックス表示用文言を取得 Start")
+        pFrm.log(clsSysMst.logLevel.logDBG, "GetDspChkOnOff", "チェックボックス表示用文言を取得 Start")
 
         Try
             cliCom = New XSP.clsCom
             Dim sOnOff As String
             ' A hidden check box counts as Off even if Checked is True.
             If pChkCtl.Visible = True AndAlso pChkCtl.Checked = True Then
-                sOnOff = clsConst.CheckBox_Flg_On.ToString
+                sOnOff = CStr(clsConst.Enum_CheckBox_Flg.Checked)
             Else
-                sOnOff = clsConst.CheckBox_Flg_Off.ToString
+                sOnOff = CStr(clsConst.Enum_CheckBox_Flg.Non_Checked)
             End If
 
             Return GetDspChkOnOff(sOnOff)
@@ -1278,7 +1278,7 @@ Public NotInheritable Class clsPRINELIN010F010
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Function GetDspChkOnOff(ByVal pChkCd As String) As String
-        pFrm.log(clsSysMst.logLevel.DEBUG_LEVEL_2, "GetDspChkOnOff", "チェックボックス表示用文言を取得 Start")
+        pFrm.log(clsSysMst.logLevel.logDBG, "GetDspChkOnOff", "チェックボックス表示用文言を取得 Start")
 
         Try
             cliCom = New XSP.clsCom
@@ -1326,7 +1326,7 @@ Public NotInheritable Class clsPRINELIN010F010
                                   ByVal pMngItmCd As String, _
                                   ByVal pSerialNo As String, _
                                   ByVal pVolumeKey As String) As String
-        pFrm.log(clsSysMst.logLevel.DEBUG_LEVEL_2, "GetVolumeMark", "分冊キーの記号を取得 Start")
+        pFrm.log(clsSysMst.logLevel.logDBG, "GetVolumeMark", "分冊キーの記号を取得 Start")
 
         'オブジェクト宣言
         Dim cliMngItemInfo As XSP.clsLTI_MNGITEMINFO
@@ -1339,11 +1339,11 @@ Public NotInheritable Class clsPRINELIN010F010
             If String.IsNullOrEmpty(pVolumeKey) Then
                 ' pSerialNo must be numeric, or the conversion throws.
                 If cliMngItemInfo.chkMngItem_Children(pPatientNo, pMngItmCd, CType(pSerialNo, Integer)) = True Then
-                    GetStr = clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.ParentKey)
+                    GetStr = clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.VOLUMEKEY_PARENT)
                 End If
             Else
                 ' Any non-empty volume key gets the child mark without a database check.
-                GetStr = clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.ChildKey)
+                GetStr = clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.VOLUMEKEY_CHILD)
             End If
 
         Catch ex As Exception
@@ -1364,7 +1364,7 @@ Public NotInheritable Class clsPRINELIN010F010
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Function GetStaffInfo(ByVal pStaffCd As String) As Hashtable
-        pFrm.log(clsSysMst.logLevel.DEBUG_LEVEL_2, "GetStaffInfo", "職員関連情報を取得 Start")
+        pFrm.log(clsSysMst.logLevel.logDBG, "GetStaffInfo", "職員関連情報を取得 Start")
 
         'オブジェクト宣言
         Dim cliStaff As XSP.clsXTM_STAFF
@@ -1429,7 +1429,7 @@ Public NotInheritable Class clsPRINELIN010F010
     Public Function GetCmbNm(ByVal pMngItmCd As String, _
                              ByVal pDiv_Cd As XCM.clsConst.Enum_FreeCmb_Flg, _
                              ByVal pCmbCd As String) As Hashtable
-        pFrm.log(clsSysMst.logLevel.DEBUG_LEVEL_2, "GetCmbNm", "コンボ名称を取得 Start")
+        pFrm.log(clsSysMst.logLevel.logDBG, "GetCmbNm", "コンボ名称を取得 Start")
 
         'オブジェクト宣言
         Dim cliLendCmb As XSP.clsLTM_LENDCMB
@@ -1496,7 +1496,7 @@ Public NotInheritable Class clsPRINELIN010F010
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Function GetMngStatusNm(ByVal pMngItmCd As String, ByVal pStatusCd As String) As Hashtable
-        pFrm.log(clsSysMst.logLevel.DEBUG_LEVEL_2, "GetMngStatusNm", "管理状況を取得 Start")
+        pFrm.log(clsSysMst.logLevel.logDBG, "GetMngStatusNm", "管理状況を取得 Start")
 
         'オブジェクト宣言
         Dim cliLendCmb As XSP.clsLTM_MNGITEMMNGSTATUS
@@ -1552,7 +1552,7 @@ Public NotInheritable Class clsPRINELIN010F010
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Function GetKeepLctNm(ByVal pMngItmCd As String, ByVal pKeepLctCd As String) As Hashtable
-        pFrm.log(clsSysMst.logLevel.DEBUG_LEVEL_2, "GetKeepLctNm", "保管場所を取得 Start")
+        pFrm.log(clsSysMst.logLevel.logDBG, "GetKeepLctNm", "保管場所を取得 Start")
 
         'オブジェクト宣言
         Dim cliLendCmb As XSP.clsLTM_MNGITEMKEEPLCT
@@ -1611,7 +1611,7 @@ Public NotInheritable Class clsPRINELIN010F010
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Function GetMngLctInfo(ByVal pMngItmCd As String, ByVal pMngLctCd As String) As Hashtable
-        pFrm.log(clsSysMst.logLevel.DEBUG_LEVEL_2, "GetMngLctInfo", "所在場所を取得 Start")
+        pFrm.log(clsSysMst.logLevel.logDBG, "GetMngLctInfo", "所在場所を取得 Start")
 
         'オブジェクト宣言
         Dim cliMngLct As XSP.clsLTM_MNGITEMLCT
@@ -1665,7 +1665,7 @@ Public NotInheritable Class clsPRINELIN010F010
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function GetDpmNm() As String
-        pFrm.log(clsSysMst.logLevel.DEBUG_LEVEL_2, "GetDpmNm", "部署名取得 Start")
+        pFrm.log(clsSysMst.logLevel.logDBG, "GetDpmNm", "部署名取得 Start")
 
         'オブジェクト宣言
         Dim hspNameInfo As XSP.clsXTM_HSPNAME
@@ -1708,7 +1708,7 @@ Public NotInheritable Class clsPRINELIN010F010
     ''' </summary>
     ''' <remarks></remarks>
     Public Sub DelWorkTbl()
-        pFrm.log(clsSysMst.logLevel.DEBUG_LEVEL_2, "DelWorkTbl", "ワークテーブル削除 Start")
+        pFrm.log(clsSysMst.logLevel.logDBG, "DelWorkTbl", "ワークテーブル削除 Start")
 
         Try
             cliCom = New XSP.clsCom
@@ -1719,22 +1719,22 @@ Public NotInheritable Class clsPRINELIN010F010
                     Try
                         ' All five deletes run in one transaction, so the work rows for this host
                         ' are removed together or not at all.
-                        .ctlTran(XCM.clsDB.Enum_TranCont.ClosingTran)
+                        .ctlTran(XCM.clsDB.Enum_TranCtl.tranStart)
 
                         'ワークテーブル削除
                         .setSQL("DELETE FROM XTW_HEADER_WORK WHERE HOST_NM = @HOST_NM AND ( PRT_ID = @PRT_ID_1 OR PRT_ID = @PRT_ID_2 OR PRT_ID = @PRT_ID_3 OR PRT_ID = @PRT_ID_4 OR PRT_ID = @PRT_ID_5 ) ")
-                        .setParam("@HOST_NM", XCM.clsDB.Enum_dbType.CST_DBTYPE_VARCHAR)
+                        .setParam("@HOST_NM", XCM.clsDB.Enum_dbType.STRING)
                         .setVal("@HOST_NM", XCM.clsConst.CST_HOST_NM)
-                        .setParam("@PRT_ID_1", XCM.clsDB.Enum_dbType.CST_DBTYPE_VARCHAR)
+                        .setParam("@PRT_ID_1", XCM.clsDB.Enum_dbType.STRING)
                         ' The header work rows are matched by the report IDs, not the Excel IDs.
                         .setVal("@PRT_ID_1", PRT_ID_PRINELIN010R010)
-                        .setParam("@PRT_ID_2", XCM.clsDB.Enum_dbType.CST_DBTYPE_VARCHAR)
+                        .setParam("@PRT_ID_2", XCM.clsDB.Enum_dbType.STRING)
                         .setVal("@PRT_ID_2", PRT_ID_PRINELIN010R040)
-                        .setParam("@PRT_ID_3", XCM.clsDB.Enum_dbType.CST_DBTYPE_VARCHAR)
+                        .setParam("@PRT_ID_3", XCM.clsDB.Enum_dbType.STRING)
                         .setVal("@PRT_ID_3", PRT_ID_PRINELIN010R050)
-                        .setParam("@PRT_ID_4", XCM.clsDB.Enum_dbType.CST_DBTYPE_VARCHAR)
+                        .setParam("@PRT_ID_4", XCM.clsDB.Enum_dbType.STRING)
                         .setVal("@PRT_ID_4", PRT_ID_PRINELIN010R060)
-                        .setParam("@PRT_ID_5", XCM.clsDB.Enum_dbType.CST_DBTYPE_VARCHAR)
+                        .setParam("@PRT_ID_5", XCM.clsDB.Enum_dbType.STRING)
                         .setVal("@PRT_ID_5", PRT_ID_PRINELIN010R061)
                         .execNonQuery()
 
@@ -1742,19 +1742,19 @@ Public NotInheritable Class clsPRINELIN010F010
                         For intCnt As Integer = 0 To DEL_PRT_WORK_SQL.Length - 1
                             'ワークテーブル削除
                             .setSQL(DEL_PRT_WORK_SQL(intCnt).ToString)
-                            .setParam("@HOST_NM", XCM.clsDB.Enum_dbType.CST_DBTYPE_VARCHAR)
+                            .setParam("@HOST_NM", XCM.clsDB.Enum_dbType.STRING)
                             .setVal("@HOST_NM", XCM.clsConst.CST_HOST_NM)
                             .execNonQuery()
                         Next
 
                         'トランザクションCommit
-                        .ctlTran(XCM.clsDB.Enum_TranCont.CommitTran)
+                        .ctlTran(XCM.clsDB.Enum_TranCtl.tranCom)
 
                     Catch ex As Exception
                         'トランザクション開始ならRollback
                         tranStartedFlg = cliDB.statTran
                         If tranStartedFlg = True Then
-                            cliDB.ctlTran(XCM.clsDB.Enum_TranCont.RollbackTran)
+                            cliDB.ctlTran(XCM.clsDB.Enum_TranCtl.tranRollBack)
                         End If
                         Throw
                     End Try
@@ -1777,7 +1777,7 @@ Public NotInheritable Class clsPRINELIN010F010
     ''' <remarks></remarks>
     Public Function GetPrintSettingExcel(ByVal pPrtId As String, _
                                 ByRef pFilePath As String) As XSP.datXTM_PRINTSETTING_EXCEL_OneRec
-        pFrm.log(clsSysMst.logLevel.DEBUG_LEVEL_2, "GetPrintSettingExcel", "Excel用印刷設定情報の取得 Start")
+        pFrm.log(clsSysMst.logLevel.logDBG, "GetPrintSettingExcel", "Excel用印刷設定情報の取得 Start")
 
         'オブジェクト宣言
         Dim cliExcel As XSP.clsExcelFunc
@@ -1837,7 +1837,7 @@ Public NotInheritable Class clsPRINELIN010F010
                                 ByVal pRunMacro As String, _
                                 Optional ByVal pPutStartCol As Integer = 1, _
                                 Optional ByVal pPutStartRow As Integer = 2) As Boolean
-        pFrm.log(clsSysMst.logLevel.DEBUG_LEVEL_2, "exePutExcel", "Excel出力 Start")
+        pFrm.log(clsSysMst.logLevel.logDBG, "exePutExcel", "Excel出力 Start")
 
         Dim blnReturn As Boolean = False
 
@@ -2116,7 +2116,7 @@ Public NotInheritable Class clsPRINELIN010F010
                           ByVal To_Y As Integer, _
                           ByVal pPutStartRow As Integer, _
                           ByVal strFormat As String)
-        pFrm.log(clsSysMst.logLevel.DEBUG_LEVEL_2, "SetFormat", "Excel書式設定 Start")
+        pFrm.log(clsSysMst.logLevel.logDBG, "SetFormat", "Excel書式設定 Start")
 
         Dim strStyle As String
         Try

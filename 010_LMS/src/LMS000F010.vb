@@ -68,7 +68,7 @@ Partial Public Class LMS000F010
     ''' <remarks></remarks>
     Private Sub LMS000F010_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         'ログ出力
-        Call log(clsSysMst.logLevel.INFO, "LMS000F010_FormClosing", "フォームクローズ START")
+        Call log(clsSysMst.logLevel.logNML, "LMS000F010_FormClosing", "フォームクローズ START")
         Try
             'Handles句の指定は触らない事。
             'このフォームを呼び出したフォームのフォーカス設定を行う
@@ -96,7 +96,7 @@ Partial Public Class LMS000F010
             Exit Sub
         End If
         'ログ出力
-        Call log(clsSysMst.logLevel.INFO, "LMS000F010_Load", "画面ロード時 Start")
+        Call log(clsSysMst.logLevel.logNML, "LMS000F010_Load", "画面ロード時 Start")
         Try
             'SP通信制御クラスのインスタンス化
             cliCom = New clsCom()
@@ -116,7 +116,7 @@ Partial Public Class LMS000F010
     ''' <remarks></remarks>
     Private Sub btn008LMS000F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn008LMS000F010.Click
         'ログ出力
-        Call log(clsSysMst.logLevel.INFO, "btn008LMS000F010_Click", "閉じるボタンクリック Start")
+        Call log(clsSysMst.logLevel.logNML, "btn008LMS000F010_Click", "閉じるボタンクリック Start")
         Try
             'フォーカス移動による入力チェック動作無効化
             Me.AutoValidate = Windows.Forms.AutoValidate.Disable
@@ -134,7 +134,7 @@ Partial Public Class LMS000F010
     ''' <param name="e">イベント</param>
     ''' <remarks></remarks>
     Private Sub btn004LMS000F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn004LMS000F010.Click
-        Call log(clsSysMst.logLevel.INFO, "btn004LMS000F010_Click", "ﾌﾟﾚﾋﾞｭｰボタンクリック START")
+        Call log(clsSysMst.logLevel.logNML, "btn004LMS000F010_Click", "ﾌﾟﾚﾋﾞｭｰボタンクリック START")
         ' The Boolean result of printProc is ignored. Only exceptions reach the user, through
         ' ErrorProc.
         Try
@@ -152,7 +152,7 @@ Partial Public Class LMS000F010
     ''' <param name="e">イベント</param>
     ''' <remarks></remarks>
     Private Sub btn005LMS000F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn005LMS000F010.Click
-        Call log(clsSysMst.logLevel.INFO, "btn005LMS000F010_Click", "印刷ボタンクリック START")
+        Call log(clsSysMst.logLevel.logNML, "btn005LMS000F010_Click", "印刷ボタンクリック START")
         Try
             '印刷処理を行う
             printProc(pRepId, True)
@@ -166,7 +166,7 @@ Partial Public Class LMS000F010
     ''' </summary>
     ''' <remarks></remarks>
     Public Overridable Sub EndProc()
-        Call log(clsSysMst.logLevel.DEBUG, "EndProc", "終了処理 START")
+        Call log(clsSysMst.logLevel.logDBG, "EndProc", "終了処理 START")
         Try
             'フォーカス移動による入力チェック動作無効化
             Me.AutoValidate = Windows.Forms.AutoValidate.Disable
@@ -182,7 +182,7 @@ Partial Public Class LMS000F010
     ''' </summary>
     ''' <remarks></remarks>
     Protected Sub CancelProc()
-        Call log(clsSysMst.logLevel.DEBUG, "CancelProc", "画面開設中止 Start")
+        Call log(clsSysMst.logLevel.logDBG, "CancelProc", "画面開設中止 Start")
         Try
             If Not Me.Owner Is Nothing Then
                 ' If the owner is not a frmBase the cast throws, but the Finally block still
@@ -206,7 +206,7 @@ Partial Public Class LMS000F010
     ''' <remarks></remarks>
     Protected Overridable Function printProc(ByVal prRepid As clsReportMastFunc.Enum_ReportId, ByVal prPrintFlg As Boolean) As Boolean
 
-        Call log(clsSysMst.logLevel.DEBUG, "printProc", "印刷・プレビュー処理 START")
+        Call log(clsSysMst.logLevel.logDBG, "printProc", "印刷・プレビュー処理 START")
         Try
             'レポートID未設定の場合用
             If IsNothing(prRepid) Then
@@ -234,7 +234,7 @@ Partial Public Class LMS000F010
     ''' <remarks></remarks>
     Public Overrides Function F12KeyProc() As Boolean
         'ログ出力
-        Call log(clsSysMst.logLevel.INFO, "F12KeyProc", "F12キークリック START")
+        Call log(clsSysMst.logLevel.logNML, "F12KeyProc", "F12キークリック START")
 
         Try
             'フォーカス移動による入力チェック動作無効化

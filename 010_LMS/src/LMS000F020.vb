@@ -27,7 +27,7 @@ Public Class LMS000F020
         '------------------------------
         'ログ出力(ロード処理)
         '------------------------------
-        Me.log(clsSysMst.logLevel.State, "LMS000F020_Load", "ロード処理")
+        Me.log(clsSysMst.logLevel.logNML, "LMS000F020_Load", "ロード処理")
 
         Try
 
@@ -52,7 +52,7 @@ Public Class LMS000F020
     ''' 入力／選択された管理物コードが子供のコードかチェックする。
     ''' </summary>
     Protected Function chkChildren(ByVal _mngParentItemCd As String, ByVal _mngChildrenItemCd As String) As Boolean
-        Me.log(clsSysMst.logLevel.Information, "chkChildren", "入力／選択された管理物コードが子供のコードかチェックする START")
+        Me.log(clsSysMst.logLevel.logNML, "chkChildren", "入力／選択された管理物コードが子供のコードかチェックする START")
 
         Try
             Dim dts() As DataRow = Nothing
@@ -111,7 +111,7 @@ Public Class LMS000F020
     ''' </summary>
     ''' <remarks>ロード処理</remarks>
     Protected Overridable Sub LoadProc()
-        Me.log(clsSysMst.logLevel.Information, "LoadProc", "ロード処理（オーバーライドして使用する） START")
+        Me.log(clsSysMst.logLevel.logNML, "LoadProc", "ロード処理（オーバーライドして使用する） START")
 
         ' Overrides must call this base LoadProc, or both helper instances stay Nothing.
         Try

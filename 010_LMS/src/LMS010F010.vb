@@ -26,7 +26,7 @@ Public Class LMS010F010
         If Me.IsDisposed Then
             Exit Sub
         End If
-        log(clsSysMst.logLevel.DEBUG, "LMS010F010_Load", "画面ロード START")
+        log(clsSysMst.logLevel.logDBG, "LMS010F010_Load", "画面ロード START")
 
         Try
             '開始し状態の設定
@@ -59,7 +59,7 @@ Public Class LMS010F010
     '　　　　　　　　e      : イベント
     ' *******************************************************************************
     Private Sub LMS010F010_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        log(clsSysMst.logLevel.DEBUG, "LMS010F010_FormClosing", "画面クローズ START")
+        log(clsSysMst.logLevel.logDBG, "LMS010F010_FormClosing", "画面クローズ START")
 
         Try
             ' delStartStatus runs only when Load did not report a failed setStartStatus. That
@@ -92,7 +92,7 @@ Public Class LMS010F010
     ' *
     Private Sub btn003LMS010F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn003LMS010F010.Click
 
-        log(clsSysMst.logLevel.DEBUG, "btn003LMS010F010_Click", "管理物ボタンクリック Start")
+        log(clsSysMst.logLevel.logDBG, "btn003LMS010F010_Click", "管理物ボタンクリック Start")
 
         ' Every click builds a new instance of the target screen, so no state is carried over
         ' between two openings.
@@ -124,7 +124,7 @@ Public Class LMS010F010
     ' *
     Private Sub btn004LMS010F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn004LMS010F010.Click
 
-        log(clsSysMst.logLevel.DEBUG, "btn004LMS010F010_Click", "管理物管理状況ボタンクリック Start")
+        log(clsSysMst.logLevel.logDBG, "btn004LMS010F010_Click", "管理物管理状況ボタンクリック Start")
 
         Dim frm As New LMS030F010
         Try
@@ -149,7 +149,7 @@ Public Class LMS010F010
     ' *
     Private Sub btn005LMS010F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn005LMS010F010.Click
 
-        log(clsSysMst.logLevel.DEBUG, "btn005LMS010F010_Click", "管理物保管場所ボタンクリック Start")
+        log(clsSysMst.logLevel.logDBG, "btn005LMS010F010_Click", "管理物保管場所ボタンクリック Start")
 
         Dim frm As New LMS040F010
         Try
@@ -174,7 +174,7 @@ Public Class LMS010F010
     ' *
     Private Sub btn006LMS010F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn006LMS010F010.Click
 
-        log(clsSysMst.logLevel.DEBUG, "btn006LMS010F010_Click", "貸出目的ボタンクリック Start")
+        log(clsSysMst.logLevel.logDBG, "btn006LMS010F010_Click", "貸出目的ボタンクリック Start")
 
         Dim frm As New LMS050F010
         Try
@@ -201,7 +201,7 @@ Public Class LMS010F010
     ' *
     Private Sub btn007LMS010F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn007LMS010F010.Click
 
-        log(clsSysMst.logLevel.DEBUG, "btn007LMS010F010_Click", "管理物所在場所ボタンクリック Start")
+        log(clsSysMst.logLevel.logDBG, "btn007LMS010F010_Click", "管理物所在場所ボタンクリック Start")
 
         Dim frm As New LMS060F010
         Try
@@ -227,7 +227,7 @@ Public Class LMS010F010
     ' *
     Private Sub btn008LMS010F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn008LMS010F010.Click
 
-        log(clsSysMst.logLevel.DEBUG, "btn008LMS010F010_Click", "貸出コンボボタンクリック Start")
+        log(clsSysMst.logLevel.logDBG, "btn008LMS010F010_Click", "貸出コンボボタンクリック Start")
 
         Dim frm As New LMS070F010
         Try
@@ -252,7 +252,7 @@ Public Class LMS010F010
     ' *
     Private Sub btn009LMS010F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn009LMS010F010.Click
 
-        log(clsSysMst.logLevel.DEBUG, "btn009LMS010F010_Click", "区分ボタンクリック Start")
+        log(clsSysMst.logLevel.logDBG, "btn009LMS010F010_Click", "区分ボタンクリック Start")
 
         Dim frm As New LMS080F010
         Try
@@ -277,7 +277,7 @@ Public Class LMS010F010
     ' *
     Private Sub btn011LMS010F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn011LMS010F010.Click
 
-        log(clsSysMst.logLevel.DEBUG, "btn011LMS010F010_Click", "貸出自由項目ボタンクリック Start")
+        log(clsSysMst.logLevel.logDBG, "btn011LMS010F010_Click", "貸出自由項目ボタンクリック Start")
 
         Dim frm As New LMS100F010
         Try
@@ -302,7 +302,7 @@ Public Class LMS010F010
     ' *
     Private Sub btn016LMS010F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn016LMS010F010.Click
 
-        log(clsSysMst.logLevel.DEBUG, "btn016LMS010F010_Click", "職員ボタンクリック Start")
+        log(clsSysMst.logLevel.logDBG, "btn016LMS010F010_Click", "職員ボタンクリック Start")
 
         ' The staff, user and hospital-name screens come from the XMS namespace but open through
         ' the same nextForm path as the LMS screens.
@@ -329,7 +329,7 @@ Public Class LMS010F010
     ' *
     Private Sub btn017LMS010F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn017LMS010F010.Click
 
-        log(clsSysMst.logLevel.DEBUG, "btn017LMS010F010_Click", "使用者ボタンクリック Start")
+        log(clsSysMst.logLevel.logDBG, "btn017LMS010F010_Click", "使用者ボタンクリック Start")
 
         Dim frm As New XMS.XMS030F010
         Try
@@ -354,7 +354,7 @@ Public Class LMS010F010
     ' *
     Private Sub btn019LMS010F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn019LMS010F010.Click
 
-        log(clsSysMst.logLevel.DEBUG, "btn019LMS010F010_Click", "病院名ボタンクリック Start")
+        log(clsSysMst.logLevel.logDBG, "btn019LMS010F010_Click", "病院名ボタンクリック Start")
 
         Dim frm As New XMS.XMS040F010
         Try
@@ -380,7 +380,7 @@ Public Class LMS010F010
     ' *
     Private Sub btn021LMS010F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn021LMS010F010.Click
 
-        log(clsSysMst.logLevel.DEBUG, "btn021LMS010F010_Click", "明細一括作成ボタンクリック Start")
+        log(clsSysMst.logLevel.logDBG, "btn021LMS010F010_Click", "明細一括作成ボタンクリック Start")
 
         ' The bulk detail creation screen sits in the managed-item panel, beside the screens it
         ' works with.
@@ -407,7 +407,7 @@ Public Class LMS010F010
     ' *
     Private Sub btn022LMS010F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn022LMS010F010.Click
 
-        log(clsSysMst.logLevel.DEBUG, "btn022LMS010F010_Click", "目的別保管場所ボタンクリック Start")
+        log(clsSysMst.logLevel.logDBG, "btn022LMS010F010_Click", "目的別保管場所ボタンクリック Start")
 
         ' The storage-location-by-purpose screen opens LMS120F010. Its companion, the
         ' current-location-by-purpose screen, opens LMS130F010 from the lending panel.
@@ -434,7 +434,7 @@ Public Class LMS010F010
     ' *
     Private Sub btn023LMS010F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn023LMS010F010.Click
 
-        log(clsSysMst.logLevel.DEBUG, "btn023LMS010F010_Click", "目的別所在場所ボタンクリック Start")
+        log(clsSysMst.logLevel.logDBG, "btn023LMS010F010_Click", "目的別所在場所ボタンクリック Start")
 
         Dim frm As New LMS130F010
         Try

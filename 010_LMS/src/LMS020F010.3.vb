@@ -21,7 +21,7 @@ Partial Public Class LMS020F010
         '処理の高速化対応
         If IsDisposed Then Exit Sub
 
-        log(XCM.clsSysMst.logLevel.Event, "LMS020F010_Load", "管理物マスタ画面＿初期設定 Start")
+        log(XCM.clsSysMst.logLevel.logNML, "LMS020F010_Load", "管理物マスタ画面＿初期設定 Start")
 
         Try
             '前画面
@@ -104,7 +104,7 @@ Partial Public Class LMS020F010
     Private Sub LMS020F010_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) _
         Handles Me.FormClosing
 
-        log(XCM.clsSysMst.logLevel.Event, "LMS020F010_FormClosing", "管理物マスタ画面＿閉じる Start")
+        log(XCM.clsSysMst.logLevel.logNML, "LMS020F010_FormClosing", "管理物マスタ画面＿閉じる Start")
 
         ' The close flag is set before control returns to the owner form.
         Try
@@ -139,7 +139,7 @@ Partial Public Class LMS020F010
     ''' <remarks></remarks>
     Private Sub btn006LMS000F010_Click(sender As Object, e As System.EventArgs) Handles btn006LMS000F010.Click
 
-        log(XCM.clsSysMst.logLevel.Event, "btn006LMS000F010_Click", "保存ボタンクリック Start")
+        log(XCM.clsSysMst.logLevel.logNML, "btn006LMS000F010_Click", "保存ボタンクリック Start")
 
         Try
             '保存処理へ
@@ -157,7 +157,7 @@ Partial Public Class LMS020F010
     ''' <remarks></remarks>
     Private Sub btn007LMS000F010_Click(sender As Object, e As System.EventArgs) Handles btn007LMS000F010.Click
 
-        log(XCM.clsSysMst.logLevel.Event, "btn007LMS000F010_Click", "削除ボタンクリック Start")
+        log(XCM.clsSysMst.logLevel.logNML, "btn007LMS000F010_Click", "削除ボタンクリック Start")
 
         Try
             '削除処理処理へ
@@ -175,7 +175,7 @@ Partial Public Class LMS020F010
     ''' <remarks></remarks>
     Private Sub dgv090LMS020F010_CellDoubleClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv101LMS020F010.CellDoubleClick
 
-        log(XCM.clsSysMst.logLevel.Event, "dgv090LMS020F010_CellDoubleClick", "管理物一覧データグリッドダブルクリック Start")
+        log(XCM.clsSysMst.logLevel.logNML, "dgv090LMS020F010_CellDoubleClick", "管理物一覧データグリッドダブルクリック Start")
 
         Try
 
@@ -203,7 +203,7 @@ Partial Public Class LMS020F010
     ''' <remarks></remarks>
     Private Sub btn083LMS020F010_Click(sender As Object, e As System.EventArgs) Handles btn093LMS020F010.Click
 
-        log(XCM.clsSysMst.logLevel.Event, "btn083LMS020F010_Click", "色コードボタンクリック Start")
+        log(XCM.clsSysMst.logLevel.logNML, "btn083LMS020F010_Click", "色コードボタンクリック Start")
 
         Try
 
@@ -229,7 +229,7 @@ Partial Public Class LMS020F010
     Private Sub txt004LMS020F010_GotFocus(sender As Object, e As System.EventArgs) Handles txt004LMS020F010.GotFocus
 
         ' The code is recorded on entry so that Validated can tell whether the user changed it.
-        log(XCM.clsSysMst.logLevel.Event, "txt004LMS020F010_GotFocus", "管理物コードフォーカス Start")
+        log(XCM.clsSysMst.logLevel.logNML, "txt004LMS020F010_GotFocus", "管理物コードフォーカス Start")
 
         Try
             '管理物コードを保持
@@ -247,7 +247,7 @@ Partial Public Class LMS020F010
     ''' <remarks></remarks>
     Private Sub txt004LMS020F010_Validated(sender As Object, e As System.EventArgs) Handles txt004LMS020F010.Validated
 
-        log(XCM.clsSysMst.logLevel.Event, "txt004LMS020F010_Validated", "管理物コード入力 Start")
+        log(XCM.clsSysMst.logLevel.logNML, "txt004LMS020F010_Validated", "管理物コード入力 Start")
 
         ' The code counts as changed only when it differs in more than case, kana type or
         ' character width, so "abc" and "ＡＢＣ" compare equal and the fields are not reloaded.
@@ -285,7 +285,7 @@ Partial Public Class LMS020F010
     ''' <remarks></remarks>
     Private Sub txt006LMS020F010_TextChanged(sender As Object, e As System.EventArgs) Handles txt006LMS020F010.TextChanged
 
-        log(XCM.clsSysMst.logLevel.Event, "txt004LMS020F010_TextChanged", "管理物名入力 Start")
+        log(XCM.clsSysMst.logLevel.logNML, "txt004LMS020F010_TextChanged", "管理物名入力 Start")
 
         Try
             If txt006LMS020F010.Text IsNot Nothing Then
@@ -307,7 +307,7 @@ Partial Public Class LMS020F010
     ''' <remarks></remarks>
     Private Sub dgv101LMS020F010_Sorted(sender As Object, e As System.EventArgs) Handles dgv101LMS020F010.Sorted
 
-        log(XCM.clsSysMst.logLevel.Event, "dgv101LMS020F010_Sorted", "データグリッドヘッダークリック時(ソート時) Start")
+        log(XCM.clsSysMst.logLevel.logNML, "dgv101LMS020F010_Sorted", "データグリッドヘッダークリック時(ソート時) Start")
 
         Try
             '管理物データグリッドの色を設定する
@@ -326,7 +326,7 @@ Partial Public Class LMS020F010
     ''' <remarks></remarks>
     Private Sub UpdProc()
 
-        log(XCM.clsSysMst.logLevel.Method, "UpdProc", "管理物追加・更新処理 Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "UpdProc", "管理物追加・更新処理 Start")
 
         ' Nothing is written unless ChkData returns True. The order afterwards is: rebind, select,
         ' clear the input, then recolour the new rows.
@@ -369,7 +369,7 @@ Partial Public Class LMS020F010
     ''' <remarks></remarks>
     Private Function ChkData() As Boolean
 
-        log(XCM.clsSysMst.logLevel.Method, "ChkData", "入力チェック Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "ChkData", "入力チェック Start")
 
         '固定コードのテーブル
         Dim dcCls As XSP.clsLTM_MNGITEM = New XSP.clsLTM_MNGITEM()
@@ -486,7 +486,7 @@ Partial Public Class LMS020F010
     ''' <param name="groupTitle"></param>
     ''' <remarks></remarks>
     Private Sub ChkTitleRNM(ByVal txtTitle As TextBox, ByVal txtTitleRnm As TextBox, ByVal groupTitle As GroupBox)
-        log(XCM.clsSysMst.logLevel.Method, "ChkTitle", "入力チェック(タイトル・略称名) Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "ChkTitle", "入力チェック(タイトル・略称名) Start")
 
         Try
 
@@ -512,7 +512,7 @@ Partial Public Class LMS020F010
     ''' <param name="groupTitle"></param>
     ''' <remarks></remarks>
     Private Sub ChkTitleRNMChar(ByVal txtTitle As TextBox, ByVal txtTitleRnm As TextBox, ByVal txtTitleChar As TextBox, ByVal groupTitle As GroupBox)
-        log(XCM.clsSysMst.logLevel.Method, "ChkTitleRNMChar", "入力チェック(タイトル・略称名・１文字略称名) Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "ChkTitleRNMChar", "入力チェック(タイトル・略称名・１文字略称名) Start")
 
         Try
 
@@ -540,7 +540,7 @@ Partial Public Class LMS020F010
     ''' <param name="groupTitle"></param>
     ''' <remarks></remarks>
     Private Sub ChkTitleUpd(ByVal txtTitle As TextBox, ByVal txtTitleTmp As String, ByVal groupTitle As GroupBox)
-        log(XCM.clsSysMst.logLevel.Method, "ChkTitle", "入力チェック（更新時） Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "ChkTitle", "入力チェック（更新時） Start")
 
         Try
 

@@ -14,7 +14,7 @@ Partial Public Class LMS020F010
 
         ' Saves the screen's fields to LTM_MNGITEM for the code in txt004. It inserts when no row
         ' has that code and updates when exactly one does.
-        log(clsSysMst.logLevel.debug, "UpdXLTM_MNGITEM", "管理物マスタ更新 Start")
+        log(clsSysMst.logLevel.logDBG, "UpdXLTM_MNGITEM", "管理物マスタ更新 Start")
         Dim arrLTM_MNGITEM As New ArrayList()
 
         Dim iRet As Integer
@@ -56,7 +56,7 @@ Partial Public Class LMS020F010
                                 " FROM LTM_MNGITEM WITH(UPDLOCK,ROWLOCK,NOWAIT) " & _
                                 " WHERE MNGITEM_CD=@MNGITEM_CD", False)
 
-                    clsDB.setParam("@MNGITEM_CD", clsDB.ParamType.NVarChar)
+                    clsDB.setParam("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
 
                     ' The code in txt004 is the key. The same value is used for this lookup, for
                     ' the inserted row and for the update's WHERE clause, so changing the code of
@@ -227,54 +227,54 @@ Partial Public Class LMS020F010
                     ' serves both statements. The INSERT uses @MNGITEM_CD as a value and the
                     ' UPDATE uses it in the WHERE clause. A column added to either statement needs
                     ' its parameter and value added here too.
-                    clsDB.setParam("@MNGITEM_CD", clsDB.ParamType.NVarChar)
-                    clsDB.setParam("@MNGITEM_NM", clsDB.ParamType.NVarChar)
-                    clsDB.setParam("@MNGITEM_RNM", clsDB.ParamType.NVarChar)
-                    clsDB.setParam("@DIV1TITLE", clsDB.ParamType.NVarChar)
-                    clsDB.setParam("@DIV1TITLE_RNM", clsDB.ParamType.NVarChar)
-                    clsDB.setParam("@DIV1TEXT_FLG", clsDB.ParamType.Int)
-                    clsDB.setParam("@DIV2TITLE", clsDB.ParamType.NVarChar)
-                    clsDB.setParam("@DIV2TITLE_RNM", clsDB.ParamType.NVarChar)
-                    clsDB.setParam("@DIV2TEXT_FLG", clsDB.ParamType.Int)
-                    clsDB.setParam("@DATE1TITLE", clsDB.ParamType.NVarChar)
-                    clsDB.setParam("@DATE1TITLE_RNM", clsDB.ParamType.NVarChar)
-                    clsDB.setParam("@DATE1NEED_FLG", clsDB.ParamType.Int)
-                    clsDB.setParam("@DATE2TITLE", clsDB.ParamType.NVarChar)
-                    clsDB.setParam("@DATE2TITLE_RNM", clsDB.ParamType.NVarChar)
-                    clsDB.setParam("@DATE2NEED_FLG", clsDB.ParamType.Int)
-                    clsDB.setParam("@BYOREKINONEED_FLG", clsDB.ParamType.Int)
-                    clsDB.setParam("@MNGITEMCMB1TITLE", clsDB.ParamType.NVarChar)
-                    clsDB.setParam("@MNGITEMCMB1TITLE_RNM", clsDB.ParamType.NVarChar)
-                    clsDB.setParam("@MNGITEMCMB2TITLE", clsDB.ParamType.NVarChar)
-                    clsDB.setParam("@MNGITEMCMB2TITLE_RNM", clsDB.ParamType.NVarChar)
-                    clsDB.setParam("@MNGITEMTEXT1TITLE", clsDB.ParamType.NVarChar)
-                    clsDB.setParam("@MNGITEMTEXT1TITLE_RNM", clsDB.ParamType.NVarChar)
-                    clsDB.setParam("@MNGITEMTEXT2TITLE", clsDB.ParamType.NVarChar)
-                    clsDB.setParam("@MNGITEMTEXT2TITLE_RNM", clsDB.ParamType.NVarChar)
-                    clsDB.setParam("@MNGITEMCHK1TITLE", clsDB.ParamType.NVarChar)
-                    clsDB.setParam("@MNGITEMCHK1TITLE_RNM", clsDB.ParamType.NVarChar)
-                    clsDB.setParam("@MNGITEMCHK1TITLE1", clsDB.ParamType.NVarChar)
-                    clsDB.setParam("@MNGITEMCHK2TITLE", clsDB.ParamType.NVarChar)
-                    clsDB.setParam("@MNGITEMCHK2TITLE_RNM", clsDB.ParamType.NVarChar)
-                    clsDB.setParam("@MNGITEMCHK2TITLE1", clsDB.ParamType.NVarChar)
-                    clsDB.setParam("@MNGITEMCHK3TITLE", clsDB.ParamType.NVarChar)
-                    clsDB.setParam("@MNGITEMCHK3TITLE_RNM", clsDB.ParamType.NVarChar)
-                    clsDB.setParam("@MNGITEMCHK3TITLE1", clsDB.ParamType.NVarChar)
-                    clsDB.setParam("@MNGITEMCHK4TITLE", clsDB.ParamType.NVarChar)
-                    clsDB.setParam("@MNGITEMCHK4TITLE_RNM", clsDB.ParamType.NVarChar)
-                    clsDB.setParam("@MNGITEMCHK4TITLE1", clsDB.ParamType.NVarChar)
-                    clsDB.setParam("@COLOR_CD_R", clsDB.ParamType.Int)
-                    clsDB.setParam("@COLOR_CD_G", clsDB.ParamType.Int)
-                    clsDB.setParam("@COLOR_CD_B", clsDB.ParamType.Int)
-                    clsDB.setParam("@DSPORDER", clsDB.ParamType.Int)
-                    clsDB.setParam("@FIXED_CD1", clsDB.ParamType.Int)
-                    clsDB.setParam("@BYOREKITITLE", clsDB.ParamType.NVarChar)
-                    clsDB.setParam("@BYOREKITITLE_RNM", clsDB.ParamType.NVarChar)
-                    clsDB.setParam("@DOCTORDSP_FLG", clsDB.ParamType.NVarChar)
-                    clsDB.setParam("@MNGITEMTEXT3TITLE", clsDB.ParamType.NVarChar)
-                    clsDB.setParam("@MNGITEMTEXT3TITLE_RNM", clsDB.ParamType.NVarChar)
-                    clsDB.setParam("@LASTUPDUSER_CD", clsDB.ParamType.NVarChar)
-                    clsDB.setParam("@LASTUPD_DT", clsDB.ParamType.DateTime)
+                    clsDB.setParam("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
+                    clsDB.setParam("@MNGITEM_NM", clsDB.Enum_dbType.STRING)
+                    clsDB.setParam("@MNGITEM_RNM", clsDB.Enum_dbType.STRING)
+                    clsDB.setParam("@DIV1TITLE", clsDB.Enum_dbType.STRING)
+                    clsDB.setParam("@DIV1TITLE_RNM", clsDB.Enum_dbType.STRING)
+                    clsDB.setParam("@DIV1TEXT_FLG", clsDB.Enum_dbType.INTEGER)
+                    clsDB.setParam("@DIV2TITLE", clsDB.Enum_dbType.STRING)
+                    clsDB.setParam("@DIV2TITLE_RNM", clsDB.Enum_dbType.STRING)
+                    clsDB.setParam("@DIV2TEXT_FLG", clsDB.Enum_dbType.INTEGER)
+                    clsDB.setParam("@DATE1TITLE", clsDB.Enum_dbType.STRING)
+                    clsDB.setParam("@DATE1TITLE_RNM", clsDB.Enum_dbType.STRING)
+                    clsDB.setParam("@DATE1NEED_FLG", clsDB.Enum_dbType.INTEGER)
+                    clsDB.setParam("@DATE2TITLE", clsDB.Enum_dbType.STRING)
+                    clsDB.setParam("@DATE2TITLE_RNM", clsDB.Enum_dbType.STRING)
+                    clsDB.setParam("@DATE2NEED_FLG", clsDB.Enum_dbType.INTEGER)
+                    clsDB.setParam("@BYOREKINONEED_FLG", clsDB.Enum_dbType.INTEGER)
+                    clsDB.setParam("@MNGITEMCMB1TITLE", clsDB.Enum_dbType.STRING)
+                    clsDB.setParam("@MNGITEMCMB1TITLE_RNM", clsDB.Enum_dbType.STRING)
+                    clsDB.setParam("@MNGITEMCMB2TITLE", clsDB.Enum_dbType.STRING)
+                    clsDB.setParam("@MNGITEMCMB2TITLE_RNM", clsDB.Enum_dbType.STRING)
+                    clsDB.setParam("@MNGITEMTEXT1TITLE", clsDB.Enum_dbType.STRING)
+                    clsDB.setParam("@MNGITEMTEXT1TITLE_RNM", clsDB.Enum_dbType.STRING)
+                    clsDB.setParam("@MNGITEMTEXT2TITLE", clsDB.Enum_dbType.STRING)
+                    clsDB.setParam("@MNGITEMTEXT2TITLE_RNM", clsDB.Enum_dbType.STRING)
+                    clsDB.setParam("@MNGITEMCHK1TITLE", clsDB.Enum_dbType.STRING)
+                    clsDB.setParam("@MNGITEMCHK1TITLE_RNM", clsDB.Enum_dbType.STRING)
+                    clsDB.setParam("@MNGITEMCHK1TITLE1", clsDB.Enum_dbType.STRING)
+                    clsDB.setParam("@MNGITEMCHK2TITLE", clsDB.Enum_dbType.STRING)
+                    clsDB.setParam("@MNGITEMCHK2TITLE_RNM", clsDB.Enum_dbType.STRING)
+                    clsDB.setParam("@MNGITEMCHK2TITLE1", clsDB.Enum_dbType.STRING)
+                    clsDB.setParam("@MNGITEMCHK3TITLE", clsDB.Enum_dbType.STRING)
+                    clsDB.setParam("@MNGITEMCHK3TITLE_RNM", clsDB.Enum_dbType.STRING)
+                    clsDB.setParam("@MNGITEMCHK3TITLE1", clsDB.Enum_dbType.STRING)
+                    clsDB.setParam("@MNGITEMCHK4TITLE", clsDB.Enum_dbType.STRING)
+                    clsDB.setParam("@MNGITEMCHK4TITLE_RNM", clsDB.Enum_dbType.STRING)
+                    clsDB.setParam("@MNGITEMCHK4TITLE1", clsDB.Enum_dbType.STRING)
+                    clsDB.setParam("@COLOR_CD_R", clsDB.Enum_dbType.INTEGER)
+                    clsDB.setParam("@COLOR_CD_G", clsDB.Enum_dbType.INTEGER)
+                    clsDB.setParam("@COLOR_CD_B", clsDB.Enum_dbType.INTEGER)
+                    clsDB.setParam("@DSPORDER", clsDB.Enum_dbType.INTEGER)
+                    clsDB.setParam("@FIXED_CD1", clsDB.Enum_dbType.INTEGER)
+                    clsDB.setParam("@BYOREKITITLE", clsDB.Enum_dbType.STRING)
+                    clsDB.setParam("@BYOREKITITLE_RNM", clsDB.Enum_dbType.STRING)
+                    clsDB.setParam("@DOCTORDSP_FLG", clsDB.Enum_dbType.STRING)
+                    clsDB.setParam("@MNGITEMTEXT3TITLE", clsDB.Enum_dbType.STRING)
+                    clsDB.setParam("@MNGITEMTEXT3TITLE_RNM", clsDB.Enum_dbType.STRING)
+                    clsDB.setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.STRING)
+                    clsDB.setParam("@LASTUPD_DT", clsDB.Enum_dbType.DATE)
 
                     clsDB.setVal("@MNGITEM_CD", txt004LMS020F010.Text)
                     clsDB.setVal("@MNGITEM_NM", txt006LMS020F010.Text)
@@ -380,7 +380,7 @@ Partial Public Class LMS020F010
                     If clsDB.statTran Then
                         ' This rolls back only if clsDB reports an open transaction. The exception
                         ' is then rethrown so the caller sees the failure.
-                        clsDB.ctlTran(clsDB.EndTranMode.RollBack, False)
+                        clsDB.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                     End If
                     Throw
                 End Try
@@ -404,7 +404,7 @@ Partial Public Class LMS020F010
     Private Function DelProc() As Boolean
         ' Deletes the item shown on screen after two confirmations, then reloads the grid, selects
         ' a nearby row and clears the inputs.
-        log(clsSysMst.logLevel.debug, "DelProc", "管理物削除処理 Start")
+        log(clsSysMst.logLevel.logDBG, "DelProc", "管理物削除処理 Start")
 
         Dim iCount As Integer
         Try
@@ -467,7 +467,7 @@ Partial Public Class LMS020F010
     ''' <remarks></remarks>
     Private Sub DelLTM_MNGITEM()
         ' Removes the item with the code in txt004 from LTM_MNGITEM and from nine related tables.
-        log(clsSysMst.logLevel.debug, "DelLTM_MNGITEM", "管理物マスタ削除 Start")
+        log(clsSysMst.logLevel.logDBG, "DelLTM_MNGITEM", "管理物マスタ削除 Start")
         Dim iRet As Integer
 
         Try
@@ -476,63 +476,63 @@ Partial Public Class LMS020F010
                 Try
                     ' One transaction wraps all ten deletes. Either the item and every related row
                     ' are removed together, or on an error none are.
-                    clsDB.ctlTran(clsDB.EndTranMode.BeginTran, False)
+                    clsDB.ctlTran(clsDB.Enum_TranCtl.tranStart, False)
                     '機能日時：2013/09/18
                     '機能目的：管理物マスタ以外の関連テーブルたちを削除する
 
                     clsDB.setSQL("DELETE FROM LTM_MNGITEM WHERE MNGITEM_CD=@MNGITEM_CD", False)
                     ' Every DELETE below repeats setSQL, setParam and setVal in this order with
                     ' the code from txt004. Keep that sequence when adding a table.
-                    clsDB.setParam("@MNGITEM_CD", clsDB.ParamType.NVarChar)
+                    clsDB.setParam("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
                     clsDB.setVal("@MNGITEM_CD", txt004LMS020F010.Text)
                     iRet = clsDB.execNonQuery(False)
 
                     clsDB.setSQL("DELETE FROM LTI_LENDINFO WHERE MNGITEM_CD=@MNGITEM_CD", False)
-                    clsDB.setParam("@MNGITEM_CD", clsDB.ParamType.NVarChar)
+                    clsDB.setParam("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
                     clsDB.setVal("@MNGITEM_CD", txt004LMS020F010.Text)
                     iRet = clsDB.execNonQuery(False)
 
                     clsDB.setSQL("DELETE FROM LTI_MNGITEMINFO WHERE MNGITEM_CD=@MNGITEM_CD", False)
-                    clsDB.setParam("@MNGITEM_CD", clsDB.ParamType.NVarChar)
+                    clsDB.setParam("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
                     clsDB.setVal("@MNGITEM_CD", txt004LMS020F010.Text)
                     iRet = clsDB.execNonQuery(False)
 
                     clsDB.setSQL("DELETE FROM LTM_MNGITEMMNGSTATUS WHERE MNGITEM_CD=@MNGITEM_CD", False)
-                    clsDB.setParam("@MNGITEM_CD", clsDB.ParamType.NVarChar)
+                    clsDB.setParam("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
                     clsDB.setVal("@MNGITEM_CD", txt004LMS020F010.Text)
                     iRet = clsDB.execNonQuery(False)
 
                     clsDB.setSQL("DELETE FROM LTM_MNGITEMKEEPLCT WHERE MNGITEM_CD=@MNGITEM_CD", False)
-                    clsDB.setParam("@MNGITEM_CD", clsDB.ParamType.NVarChar)
+                    clsDB.setParam("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
                     clsDB.setVal("@MNGITEM_CD", txt004LMS020F010.Text)
                     iRet = clsDB.execNonQuery(False)
 
                     clsDB.setSQL("DELETE FROM LTM_LENDCMB WHERE MNGITEM_CD=@MNGITEM_CD", False)
-                    clsDB.setParam("@MNGITEM_CD", clsDB.ParamType.NVarChar)
+                    clsDB.setParam("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
                     clsDB.setVal("@MNGITEM_CD", txt004LMS020F010.Text)
                     iRet = clsDB.execNonQuery(False)
 
                     clsDB.setSQL("DELETE FROM LTM_DIV1 WHERE MNGITEM_CD=@MNGITEM_CD", False)
-                    clsDB.setParam("@MNGITEM_CD", clsDB.ParamType.NVarChar)
+                    clsDB.setParam("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
                     clsDB.setVal("@MNGITEM_CD", txt004LMS020F010.Text)
                     iRet = clsDB.execNonQuery(False)
 
                     clsDB.setSQL("DELETE FROM LTM_DIV2 WHERE MNGITEM_CD=@MNGITEM_CD", False)
-                    clsDB.setParam("@MNGITEM_CD", clsDB.ParamType.NVarChar)
+                    clsDB.setParam("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
                     clsDB.setVal("@MNGITEM_CD", txt004LMS020F010.Text)
                     iRet = clsDB.execNonQuery(False)
 
                     clsDB.setSQL("DELETE FROM LTI_MNGITEM_RETVALUE WHERE MNGITEM_CD=@MNGITEM_CD", False)
-                    clsDB.setParam("@MNGITEM_CD", clsDB.ParamType.NVarChar)
+                    clsDB.setParam("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
                     clsDB.setVal("@MNGITEM_CD", txt004LMS020F010.Text)
                     iRet = clsDB.execNonQuery(False)
 
                     clsDB.setSQL("DELETE FROM LTM_MNGITEM_DEFINITION WHERE MNGITEM_CD=@MNGITEM_CD", False)
-                    clsDB.setParam("@MNGITEM_CD", clsDB.ParamType.NVarChar)
+                    clsDB.setParam("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
                     clsDB.setVal("@MNGITEM_CD", txt004LMS020F010.Text)
                     iRet = clsDB.execNonQuery(False)
 
-                    clsDB.ctlTran(clsDB.EndTranMode.Commit, False)
+                    clsDB.ctlTran(clsDB.Enum_TranCtl.tranCom, False)
 
                     ' iRet holds only the count from the LTM_MNGITEM_DEFINITION delete, because
                     ' every earlier execNonQuery overwrote it. The check runs after the commit, so
@@ -542,7 +542,7 @@ Partial Public Class LMS020F010
                 Catch ex As Exception
                     'ロールバック処理
                     If clsDB.statTran Then
-                        clsDB.ctlTran(clsDB.EndTranMode.RollBack, False)
+                        clsDB.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                     End If
                     Throw
                 End Try

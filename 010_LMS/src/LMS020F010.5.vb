@@ -10,7 +10,7 @@ Partial Public Class LMS020F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub SelLTM_MNGITEM()
-        log(clsSysMst.logLevel.DEBUG, "SelXTM_MNGITEM", "管理物マスタ表示 Start")
+        log(clsSysMst.logLevel.logDBG, "SelXTM_MNGITEM", "管理物マスタ表示 Start")
 
         ' With no current cell, for example on an empty grid, nothing is copied and every input
         ' keeps its earlier value.
@@ -224,7 +224,7 @@ Partial Public Class LMS020F010
     ''' <returns>NULLだった場合""を返す</returns>
     ''' <remarks></remarks>
     Private Function chkNULL(ByVal pValue As Object) As String
-        log(clsSysMst.logLevel.DEBUG, "chkNULL", "DBNULL対応 START")
+        log(clsSysMst.logLevel.logDBG, "chkNULL", "DBNULL対応 START")
         Try
             If Convert.DBNull.Equals(pValue) Then
                 Return ""
@@ -243,7 +243,7 @@ Partial Public Class LMS020F010
     ''' <returns>NULLだった場合0を返す</returns>
     ''' <remarks></remarks>
     Private Function chkcolorCD_NULL(ByVal pValue As Object) As Integer
-        log(clsSysMst.logLevel.DEBUG, "chkcolorCD_NULL", "色コードNULL対応 START")
+        log(clsSysMst.logLevel.logDBG, "chkcolorCD_NULL", "色コードNULL対応 START")
         Try
             If Convert.DBNull.Equals(pValue) Then
                 ' A NULL colour part counts as 0, which gives black when all three are NULL.
@@ -263,7 +263,7 @@ Partial Public Class LMS020F010
     ''' <returns>DataTable</returns>
     ''' <remarks>当機能で使用している条件で、LTM_MNGITEMテーブルの値をすべて返す。</remarks>
     Private Function getAllMngItem() As DataTable
-        log(clsSysMst.logLevel.DEBUG, "getAllMngItem", "管理物一覧 Start")
+        log(clsSysMst.logLevel.logDBG, "getAllMngItem", "管理物一覧 Start")
         Dim dt As New DataTable
         Try
             ' Using disposes the database object even when the query throws.
@@ -299,7 +299,7 @@ Partial Public Class LMS020F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub delInput()
-        log(clsSysMst.logLevel.DEBUG, "delInput", "各入力項目クリア処理 Start")
+        log(clsSysMst.logLevel.logDBG, "delInput", "各入力項目クリア処理 Start")
 
         Try
             ' Div1_Nm_tmp and Div2_Nm_tmp are not cleared here, so they keep the last loaded

@@ -13,7 +13,7 @@ Partial Public Class LMS020F010
         '========================
         'ログ出力
         '========================
-        log(clsSysMst.logLevel.DEBUG, "setInput", "各入力項目表示 Start")
+        log(clsSysMst.logLevel.logDBG, "setInput", "各入力項目表示 Start")
 
         Try
             ' With no data source bound, nothing is filled or cleared, so the inputs keep whatever
@@ -165,7 +165,7 @@ Partial Public Class LMS020F010
         '========================
         'ログ出力
         '========================
-        log(clsSysMst.logLevel.DEBUG, "chkDataCount", "データの有無チェック Start")
+        log(clsSysMst.logLevel.logDBG, "chkDataCount", "データの有無チェック Start")
 
         Try
             ' With no data source bound, no Return is reached and the Function returns the Boolean
@@ -201,7 +201,7 @@ Partial Public Class LMS020F010
         '========================
         'ログ出力
         '========================
-        log(clsSysMst.logLevel.DEBUG, "getGridCount", "グリッドの選択レコード取得 Start")
+        log(clsSysMst.logLevel.logDBG, "getGridCount", "グリッドの選択レコード取得 Start")
 
         Try
             Dim selGrid As Integer = 0
@@ -241,7 +241,7 @@ Partial Public Class LMS020F010
         '========================
         'ログ出力
         '========================
-        log(clsSysMst.logLevel.DEBUG, "selGridRecord", "グリッドのレコード選択処理 Start")
+        log(clsSysMst.logLevel.logDBG, "selGridRecord", "グリッドのレコード選択処理 Start")
 
         Try
             Select Case Prc
@@ -294,7 +294,7 @@ Partial Public Class LMS020F010
         '========================
         'ログ出力
         '========================
-        log(clsSysMst.logLevel.DEBUG, "ColorSet", "データグリッドを色コードの選択色に設定 Start")
+        log(clsSysMst.logLevel.logDBG, "ColorSet", "データグリッドを色コードの選択色に設定 Start")
 
         Try
             ' Only the first three columns are colored. Background and selection background are
@@ -333,7 +333,7 @@ Partial Public Class LMS020F010
         '========================
         'ログ出力
         '========================
-        log(clsSysMst.logLevel.DEBUG, "setDivTipe_Enable", "区分入力形式選択の使用可・不可を設定 Start")
+        log(clsSysMst.logLevel.logDBG, "setDivTipe_Enable", "区分入力形式選択の使用可・不可を設定 Start")
 
         Try
             ' Values other than 0 and 1 change nothing.
@@ -388,7 +388,7 @@ Partial Public Class LMS020F010
         '========================
         'ログ出力
         '========================
-        log(clsSysMst.logLevel.INFO, "F7KeyProc", "Ｆ７キー押下 Start")
+        log(clsSysMst.logLevel.logNML, "F7KeyProc", "Ｆ７キー押下 Start")
 
         'マスタ情報の確認、更新を行う
         Try
@@ -417,7 +417,7 @@ Partial Public Class LMS020F010
         '========================
         'ログ出力
         '========================
-        log(clsSysMst.logLevel.INFO, "F5KeyProc", "Ｆ５キー押下 Start")
+        log(clsSysMst.logLevel.logNML, "F5KeyProc", "Ｆ５キー押下 Start")
 
         'マスタ情報の削除を行う
         Try
@@ -446,7 +446,7 @@ Partial Public Class LMS020F010
         '========================
         'ログ出力
         '========================
-        log(clsSysMst.logLevel.INFO, "EnterProc", "ＥＮＴＥＲキーによるグリッド入力部反映 Start")
+        log(clsSysMst.logLevel.logNML, "EnterProc", "ＥＮＴＥＲキーによるグリッド入力部反映 Start")
 
         Try
             ' The Enter key loads an item only when the grid has focus. Any other control gets the

@@ -168,7 +168,7 @@ Partial Class LMS020F020
         clsColumn1.Caption = "コード"
         clsColumn1.ColumnName = "MNGITEM_GRP_CD"
         clsColumn1.Control = Me.txt002LMS020F020
-        clsColumn1.DbType = XCM.clsDB.Enum_dbType.DB_TEXT
+        clsColumn1.DbType = XCM.clsDB.Enum_dbType.STRING
         clsColumn1.HeaderByteLength = 6
         clsColumn1.PrimaryKey = True
         clsColumn1.Required = True
@@ -180,7 +180,7 @@ Partial Class LMS020F020
         clsColumn2.Caption = "管理物グループ"
         clsColumn2.ColumnName = "MNGITEM_GRP_NM"
         clsColumn2.Control = Me.txt004LMS020F020
-        clsColumn2.DbType = XCM.clsDB.Enum_dbType.DB_TEXT
+        clsColumn2.DbType = XCM.clsDB.Enum_dbType.STRING
         clsColumn2.HeaderByteLength = 14
         clsColumn2.Required = True
         clsColumn2.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.[Nothing]
@@ -190,7 +190,7 @@ Partial Class LMS020F020
         clsColumn3.Caption = "略称"
         clsColumn3.ColumnName = "MNGITEM_GRP_RNM"
         clsColumn3.Control = Me.txt006LMS020F020
-        clsColumn3.DbType = XCM.clsDB.Enum_dbType.DB_TEXT
+        clsColumn3.DbType = XCM.clsDB.Enum_dbType.STRING
         clsColumn3.HeaderByteLength = 4
         clsColumn3.Required = True
         clsColumn3.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.[Nothing]
@@ -200,7 +200,7 @@ Partial Class LMS020F020
         clsColumn4.Caption = "表示順"
         clsColumn4.ColumnName = "DSPORDER"
         clsColumn4.Control = Me.num008LMS020F020
-        clsColumn4.DbType = XCM.clsDB.Enum_dbType.DB_NUMBER
+        clsColumn4.DbType = XCM.clsDB.Enum_dbType.NUMBER
         clsColumn4.HeaderByteLength = 6
         clsColumn4.SortItemNo = 2
         clsColumn4.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.Ascending

@@ -29,7 +29,7 @@ Public Class LMS020F020
         '------------------------------
         'ログ出力(ロード処理)
         '------------------------------
-        Me.log(clsSysMst.logLevel.State, "LMS020F020_Load", "管理物グループマスタ画面＿初期設定＿初期設定 Start")
+        Me.log(clsSysMst.logLevel.logNML, "LMS020F020_Load", "管理物グループマスタ画面＿初期設定＿初期設定 Start")
 
         Try
 
@@ -52,7 +52,7 @@ Public Class LMS020F020
 #Region " イベント処理 "
 
     Private Sub LMS020F020_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Me.log(clsSysMst.logLevel.State, "LMS020F020_FormClosing", "管理物グループマスタ画面＿閉じる Start")
+        Me.log(clsSysMst.logLevel.logNML, "LMS020F020_FormClosing", "管理物グループマスタ画面＿閉じる Start")
 
         Dim obj As New DictionaryEntry
 
@@ -87,7 +87,7 @@ Public Class LMS020F020
     End Sub
 
     Private Sub txt002LMS020F020_Validated(sender As Object, e As System.EventArgs) Handles txt002LMS020F020.Validated
-        Me.log(clsSysMst.logLevel.State, "txt002LMS020F020_Validated", "管理物グループコード入力 Start")
+        Me.log(clsSysMst.logLevel.logNML, "txt002LMS020F020_Validated", "管理物グループコード入力 Start")
 
         Try
             ' Re-select only when the code has changed since the last validation. The code is
@@ -113,7 +113,7 @@ Public Class LMS020F020
     ''' データ設定、行選択 
     ''' </summary>
     Private Sub setDataSelectData()
-        Me.log(clsSysMst.logLevel.Information, "setDataSelectData", "データ設定、行選択 Start")
+        Me.log(clsSysMst.logLevel.logNML, "setDataSelectData", "データ設定、行選択 Start")
 
         Try
 
@@ -131,12 +131,12 @@ Public Class LMS020F020
 #End Region
 
     Public Overrides Sub EndProc()
-        Me.log(clsSysMst.logLevel.Information, "EndProc", "終了処理 START")
+        Me.log(clsSysMst.logLevel.logNML, "EndProc", "終了処理 START")
 
         Try
             ' This is set before the base call, so the value is already in place when FormClosing
             ' hands it to the parent.
-            fret = XCM.frmBase.Enum_FormReturn.refreshData
+            fret = XCM.frmBase.Enum_FormReturn.UPDATE
 
             MyBase.EndProc()
 

@@ -56,7 +56,7 @@ Public Class LMS020F030
             Return
         End If
 
-        log(clsSysMst.logLevel.INFO, "LMS020F030_Load", "物番号詳細設定画面＿初期設定 Start")
+        log(clsSysMst.logLevel.logNML, "LMS020F030_Load", "物番号詳細設定画面＿初期設定 Start")
         Try
 
             ' FormClosing returns the result through pFrm, so the dialog must be shown with a
@@ -173,7 +173,7 @@ Public Class LMS020F030
     ''' <param name="e">イベントデータを格納しているイベントハンドラ</param>
     ''' <remarks></remarks>
     Private Sub LMS020F030_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        log(clsSysMst.logLevel.INFO, "LMS020F030_FormClosing", "物番号詳細設定画面＿閉じる Start")
+        log(clsSysMst.logLevel.logNML, "LMS020F030_FormClosing", "物番号詳細設定画面＿閉じる Start")
         Dim ent As New DictionaryEntry
 
         Try
@@ -211,7 +211,7 @@ Public Class LMS020F030
     ''' <remarks></remarks>
     Private Function ChkData() As Boolean
 
-        log(clsSysMst.logLevel.DEBUG, "ChkData", "入力チェック Start")
+        log(clsSysMst.logLevel.logDBG, "ChkData", "入力チェック Start")
         Dim ret As Boolean = False
         Dim bolPosNullFlg As Boolean = False
         Dim bolDataNullFlg As Boolean = False
@@ -277,7 +277,7 @@ Public Class LMS020F030
     ''' </summary>
     ''' <remarks></remarks>
     Public Overrides Sub EndProc()
-        log(clsSysMst.logLevel.DEBUG, "EndProc", "終了処理 START")
+        log(clsSysMst.logLevel.logDBG, "EndProc", "終了処理 START")
 
         Try
             '------------------------------------------------------------
@@ -285,7 +285,7 @@ Public Class LMS020F030
             '------------------------------------------------------------
             If m_InsMode = False Then
                 ' Reference mode closes as CANCELED without validating or writing to the record.
-                fret = frmBase.Enum_FormReturn.CANCELED
+                fret = frmBase.Enum_FormReturn.CANCEL
                 MyBase.EndProc()
                 Exit Sub
             End If
@@ -297,7 +297,7 @@ Public Class LMS020F030
                 Exit Sub
             End If
             ' Set before MyBase.EndProc so that FormClosing reports an update to the owner.
-            fret = frmBase.Enum_FormReturn.DO_UPDATE
+            fret = frmBase.Enum_FormReturn.OK
             '------------------------------------------------------------
             '３．入力値の設定
             '------------------------------------------------------------

@@ -32,7 +32,7 @@ Public Class LMS040F010
         ' Nothing is set up if the form has already been disposed.
         If IsDisposed = True Then Exit Sub
 
-        log(logLevel.INFO, "LMS040F010_Load", "管理物保管場所マスタ画面＿初期設定 Start")
+        log(logLevel.logNML, "LMS040F010_Load", "管理物保管場所マスタ画面＿初期設定 Start")
 
         ' Owner must be a frmBase or Nothing. Any other type makes CType throw, and the catch
         ' cancels the load.
@@ -80,7 +80,7 @@ Public Class LMS040F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub LMS040F010_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        log(logLevel.INFO, "LMS040F010_FormClosing", "管理物保管場所マスタ画面＿閉じる Start")
+        log(logLevel.logNML, "LMS040F010_FormClosing", "管理物保管場所マスタ画面＿閉じる Start")
 
         Try
 
@@ -115,7 +115,7 @@ Public Class LMS040F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn006LMS000F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn006LMS000F010.Click
-        log(logLevel.INFO, "btn006LMS000F010_Click", "保存ボタンクリック Start")
+        log(logLevel.logNML, "btn006LMS000F010_Click", "保存ボタンクリック Start")
 
         Try
             '保存処理実行
@@ -135,7 +135,7 @@ Public Class LMS040F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn007LMS000F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn007LMS000F010.Click
-        log(logLevel.INFO, "btn007LMS000F010_Click", "削除ボタンクリック Start")
+        log(logLevel.logNML, "btn007LMS000F010_Click", "削除ボタンクリック Start")
 
         Try
 
@@ -156,7 +156,7 @@ Public Class LMS040F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub dgv015LMS040F010_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv016LMS040F010.CellDoubleClick
-        log(logLevel.INFO, "dgv015LMS040F010_CellContentClick", "管理物保管場所一覧データグリッドダブルクリック Start")
+        log(logLevel.logNML, "dgv015LMS040F010_CellContentClick", "管理物保管場所一覧データグリッドダブルクリック Start")
 
         Try
 
@@ -187,7 +187,7 @@ Public Class LMS040F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub cmb002LMS040F010_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmb002LMS040F010.GotFocus
-        log(logLevel.INFO, "cmb002LMS040F010_GotFocus", "管理物コードフォーカス Start")
+        log(logLevel.logNML, "cmb002LMS040F010_GotFocus", "管理物コードフォーカス Start")
 
         Try
 
@@ -207,7 +207,7 @@ Public Class LMS040F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub cmb002LMS040F010_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmb002LMS040F010.Validated
-        log(logLevel.INFO, "cmb002LMS040F010_Validated", "管理物コンボ選択 Start")
+        log(logLevel.logNML, "cmb002LMS040F010_Validated", "管理物コンボ選択 Start")
 
         Try
 
@@ -238,7 +238,7 @@ Public Class LMS040F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub txt005LMS040F010_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt005LMS040F010.GotFocus
-        log(logLevel.INFO, "txt005LMS040F010_GotFocus", "管理物保管場所コードフォーカス Start")
+        log(logLevel.logNML, "txt005LMS040F010_GotFocus", "管理物保管場所コードフォーカス Start")
 
         Try
 
@@ -258,7 +258,7 @@ Public Class LMS040F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub txt005LMS040F010_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt005LMS040F010.Validated
-        log(logLevel.INFO, "txt005LMS040F010_Validated", "管理物保管場所入力 Start")
+        log(logLevel.logNML, "txt005LMS040F010_Validated", "管理物保管場所入力 Start")
 
         Try
 
@@ -296,7 +296,7 @@ Public Class LMS040F010
     ''' <param name="e"> This parameter is inherited.</param>
     ''' <remarks></remarks>
     Private Sub dgv016LMS040F010_Sorted(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv016LMS040F010.Sorted
-        log(logLevel.INFO, "dgv022LMS030F010_Sorted", "データグリッドヘッダークリック時(ソート時) Start")
+        log(logLevel.logNML, "dgv022LMS030F010_Sorted", "データグリッドヘッダークリック時(ソート時) Start")
 
         Try
             ' The item filter is applied again after each header sort, so only the chosen item's
@@ -316,7 +316,7 @@ Public Class LMS040F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub UpdProc()
-        log(logLevel.DEBUG, "UpdProc", "管理物保管場所追加・更新処理 Start")
+        log(logLevel.logDBG, "UpdProc", "管理物保管場所追加・更新処理 Start")
 
         Try
             ' Comparing a Boolean with Nothing tests for False, so every failed check stops the
@@ -353,7 +353,7 @@ Public Class LMS040F010
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function ChkData() As Boolean
-        log(logLevel.DEBUG, "ChkData", "入力チェック Start")
+        log(logLevel.logDBG, "ChkData", "入力チェック Start")
 
         Dim cliMngItemKeepLct As New clsLTM_MNGITEMKEEPLCT
         Dim dt As DataTable = Nothing
@@ -439,7 +439,7 @@ Public Class LMS040F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub UpdLTM_MNGITEMKEEPLCT()
-        log(logLevel.DEBUG, "UpdLTM_MNGITEMKEEPLCT", "管理物保管場所マスタ更新 Start")
+        log(logLevel.logDBG, "UpdLTM_MNGITEMKEEPLCT", "管理物保管場所マスタ更新 Start")
 
         Dim ret As Integer
         Dim datas As New ArrayList
@@ -535,7 +535,7 @@ Public Class LMS040F010
 #Region "削除処理"
 
     Private Function DelProc() As Boolean
-        log(logLevel.DEBUG, "DelProc", "管理物保管場所削除処理 Start")
+        log(logLevel.logDBG, "DelProc", "管理物保管場所削除処理 Start")
 
         Try
             ' Deletion needs exactly one row in the loaded table that matches the item and
@@ -585,7 +585,7 @@ Public Class LMS040F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub DelLTM_MNGITEMKEEPLCT()
-        log(logLevel.DEBUG, "DelLTM_MNGITEMKEEPLCT", "管理物保管場所マスタ削除 Start")
+        log(logLevel.logDBG, "DelLTM_MNGITEMKEEPLCT", "管理物保管場所マスタ削除 Start")
 
         Dim ret As Integer
 
@@ -642,7 +642,7 @@ Public Class LMS040F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub SelLTM_MNGITEMKEEPLCT()
-        log(logLevel.DEBUG, "SelLTM_MNGITEMKEEPLCT", "管理物保管場所マスタ表示 Start")
+        log(logLevel.logDBG, "SelLTM_MNGITEMKEEPLCT", "管理物保管場所マスタ表示 Start")
 
         Try
             If dgv016LMS040F010.CurrentCell Is Nothing OrElse dgv016LMS040F010.CurrentCell.ColumnIndex < 0 _
@@ -693,7 +693,7 @@ Public Class LMS040F010
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function chkNULL(ByVal pValue As Object) As String
-        log(logLevel.DEBUG, "chkNULL", "DBNULL対応 START")
+        log(logLevel.logDBG, "chkNULL", "DBNULL対応 START")
 
         Try
 
@@ -723,7 +723,7 @@ Public Class LMS040F010
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function getAllMngItemKeepLct() As DataTable
-        log(logLevel.DEBUG, "getAllMngItemKeepLct", "管理物保管場所一覧 Start")
+        log(logLevel.logDBG, "getAllMngItemKeepLct", "管理物保管場所一覧 Start")
 
         Dim retDt As New Data.DataTable
 
@@ -755,7 +755,7 @@ Public Class LMS040F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub delInput()
-        log(logLevel.DEBUG, "delInput", "各入力項目クリア処理 Start")
+        log(logLevel.logDBG, "delInput", "各入力項目クリア処理 Start")
 
         Try
             ' The item combo and the grid filter are kept. delInputAll also clears the combo.
@@ -779,7 +779,7 @@ Public Class LMS040F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub delInputAll()
-        log(logLevel.DEBUG, "delInputAll", "全入力項目クリア処理 Start")
+        log(logLevel.logDBG, "delInputAll", "全入力項目クリア処理 Start")
 
         Try
             cmb002LMS040F010.Text = Nothing
@@ -803,7 +803,7 @@ Public Class LMS040F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub setInput()
-        log(logLevel.DEBUG, "setInput", "各入力項目表示 Start")
+        log(logLevel.logDBG, "setInput", "各入力項目表示 Start")
 
         Try
             If dgv016LMS040F010.DataSource IsNot Nothing Then
@@ -850,7 +850,7 @@ Public Class LMS040F010
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function chkDataCount() As Boolean
-        log(logLevel.DEBUG, "chkDataCount", "データの有無チェック Start")
+        log(logLevel.logDBG, "chkDataCount", "データの有無チェック Start")
 
         Try
             If dgv016LMS040F010.DataSource IsNot Nothing Then
@@ -877,7 +877,7 @@ Public Class LMS040F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub setDgvRowVisible(ByVal pValueMngItem As String)
-        log(logLevel.DEBUG, "setDgvRowVisible", "一覧の行制御 START")
+        log(logLevel.logDBG, "setDgvRowVisible", "一覧の行制御 START")
 
         Try
             ' DataGridView will not hide the row holding the current cell, so the current cell is
@@ -923,7 +923,7 @@ Public Class LMS040F010
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function getGridCount() As Integer
-        log(logLevel.DEBUG, "getGridCount", "ググリッドの選択レコード取得 Start")
+        log(logLevel.logDBG, "getGridCount", "ググリッドの選択レコード取得 Start")
 
         Try
             Dim DgvRowCnt As Integer = 0
@@ -964,7 +964,7 @@ Public Class LMS040F010
     ''' <param name="selectNo"></param>
     ''' <remarks></remarks>
     Private Sub selGridRecord(ByVal selectNo As Integer, ByVal Prc As Integer)
-        log(logLevel.DEBUG, "selGridRecord", "グリッドのレコード選択処理 Start")
+        log(logLevel.logDBG, "selGridRecord", "グリッドのレコード選択処理 Start")
 
         Try
 
@@ -1023,7 +1023,7 @@ Public Class LMS040F010
     ''' </summary>
     ''' <remarks></remarks>
     Public Overrides Function F7KeyProc() As Boolean
-        log(logLevel.INFO, "F7KeyProc", "Ｆ７キー押下 Start")
+        log(logLevel.logNML, "F7KeyProc", "Ｆ７キー押下 Start")
 
         Try
             ' The base handler runs first, and True is returned whatever the save did.
@@ -1045,7 +1045,7 @@ Public Class LMS040F010
     ''' </summary>
     ''' <remarks></remarks>
     Public Overrides Function F5KeyProc() As Boolean
-        log(logLevel.INFO, "F5KeyProc", "Ｆ５キー押下 Start")
+        log(logLevel.logNML, "F5KeyProc", "Ｆ５キー押下 Start")
 
         Try
             ' The base handler runs first, and True is returned whatever the delete did.
@@ -1067,7 +1067,7 @@ Public Class LMS040F010
     ''' </summary>
     ''' <remarks></remarks>
     Public Overrides Function EnterProc() As Boolean
-        log(logLevel.INFO, "EnterProc", "ＥＮＴＥＲキーによるグリッド入力部反映 Start")
+        log(logLevel.logNML, "EnterProc", "ＥＮＴＥＲキーによるグリッド入力部反映 Start")
 
         Try
 

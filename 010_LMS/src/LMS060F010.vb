@@ -23,7 +23,7 @@ Public Class LMS060F010
             Exit Sub
         End If
 
-        log(XCM.clsSysMst.logLevel.INFO, "LMS060F010_Load", "管理物所在場所マスタ画面＿初期設定 Start")
+        log(XCM.clsSysMst.logLevel.logNML, "LMS060F010_Load", "管理物所在場所マスタ画面＿初期設定 Start")
         Try
             'Form初期設定
             pFrm = CType(Me.Owner, XCM.frmBase)
@@ -54,7 +54,7 @@ Public Class LMS060F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub LMS060F010_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        log(XCM.clsSysMst.logLevel.INFO, "LMS060F010_FormClosing", "管理物所在場所マスタ画面＿閉じる Start")
+        log(XCM.clsSysMst.logLevel.logNML, "LMS060F010_FormClosing", "管理物所在場所マスタ画面＿閉じる Start")
 
         Try
             'TwinRecFlgを終了モードに            
@@ -86,7 +86,7 @@ Public Class LMS060F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn006LMS000F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn006LMS000F010.Click
-        log(XCM.clsSysMst.logLevel.INFO, "btn006LMS000F010_Click", "保存ボタンクリック Start")
+        log(XCM.clsSysMst.logLevel.logNML, "btn006LMS000F010_Click", "保存ボタンクリック Start")
         Try
 
             Call UpdProc()
@@ -103,7 +103,7 @@ Public Class LMS060F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn007LMS000F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn007LMS000F010.Click
-        log(XCM.clsSysMst.logLevel.INFO, "btn007LMS000F010_Click", "削除ボタンクリック Start")
+        log(XCM.clsSysMst.logLevel.logNML, "btn007LMS000F010_Click", "削除ボタンクリック Start")
         Try
 
             Call DelProc()
@@ -121,7 +121,7 @@ Public Class LMS060F010
     Private Sub dgv009LMS060F010_CellDoubleClick(ByVal sender As Object, _
                                         ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) _
                                         Handles dgv009LMS060F010.CellDoubleClick
-        log(XCM.clsSysMst.logLevel.INFO, "dgv009LMS060F010_CellDoubleClick", "管理物所在場所データグリッドダブルクリック Start")
+        log(XCM.clsSysMst.logLevel.logNML, "dgv009LMS060F010_CellDoubleClick", "管理物所在場所データグリッドダブルクリック Start")
         Try
             'ヘッダー選択時は終了
             If 0 <= e.RowIndex AndAlso 0 <= e.ColumnIndex Then
@@ -149,7 +149,7 @@ Public Class LMS060F010
     ''' <param name="e"></param>
     ''' <remarks>入力チェック前に検索の作動防止</remarks>
     Private Sub txt002LMS060F010_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt002LMS060F010.GotFocus
-        log(XCM.clsSysMst.logLevel.INFO, "txt002LMS060F010_GotFocus", "管理物所在場所コードフォーカス Start")
+        log(XCM.clsSysMst.logLevel.logNML, "txt002LMS060F010_GotFocus", "管理物所在場所コードフォーカス Start")
         Try
             '現在の管理物所在場所コード を退避(入れ替わりフォーカス制御用)
             MngItemLct_tmp = Me.txt002LMS060F010.Text
@@ -165,7 +165,7 @@ Public Class LMS060F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub txt002LMS060F010_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt002LMS060F010.Validated
-        log(XCM.clsSysMst.logLevel.INFO, "txt002LMS060F010_Validated", "管理物所在場所入力 Start")
+        log(XCM.clsSysMst.logLevel.logNML, "txt002LMS060F010_Validated", "管理物所在場所入力 Start")
         Try
 
             '現在の管理物所在場所コードとその他入力項目を比較し、違っていたら項目情報をクリア(連続して同一内容を入力した場合以外)
@@ -193,7 +193,7 @@ Public Class LMS060F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub UpdProc()
-        log(XCM.clsSysMst.logLevel.NORMAL, "UpdProc", "管理物所在場所追加・更新処理 Start")
+        log(XCM.clsSysMst.logLevel.logNML, "UpdProc", "管理物所在場所追加・更新処理 Start")
 
         Try
             '----入力チェック----
@@ -223,7 +223,7 @@ Public Class LMS060F010
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function ChkData() As Boolean
-        log(XCM.clsSysMst.logLevel.NORMAL, "ChkData", "入力チェック Start")
+        log(XCM.clsSysMst.logLevel.logNML, "ChkData", "入力チェック Start")
 
         '初期値=ERROR
         ChkData = False
@@ -278,7 +278,7 @@ Public Class LMS060F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub UpdLTM_MNGITEMLCT()
-        log(XCM.clsSysMst.logLevel.NORMAL, "UpdLTM_MNGITEMLCT", "管理物所在場所マスタ更新 Start")
+        log(XCM.clsSysMst.logLevel.logNML, "UpdLTM_MNGITEMLCT", "管理物所在場所マスタ更新 Start")
 
         Dim cliDB As XCM.clsDB              'クラス DB(AppSettingクラス)
         Dim aryList As New System.Collections.ArrayList     'Rec格納先
@@ -374,7 +374,7 @@ Public Class LMS060F010
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function DelProc() As Boolean
-        log(XCM.clsSysMst.logLevel.NORMAL, "DelProc", "管理物所在場所削除処理 Start")
+        log(XCM.clsSysMst.logLevel.logNML, "DelProc", "管理物所在場所削除処理 Start")
 
         Dim selectNo As Integer
 
@@ -427,7 +427,7 @@ Public Class LMS060F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub DelLTM_MNGITEMLCT()
-        log(XCM.clsSysMst.logLevel.NORMAL, "DelLTM_MNGITEMLCT", "管理物所在場所マスタ削除 Start")
+        log(XCM.clsSysMst.logLevel.logNML, "DelLTM_MNGITEMLCT", "管理物所在場所マスタ削除 Start")
         Dim cliDB As XCM.clsDB              'クラス DB(AppSettingクラス)
         Dim db_ret As Integer
 
@@ -482,7 +482,7 @@ Public Class LMS060F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub SelLTM_MNGITEMLCT()
-        log(XCM.clsSysMst.logLevel.NORMAL, "SelLTM_MNGITEMLCT", "管理物所在場所マスタ表示 Start")
+        log(XCM.clsSysMst.logLevel.logNML, "SelLTM_MNGITEMLCT", "管理物所在場所マスタ表示 Start")
 
         Dim eColumn As DataGridViewColumn       'クラス データグリッド
 
@@ -533,7 +533,7 @@ Public Class LMS060F010
     ''' <remarks></remarks>
     Private Function chkNULL(ByVal pValue As Object) As String
 
-        log(XCM.clsSysMst.logLevel.NORMAL, "chkNULL", "DBNULL対応 START")
+        log(XCM.clsSysMst.logLevel.logNML, "chkNULL", "DBNULL対応 START")
 
         Try
 
@@ -562,7 +562,7 @@ Public Class LMS060F010
     ''' <remarks></remarks>
     Private Function getAllMngItemLct() As DataTable
 
-        log(XCM.clsSysMst.logLevel.NORMAL, "getAllMngItemLct", "管理物所在場所一覧 Start")
+        log(XCM.clsSysMst.logLevel.logNML, "getAllMngItemLct", "管理物所在場所一覧 Start")
 
         ' The return variable is created before the query so execQueryDa fills this same table. An
         ' empty master yields an empty table, not Nothing.
@@ -588,7 +588,7 @@ Public Class LMS060F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub delInput()
-        log(XCM.clsSysMst.logLevel.NORMAL, "delInput", "各入力項目クリア処理 Start")
+        log(XCM.clsSysMst.logLevel.logNML, "delInput", "各入力項目クリア処理 Start")
 
         Try
             Me.txt002LMS060F010.Text = vbNullString
@@ -606,7 +606,7 @@ Public Class LMS060F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub setInput()
-        log(XCM.clsSysMst.logLevel.NORMAL, "setInput", "各入力項目表示 Start")
+        log(XCM.clsSysMst.logLevel.logNML, "setInput", "各入力項目表示 Start")
 
         Dim dt_temp As System.Data.DataTable        'データテーブル
         Dim row() As DataRow                        'データテーブル行
@@ -648,7 +648,7 @@ Public Class LMS060F010
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function chkDataCount() As Boolean
-        log(XCM.clsSysMst.logLevel.NORMAL, "chkDataCount", "データの有無チェック Start")
+        log(XCM.clsSysMst.logLevel.logNML, "chkDataCount", "データの有無チェック Start")
 
         Dim dt_temp As System.Data.DataTable        'データテーブル
         Dim row() As DataRow                        '検索結果
@@ -681,7 +681,7 @@ Public Class LMS060F010
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function getGridCount() As Integer
-        log(XCM.clsSysMst.logLevel.NORMAL, "getGridCount", "グリッドの選択レコード取得 Start")
+        log(XCM.clsSysMst.logLevel.logNML, "getGridCount", "グリッドの選択レコード取得 Start")
         Dim ret As Integer = 0
         Dim tmp As String   '管理物所在場所コード
         Dim i As Integer
@@ -716,7 +716,7 @@ Public Class LMS060F010
     ''' <param name="Prc"></param>
     ''' <remarks></remarks>
     Private Sub selGridRecord(ByVal selectNo As Integer, ByVal Prc As Integer)
-        log(XCM.clsSysMst.logLevel.NORMAL, "selGridRecord", "グリッドのレコード選択処理 Start")
+        log(XCM.clsSysMst.logLevel.logNML, "selGridRecord", "グリッドのレコード選択処理 Start")
 
         Try
             Select Case Prc
@@ -772,7 +772,7 @@ Public Class LMS060F010
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Overrides Function F7KeyProc() As Boolean
-        log(XCM.clsSysMst.logLevel.INFO, "F7KeyProc", "Ｆ７キー押下 Start")
+        log(XCM.clsSysMst.logLevel.logNML, "F7KeyProc", "Ｆ７キー押下 Start")
         Try
             ' The base handler runs first, then saving. Unlike the button handlers, exceptions
             ' here propagate to the caller.
@@ -791,7 +791,7 @@ Public Class LMS060F010
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Overrides Function F5KeyProc() As Boolean
-        log(XCM.clsSysMst.logLevel.INFO, "F5KeyProc", "Ｆ５キー押下 Start")
+        log(XCM.clsSysMst.logLevel.logNML, "F5KeyProc", "Ｆ５キー押下 Start")
         Try
             MyBase.F5KeyProc()
             DelProc()                                   'Ｆ５キー押下処理
@@ -807,7 +807,7 @@ Public Class LMS060F010
     ''' <returns></returns>
     ''' <remarks>マスタGridにおいてENTERキーを押すと選択行の画面入力がされる</remarks>
     Public Overrides Function EnterProc() As Boolean
-        log(XCM.clsSysMst.logLevel.INFO, "EnterProc", "ＥＮＴＥＲキーによるグリッド入力部反映 Start")
+        log(XCM.clsSysMst.logLevel.logNML, "EnterProc", "ＥＮＴＥＲキーによるグリッド入力部反映 Start")
 
         Try
             'フォーカスとらえる

@@ -48,7 +48,7 @@ Public Class LMS070F010
         End If
 
         '2013/10/16 画面ログ出力レベル変更 Start
-        log(clsSysMst.logLevel.DEBUG, "LMS070F010_Load", "貸出コンボマスタ画面＿初期設定 Start")
+        log(clsSysMst.logLevel.logDBG, "LMS070F010_Load", "貸出コンボマスタ画面＿初期設定 Start")
         '2013/10/16 画面ログ出力レベル変更 End
         Try
 
@@ -109,7 +109,7 @@ Public Class LMS070F010
     ''' <remarks></remarks>
     Private Sub LMS070F010_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         '2013/10/16 画面ログ出力レベル変更 Start
-        log(clsSysMst.logLevel.DEBUG, "LMS070F010_FormClosing", "貸出コンボマスタ画面＿閉じる Start")
+        log(clsSysMst.logLevel.logDBG, "LMS070F010_FormClosing", "貸出コンボマスタ画面＿閉じる Start")
         '2013/10/16 画面ログ出力レベル変更 End
         Try
             '閉じるフラグをセットする
@@ -151,7 +151,7 @@ Public Class LMS070F010
     ''' <remarks></remarks>
     Private Sub btn006LMS000F010_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn006LMS000F010.Click
         '2013/10/16 画面ログ出力レベル変更 Start
-        log(clsSysMst.logLevel.DEBUG, "btn006LMS000F010_Click", "保存ボタンクリック Start")
+        log(clsSysMst.logLevel.logDBG, "btn006LMS000F010_Click", "保存ボタンクリック Start")
         '2013/10/16 画面ログ出力レベル変更 End
 
         Try
@@ -171,7 +171,7 @@ Public Class LMS070F010
     ''' <remarks></remarks>
     Private Sub btn007LMS000F010_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn007LMS000F010.Click
         '2013/10/16 画面ログ出力レベル変更 Start
-        log(clsSysMst.logLevel.DEBUG, "btn007LMS000F010_Click", "削除ボタンクリック Start")
+        log(clsSysMst.logLevel.logDBG, "btn007LMS000F010_Click", "削除ボタンクリック Start")
         '2013/10/16 画面ログ出力レベル変更 End
 
         Try
@@ -191,7 +191,7 @@ Public Class LMS070F010
     ''' <remarks></remarks>
     Private Sub dgv017LMS070F010_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv017LMS070F010.CellDoubleClick
         '2013/10/16 画面ログ出力レベル変更 Start
-        log(clsSysMst.logLevel.DEBUG, "dgv017LMS070F010_CellDoubleClick", "貸出コンボデータグリッドダブルクリック Start")
+        log(clsSysMst.logLevel.logDBG, "dgv017LMS070F010_CellDoubleClick", "貸出コンボデータグリッドダブルクリック Start")
         '2013/10/16 画面ログ出力レベル変更 End
 
         Try
@@ -225,7 +225,7 @@ Public Class LMS070F010
     ''' <remarks></remarks>
     Private Sub rdo002LMS070F010_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdo002LMS070F010.CheckedChanged
         '2013/10/16 画面ログ出力レベル変更 Start
-        log(clsSysMst.logLevel.DEBUG, "rdo002LMS070F010_CheckedChanged", "管理物ラジオボタン選択 Start")
+        log(clsSysMst.logLevel.logDBG, "rdo002LMS070F010_CheckedChanged", "管理物ラジオボタン選択 Start")
         '2013/10/16 画面ログ出力レベル変更 End
         Dim dtbMngItm As New DataTable
 
@@ -263,7 +263,7 @@ Public Class LMS070F010
     ''' <remarks></remarks>
     Private Sub rdo005LMS070F010_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdo005LMS070F010.CheckedChanged
         '2013/10/16 画面ログ出力レベル変更 Start
-        log(clsSysMst.logLevel.DEBUG, "rdo005LMS070F010_CheckedChanged", "貸出ラジオボタン選択 Start")
+        log(clsSysMst.logLevel.logDBG, "rdo005LMS070F010_CheckedChanged", "貸出ラジオボタン選択 Start")
         '2013/10/16 画面ログ出力レベル変更 End
 
         Try
@@ -297,7 +297,7 @@ Public Class LMS070F010
     ''' <remarks></remarks>
     Private Sub cmb003LMS070F010_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb003LMS070F010.GotFocus
         '2013/10/16 画面ログ出力レベル変更 Start
-        log(clsSysMst.logLevel.DEBUG, "cmb003LMS070F010_GotFocus", "管理物コードフォーカス Start")
+        log(clsSysMst.logLevel.logDBG, "cmb003LMS070F010_GotFocus", "管理物コードフォーカス Start")
         '2013/10/16 画面ログ出力レベル変更 End
 
         Try
@@ -318,7 +318,7 @@ Public Class LMS070F010
     ''' <remarks></remarks>
     Private Sub cmb003LMS070F010_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmb003LMS070F010.Validated
         '2013/10/16 画面ログ出力レベル変更 Start
-        log(clsSysMst.logLevel.DEBUG, "cmb003LMS070F010_Validated", "管理物コンボ選択 Start")
+        log(clsSysMst.logLevel.logDBG, "cmb003LMS070F010_Validated", "管理物コンボ選択 Start")
         '2013/10/16 画面ログ出力レベル変更 End
 
         Try
@@ -353,7 +353,7 @@ Public Class LMS070F010
     ''' <remarks></remarks>
     Private Sub cmb007LMS070F010_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb007LMS070F010.GotFocus
         '2013/10/16 画面ログ出力レベル変更 Start
-        log(clsSysMst.logLevel.DEBUG, "cmb007LMS070F010_GotFocus", "区分コードフォーカス Start")
+        log(clsSysMst.logLevel.logDBG, "cmb007LMS070F010_GotFocus", "区分コードフォーカス Start")
         '2013/10/16 画面ログ出力レベル変更 End
 
         Try
@@ -373,7 +373,7 @@ Public Class LMS070F010
     ''' <remarks></remarks>
     Private Sub cmb007LMS070F010_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmb007LMS070F010.Validated
         '2013/10/16 画面ログ出力レベル変更 Start
-        log(clsSysMst.logLevel.DEBUG, "cmb007LMS070F010_Validated", "区分コードコンボ選択 Start")
+        log(clsSysMst.logLevel.logDBG, "cmb007LMS070F010_Validated", "区分コードコンボ選択 Start")
         '2013/10/16 画面ログ出力レベル変更 End
 
         Try
@@ -408,7 +408,7 @@ Public Class LMS070F010
     ''' <remarks></remarks>
     Private Sub txt010LMS070F010_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt010LMS070F010.GotFocus
         '2013/10/16 画面ログ出力レベル変更 Start
-        log(clsSysMst.logLevel.DEBUG, "txt010LMS070F010_GotFocus", "コンボコードフォーカス Start")
+        log(clsSysMst.logLevel.logDBG, "txt010LMS070F010_GotFocus", "コンボコードフォーカス Start")
         '2013/10/16 画面ログ出力レベル変更 End
 
         Try
@@ -428,7 +428,7 @@ Public Class LMS070F010
     ''' <remarks></remarks>
     Private Sub txt010LMS070F010_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt010LMS070F010.Validated
         '2013/10/16 画面ログ出力レベル変更 Start
-        log(clsSysMst.logLevel.DEBUG, "txt010LMS070F010_Validated", "コンボコード入力 Start")
+        log(clsSysMst.logLevel.logDBG, "txt010LMS070F010_Validated", "コンボコード入力 Start")
         '2013/10/16 画面ログ出力レベル変更 End
 
         Try
@@ -478,7 +478,7 @@ Public Class LMS070F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub UpdProc()
-        log(clsSysMst.logLevel.INFO, "UpdProc", "貸出コンボ追加・更新処理 Start")
+        log(clsSysMst.logLevel.logNML, "UpdProc", "貸出コンボ追加・更新処理 Start")
         Try
 
             If Not ChkData() Then
@@ -510,7 +510,7 @@ Public Class LMS070F010
     ''' 貸出区分マスタ入力チェック
     ''' </summary>
     Private Function ChkData() As Boolean
-        log(clsSysMst.logLevel.INFO, "ChkData", "入力チェック Start")
+        log(clsSysMst.logLevel.logNML, "ChkData", "入力チェック Start")
 
         ' Each check adds to the error list instead of returning, so every empty field is reported
         ' together before nextErrForm runs.
@@ -573,7 +573,7 @@ Public Class LMS070F010
     ''' 貸出コンボマスタ更新
     ''' </summary>
     Private Sub UpdLTM_LENDCMB()
-        log(clsSysMst.logLevel.INFO, "UpdLTM_LENDCMB", "貸出コンボマスタ更新 Start")
+        log(clsSysMst.logLevel.logNML, "UpdLTM_LENDCMB", "貸出コンボマスタ更新 Start")
         Dim lst As ArrayList = New ArrayList
         Dim cnt As Integer
 
@@ -658,7 +658,7 @@ Public Class LMS070F010
     ''' 貸出コンボ削除処理
     ''' </summary>
     Private Function DelProc() As Boolean
-        log(clsSysMst.logLevel.INFO, "DelProc", "貸出コンボ削除処理 Start")
+        log(clsSysMst.logLevel.logNML, "DelProc", "貸出コンボ削除処理 Start")
 
         Try
             ' The key lookup uses the grid's DataTable, not the database. It needs exactly one
@@ -703,7 +703,7 @@ Public Class LMS070F010
     ''' 貸出コンボ削除
     ''' </summary>
     Private Sub DelLTM_LENDCMB()
-        log(clsSysMst.logLevel.INFO, "DelLTM_LENDCMB", "貸出コンボマスタ削除 Start")
+        log(clsSysMst.logLevel.logNML, "DelLTM_LENDCMB", "貸出コンボマスタ削除 Start")
         Dim cnt As Integer
 
         Try
@@ -753,7 +753,7 @@ Public Class LMS070F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub SelLTM_LENDCMB()
-        log(clsSysMst.logLevel.INFO, "SelLTM_LENDCMB", "貸出コンボマスタ表示 Start")
+        log(clsSysMst.logLevel.logNML, "SelLTM_LENDCMB", "貸出コンボマスタ表示 Start")
 
         Try
             Dim clm As DataGridViewColumn
@@ -826,7 +826,7 @@ Public Class LMS070F010
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function chkNULL(ByVal pValue As Object) As String
-        log(clsSysMst.logLevel.INFO, "chkNULL", "DBNULL対応 START")
+        log(clsSysMst.logLevel.logNML, "chkNULL", "DBNULL対応 START")
         Try
 
             ' Only DBNull becomes an empty string; any other value goes through ToString.
@@ -847,7 +847,7 @@ Public Class LMS070F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub SelDivCD_Mng()
-        log(clsSysMst.logLevel.INFO, "SelDivCD_Mng", "区分コード表示処理(管理物) Start")
+        log(clsSysMst.logLevel.logNML, "SelDivCD_Mng", "区分コード表示処理(管理物) Start")
         Dim drwCmb() As DataRow
         Dim drwDivCmb As DataRow
 
@@ -888,7 +888,7 @@ Public Class LMS070F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub SelDivCD_Lend()
-        log(clsSysMst.logLevel.INFO, "SelDivCD_Lend", "区分コード表示処理(貸出) Start")
+        log(clsSysMst.logLevel.logNML, "SelDivCD_Lend", "区分コード表示処理(貸出) Start")
         Dim drwCmb() As DataRow
         Dim drwDivCmb As DataRow
 
@@ -931,7 +931,7 @@ Public Class LMS070F010
     ''' 貸出区分一覧取得
     ''' </summary>
     Private Function getAllLendCmb() As DataTable
-        log(clsSysMst.logLevel.INFO, "getAllLendCmb", "貸出コンボ一覧 Start")
+        log(clsSysMst.logLevel.logNML, "getAllLendCmb", "貸出コンボ一覧 Start")
         Dim dtbCombo As New DataTable
 
         Try
@@ -953,7 +953,7 @@ Public Class LMS070F010
     ''' 管理物コードコンボ表示用データ取得
     ''' </summary>
     Private Function getMngCmb() As DataTable
-        log(clsSysMst.logLevel.INFO, "getMngCmb", "管理物コードコンボ表示用データ取得 Start")
+        log(clsSysMst.logLevel.logNML, "getMngCmb", "管理物コードコンボ表示用データ取得 Start")
         Dim dtbMngCmb As New DataTable
 
         Try
@@ -981,7 +981,7 @@ Public Class LMS070F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub delInput()
-        log(clsSysMst.logLevel.INFO, "delInput", "主キー以外の入力項目クリア処理 Start")
+        log(clsSysMst.logLevel.logNML, "delInput", "主キー以外の入力項目クリア処理 Start")
 
         Try
             'キー以外の入力データをクリアする
@@ -1000,7 +1000,7 @@ Public Class LMS070F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub delInput_cmb()
-        log(clsSysMst.logLevel.INFO, "delInput", "主キー以外の入力項目クリア処理(管理物コード入力時) Start")
+        log(clsSysMst.logLevel.logNML, "delInput", "主キー以外の入力項目クリア処理(管理物コード入力時) Start")
 
         Try
             'キー以外の入力データをクリアする
@@ -1021,7 +1021,7 @@ Public Class LMS070F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub delInputAll()
-        log(clsSysMst.logLevel.INFO, "delInputAll", "全入力項目クリア処理 Start")
+        log(clsSysMst.logLevel.logNML, "delInputAll", "全入力項目クリア処理 Start")
 
         Try
             Me.rdo002LMS070F010.Checked = True
@@ -1052,7 +1052,7 @@ Public Class LMS070F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub delInput_rdoSel()
-        log(clsSysMst.logLevel.INFO, "delInput_rdoSel", "各入力項目クリア処理(ラジオボタン選択時) Start")
+        log(clsSysMst.logLevel.logNML, "delInput_rdoSel", "各入力項目クリア処理(ラジオボタン選択時) Start")
 
         Try
             If Me.rdo005LMS070F010.Checked = True Then
@@ -1084,7 +1084,7 @@ Public Class LMS070F010
     ''' 各入力項目設定
     ''' </summary>
     Private Sub setInput()
-        log(clsSysMst.logLevel.INFO, "setInput", "各入力項目表示 Start")
+        log(clsSysMst.logLevel.logNML, "setInput", "各入力項目表示 Start")
         Dim drw() As DataRow
 
         Try
@@ -1122,7 +1122,7 @@ Public Class LMS070F010
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function getCmbMngCon() As DataTable
-        log(clsSysMst.logLevel.INFO, "getCmbCon", "区分コードデータ取得(管理物) Start")
+        log(clsSysMst.logLevel.logNML, "getCmbCon", "区分コードデータ取得(管理物) Start")
         Dim dtbCombo As New DataTable
 
         Try
@@ -1150,7 +1150,7 @@ Public Class LMS070F010
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function getCmbLendCon() As DataTable
-        log(clsSysMst.logLevel.INFO, "getCmbLendCon", "区分コードデータ取得(貸出) Start")
+        log(clsSysMst.logLevel.logNML, "getCmbLendCon", "区分コードデータ取得(貸出) Start")
         Dim dtbCombo As New DataTable
 
         Try
@@ -1174,7 +1174,7 @@ Public Class LMS070F010
     ''' データの有無チェック
     ''' </summary>
     Private Function chkDataCount() As Boolean
-        log(clsSysMst.logLevel.INFO, "chkDataCount", "データの有無チェック Start")
+        log(clsSysMst.logLevel.logNML, "chkDataCount", "データの有無チェック Start")
         Dim drw() As DataRow
 
         Try
@@ -1210,7 +1210,7 @@ Public Class LMS070F010
     ''' <param name="pValueDiv">区分</param>
     ''' <remarks></remarks>
     Private Sub setDgvRowVisible(ByVal pValueMngItem As String, ByVal pValueDiv As String)
-        log(clsSysMst.logLevel.INFO, "setDgvRowVisible", "一覧の行制御 START")
+        log(clsSysMst.logLevel.logNML, "setDgvRowVisible", "一覧の行制御 START")
 
         Try
 
@@ -1293,7 +1293,7 @@ Public Class LMS070F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Function getGridCount() As Integer
-        log(clsSysMst.logLevel.INFO, "getGridCount", "グリッドの選択レコード取得 Start")
+        log(clsSysMst.logLevel.logNML, "getGridCount", "グリッドの選択レコード取得 Start")
 
         Try
             'フォームのオブジェクト以外の項目(２行目等)は取得対象外
@@ -1338,7 +1338,7 @@ Public Class LMS070F010
     ''' <remarks></remarks>
     Private Sub selGridRecord(ByVal selectNo As Integer _
                             , ByVal Prc As Integer)
-        log(clsSysMst.logLevel.INFO, "selGridRecord", "グリッドのレコード選択処理 Start")
+        log(clsSysMst.logLevel.logNML, "selGridRecord", "グリッドのレコード選択処理 Start")
 
         Try
             'データグリットをコントロール
@@ -1393,7 +1393,7 @@ Public Class LMS070F010
     ''' F7 キー押下処理
     ''' </summary>
     Public Overrides Function F7KeyProc() As Boolean
-        log(clsSysMst.logLevel.DEBUG, "F7KeyProc", "Ｆ７キー押下 Start")
+        log(clsSysMst.logLevel.logDBG, "F7KeyProc", "Ｆ７キー押下 Start")
         Try
 
             'F7KeyProc基本処理
@@ -1413,7 +1413,7 @@ Public Class LMS070F010
     ''' F5 キー押下処理
     ''' </summary>
     Public Overrides Function F5KeyProc() As Boolean
-        log(clsSysMst.logLevel.DEBUG, "F5KeyProc", "Ｆ５キー押下 Start")
+        log(clsSysMst.logLevel.logDBG, "F5KeyProc", "Ｆ５キー押下 Start")
         Try
 
             'F5KeyProc基本処理
@@ -1434,7 +1434,7 @@ Public Class LMS070F010
     ''' ＥＮＴＥＲキー押下処理
     ''' </summary>
     Public Overrides Function EnterProc() As Boolean
-        log(clsSysMst.logLevel.DEBUG, "EnterProc", "ＥＮＴＥＲキーによるグリッド入力部反映 Start")
+        log(clsSysMst.logLevel.logDBG, "EnterProc", "ＥＮＴＥＲキーによるグリッド入力部反映 Start")
         Try
             ' Enter on the grid loads the current row the same way a double-click does. The _tmp
             ' snapshots and the drop-down width are not refreshed here.

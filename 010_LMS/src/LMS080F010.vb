@@ -44,7 +44,7 @@ Public Class LMS080F010
     Private Sub LMS080F010_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         '表示初期
         If Me.IsDisposed = True Then Exit Sub
-        log(clsSysMst.logLevel.dbgDetail, "LMS080F010_Load", "区分コンボ画面＿初期設定 Start")
+        log(clsSysMst.logLevel.logDBG, "LMS080F010_Load", "区分コンボ画面＿初期設定 Start")
 
         Try
 
@@ -107,7 +107,7 @@ Public Class LMS080F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub LMS080F010_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        log(clsSysMst.logLevel.dbgDetail, "LMS080F010_FormClosing", "区分コンボ画面＿閉じる Start")
+        log(clsSysMst.logLevel.logDBG, "LMS080F010_FormClosing", "区分コンボ画面＿閉じる Start")
         Try
             ' フォーム終了処理（子フォームを閉じた場合）
             setCloseFlg()
@@ -137,7 +137,7 @@ Public Class LMS080F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn006LMS000F010_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn006LMS000F010.Click
-        log(clsSysMst.logLevel.dbgDetail, "btn006LMS000F010_Click", "保存ボタンクリック Start")
+        log(clsSysMst.logLevel.logDBG, "btn006LMS000F010_Click", "保存ボタンクリック Start")
         Try
             '更新処理
             UpdProc()
@@ -153,7 +153,7 @@ Public Class LMS080F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn007LMS000F010_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn007LMS000F010.Click
-        log(clsSysMst.logLevel.dbgDetail, "btn007LMS000F010_Click", "削除ボタンクリック Start")
+        log(clsSysMst.logLevel.logDBG, "btn007LMS000F010_Click", "削除ボタンクリック Start")
         Try
             '削除処理
             DelProc()
@@ -169,7 +169,7 @@ Public Class LMS080F010
     ''' <param name="e">イベントパラメータ</param>
     ''' <remarks></remarks>
     Private Sub dgv023LMS080F010_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv016LMS080F010.CellDoubleClick
-        log(clsSysMst.logLevel.dbgDetail, "dgv023LMS080F010_CellDoubleClick", "区分データグリッドダブルクリック Start")
+        log(clsSysMst.logLevel.logDBG, "dgv023LMS080F010_CellDoubleClick", "区分データグリッドダブルクリック Start")
         Try
             ' Clicks on the column header come with index -1 and are ignored.
             If e.RowIndex <= -1 OrElse e.ColumnIndex <= -1 Then Exit Sub
@@ -194,7 +194,7 @@ Public Class LMS080F010
     ''' <param name="e">イベントオブジェクト</param>
     ''' <remarks></remarks>
     Private Sub cmb002LMS080F010_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb002LMS080F010.GotFocus
-        log(clsSysMst.logLevel.dbgDetail, "cmb002LMS080F010_GotFocus", "管理物コードフォーカス Start")
+        log(clsSysMst.logLevel.logDBG, "cmb002LMS080F010_GotFocus", "管理物コードフォーカス Start")
         Try
             MngItem_tmp = cmb002LMS080F010.Text
         Catch oExcept As Exception
@@ -209,7 +209,7 @@ Public Class LMS080F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub cmb002LMS080F010_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb002LMS080F010.Validated
-        log(clsSysMst.logLevel.dbgDetail, "cmb002LMS080F010_Validated", "管理物コンボ選択 Start")
+        log(clsSysMst.logLevel.logDBG, "cmb002LMS080F010_Validated", "管理物コンボ選択 Start")
         Try
             ' This runs only when the item text differs from the value saved on focus or after the
             ' last row pick. An unchanged item keeps what has been entered, while a changed item
@@ -238,7 +238,7 @@ Public Class LMS080F010
     ''' <param name="e">イベントオブジェクト</param>
     ''' <remarks></remarks>
     Private Sub cmb019LMS080F010_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb019LMS080F010.GotFocus
-        log(clsSysMst.logLevel.dbgDetail, "cmb019LMS080F010_GotFocus", "区分フォーカス Start")
+        log(clsSysMst.logLevel.logDBG, "cmb019LMS080F010_GotFocus", "区分フォーカス Start")
         Try
             Div_CD_tmp = cmb019LMS080F010.Text
         Catch oExcept As Exception
@@ -253,7 +253,7 @@ Public Class LMS080F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub cmb019LMS080F010_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb019LMS080F010.Validated
-        log(clsSysMst.logLevel.dbgDetail, "cmb019LMS080F010_Validated", "区分コンボ選択 Start")
+        log(clsSysMst.logLevel.logDBG, "cmb019LMS080F010_Validated", "区分コンボ選択 Start")
         Try
             ' A changed kind keeps the item and clears the code and details. An unchanged kind
             ' does nothing.
@@ -279,7 +279,7 @@ Public Class LMS080F010
     ''' <param name="e">イベントオブジェクト</param>
     ''' <remarks></remarks>
     Private Sub txt005LMS080F010_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt005LMS080F010.GotFocus
-        log(clsSysMst.logLevel.dbgDetail, "txt005LMS080F010_GotFocus", "区分コードフォーカス Start")
+        log(clsSysMst.logLevel.logDBG, "txt005LMS080F010_GotFocus", "区分コードフォーカス Start")
         Try
             Div1_CD_tmp = txt005LMS080F010.Text
         Catch oExcept As Exception
@@ -294,7 +294,7 @@ Public Class LMS080F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub txt005LMS080F010_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt005LMS080F010.Validated
-        log(clsSysMst.logLevel.dbgDetail, "txt005LMS080F010_Validated", "区分コード入力 Start")
+        log(clsSysMst.logLevel.logDBG, "txt005LMS080F010_Validated", "区分コード入力 Start")
         ' The comparison ignores case, kana type and width, so retyping the same code in
         ' full-width or another case does not reload the fields. A blank code also leaves them
         ' untouched.
@@ -342,7 +342,7 @@ Public Class LMS080F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub UpdProc()
-        log(clsSysMst.logLevel.dbgTrace, "UpdProc", "区分追加・更新処理 Start")
+        log(clsSysMst.logLevel.logDBG, "UpdProc", "区分追加・更新処理 Start")
         ' Nothing is written when ChkData fails. After a write the grid is reloaded from the
         ' database so it shows the saved row, then it is filtered again for the current item and
         ' kind.
@@ -376,7 +376,7 @@ Public Class LMS080F010
     ''' <returns>True:OK,False:NG</returns>
     ''' <remarks></remarks>
     Private Function ChkData() As Boolean
-        log(clsSysMst.logLevel.dbgTrace, "ChkData", "入力チェック Start")
+        log(clsSysMst.logLevel.logDBG, "ChkData", "入力チェック Start")
 
         '関連チェック用にフラグを設ける
         Dim strErrFlg As Boolean = False
@@ -502,7 +502,7 @@ Public Class LMS080F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub UpdLTM_DIV1()
-        log(clsSysMst.logLevel.dbgTrace, "UpdLTM_DIV1", "区分マスタ更新 Start")
+        log(clsSysMst.logLevel.logDBG, "UpdLTM_DIV1", "区分マスタ更新 Start")
         Dim autoList As New System.Collections.ArrayList
         Dim syoriKbn As Integer
         Try
@@ -521,8 +521,8 @@ Public Class LMS080F010
                                            " WHERE MNGITEM_CD=@MNGITEM_CD AND DIV1_CD=@DIV1_CD", False)
 
                             'パラメータ設定
-                            dbClass.setParam("@MNGITEM_CD", clsDB.DBType.DB_TYPE_STRING)
-                            dbClass.setParam("@DIV1_CD", clsDB.DBType.DB_TYPE_STRING)
+                            dbClass.setParam("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
+                            dbClass.setParam("@DIV1_CD", clsDB.Enum_dbType.STRING)
                             '値設定
                             dbClass.setVal("@MNGITEM_CD", cmb002LMS080F010.Text)
                             dbClass.setVal("@DIV1_CD", txt005LMS080F010.Text)
@@ -535,7 +535,7 @@ Public Class LMS080F010
                                 ' The SELECT result decides the write: no row means INSERT, an
                                 ' existing row means UPDATE, and any other result leaves without
                                 ' writing.
-                                Case clsDB.SelectKbnNotSelect
+                                Case 0
                                     'INSERT
                                     dbClass.setSQL("INSERT INTO LTM_DIV1 ( " & _
                                                    " MNGITEM_CD, " & _
@@ -557,7 +557,7 @@ Public Class LMS080F010
                                                    "@LASTUPD_DT" & _
                                                    ")", False)
 
-                                Case clsDB.SelectKbnExist
+                                Case 1
                                     'UPDATE
                                     dbClass.setSQL("UPDATE LTM_DIV1 SET DIV1_NM=@DIV1_NM," & _
                                                    "DIV1_RNM=@DIV1_RNM," & _
@@ -572,16 +572,16 @@ Public Class LMS080F010
                             End Select
 
                             'パラメータ設定
-                            dbClass.setParam("@MNGITEM_CD", clsDB.DBType.DB_TYPE_STRING)
+                            dbClass.setParam("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
                             ' INSERT and UPDATE share this one parameter set, so the names in both
                             ' statements must stay the same.
-                            dbClass.setParam("@DIV1_CD", clsDB.DBType.DB_TYPE_STRING)
-                            dbClass.setParam("@DIV1_NM", clsDB.DBType.DB_TYPE_STRING)
-                            dbClass.setParam("@DIV1_RNM", clsDB.DBType.DB_TYPE_STRING)
-                            dbClass.setParam("@DSPORDER", clsDB.DBType.DB_TYPE_NUMBER)
-                            dbClass.setParam("@FIXED_CD1", clsDB.DBType.DB_TYPE_STRING)
-                            dbClass.setParam("@LASTUPDUSER_CD", clsDB.DBType.DB_TYPE_STRING)
-                            dbClass.setParam("@LASTUPD_DT", clsDB.DBType.DB_TYPE_DATE)
+                            dbClass.setParam("@DIV1_CD", clsDB.Enum_dbType.STRING)
+                            dbClass.setParam("@DIV1_NM", clsDB.Enum_dbType.STRING)
+                            dbClass.setParam("@DIV1_RNM", clsDB.Enum_dbType.STRING)
+                            dbClass.setParam("@DSPORDER", clsDB.Enum_dbType.NUMBER)
+                            dbClass.setParam("@FIXED_CD1", clsDB.Enum_dbType.STRING)
+                            dbClass.setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.STRING)
+                            dbClass.setParam("@LASTUPD_DT", clsDB.Enum_dbType.DATE)
                             '値設定
                             dbClass.setVal("@MNGITEM_CD", cmb002LMS080F010.Text)
                             ' The item code and this code together form the key; txt005 allows at
@@ -618,8 +618,8 @@ Public Class LMS080F010
                                     False)
 
                             'パラメータ設定
-                            dbClass.setParam("@MNGITEM_CD", clsDB.DBType.DB_TYPE_STRING)
-                            dbClass.setParam("@DIV2_CD", clsDB.DBType.DB_TYPE_STRING)
+                            dbClass.setParam("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
+                            dbClass.setParam("@DIV2_CD", clsDB.Enum_dbType.STRING)
                             '値設定
                             dbClass.setVal("@MNGITEM_CD", cmb002LMS080F010.Text)
                             dbClass.setVal("@DIV2_CD", txt005LMS080F010.Text)
@@ -631,7 +631,7 @@ Public Class LMS080F010
 
                             '処理区分がINSERT/UPDATE以外の場合(他に処理していると判断し)、終了する
                             Select Case syoriKbn
-                                Case clsDB.SelectKbnNotSelect
+                                Case 0
                                     'INSERT
                                     dbClass.setSQL( _
                                             "INSERT INTO LTM_DIV2 ( " & _
@@ -654,7 +654,7 @@ Public Class LMS080F010
                                             "       ,@LASTUPD_DT)", _
                                             False)
 
-                                Case clsDB.SelectKbnExist
+                                Case 1
                                     'UPDATE
                                     dbClass.setSQL( _
                                             "UPDATE LTM_DIV2  " & _
@@ -673,14 +673,14 @@ Public Class LMS080F010
                             End Select
 
                             'パラメータ設定
-                            dbClass.setParam("@MNGITEM_CD", clsDB.DBType.DB_TYPE_STRING)
-                            dbClass.setParam("@DIV2_CD", clsDB.DBType.DB_TYPE_STRING)
-                            dbClass.setParam("@DIV2_NM", clsDB.DBType.DB_TYPE_STRING)
-                            dbClass.setParam("@DIV2_RNM", clsDB.DBType.DB_TYPE_STRING)
-                            dbClass.setParam("@DSPORDER", clsDB.DBType.DB_TYPE_NUMBER)
-                            dbClass.setParam("@FIXED_CD1", clsDB.DBType.DB_TYPE_STRING)
-                            dbClass.setParam("@LASTUPDUSER_CD", clsDB.DBType.DB_TYPE_STRING)
-                            dbClass.setParam("@LASTUPD_DT", clsDB.DBType.DB_TYPE_DATE)
+                            dbClass.setParam("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
+                            dbClass.setParam("@DIV2_CD", clsDB.Enum_dbType.STRING)
+                            dbClass.setParam("@DIV2_NM", clsDB.Enum_dbType.STRING)
+                            dbClass.setParam("@DIV2_RNM", clsDB.Enum_dbType.STRING)
+                            dbClass.setParam("@DSPORDER", clsDB.Enum_dbType.NUMBER)
+                            dbClass.setParam("@FIXED_CD1", clsDB.Enum_dbType.STRING)
+                            dbClass.setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.STRING)
+                            dbClass.setParam("@LASTUPD_DT", clsDB.Enum_dbType.DATE)
                             '値設定
                             dbClass.setVal("@MNGITEM_CD", cmb002LMS080F010.Text)
                             dbClass.setVal("@DIV2_CD", txt005LMS080F010.Text)
@@ -701,14 +701,14 @@ Public Class LMS080F010
 
                     ' Any result other than ExecQuerySucceed ends here, but UpdProc still reloads
                     ' and refilters the grid afterwards.
-                    If syoriKbn <> clsDB.ExecQuerySucceed Then
+                    If syoriKbn <> 1 Then
                         Exit Sub
                     End If
 
                 Catch oExcept As Exception
                     '例外が発生した時の処理
                     If dbClass.statTran = True Then
-                        dbClass.ctlTran(clsDB.CommitRollBack, False)
+                        dbClass.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                     End If
                     'ユーザー定義例外
                     Throw
@@ -729,7 +729,7 @@ Public Class LMS080F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Function DelProc() As Boolean
-        log(clsSysMst.logLevel.dbgTrace, "DelProc", "区分削除処理 Start")
+        log(clsSysMst.logLevel.logDBG, "DelProc", "区分削除処理 Start")
         Dim selectNo As Integer
         Try
             ' Deletion needs exactly one grid row with this item, code and kind; two or more
@@ -775,14 +775,14 @@ Public Class LMS080F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub DelLTM_DIV1()
-        log(clsSysMst.logLevel.dbgTrace, "DelLTM_DIV1", "区分マスタ削除 Start")
+        log(clsSysMst.logLevel.logDBG, "DelLTM_DIV1", "区分マスタ削除 Start")
         Dim count As Integer
         Try
             '<トランザクション開始>
             Using dbClass As clsDB = New clsDB(clsSysMst.ctlConfigData, False)
                 Try
 
-                    dbClass.ctlTran(clsDB.BeginTran, False)
+                    dbClass.ctlTran(clsDB.Enum_TranCtl.tranStart, False)
                     ' The table is chosen by kind: LTM_DIV1 for "1" and LTM_DIV2 for "2". Both are
                     ' keyed by the item code and the same code field.
                     Select Case cmb019LMS080F010.Text
@@ -791,8 +791,8 @@ Public Class LMS080F010
                             dbClass.setSQL("DELETE FROM LTM_DIV1 " & _
                                             "WHERE MNGITEM_CD=@MNGITEM_CD AND DIV1_CD=@DIV1_CD", False)
                             'パラメータ設定
-                            dbClass.setParam("@MNGITEM_CD", clsDB.DBType.DB_TYPE_STRING)
-                            dbClass.setParam("@DIV1_CD", clsDB.DBType.DB_TYPE_STRING)
+                            dbClass.setParam("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
+                            dbClass.setParam("@DIV1_CD", clsDB.Enum_dbType.STRING)
                             '値設定
                             dbClass.setVal("@MNGITEM_CD", cmb002LMS080F010.Text)
                             dbClass.setVal("@DIV1_CD", txt005LMS080F010.Text)
@@ -803,8 +803,8 @@ Public Class LMS080F010
                                         "WHERE MNGITEM_CD=@MNGITEM_CD " & _
                                         "  AND DIV2_CD=@DIV2_CD", False)
                             'パラメータ設定
-                            dbClass.setParam("@MNGITEM_CD", clsDB.DBType.DB_TYPE_STRING)
-                            dbClass.setParam("@DIV2_CD", clsDB.DBType.DB_TYPE_STRING)
+                            dbClass.setParam("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
+                            dbClass.setParam("@DIV2_CD", clsDB.Enum_dbType.STRING)
                             '値設定
                             dbClass.setVal("@MNGITEM_CD", cmb002LMS080F010.Text)
                             dbClass.setVal("@DIV2_CD", txt005LMS080F010.Text)
@@ -813,15 +813,15 @@ Public Class LMS080F010
                     count = dbClass.execNonQuery(False)
 
 
-                    dbClass.ctlTran(clsDB.CommitTran, False)
+                    dbClass.ctlTran(clsDB.Enum_TranCtl.tranCom, False)
 
-                    If count <> clsDB.ExecQueryOne Then
+                    If count <> 1 Then
                         Exit Sub
                     End If
                 Catch oExcept As Exception
                     'トランザクションが開始されている場合
                     If dbClass.statTran = True Then
-                        dbClass.ctlTran(clsDB.CommitRollBack, False)
+                        dbClass.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                     End If
 
                     'ユーザー定義例外
@@ -844,7 +844,7 @@ Public Class LMS080F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub SelLTM_DIV1()
-        log(clsSysMst.logLevel.dbgTrace, "SelLTM_DIV1", "区分マスタ表示 Start")
+        log(clsSysMst.logLevel.logDBG, "SelLTM_DIV1", "区分マスタ表示 Start")
         Try
             If dgv016LMS080F010.CurrentCell Is Nothing OrElse _
                dgv016LMS080F010.CurrentCell.ColumnIndex < 0 OrElse _
@@ -908,7 +908,7 @@ Public Class LMS080F010
     ''' <returns>pValueがnullの時、空を返却（それ以外は文字列に変換して返却）</returns>
     ''' <remarks></remarks>
     Private Function chkNULL(ByVal pValue As Object) As String
-        log(clsSysMst.logLevel.dbgTrace, "chkNULL", "DBNULL対応 START")
+        log(clsSysMst.logLevel.logDBG, "chkNULL", "DBNULL対応 START")
         Try
             ' Only DBNull maps to an empty string. pValue must not be Nothing, because ToString is
             ' then called on it.
@@ -928,7 +928,7 @@ Public Class LMS080F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub SelDivCD_Mng()
-        log(clsSysMst.logLevel.dbgTrace, "SelDivCD_Mng", "区分コード表示処理 Start")
+        log(clsSysMst.logLevel.logDBG, "SelDivCD_Mng", "区分コード表示処理 Start")
         Try
             Dim selectTitle() As DataRow
             Dim i As DataRow
@@ -978,7 +978,7 @@ Public Class LMS080F010
     ''' <returns>[OK]名称リスト / [NG]Nothing</returns>
     ''' <remarks></remarks>
     Private Function getAllDiv1() As DataTable
-        log(clsSysMst.logLevel.dbgTrace, "getAllDiv1", "区分一覧 Start")
+        log(clsSysMst.logLevel.logDBG, "getAllDiv1", "区分一覧 Start")
         ' 返却用DataTable
         Dim dtRtn As New DataTable
         Try
@@ -1037,7 +1037,7 @@ Public Class LMS080F010
     ''' <returns>[OK]管理物リスト / [NG]Nothing</returns>
     ''' <remarks></remarks>
     Private Function getMngCmb() As DataTable
-        log(clsSysMst.logLevel.dbgTrace, "getMngCmb", "管理物コードコンボ表示用データ取得 Start")
+        log(clsSysMst.logLevel.logDBG, "getMngCmb", "管理物コードコンボ表示用データ取得 Start")
         ' 返却用DataTable
         Dim dtRtn As New DataTable
         Try
@@ -1068,7 +1068,7 @@ Public Class LMS080F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub delInputMng()
-        log(clsSysMst.logLevel.dbgTrace, "delInputMng", "各入力項目クリア処理 Start")
+        log(clsSysMst.logLevel.logDBG, "delInputMng", "各入力項目クリア処理 Start")
         Try
             ' This also clears the kind, for use when the item changes; delInput keeps both the
             ' item and the kind.
@@ -1090,7 +1090,7 @@ Public Class LMS080F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub delInput()
-        log(clsSysMst.logLevel.dbgTrace, "delInput", "各入力項目クリア処理 Start")
+        log(clsSysMst.logLevel.logDBG, "delInput", "各入力項目クリア処理 Start")
         Try
             txt005LMS080F010.Text = Nothing
             txt007LMS080F010.Text = Nothing
@@ -1109,7 +1109,7 @@ Public Class LMS080F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub delInputAll()
-        log(clsSysMst.logLevel.dbgTrace, "delInputAll", "全入力項目クリア処理 Start")
+        log(clsSysMst.logLevel.logDBG, "delInputAll", "全入力項目クリア処理 Start")
         Try
             cmb002LMS080F010.Text = Nothing
             txt005LMS080F010.Text = Nothing
@@ -1130,7 +1130,7 @@ Public Class LMS080F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub setInput()
-        log(clsSysMst.logLevel.dbgTrace, "setInput", "各入力項目表示 Start")
+        log(clsSysMst.logLevel.logDBG, "setInput", "各入力項目表示 Start")
 
         Try
             Dim Grid As DataTable
@@ -1173,7 +1173,7 @@ Public Class LMS080F010
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function getCmbMngCon() As DataTable
-        log(clsSysMst.logLevel.dbgTrace, "getCmbCon", "区分コードデータ取得 Start")
+        log(clsSysMst.logLevel.logDBG, "getCmbCon", "区分コードデータ取得 Start")
         ' 返却用DataTable
         Dim dtRtn As New DataTable
 
@@ -1215,7 +1215,7 @@ Public Class LMS080F010
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function chkDataCount() As Boolean
-        log(clsSysMst.logLevel.dbgTrace, "chkDataCount", "データの有無チェック Start")
+        log(clsSysMst.logLevel.logDBG, "chkDataCount", "データの有無チェック Start")
         '項目の関連チェック
         Dim chkGrid As DataTable
         Try
@@ -1253,7 +1253,7 @@ Public Class LMS080F010
     ''' <remarks>
     ''' </remarks>
     Private Sub setDgvRowVisible(ByVal pValueMngItem As String, ByVal pValueKBN As String)
-        log(clsSysMst.logLevel.dbgTrace, "setDgvRowVisible", "一覧の行制御 START")
+        log(clsSysMst.logLevel.logDBG, "setDgvRowVisible", "一覧の行制御 START")
 
         Try
 
@@ -1325,7 +1325,7 @@ Public Class LMS080F010
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function getGridCount() As Integer
-        log(clsSysMst.logLevel.dbgTrace, "getGridCount", "グリッドの選択レコード取得 Start")
+        log(clsSysMst.logLevel.logDBG, "getGridCount", "グリッドの選択レコード取得 Start")
         Try
             '該当レコードの数を取得
             Dim i As Integer
@@ -1368,7 +1368,7 @@ Public Class LMS080F010
     ''' <param name="Prc">削除(1)処理かそれ以外(0)</param>
     ''' <remarks></remarks>
     Private Sub selGridRecord(ByVal selectNo As Integer, ByVal Prc As Integer)
-        log(clsSysMst.logLevel.dbgTrace, "selGridRecord", "グリッドのレコード選択処理 Start")
+        log(clsSysMst.logLevel.logDBG, "selGridRecord", "グリッドのレコード選択処理 Start")
         Try
             Select Case Prc
                 Case 0
@@ -1424,7 +1424,7 @@ Public Class LMS080F010
     ''' <returns>処理が行われた場合、true</returns>
     ''' <remarks></remarks>
     Public Overrides Function F7KeyProc() As Boolean
-        log(clsSysMst.logLevel.dbgDetail, "F7KeyProc", "Ｆ７キー押下 Start")
+        log(clsSysMst.logLevel.logDBG, "F7KeyProc", "Ｆ７キー押下 Start")
         Try
             MyBase.F7KeyProc()
             ' The base handler runs first, then the save path. True is returned whenever no
@@ -1444,7 +1444,7 @@ Public Class LMS080F010
     ''' <returns>処理が行われた場合、true</returns>
     ''' <remarks></remarks>
     Public Overrides Function F5KeyProc() As Boolean
-        log(clsSysMst.logLevel.dbgDetail, "F5KeyProc", "Ｆ５キー押下 Start")
+        log(clsSysMst.logLevel.logDBG, "F5KeyProc", "Ｆ５キー押下 Start")
         Try
             MyBase.F5KeyProc()
             ' The base handler runs first, then the delete path. True is returned whenever no
@@ -1464,7 +1464,7 @@ Public Class LMS080F010
     ''' <remarks>
     ''' </remarks>
     Public Overrides Function EnterProc() As Boolean
-        log(clsSysMst.logLevel.dbgDetail, "EnterProc", "ＥＮＴＥＲキーによるグリッド入力部反映 Start")
+        log(clsSysMst.logLevel.logDBG, "EnterProc", "ＥＮＴＥＲキーによるグリッド入力部反映 Start")
 
         Try
 

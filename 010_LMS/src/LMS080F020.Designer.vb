@@ -231,7 +231,7 @@ Partial Class LMS080F020
         Column12.Caption = "管理物コード"
         Column12.ColumnName = "MNGITEM_CD"
         Column12.Control = Me.cmb003LMS080F020
-        Column12.DbType = XCM.clsDB.Enum_dbType.CHAR
+        Column12.DbType = XCM.clsDB.Enum_dbType.STRING
         Column12.HeaderByteLength = 6
         Column12.PrimaryKey = True
         Column12.Required = True
@@ -245,7 +245,7 @@ Partial Class LMS080F020
         Column11.Caption = "管理物"
         Column11.ColumnName = "MNGITEM_NM"
         Column11.Control = Me.lbl004LMS080F020
-        Column11.DbType = XCM.clsDB.Enum_dbType.CHAR
+        Column11.DbType = XCM.clsDB.Enum_dbType.STRING
         Column11.HeaderByteLength = 6
         Column11.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.NONE
         Column11.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -254,7 +254,7 @@ Partial Class LMS080F020
         Column10.ByteLength = 4
         Column10.Caption = "管理物表示順"
         Column10.ColumnName = "MNGITEM_DSPORDER"
-        Column10.DbType = XCM.clsDB.Enum_dbType.[DECIMAL]
+        Column10.DbType = XCM.clsDB.Enum_dbType.NUMBER
         Column10.HeaderByteLength = 12
         Column10.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.NONE
         Column10.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -265,7 +265,7 @@ Partial Class LMS080F020
         Column9.Caption = "グループコード"
         Column9.ColumnName = "DIV1_GRP_CD"
         Column9.Control = Me.txt006LMS080F020
-        Column9.DbType = XCM.clsDB.Enum_dbType.CHAR
+        Column9.DbType = XCM.clsDB.Enum_dbType.STRING
         Column9.HeaderByteLength = 14
         Column9.PrimaryKey = True
         Column9.Required = True
@@ -277,7 +277,7 @@ Partial Class LMS080F020
         Column4.Caption = "区分１グループ"
         Column4.ColumnName = "DIV1_GRP_NM"
         Column4.Control = Me.txt008LMS080F020
-        Column4.DbType = XCM.clsDB.Enum_dbType.CHAR
+        Column4.DbType = XCM.clsDB.Enum_dbType.STRING
         Column4.HeaderByteLength = 14
         Column4.Required = True
         Column4.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.DESC
@@ -287,7 +287,7 @@ Partial Class LMS080F020
         Column3.Caption = "略称"
         Column3.ColumnName = "DIV1_GRP_RNM"
         Column3.Control = Me.txt010LMS080F020
-        Column3.DbType = XCM.clsDB.Enum_dbType.CHAR
+        Column3.DbType = XCM.clsDB.Enum_dbType.STRING
         Column3.HeaderByteLength = 6
         Column3.Required = True
         Column3.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.NONE
@@ -297,7 +297,7 @@ Partial Class LMS080F020
         Column2.Caption = "表示順"
         Column2.ColumnName = "DSPORDER"
         Column2.Control = Me.num012LMS080F020
-        Column2.DbType = XCM.clsDB.Enum_dbType.[DECIMAL]
+        Column2.DbType = XCM.clsDB.Enum_dbType.NUMBER
         Column2.HeaderByteLength = 6
         Column2.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.DESC
         Column2.TextAlign = System.Drawing.ContentAlignment.MiddleRight

@@ -61,7 +61,7 @@ Public Class LMS080F020
     ''' <remarks></remarks>
     Private Sub LMS080F020_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        log(clsSysMst.logLevel.DEBUG, "LMS080F020_FormClosing", "区分１グループマスタ画面＿閉じる Start")
+        log(clsSysMst.logLevel.logDBG, "LMS080F020_FormClosing", "区分１グループマスタ画面＿閉じる Start")
 
         Dim de As DictionaryEntry
         de = Nothing
@@ -93,7 +93,7 @@ Public Class LMS080F020
     ''' <remarks></remarks>
     Private Sub cmb003LMS080F020_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb003LMS080F020.Validated
 
-        log(clsSysMst.logLevel.DEBUG, "cmb003LMS080F020_Validated", "管理物コード検証時 Start")
+        log(clsSysMst.logLevel.logDBG, "cmb003LMS080F020_Validated", "管理物コード検証時 Start")
 
         Try
 
@@ -122,7 +122,7 @@ Public Class LMS080F020
     ''' <remarks></remarks>
     Private Sub txt006LMS080F020_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt006LMS080F020.Validated
 
-        log(clsSysMst.logLevel.DEBUG, "txt002LMS020F020_Validated", "区分グループコード入力 Start")
+        log(clsSysMst.logLevel.logDBG, "txt002LMS020F020_Validated", "区分グループコード入力 Start")
 
         Try
 
@@ -149,7 +149,7 @@ Public Class LMS080F020
     ''' <remarks></remarks>
     Private Sub btn002LMS080F020_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn002LMS080F020.Click
 
-        log(clsSysMst.logLevel.DEBUG, "btn002LMS080F020_Click", "管理物グループ検索ボタンクリック Start")
+        log(clsSysMst.logLevel.logDBG, "btn002LMS080F020_Click", "管理物グループ検索ボタンクリック Start")
 
         Try
             '管理物グループの検索
@@ -168,7 +168,7 @@ Public Class LMS080F020
     ''' <remarks></remarks>
     Private Sub cmb003LMS080F020_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb003LMS080F020.SelectedIndexChanged
 
-        log(clsSysMst.logLevel.INFO, "cmb003LMS080F020_SelectedIndexChanged", "管理物選択 Start")
+        log(clsSysMst.logLevel.logNML, "cmb003LMS080F020_SelectedIndexChanged", "管理物選択 Start")
 
         Try
             setChildrenStatus()
@@ -185,7 +185,7 @@ Public Class LMS080F020
     ''' <remarks></remarks>
     Private Sub cmb003LMS080F020_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb003LMS080F020.TextChanged
 
-        log(clsSysMst.logLevel.INFO, "cmb003LMS080F020_TextChanged", "空白時の補助処理 START")
+        log(clsSysMst.logLevel.logNML, "cmb003LMS080F020_TextChanged", "空白時の補助処理 START")
 
         Try
             setChildrenStatus()
@@ -204,7 +204,7 @@ Public Class LMS080F020
     ''' <remarks></remarks>
     Private Sub SearchMNGITEM_GRP()
 
-        log(clsSysMst.logLevel.INFO, "SearchMNGITEM_GRP", "管理物グループ検索 Start")
+        log(clsSysMst.logLevel.logNML, "SearchMNGITEM_GRP", "管理物グループ検索 Start")
 
         Try
             cliXSP240F010 = Nothing
@@ -224,7 +224,7 @@ Public Class LMS080F020
     ''' <remarks></remarks>
     Private Sub setDataSelectData()
 
-        log(clsSysMst.logLevel.INFO, "setDataSelectData", "データ設定、行選択 Start")
+        log(clsSysMst.logLevel.logNML, "setDataSelectData", "データ設定、行選択 Start")
 
         Try
             Using cliMstMenteCom As New clsMstMenteCom(Me)
@@ -242,7 +242,7 @@ Public Class LMS080F020
     ''' <remarks></remarks>
     Private Sub setChildrenStatus()
 
-        log(clsSysMst.logLevel.INFO, "setChildrenStatus", "管理物のコンボボックスを変更時処理")
+        log(clsSysMst.logLevel.logNML, "setChildrenStatus", "管理物のコンボボックスを変更時処理")
 
         Dim cntrl As Hashtable = Nothing
 
@@ -307,7 +307,7 @@ Public Class LMS080F020
     ''' <remarks></remarks>
     Protected Overrides Sub LoadProc()
 
-        log(clsSysMst.logLevel.INFO, "LoadProc", "管理物保管場所マスタ画面＿初期設定 Start")
+        log(clsSysMst.logLevel.logNML, "LoadProc", "管理物保管場所マスタ画面＿初期設定 Start")
 
         Try
 
@@ -379,13 +379,13 @@ Public Class LMS080F020
             ' item. The left join with the IS NULL test leaves out the selected item itself when
             ' it already has rows in this table, so an item copied from itself gets no duplicate.
             ' @MNGITEM_CD appears twice in the text but is declared once here.
-            db2Mst.setParam("@MNGITEM_CD", XCM.clsDB.Enum_dbType.CHAR)
-            db2Mst.setParam("@DIV1_GRP_CD", XCM.clsDB.Enum_dbType.CHAR)
-            db2Mst.setParam("@DIV1_GRP_NM", XCM.clsDB.Enum_dbType.CHAR)
-            db2Mst.setParam("@DIV1_GRP_RNM", XCM.clsDB.Enum_dbType.CHAR)
-            db2Mst.setParam("@DSPORDER", XCM.clsDB.Enum_dbType.DECIMAL)
-            db2Mst.setParam("@LASTUPDUSER_CD", XCM.clsDB.Enum_dbType.CHAR)
-            db2Mst.setParam("@LASTUPD_DT", XCM.clsDB.Enum_dbType.TIMESTAMP)
+            db2Mst.setParam("@MNGITEM_CD", XCM.clsDB.Enum_dbType.STRING)
+            db2Mst.setParam("@DIV1_GRP_CD", XCM.clsDB.Enum_dbType.STRING)
+            db2Mst.setParam("@DIV1_GRP_NM", XCM.clsDB.Enum_dbType.STRING)
+            db2Mst.setParam("@DIV1_GRP_RNM", XCM.clsDB.Enum_dbType.STRING)
+            db2Mst.setParam("@DSPORDER", XCM.clsDB.Enum_dbType.NUMBER)
+            db2Mst.setParam("@LASTUPDUSER_CD", XCM.clsDB.Enum_dbType.STRING)
+            db2Mst.setParam("@LASTUPD_DT", XCM.clsDB.Enum_dbType.DATE)
 
             db2Mst.setVal("@MNGITEM_CD", cmb003LMS080F020.Text)
             db2Mst.setVal("@DIV1_GRP_CD", txt006LMS080F020.Text)
@@ -427,8 +427,8 @@ Public Class LMS080F020
             ' selected item. The table name is spliced into the SQL text, and only the two values
             ' are bound as parameters.
             db2Mst.setSQL(" DELETE FROM @TABLE_NAME WHERE  ( (SELECT MNGITEM_COPY_CD FROM LTM_MNGITEM WHERE @TABLE_NAME.MNGITEM_CD=LTM_MNGITEM.MNGITEM_CD)=@MNGITEM_CD ) AND @TABLE_NAME.DIV1_GRP_CD=@DIV1_GRP_CD".Replace("@TABLE_NAME", TableName), False)
-            db2Mst.setParam("@MNGITEM_CD", XCM.clsDB.Enum_dbType.CHAR)
-            db2Mst.setParam("@DIV1_GRP_CD", XCM.clsDB.Enum_dbType.CHAR)
+            db2Mst.setParam("@MNGITEM_CD", XCM.clsDB.Enum_dbType.STRING)
+            db2Mst.setParam("@DIV1_GRP_CD", XCM.clsDB.Enum_dbType.STRING)
 
             db2Mst.setVal("@MNGITEM_CD", cmb003LMS080F020.Text)
             db2Mst.setVal("@DIV1_GRP_CD", txt006LMS080F020.Text)
@@ -455,7 +455,7 @@ Public Class LMS080F020
     ''' <remarks></remarks>
     Public Overrides Sub rcvData(ByVal ret As frmBase.Enum_FormReturn, ByVal de As System.Collections.DictionaryEntry)
 
-        log(clsSysMst.logLevel.INFO, "rcvData", "子画面処理後の処理")
+        log(clsSysMst.logLevel.logNML, "rcvData", "子画面処理後の処理")
 
         Try
             Dim desName As String = de.Key.ToString
@@ -487,7 +487,7 @@ Public Class LMS080F020
     ''' <remarks></remarks>
     Public Overrides Sub setUpdAfterFocusControl()
 
-        log(clsSysMst.logLevel.INFO, "setUpdAfterFocusControl", "更新後のフォーカス設定 START")
+        log(clsSysMst.logLevel.logNML, "setUpdAfterFocusControl", "更新後のフォーカス設定 START")
 
         Try
             '更新後のFocuesは区分グループコードにする。
@@ -504,7 +504,7 @@ Public Class LMS080F020
     ''' <remarks></remarks>
     Public Overrides Sub setDelAfterFocusControl()
 
-        log(clsSysMst.logLevel.INFO, "setDelAfterFocusControl", "削除後のフォーカス設定 START")
+        log(clsSysMst.logLevel.logNML, "setDelAfterFocusControl", "削除後のフォーカス設定 START")
 
         Try
             '削除後のFocuesは区分グループコードにする。
@@ -523,7 +523,7 @@ Public Class LMS080F020
     ''' <remarks></remarks>
     Public Overrides Function F1KeyProc() As Boolean
 
-        log(clsSysMst.logLevel.DEBUG, "F1KeyProc", "Ｆ１キー押下処理 Start")
+        log(clsSysMst.logLevel.logDBG, "F1KeyProc", "Ｆ１キー押下処理 Start")
 
         Try
             MyBase.F1KeyProc()
@@ -544,10 +544,10 @@ Public Class LMS080F020
     ''' <remarks></remarks>
     Public Overrides Sub EndProc()
 
-        log(clsSysMst.logLevel.INFO, "EndProc", "終了処理 START")
+        log(clsSysMst.logLevel.logNML, "EndProc", "終了処理 START")
 
         Try
-            fret = frmBase.Enum_FormReturn.FROM_BTN1_CLICK
+            fret = frmBase.Enum_FormReturn.OK
             MyBase.EndProc()
         Catch ex As Exception
             Throw

@@ -231,7 +231,7 @@ Partial Class LMS080F030
         clsColumn1.Caption = "管理物コード"
         clsColumn1.ColumnName = "MNGITEM_CD"
         clsColumn1.Control = Me.cmb003LMS080F030
-        clsColumn1.DbType = XCM.clsDB.Enum_dbType.String
+        clsColumn1.DbType = XCM.clsDB.Enum_dbType.STRING
         clsColumn1.HeaderByteLength = 6
         clsColumn1.PrimaryKey = True
         clsColumn1.Required = True
@@ -245,7 +245,7 @@ Partial Class LMS080F030
         clsColumn2.Caption = "管理物"
         clsColumn2.ColumnName = "MNGITEM_NM"
         clsColumn2.Control = Me.lbl004LMS080F030
-        clsColumn2.DbType = XCM.clsDB.Enum_dbType.String
+        clsColumn2.DbType = XCM.clsDB.Enum_dbType.STRING
         clsColumn2.HeaderByteLength = 6
         clsColumn2.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.None
         clsColumn2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -254,7 +254,7 @@ Partial Class LMS080F030
         clsColumn3.ByteLength = 4
         clsColumn3.Caption = "管理物表示順"
         clsColumn3.ColumnName = "MNGITEM_DSPORDER"
-        clsColumn3.DbType = XCM.clsDB.Enum_dbType.Int32
+        clsColumn3.DbType = XCM.clsDB.Enum_dbType.NUMBER
         clsColumn3.HeaderByteLength = 12
         clsColumn3.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.Asc
         clsColumn3.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -265,7 +265,7 @@ Partial Class LMS080F030
         clsColumn4.Caption = "グループコード"
         clsColumn4.ColumnName = "DIV2_GRP_CD"
         clsColumn4.Control = Me.txt006LMS080F030
-        clsColumn4.DbType = XCM.clsDB.Enum_dbType.String
+        clsColumn4.DbType = XCM.clsDB.Enum_dbType.STRING
         clsColumn4.HeaderByteLength = 14
         clsColumn4.PrimaryKey = True
         clsColumn4.Required = True
@@ -277,7 +277,7 @@ Partial Class LMS080F030
         clsColumn5.Caption = "区分２グループ"
         clsColumn5.ColumnName = "DIV2_GRP_NM"
         clsColumn5.Control = Me.txt008LMS080F030
-        clsColumn5.DbType = XCM.clsDB.Enum_dbType.String
+        clsColumn5.DbType = XCM.clsDB.Enum_dbType.STRING
         clsColumn5.HeaderByteLength = 14
         clsColumn5.Required = True
         clsColumn5.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.Asc
@@ -287,7 +287,7 @@ Partial Class LMS080F030
         clsColumn6.Caption = "略称"
         clsColumn6.ColumnName = "DIV2_GRP_RNM"
         clsColumn6.Control = Me.txt010LMS080F030
-        clsColumn6.DbType = XCM.clsDB.Enum_dbType.String
+        clsColumn6.DbType = XCM.clsDB.Enum_dbType.STRING
         clsColumn6.HeaderByteLength = 6
         clsColumn6.Required = True
         clsColumn6.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.None
@@ -297,7 +297,7 @@ Partial Class LMS080F030
         clsColumn7.Caption = "表示順"
         clsColumn7.ColumnName = "DSPORDER"
         clsColumn7.Control = Me.num012LMS080F030
-        clsColumn7.DbType = XCM.clsDB.Enum_dbType.Int32
+        clsColumn7.DbType = XCM.clsDB.Enum_dbType.NUMBER
         clsColumn7.HeaderByteLength = 6
         clsColumn7.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.Asc
         clsColumn7.TextAlign = System.Drawing.ContentAlignment.MiddleRight

@@ -35,7 +35,7 @@ Public Class LMS080F030
     '* 画面クロージング
     '***************************************************************************************************************************************
     Private Sub LMS080F030_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        log(XCM.clsSysMst.logLevel.INFO, "LMS080F030_FormClosing", "区分１グループマスタ画面＿閉じる Start")
+        log(XCM.clsSysMst.logLevel.logNML, "LMS080F030_FormClosing", "区分１グループマスタ画面＿閉じる Start")
 
         Dim ret As DictionaryEntry = Nothing
         Try
@@ -63,7 +63,7 @@ Public Class LMS080F030
     '* ComboBoxバリデータイベント
     '***************************************************************************************************************************************
     Private Sub cmb003LMS080F030_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb003LMS080F030.Validated
-        log(XCM.clsSysMst.logLevel.INFO, "cmb003LMS080F030_Validated", "管理物コード検証時 Start")
+        log(XCM.clsSysMst.logLevel.logNML, "cmb003LMS080F030_Validated", "管理物コード検証時 Start")
         Try
 
             ' The reload runs only when the item really changed since the last load. It does not
@@ -83,7 +83,7 @@ Public Class LMS080F030
 
     End Sub
     Private Sub txt006LMS080F030_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt006LMS080F030.Validated
-        log(XCM.clsSysMst.logLevel.INFO, "txt002LMS020F020_Validated", "区分グループコード入力 Start")
+        log(XCM.clsSysMst.logLevel.logNML, "txt002LMS020F020_Validated", "区分グループコード入力 Start")
 
         Try
 
@@ -105,7 +105,7 @@ Public Class LMS080F030
     '* ButtonClickイベント
     '***************************************************************************************************************************************
     Private Sub btn002LMS080F030_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn002LMS080F030.Click
-        log(XCM.clsSysMst.logLevel.INFO, "btn002LMS080F030_Click", "管理物グループ検索ボタンクリック Start")
+        log(XCM.clsSysMst.logLevel.logNML, "btn002LMS080F030_Click", "管理物グループ検索ボタンクリック Start")
         Try
 
             SearchMNGITEM_GRP()
@@ -120,7 +120,7 @@ Public Class LMS080F030
     '* ComboBoxテキスト入力イベント
     '***************************************************************************************************************************************
     Private Sub cmb003LMS080F030_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb003LMS080F030.SelectedIndexChanged
-        log(XCM.clsSysMst.logLevel.DEV, "cmb003LMS080F030_SelectedIndexChanged", "管理物選択 Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "cmb003LMS080F030_SelectedIndexChanged", "管理物選択 Start")
         Try
 
             setChildrenStatus()
@@ -134,7 +134,7 @@ Public Class LMS080F030
     '* ComboBoxテキストKeyPress後イベント
     '***************************************************************************************************************************************
     Private Sub cmb003LMS080F030_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb003LMS080F030.TextChanged
-        log(XCM.clsSysMst.logLevel.DEV, "cmb003LMS080F030_TextChanged", "空白時の補助処理 START")
+        log(XCM.clsSysMst.logLevel.logDBG, "cmb003LMS080F030_TextChanged", "空白時の補助処理 START")
 
         Try
 
@@ -154,7 +154,7 @@ Public Class LMS080F030
     '***************************************************************************************************************************************
 
     Private Sub SearchMNGITEM_GRP()
-        log(XCM.clsSysMst.logLevel.DEV, "SearchMNGITEM_GRP", "管理物グループ検索 Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "SearchMNGITEM_GRP", "管理物グループ検索 Start")
         Try
 
             cliXSP240F010 = Nothing
@@ -178,7 +178,7 @@ Public Class LMS080F030
     '***************************************************************************************************************************************
 
     Private Sub setDataSelectData()
-        log(XCM.clsSysMst.logLevel.DEV, "setDataSelectData", "データ設定、行選択 Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "setDataSelectData", "データ設定、行選択 Start")
 
         Try
 
@@ -199,7 +199,7 @@ Public Class LMS080F030
     '* 選択された管理物に応じた画面項目編集アクセス制限
     '***************************************************************************************************************************************
     Private Sub setChildrenStatus()
-        log(XCM.clsSysMst.logLevel.DEV, "setChildrenStatus", "管理物のコンボボックスを変更時処理")
+        log(XCM.clsSysMst.logLevel.logDBG, "setChildrenStatus", "管理物のコンボボックスを変更時処理")
         Dim memCtrl As Hashtable = Nothing
 
         Dim isChild As Boolean
@@ -276,7 +276,7 @@ Public Class LMS080F030
     '* 初期処理
     '***************************************************************************************************************************************
     Protected Overrides Sub LoadProc()
-        log(XCM.clsSysMst.logLevel.DEV, "LoadProc", "管理物保管場所マスタ画面＿初期設定 Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "LoadProc", "管理物保管場所マスタ画面＿初期設定 Start")
 
         Try
             'デフォルト値をセット
@@ -337,13 +337,13 @@ Public Class LMS080F030
               "WHERE ( (SELECT SUB.MNGITEM_COPY_CD FROM LTM_MNGITEM SUB WHERE LTM_MNGITEM.MNGITEM_CD=SUB.MNGITEM_CD)=@MNGITEM_CD ) AND @TABLE_NAME.MNGITEM_CD IS NULL").Replace("@TABLE_NAME", TableName), False)
 
 
-                .setParam("@MNGITEM_CD", XCM.clsDB.Enum_dbType.String)
-                .setParam("@DIV2_GRP_CD", XCM.clsDB.Enum_dbType.String)
-                .setParam("@DIV2_GRP_NM", XCM.clsDB.Enum_dbType.String)
-                .setParam("@DIV2_GRP_RNM", XCM.clsDB.Enum_dbType.String)
-                .setParam("@DSPORDER", XCM.clsDB.Enum_dbType.Int32)
-                .setParam("@LASTUPDUSER_CD", XCM.clsDB.Enum_dbType.String)
-                .setParam("@LASTUPD_DT", XCM.clsDB.Enum_dbType.DateTime)
+                .setParam("@MNGITEM_CD", XCM.clsDB.Enum_dbType.STRING)
+                .setParam("@DIV2_GRP_CD", XCM.clsDB.Enum_dbType.STRING)
+                .setParam("@DIV2_GRP_NM", XCM.clsDB.Enum_dbType.STRING)
+                .setParam("@DIV2_GRP_RNM", XCM.clsDB.Enum_dbType.STRING)
+                .setParam("@DSPORDER", XCM.clsDB.Enum_dbType.NUMBER)
+                .setParam("@LASTUPDUSER_CD", XCM.clsDB.Enum_dbType.STRING)
+                .setParam("@LASTUPD_DT", XCM.clsDB.Enum_dbType.DATE)
 
                 .setVal("@MNGITEM_CD", cmb003LMS080F030.Text)
                 .setVal("@DIV2_GRP_CD", txt006LMS080F030.Text)
@@ -380,8 +380,8 @@ Public Class LMS080F030
                 .setSQL((" DELETE FROM @TABLE_NAME WHERE " & _
                        " ( (SELECT MNGITEM_COPY_CD FROM LTM_MNGITEM WHERE @TABLE_NAME.MNGITEM_CD=LTM_MNGITEM.MNGITEM_CD)=@MNGITEM_CD ) AND @TABLE_NAME.DIV2_GRP_CD=@DIV2_GRP_CD").Replace("@TABLE_NAME", TableName), False)
 
-                .setParam("@MNGITEM_CD", XCM.clsDB.Enum_dbType.String)
-                .setParam("@DIV2_GRP_CD", XCM.clsDB.Enum_dbType.String)
+                .setParam("@MNGITEM_CD", XCM.clsDB.Enum_dbType.STRING)
+                .setParam("@DIV2_GRP_CD", XCM.clsDB.Enum_dbType.STRING)
 
                 .setVal("@MNGITEM_CD", cmb003LMS080F030.Text)
                 .setVal("@DIV2_GRP_CD", txt006LMS080F030.Text)
@@ -401,7 +401,7 @@ Public Class LMS080F030
     '***************************************************************************************************************************************
     Public Overrides Sub rcvData(ByVal ret As XCM.frmBase.Enum_FormReturn, ByVal de As System.Collections.DictionaryEntry)
 
-        log(XCM.clsSysMst.logLevel.DEV, "rcvData", "子画面処理後の処理")
+        log(XCM.clsSysMst.logLevel.logDBG, "rcvData", "子画面処理後の処理")
         Try
             Select Case de.Key.ToString
 
@@ -432,7 +432,7 @@ Public Class LMS080F030
     '* 更新後、新規入力郡のフォーカス処理(抽象メソッド)
     '***************************************************************************************************************************************
     Public Overrides Sub setUpdAfterFocusControl()
-        log(XCM.clsSysMst.logLevel.DEV, "setUpdAfterFocusControl", "更新後のフォーカス設定 START")
+        log(XCM.clsSysMst.logLevel.logDBG, "setUpdAfterFocusControl", "更新後のフォーカス設定 START")
 
         Try
             txt006LMS080F030.Focus()
@@ -447,7 +447,7 @@ Public Class LMS080F030
     '* 新規入力状態にフォーカス移動(抽象メソッド)
     '***************************************************************************************************************************************
     Public Overrides Sub setDelAfterFocusControl()
-        log(XCM.clsSysMst.logLevel.DEV, "setDelAfterFocusControl", "削除後のフォーカス設定 START")
+        log(XCM.clsSysMst.logLevel.logDBG, "setDelAfterFocusControl", "削除後のフォーカス設定 START")
 
         Try
             txt006LMS080F030.Focus()
@@ -464,7 +464,7 @@ Public Class LMS080F030
     '* Ｆ１キー押下処理（オーバーライド）
     '***************************************************************************************************************************************
     Public Overrides Function F1KeyProc() As Boolean
-        log(XCM.clsSysMst.logLevel.INFO, "F1KeyProc", "Ｆ１キー押下処理 Start")
+        log(XCM.clsSysMst.logLevel.logNML, "F1KeyProc", "Ｆ１キー押下処理 Start")
 
         Try
             '基底クラスメソッド実行
@@ -485,10 +485,10 @@ Public Class LMS080F030
     '* 終了処理（オーバーライド）
     '***************************************************************************************************************************************
     Public Overrides Sub EndProc()
-        log(XCM.clsSysMst.logLevel.DEV, "EndProc", "終了処理 START")
+        log(XCM.clsSysMst.logLevel.logDBG, "EndProc", "終了処理 START")
 
         Try
-            fret = XCM.frmBase.Enum_FormReturn.FRM_RET_OK
+            fret = XCM.frmBase.Enum_FormReturn.OK
 
             MyBase.EndProc()
         Catch ex As Exception

@@ -26,7 +26,7 @@ Public Class LMS100F010
         '破棄済みの場合は処理終了
         If Me.IsDisposed Then : Exit Sub : End If
 
-        log(clsSysMst.logLevel.DEBUG, "LMS100F010_Load", "貸出自由項目マスタ画面＿初期設定 Start")
+        log(clsSysMst.logLevel.logDBG, "LMS100F010_Load", "貸出自由項目マスタ画面＿初期設定 Start")
 
         Try
 
@@ -59,7 +59,7 @@ Public Class LMS100F010
     '******************************************************************************
     Private Sub LMS100F010_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        log(clsSysMst.logLevel.DEBUG, "LMS100F010_FormClosing", "貸出自由項目マスタ画面＿閉じる Start")
+        log(clsSysMst.logLevel.logDBG, "LMS100F010_FormClosing", "貸出自由項目マスタ画面＿閉じる Start")
 
         Try
 
@@ -93,7 +93,7 @@ Public Class LMS100F010
     '******************************************************************************
     Private Sub btn006LMS000F010_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn006LMS000F010.Click
 
-        log(clsSysMst.logLevel.DEBUG, "btn006LMS000F010_Click", "保存ボタンクリック Start")
+        log(clsSysMst.logLevel.logDBG, "btn006LMS000F010_Click", "保存ボタンクリック Start")
 
         Try
 
@@ -116,7 +116,7 @@ Public Class LMS100F010
     '******************************************************************************
     Private Sub UpdProc()
 
-        log(clsSysMst.logLevel.INFO, "UpdProc", "貸出自由項目登録・更新処理 Start")
+        log(clsSysMst.logLevel.logNML, "UpdProc", "貸出自由項目登録・更新処理 Start")
 
         Try
 
@@ -152,7 +152,7 @@ Public Class LMS100F010
     '******************************************************************************
     Private Function ChkData() As Boolean
 
-        log(clsSysMst.logLevel.INFO, "ChkData", "入力チェック Start")
+        log(clsSysMst.logLevel.logNML, "ChkData", "入力チェック Start")
 
         Dim rtnVal As Boolean = False
 
@@ -201,7 +201,7 @@ Public Class LMS100F010
 
         ' Passes when both boxes are empty or both are filled. IsNullOrEmpty does not trim, so a
         ' box holding only spaces counts as filled.
-        log(clsSysMst.logLevel.INFO, "ChkTitle", "入力チェック(タイトル・略称名) Start")
+        log(clsSysMst.logLevel.logNML, "ChkTitle", "入力チェック(タイトル・略称名) Start")
 
         Try
 
@@ -231,7 +231,7 @@ Public Class LMS100F010
     '******************************************************************************
     Private Sub UpdLTM_LENDFREEITEM()
 
-        log(clsSysMst.logLevel.INFO, "UpdLTM_LENDFREEITEM", "貸出自由項目マスタ更新 Start")
+        log(clsSysMst.logLevel.logNML, "UpdLTM_LENDFREEITEM", "貸出自由項目マスタ更新 Start")
 
         Dim alList As New ArrayList
 
@@ -248,7 +248,7 @@ Public Class LMS100F010
                     With objDb
 
                         'トランザクション開始
-                        Call .ctlTran(clsDB.ctlFunc.TRAN_ST, False)
+                        Call .ctlTran(clsDB.Enum_TranCtl.tranStart, False)
 
                         '   SQL設定
                         Call .setSQL("UPDATE LTM_LENDFREEITEM SET " _
@@ -268,22 +268,22 @@ Public Class LMS100F010
                             & "LASTUPD_DT=@LASTUPD_DT", False)
 
                         '   パラメータ設定
-                        Call .setParam("@LENDCMB1TITLE_NM", clsDB.enmDbType.STRING)
+                        Call .setParam("@LENDCMB1TITLE_NM", clsDB.Enum_dbType.STRING)
                         ' Every column gets a string parameter, so a cleared box is written as its
                         ' empty text.
-                        Call .setParam("@LENDCMB1TITLE_RNM", clsDB.enmDbType.STRING)
-                        Call .setParam("@LENDCMB2TITLE_NM", clsDB.enmDbType.STRING)
-                        Call .setParam("@LENDCMB2TITLE_RNM", clsDB.enmDbType.STRING)
-                        Call .setParam("@LENDTEXT1TITLE_NM", clsDB.enmDbType.STRING)
-                        Call .setParam("@LENDTEXT1TITLE_RNM", clsDB.enmDbType.STRING)
-                        Call .setParam("@LENDTEXT2TITLE_NM", clsDB.enmDbType.STRING)
-                        Call .setParam("@LENDTEXT2TITLE_RNM", clsDB.enmDbType.STRING)
-                        Call .setParam("@LENDCHK1TITLE_NM", clsDB.enmDbType.STRING)
-                        Call .setParam("@LENDCHK1TITLE_RNM", clsDB.enmDbType.STRING)
-                        Call .setParam("@LENDCHK2TITLE_NM", clsDB.enmDbType.STRING)
-                        Call .setParam("@LENDCHK2TITLE_RNM", clsDB.enmDbType.STRING)
-                        Call .setParam("@LASTUPDUSER_CD", clsDB.enmDbType.STRING)
-                        Call .setParam("@LASTUPD_DT", clsDB.enmDbType.DATETIME)
+                        Call .setParam("@LENDCMB1TITLE_RNM", clsDB.Enum_dbType.STRING)
+                        Call .setParam("@LENDCMB2TITLE_NM", clsDB.Enum_dbType.STRING)
+                        Call .setParam("@LENDCMB2TITLE_RNM", clsDB.Enum_dbType.STRING)
+                        Call .setParam("@LENDTEXT1TITLE_NM", clsDB.Enum_dbType.STRING)
+                        Call .setParam("@LENDTEXT1TITLE_RNM", clsDB.Enum_dbType.STRING)
+                        Call .setParam("@LENDTEXT2TITLE_NM", clsDB.Enum_dbType.STRING)
+                        Call .setParam("@LENDTEXT2TITLE_RNM", clsDB.Enum_dbType.STRING)
+                        Call .setParam("@LENDCHK1TITLE_NM", clsDB.Enum_dbType.STRING)
+                        Call .setParam("@LENDCHK1TITLE_RNM", clsDB.Enum_dbType.STRING)
+                        Call .setParam("@LENDCHK2TITLE_NM", clsDB.Enum_dbType.STRING)
+                        Call .setParam("@LENDCHK2TITLE_RNM", clsDB.Enum_dbType.STRING)
+                        Call .setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.STRING)
+                        Call .setParam("@LASTUPD_DT", clsDB.Enum_dbType.DATE)
 
 
                         '   値設定
@@ -309,7 +309,7 @@ Public Class LMS100F010
                         Dim intCnt As Integer = .execNonQuery(False)
 
                         'トランザクション終了
-                        Call .ctlTran(clsDB.ctlFunc.TRAN_ED, False)
+                        Call .ctlTran(clsDB.Enum_TranCtl.tranCom, False)
 
                         If intCnt <> 1 Then Exit Sub
 
@@ -318,7 +318,7 @@ Public Class LMS100F010
                 Catch ex As Exception
 
                     'ロールバック（トランザクション開始している場合）
-                    If objDb.statTran Then Call objDb.ctlTran(clsDB.ctlFunc.TRAN_AB, False)
+                    If objDb.statTran Then Call objDb.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
 
                     '上位へスロー
                     Throw
@@ -346,7 +346,7 @@ Public Class LMS100F010
     '******************************************************************************
     Private Sub SelLTM_LENDFREEITEM()
 
-        log(clsSysMst.logLevel.INFO, "SelLTM_LENDFREEITEM", "貸出自由項目マスタ表示 Start")
+        log(clsSysMst.logLevel.logNML, "SelLTM_LENDFREEITEM", "貸出自由項目マスタ表示 Start")
 
         Dim alList As New ArrayList
 
@@ -411,7 +411,7 @@ Public Class LMS100F010
     '******************************************************************************
     Public Overrides Function F7KeyProc() As Boolean
 
-        log(clsSysMst.logLevel.DEBUG, "F7KeyProc", "Ｆ７キー押下 Start")
+        log(clsSysMst.logLevel.logDBG, "F7KeyProc", "Ｆ７キー押下 Start")
 
         ' Base F7 handling runs first, then the same check-and-save path as the save button.
         ' Unlike the button, exceptions propagate from here instead of being reported.

@@ -20,7 +20,7 @@ Partial Public Class LMS110F010
     ''' <returns>True; 成功 False;失敗</returns>
     ''' <remarks></remarks>
     Public Overrides Function EnterProc() As Boolean
-        Call log(clsSysMst.logLevel.DEBUG, "EnterProc", "ＥＮＴＥＲキーによるグリッド入力部反映 Start")
+        Call log(clsSysMst.logLevel.logDBG, "EnterProc", "ＥＮＴＥＲキーによるグリッド入力部反映 Start")
         Try
             If Me.ActiveControl.Name = dgv140LMS110F010.Name Then
                 ' With no current cell, or with a header cell (index -1), the grid has no data row
@@ -60,7 +60,7 @@ Partial Public Class LMS110F010
     ''' <returns>True; 成功 False;失敗</returns>
     ''' <remarks></remarks>
     Protected Overrides Function printProc(ByVal prRepid As clsReportMastFunc.Enum_ReportId, ByVal prPrintFlg As Boolean) As Boolean
-        Call log(clsSysMst.logLevel.LOG, "printProc", "プレビュー及び印刷の実行（オーバーライド） START")
+        Call log(clsSysMst.logLevel.logNML, "printProc", "プレビュー及び印刷の実行（オーバーライド） START")
         Try
             Using con As New clsDB(clsSysMst.ctlConfigData, False)
                 '管理項目定義マスタからデータを抽出

@@ -10,7 +10,7 @@ Partial Public Class LMS110F010
         If Me.IsDisposed Then
             Return
         End If
-        log(logLevel.INFO, "LMS110F010_Load", "管理物管理状況マスタ画面＿初期設定 Start")
+        log(logLevel.logNML, "LMS110F010_Load", "管理物管理状況マスタ画面＿初期設定 Start")
 
         'フォームロード
         Try
@@ -135,7 +135,7 @@ Partial Public Class LMS110F010
 
 #Region "フォーム表示時"
     Private Sub LMS110F010_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
-        log(logLevel.INFO, "LMS110F010_Shown", "画面表示時 START")
+        log(logLevel.logNML, "LMS110F010_Shown", "画面表示時 START")
 
         '一覧データの設定
         Try
@@ -170,9 +170,9 @@ Partial Public Class LMS110F010
         ' A control that cannot take focus means the change was not made by the user, so it is
         ' logged at debug level only.
         If sender.CanFocus = True Then
-            log(logLevel.INFO, "rdoPreCd_CheckedChanged", "作成元選択 START")
+            log(logLevel.logNML, "rdoPreCd_CheckedChanged", "作成元選択 START")
         Else
-            log(logLevel.DBG, "rdoPreCd_CheckedChanged", "作成元選択 START")
+            log(logLevel.logDBG, "rdoPreCd_CheckedChanged", "作成元選択 START")
         End If
 
         'セレクトイベント作成元状況制御
@@ -195,9 +195,9 @@ Partial Public Class LMS110F010
             Return
         End If
         If sender.CanFocus = True Then
-            log(logLevel.INFO, "cmb008LMS110F010_SelectedIndexChanged", "物単位選択 START")
+            log(logLevel.logNML, "cmb008LMS110F010_SelectedIndexChanged", "物単位選択 START")
         Else
-            log(logLevel.DBG, "cmb008LMS110F010_SelectedIndexChanged", "物単位選択 START")
+            log(logLevel.logDBG, "cmb008LMS110F010_SelectedIndexChanged", "物単位選択 START")
         End If
 
         Try
@@ -217,7 +217,7 @@ Partial Public Class LMS110F010
     ''' <remarks></remarks>
     Private Sub LMS110F010_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        log(logLevel.INFO, "LMS110F010_FormClosing", "管理物管理状況マスタ画面＿閉じる Start")
+        log(logLevel.logNML, "LMS110F010_FormClosing", "管理物管理状況マスタ画面＿閉じる Start")
 
         Try
             ' The inner Try reports errors from close processing. The outer Finally still drops
@@ -282,7 +282,7 @@ Partial Public Class LMS110F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn006LMS000F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn006LMS000F010.Click
-        log(logLevel.INFO, "btn006LMS000F010_Click", "保存ボタンクリック Start")
+        log(logLevel.logNML, "btn006LMS000F010_Click", "保存ボタンクリック Start")
 
         Try
 
@@ -303,7 +303,7 @@ Partial Public Class LMS110F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn007LMS000F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn007LMS000F010.Click
-        log(logLevel.INFO, "btn007LMS000F010_Click", "削除ボタンクリック Start")
+        log(logLevel.logNML, "btn007LMS000F010_Click", "削除ボタンクリック Start")
 
         Try
 
@@ -325,7 +325,7 @@ Partial Public Class LMS110F010
     ''' <remarks></remarks>
     Private Sub dgv140LMS110F010_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv140LMS110F010.CellDoubleClick
 
-        log(logLevel.INFO, "dgv140LMS110F010_CellDoubleClick", "管理物管理状況一覧データグリッドダブルクリック Start")
+        log(logLevel.logNML, "dgv140LMS110F010_CellDoubleClick", "管理物管理状況一覧データグリッドダブルクリック Start")
 
         Try
             'データグリッド行ヘッダー、列ヘッダーをダブルクリックした場合は処理抜け
@@ -356,7 +356,7 @@ Partial Public Class LMS110F010
         If Me.IsDisposed OrElse m_Load Then
             Return
         End If
-        log(logLevel.INFO, "cmb002LMS110F010_GotFocus", "管理物コードフォーカス Start")
+        log(logLevel.logNML, "cmb002LMS110F010_GotFocus", "管理物コードフォーカス Start")
 
         Try
             ' Snapshot taken on entry, which Validated compares against when focus leaves.
@@ -377,7 +377,7 @@ Partial Public Class LMS110F010
     ''' <remarks></remarks>
     Private Sub cmb002LMS110F010_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb002LMS110F010.Validated
 
-        log(logLevel.INFO, "cmb002LMS110F010_Validated", "管理物コンボ選択 Start")
+        log(logLevel.logNML, "cmb002LMS110F010_Validated", "管理物コンボ選択 Start")
 
         '再描画停止
         Me.SuspendLayout()
@@ -409,7 +409,7 @@ Partial Public Class LMS110F010
 #Region "データグリッドヘッダークリック時(ソート時)"
     Private Sub btn086LMS110F010_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn086LMS110F010.Click
 
-        log(logLevel.INFO, "btn086LMS110F010_Click", "データグリッドヘッダークリック時(ソート時) Start")
+        log(logLevel.logNML, "btn086LMS110F010_Click", "データグリッドヘッダークリック時(ソート時) Start")
 
         Try
 
@@ -429,7 +429,7 @@ Partial Public Class LMS110F010
         ' This checks the form rather than the sender. Changes made before the form can take focus
         ' are not logged.
         If Me.CanFocus = True Then
-            log(logLevel.INFO, "rdoDoctor_CheckedChanged", "医師選択 STARt")
+            log(logLevel.logNML, "rdoDoctor_CheckedChanged", "医師選択 STARt")
         End If
 
         Try
@@ -445,7 +445,7 @@ Partial Public Class LMS110F010
 
 #Region "管理状況変更時"
     Private Sub cmb134LMS110F010_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb134LMS110F010.SelectedIndexChanged
-        log(logLevel.INFO, "cmb134LMS110F010_SelectedIndexChanged", "管理状況変更時 Start")
+        log(logLevel.logNML, "cmb134LMS110F010_SelectedIndexChanged", "管理状況変更時 Start")
 
         Try
 

@@ -13,7 +13,7 @@ Partial Public Class LMS110F010
     ''' </summary>
     Private Sub UpdProc()
 
-        log(XCM.clsSysMst.logLevel.DEBUG1, "UpdProc", "更新処理 Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "UpdProc", "更新処理 Start")
 
         Try
 
@@ -329,7 +329,7 @@ Partial Public Class LMS110F010
 #End Region
 
     Private Function ChkData(ByVal ePtn As Enum_ExeMode) As Boolean
-        log(XCM.clsSysMst.logLevel.DEBUG1, "ChkData", "入力チェック Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "ChkData", "入力チェック Start")
 
         Dim bAns As Boolean = False
 

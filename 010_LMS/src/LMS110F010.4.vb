@@ -5,7 +5,7 @@ Partial Public Class LMS110F010
     ''' 管理項目入力画面の選択コントロールの内容をもとに各項目の部品のスタイルを統括的に決定する
     ''' </summary>
     Private Sub setControlStyle()
-        log(XCM.clsSysMst.logLevel.Infomation, "setControlStyle", "コントロールのスタイル変更 Start")
+        log(XCM.clsSysMst.logLevel.logNML, "setControlStyle", "コントロールのスタイル変更 Start")
         Try
             '正常にDataRowが取れた場合は
             Dim drw As DataRow = cmb002LMS110F010.SelectedRowValue
@@ -461,7 +461,7 @@ Partial Public Class LMS110F010
     Private Function DelProc() As Boolean
         ' Logged before validation, so every delete attempt is recorded, even one that stops at
         ' the first check.
-        log(XCM.clsSysMst.logLevel.Infomation, "DelProc", "削除処理 Start")
+        log(XCM.clsSysMst.logLevel.logNML, "DelProc", "削除処理 Start")
         Try
 
             ' When validation for delete fails, nothing else runs, and focus is not moved to

@@ -36,7 +36,7 @@ Partial Public Class LMS110F010
         Dim defMethodName As String = "getAllMngItemDefinition"
         Dim defClassName As String = "明細一括作成マスタ取得"
 
-        log(clsSysMst.logLevelTrace, defMethodName, defClassName + " Start")
+        log(clsSysMst.logLevel.logDBG, defMethodName, defClassName + " Start")
 
         Dim dt As DataTable = New DataTable
 
@@ -243,7 +243,7 @@ Partial Public Class LMS110F010
         Dim defMethodName As String = "delInputPrimaryKey"
         Dim defClassName As String = "各入力項目クリア処理"
 
-        log(clsSysMst.logLevelTrace, defMethodName, defClassName + " Start")
+        log(clsSysMst.logLevel.logDBG, defMethodName, defClassName + " Start")
 
         Try
             ' Passing Nothing clears the item heading and its comment.
@@ -263,7 +263,7 @@ Partial Public Class LMS110F010
         Dim defMethodName As String = "delInput"
         Dim defClassName As String = "各入力項目クリア処理"
 
-        log(clsSysMst.logLevelTrace, defMethodName, defClassName + " Start")
+        log(clsSysMst.logLevel.logDBG, defMethodName, defClassName + " Start")
 
         Try
 
@@ -354,7 +354,7 @@ Partial Public Class LMS110F010
         Dim defMethodName As String = "setInput"
         Dim defClassName As String = "各入力項目表示"
 
-        log(clsSysMst.logLevelTrace, defMethodName, defClassName + " Start")
+        log(clsSysMst.logLevel.logDBG, defMethodName, defClassName + " Start")
 
         Try
             Me.SuspendLayout()
@@ -515,7 +515,7 @@ Partial Public Class LMS110F010
         Dim defMethodName As String = "chkDataCount"
         Dim defClassName As String = "データの有無チェック"
 
-        log(clsSysMst.logLevelTrace, defMethodName, defClassName + " Start")
+        log(clsSysMst.logLevel.logDBG, defMethodName, defClassName + " Start")
 
         Try
             ' With no data source the function falls through and returns False, the Boolean
@@ -550,7 +550,7 @@ Partial Public Class LMS110F010
     ''' <returns>選択レコード位置</returns>
     ''' <remarks></remarks>
     Private Function getGridCount() As Integer
-        log(clsSysMst.logLevelTrace, "getGridCount", "グリッドの選択レコード取得 Start")
+        log(clsSysMst.logLevel.logDBG, "getGridCount", "グリッドの選択レコード取得 Start")
 
         Try
             Dim row As Integer = 0
@@ -593,7 +593,7 @@ Partial Public Class LMS110F010
     ''' <remarks></remarks>
     Private Sub selGridRecord(ByVal selectNo As Integer, ByVal Prc As Integer)
 
-        log(clsSysMst.logLevelTrace, "selGridRecord", "グリッドのレコード選択処理 Start")
+        log(clsSysMst.logLevel.logDBG, "selGridRecord", "グリッドのレコード選択処理 Start")
 
         Try
             Select Case Prc
@@ -655,7 +655,7 @@ Partial Public Class LMS110F010
         Dim defMethodName As String = "setPreStatus"
         Dim defClassName As String = "作成元選択の状態を設定する"
 
-        log(clsSysMst.logLevelTrace, defMethodName, defClassName + " START")
+        log(clsSysMst.logLevel.logDBG, defMethodName, defClassName + " START")
 
         Try
             '初期状態の設定

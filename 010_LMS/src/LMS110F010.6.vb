@@ -25,7 +25,7 @@ Partial Public Class LMS110F010
     ''' <remarks></remarks>
     Private Sub setPreImpInput()
 
-        log(clsSysMst.logLevel.Start, "setPreImpInput", "作成元が変更されたタイミングで連携情報を制御 START")
+        log(clsSysMst.logLevel.logDBG, "setPreImpInput", "作成元が変更されたタイミングで連携情報を制御 START")
 
         Try
             'コンボボックス「管理物」からカレントの行を取得
@@ -390,7 +390,7 @@ Partial Public Class LMS110F010
     ''' <remarks></remarks>
     Private Sub setUnitStatus()
 
-        log(clsSysMst.logLevel.Start, "setUnitStatus", "管理単位の状態を設定する START")
+        log(clsSysMst.logLevel.logDBG, "setUnitStatus", "管理単位の状態を設定する START")
 
         Try
 
@@ -477,7 +477,7 @@ Partial Public Class LMS110F010
         ' values and row state. The rows also stay in dtFrom. A dtFrom of Nothing gives Nothing,
         ' and an empty array gives an empty table with the same columns. row itself must not be
         ' Nothing.
-        log(clsSysMst.logLevel.Start, "getTableFromRows", "DataRowsをDataTableに変換")
+        log(clsSysMst.logLevel.logDBG, "getTableFromRows", "DataRowsをDataTableに変換")
 
         Dim dtTo As DataTable
         Dim r As DataRow
@@ -517,7 +517,7 @@ Partial Public Class LMS110F010
     ''' <remarks></remarks>
     Private Function getDispItem_MngItem() As String
 
-        log(clsSysMst.logLevel.Start, "getDispItem_MngItem", "画面に表示されている管理物ｺｰﾄﾞを取得する START")
+        log(clsSysMst.logLevel.logDBG, "getDispItem_MngItem", "画面に表示されている管理物ｺｰﾄﾞを取得する START")
 
         Try
 
@@ -539,7 +539,7 @@ Partial Public Class LMS110F010
     ''' <remarks></remarks>
     Private Function getDispItem_Pre() As String
 
-        log(clsSysMst.logLevel.Start, "getDispItem_Pre", "画面に表示されている作成元を取得する START")
+        log(clsSysMst.logLevel.logDBG, "getDispItem_Pre", "画面に表示されている作成元を取得する START")
 
         Try
 
@@ -567,7 +567,7 @@ Partial Public Class LMS110F010
     ''' <remarks></remarks>
     Private Function getDispItem_Unit() As String
 
-        log(clsSysMst.logLevel.Start, "getDispItem_Unit", "画面に表示されている物単位を取得する START")
+        log(clsSysMst.logLevel.logDBG, "getDispItem_Unit", "画面に表示されている物単位を取得する START")
 
         Try
 
@@ -589,7 +589,7 @@ Partial Public Class LMS110F010
     ''' <remarks></remarks>
     Private Function getDispItem_DataType() As String
 
-        log(clsSysMst.logLevel.Start, "getDispItem_DataType", "画面に表示されているデータ種別を取得する START")
+        log(clsSysMst.logLevel.logDBG, "getDispItem_DataType", "画面に表示されているデータ種別を取得する START")
 
         Try
 
@@ -611,7 +611,7 @@ Partial Public Class LMS110F010
     ''' <remarks></remarks>
     Private Function getDispItem_Div1Flg() As String
 
-        log(clsSysMst.logLevel.Start, "getDispItem_Div1Flg", "画面に表示されている区分１フラグを取得する START")
+        log(clsSysMst.logLevel.logDBG, "getDispItem_Div1Flg", "画面に表示されている区分１フラグを取得する START")
 
         '現在選択されている管理物のカレント行を取得
         Dim curRow As DataRow = cmb002LMS110F010.SelectedRowValue
@@ -638,7 +638,7 @@ Partial Public Class LMS110F010
     ''' <remarks></remarks>
     Private Function getDispItem_Div1() As String
 
-        log(clsSysMst.logLevel.Start, "getDispItem_Div1", "画面に表示されている区分１を取得する START")
+        log(clsSysMst.logLevel.logDBG, "getDispItem_Div1", "画面に表示されている区分１を取得する START")
 
         '現在選択されている管理物のカレント行を取得
         Dim curRow As DataRow = cmb002LMS110F010.SelectedRowValue
@@ -704,7 +704,7 @@ Partial Public Class LMS110F010
     ''' <remarks></remarks>
     Private Function getDispItem_Div2Flg() As String
 
-        log(clsSysMst.logLevel.Start, "getDispItem_Div2Flg", "画面に表示されている区分２フラグを取得する START")
+        log(clsSysMst.logLevel.logDBG, "getDispItem_Div2Flg", "画面に表示されている区分２フラグを取得する START")
 
         '現在選択されている管理物のカレント行を取得
         Dim curRow As DataRow = cmb002LMS110F010.SelectedRowValue

@@ -16,7 +16,7 @@ Partial Public Class LMS110F010
     Private Function getDispItem_Div2() As String
         ' The result is Nothing when the selected row has no DIV2TITLE. Otherwise it depends on
         ' the getDispItem_Div2Flg result and the row's DIV2TEXT_FLG.
-        log(XCM.clsSysMst.logLevel.LOW, "getDispItem_Div2", "画面に表示されている区分２を取得する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getDispItem_Div2", "画面に表示されている区分２を取得する START")
 
         ' This row is read outside the Try. If it is Nothing, the first column lookup throws, and
         ' the Catch passes the error on unchanged.
@@ -82,7 +82,7 @@ Partial Public Class LMS110F010
     ''' <returns>病歴番号使用区分</returns>
     ''' <remarks></remarks>
     Private Function getDispItem_ByorekiFlg() As String
-        log(XCM.clsSysMst.logLevel.LOW, "getDispItem_ByorekiFlg", "画面に表示されている病歴番号フラグを取得する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getDispItem_ByorekiFlg", "画面に表示されている病歴番号フラグを取得する START")
 
         Dim dr = cmb002LMS110F010.SelectedRowValue
 
@@ -102,7 +102,7 @@ Partial Public Class LMS110F010
     ''' <returns>病歴番号</returns>
     ''' <remarks></remarks>
     Private Function getDispItem_Byoreki() As String
-        log(XCM.clsSysMst.logLevel.LOW, "getDispItem_Byoreki", "画面に表示されている病歴番号を取得する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getDispItem_Byoreki", "画面に表示されている病歴番号を取得する START")
 
         Dim dr = cmb002LMS110F010.SelectedRowValue
 
@@ -134,7 +134,7 @@ Partial Public Class LMS110F010
     ''' <returns>日付１使用フラグ</returns>
     ''' <remarks></remarks>
     Private Function getDispItem_Date1Flg() As String
-        log(XCM.clsSysMst.logLevel.LOW, "getDispItem_Date1Flg", "画面に表示されている日付１フラグを取得する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getDispItem_Date1Flg", "画面に表示されている日付１フラグを取得する START")
 
         Dim dr = cmb002LMS110F010.SelectedRowValue
 
@@ -153,7 +153,7 @@ Partial Public Class LMS110F010
     ''' <returns>日付１</returns>
     ''' <remarks></remarks>
     Private Function getDispItem_Date1() As String
-        log(XCM.clsSysMst.logLevel.LOW, "getDispItem_Date1", "画面に表示されている日付１を取得する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getDispItem_Date1", "画面に表示されている日付１を取得する START")
 
         Dim dr = cmb002LMS110F010.SelectedRowValue
 
@@ -193,7 +193,7 @@ Partial Public Class LMS110F010
     ''' <returns>日付２使用フラグ</returns>
     ''' <remarks></remarks>
     Private Function getDispItem_Date2Flg() As String
-        log(XCM.clsSysMst.logLevel.LOW, "getDispItem_Date2Flg", "画面に表示されている日付２フラグを取得する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getDispItem_Date2Flg", "画面に表示されている日付２フラグを取得する START")
 
         Dim dr = cmb002LMS110F010.SelectedRowValue
 
@@ -212,7 +212,7 @@ Partial Public Class LMS110F010
     ''' <returns>日付２</returns>
     ''' <remarks></remarks>
     Private Function getDispItem_Date2() As String
-        log(XCM.clsSysMst.logLevel.LOW, "getDispItem_Date2", "画面に表示されている日付２を取得する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getDispItem_Date2", "画面に表示されている日付２を取得する START")
 
         Dim dr = cmb002LMS110F010.SelectedRowValue
 
@@ -250,7 +250,7 @@ Partial Public Class LMS110F010
     ''' <returns>コンボ１使用フラグ</returns>
     ''' <remarks></remarks>
     Private Function getDispItem_Cmb1Flg() As String
-        log(XCM.clsSysMst.logLevel.LOW, "getDispItem_Cmb1Flg", "画面に表示されているコンボ１フラグを取得する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getDispItem_Cmb1Flg", "画面に表示されているコンボ１フラグを取得する START")
 
         Dim dr = cmb002LMS110F010.SelectedRowValue
 
@@ -270,7 +270,7 @@ Partial Public Class LMS110F010
     ''' <returns>コンボ１</returns>
     ''' <remarks></remarks>
     Private Function getDispItem_Cmb1() As String
-        log(XCM.clsSysMst.logLevel.LOW, "getDispItem_Cmb1", "画面に表示されているコンボ１を取得する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getDispItem_Cmb1", "画面に表示されているコンボ１を取得する START")
 
         Dim dr = cmb002LMS110F010.SelectedRowValue
 
@@ -300,7 +300,7 @@ Partial Public Class LMS110F010
     ''' <returns>コンボ２使用フラグ</returns>
     ''' <remarks></remarks>
     Private Function getDispItem_Cmb2Flg() As String
-        log(XCM.clsSysMst.logLevel.LOW, "getDispItem_Cmb2Flg", "画面に表示されているコンボ２フラグを取得する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getDispItem_Cmb2Flg", "画面に表示されているコンボ２フラグを取得する START")
 
         Dim dr = cmb002LMS110F010.SelectedRowValue
 
@@ -320,7 +320,7 @@ Partial Public Class LMS110F010
     ''' <returns>コンボ２</returns>
     ''' <remarks></remarks>
     Private Function getDispItem_Cmb2() As String
-        log(XCM.clsSysMst.logLevel.LOW, "getDispItem_Cmb2", "画面に表示されているコンボ２を取得する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getDispItem_Cmb2", "画面に表示されているコンボ２を取得する START")
 
         Dim dr = cmb002LMS110F010.SelectedRowValue
 
@@ -350,7 +350,7 @@ Partial Public Class LMS110F010
     ''' <returns>テキスト１使用フラグ</returns>
     ''' <remarks></remarks>
     Private Function getDispItem_Text1Flg() As String
-        log(XCM.clsSysMst.logLevel.LOW, "getDispItem_Text1Flg", "画面に表示されているテキスト１フラグを取得する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getDispItem_Text1Flg", "画面に表示されているテキスト１フラグを取得する START")
 
         Try
             ' Always returns 0, so getDispItem_Text1 only ever takes its Case "0" branch.
@@ -366,7 +366,7 @@ Partial Public Class LMS110F010
     ''' <returns>テキスト１</returns>
     ''' <remarks></remarks>
     Private Function getDispItem_Text1() As String
-        log(XCM.clsSysMst.logLevel.LOW, "getDispItem_Text1", "画面に表示されているテキスト１を取得する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getDispItem_Text1", "画面に表示されているテキスト１を取得する START")
 
         Dim dr = cmb002LMS110F010.SelectedRowValue
 
@@ -396,7 +396,7 @@ Partial Public Class LMS110F010
     ''' <returns>テキスト２使用フラグ</returns>
     ''' <remarks></remarks>
     Private Function getDispItem_Text2Flg() As String
-        log(XCM.clsSysMst.logLevel.LOW, "getDispItem_Text2Flg", "画面に表示されているテキスト２フラグを取得する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getDispItem_Text2Flg", "画面に表示されているテキスト２フラグを取得する START")
 
         Try
             ' Always returns 0, so getDispItem_Text2 only ever takes its Case "0" branch.
@@ -413,7 +413,7 @@ Partial Public Class LMS110F010
     ''' <returns>テキスト２</returns>
     ''' <remarks></remarks>
     Private Function getDispItem_Text2() As String
-        log(XCM.clsSysMst.logLevel.LOW, "getDispItem_Text2", "画面に表示されているテキスト２を取得する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getDispItem_Text2", "画面に表示されているテキスト２を取得する START")
 
         Dim dr = cmb002LMS110F010.SelectedRowValue
 
@@ -441,7 +441,7 @@ Partial Public Class LMS110F010
     ''' <returns>チェック１使用フラグ</returns>
     ''' <remarks></remarks>
     Private Function getDispItem_Check1Flg() As String
-        log(XCM.clsSysMst.logLevel.LOW, "getDispItem_Check1Flg", "画面に表示されているチェック１フラグを取得する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getDispItem_Check1Flg", "画面に表示されているチェック１フラグを取得する START")
 
         Try
             ' Always returns 0, so getDispItem_Check1 only ever takes its Case "0" branch.
@@ -458,7 +458,7 @@ Partial Public Class LMS110F010
     ''' <returns>チェック１</returns>
     ''' <remarks></remarks>
     Private Function getDispItem_Check1() As Integer
-        log(XCM.clsSysMst.logLevel.LOW, "getDispItem_Check1", "画面に表示されているチェック１を取得する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getDispItem_Check1", "画面に表示されているチェック１を取得する START")
 
         Dim dr = cmb002LMS110F010.SelectedRowValue
 
@@ -492,7 +492,7 @@ Partial Public Class LMS110F010
     ''' <returns>チェック２使用フラグ</returns>
     ''' <remarks></remarks>
     Private Function getDispItem_Check2Flg() As String
-        log(XCM.clsSysMst.logLevel.LOW, "getDispItem_Check2Flg", "画面に表示されているチェック２フラグを取得する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getDispItem_Check2Flg", "画面に表示されているチェック２フラグを取得する START")
 
         Try
             Return 0
@@ -508,7 +508,7 @@ Partial Public Class LMS110F010
     ''' <returns>チェック２</returns>
     ''' <remarks></remarks>
     Private Function getDispItem_Check2() As Integer
-        log(XCM.clsSysMst.logLevel.LOW, "getDispItem_Check2", "画面に表示されているチェック２を取得する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getDispItem_Check2", "画面に表示されているチェック２を取得する START")
 
         Dim dr = cmb002LMS110F010.SelectedRowValue
 
@@ -540,7 +540,7 @@ Partial Public Class LMS110F010
     ''' <returns>チェック３使用フラグ</returns>
     ''' <remarks></remarks>
     Private Function getDispItem_Check3Flg() As String
-        log(XCM.clsSysMst.logLevel.LOW, "getDispItem_Check3Flg", "画面に表示されているチェック３フラグを取得する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getDispItem_Check3Flg", "画面に表示されているチェック３フラグを取得する START")
 
         Try
             Return 0
@@ -556,7 +556,7 @@ Partial Public Class LMS110F010
     ''' <returns>チェック３</returns>
     ''' <remarks></remarks>
     Private Function getDispItem_Check3() As Integer
-        log(XCM.clsSysMst.logLevel.LOW, "getDispItem_Check3", "画面に表示されているチェック３を取得する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getDispItem_Check3", "画面に表示されているチェック３を取得する START")
 
         Dim dr = cmb002LMS110F010.SelectedRowValue
 
@@ -586,7 +586,7 @@ Partial Public Class LMS110F010
     ''' <returns>チェック４使用フラグ</returns>
     ''' <remarks></remarks>
     Private Function getDispItem_Check4Flg() As String
-        log(XCM.clsSysMst.logLevel.LOW, "getDispItem_Check4Flg", "画面に表示されているチェック４フラグを取得する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getDispItem_Check4Flg", "画面に表示されているチェック４フラグを取得する START")
 
         Try
             Return 0
@@ -602,7 +602,7 @@ Partial Public Class LMS110F010
     ''' <returns>チェック４</returns>
     ''' <remarks></remarks>
     Private Function getDispItem_Check4() As Integer
-        log(XCM.clsSysMst.logLevel.LOW, "getDispItem_Check4", "画面に表示されているチェック４を取得する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getDispItem_Check4", "画面に表示されているチェック４を取得する START")
 
         Dim dr = cmb002LMS110F010.SelectedRowValue
 
@@ -632,7 +632,7 @@ Partial Public Class LMS110F010
     ''' <returns>テキスト３使用フラグ</returns>
     ''' <remarks></remarks>
     Private Function getDispItem_Text3Flg() As String
-        log(XCM.clsSysMst.logLevel.LOW, "getDispItem_Text3Flg", "画面に表示されているテキスト３フラグを取得する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getDispItem_Text3Flg", "画面に表示されているテキスト３フラグを取得する START")
 
         Try
             Return 0
@@ -648,7 +648,7 @@ Partial Public Class LMS110F010
     ''' <returns>テキスト３</returns>
     ''' <remarks></remarks>
     Private Function getDispItem_Text3() As String
-        log(XCM.clsSysMst.logLevel.LOW, "getDispItem_Text3", "画面に表示されているテキスト３を取得する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getDispItem_Text3", "画面に表示されているテキスト３を取得する START")
 
         Dim dr = cmb002LMS110F010.SelectedRowValue
 
@@ -676,7 +676,7 @@ Partial Public Class LMS110F010
     ''' <returns>医師使用フラグ</returns>
     ''' <remarks></remarks>
     Private Function getDispItem_DoctorFlg() As String
-        log(XCM.clsSysMst.logLevel.LOW, "getDispItem_DoctorFlg", "画面に表示されている医師フラグを取得する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getDispItem_DoctorFlg", "画面に表示されている医師フラグを取得する START")
 
         Try
             ' This flag follows the group box's visibility rather than the selected row. It is 1
@@ -694,7 +694,7 @@ Partial Public Class LMS110F010
     ''' <returns>医師</returns>
     ''' <remarks></remarks>
     Private Function getDispItem_Doctor() As String
-        log(XCM.clsSysMst.logLevel.LOW, "getDispItem_Doctor", "画面に表示されている医師を取得する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getDispItem_Doctor", "画面に表示されている医師を取得する START")
 
         Dim dr = cmb002LMS110F010.SelectedRowValue
 
@@ -727,7 +727,7 @@ Partial Public Class LMS110F010
     ''' <returns>初回受領日フラグ</returns>
     ''' <remarks></remarks>
     Private Function getDispItem_FirstReceivingFlg() As String
-        log(XCM.clsSysMst.logLevel.LOW, "getDispItem_FirstReceivingFlg", "画面に表示されている初回受領日フラグを取得する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getDispItem_FirstReceivingFlg", "画面に表示されている初回受領日フラグを取得する START")
 
         Try
             ' Returns 1 only while grp120 is shown and rdo124 is checked.
@@ -745,7 +745,7 @@ Partial Public Class LMS110F010
     ''' <returns>初回受領日</returns>
     ''' <remarks></remarks>
     Private Function getDispItem_FirstReceiving() As String
-        log(XCM.clsSysMst.logLevel.LOW, "getDispItem_FirstReceiving", "画面に表示されている初回受領日を取得する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getDispItem_FirstReceiving", "画面に表示されている初回受領日を取得する START")
 
         Dim dr = cmb002LMS110F010.SelectedRowValue
 
@@ -773,7 +773,7 @@ Partial Public Class LMS110F010
     ''' <returns>受領者フラグ</returns>
     ''' <remarks></remarks>
     Private Function getDispItem_RecipientFlg() As String
-        log(XCM.clsSysMst.logLevel.LOW, "getDispItem_RecipientFlg", "画面に表示されている受領者フラグを取得する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getDispItem_RecipientFlg", "画面に表示されている受領者フラグを取得する START")
 
         Try
             ' Always 0, so getDispItem_Recipient always returns the cmb130 text.
@@ -790,7 +790,7 @@ Partial Public Class LMS110F010
     ''' <returns>受領者</returns>
     ''' <remarks></remarks>
     Private Function getDispItem_Recipient() As String
-        log(XCM.clsSysMst.logLevel.LOW, "getDispItem_Recipient", "画面に表示されている受領者を取得する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getDispItem_Recipient", "画面に表示されている受領者を取得する START")
 
         Dim dr = cmb002LMS110F010.SelectedRowValue
 
@@ -814,7 +814,7 @@ Partial Public Class LMS110F010
     ''' <returns>保管場所</returns>
     ''' <remarks></remarks>
     Private Function getDispItem_KeepLct() As String
-        log(XCM.clsSysMst.logLevel.LOW, "getDispItem_KeepLct", "画面に表示されている保管場所を取得する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getDispItem_KeepLct", "画面に表示されている保管場所を取得する START")
 
         Try
             Return cmb138LMS110F010.Text
@@ -830,7 +830,7 @@ Partial Public Class LMS110F010
     ''' <returns>管理状況</returns>
     ''' <remarks></remarks>
     Private Function getDispItem_MngStatus() As String
-        log(XCM.clsSysMst.logLevel.LOW, "getDispItem_MngStatus", "画面に表示されている管理状況を取得する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getDispItem_MngStatus", "画面に表示されている管理状況を取得する START")
 
         Try
             Return cmb134LMS110F010.Text
@@ -848,7 +848,7 @@ Partial Public Class LMS110F010
     ''' <param name="pVal">設定する値</param>
     ''' <remarks></remarks>
     Private Sub setDispItem_MngItem(ByVal pVal As String)
-        log(XCM.clsSysMst.logLevel.LOW, "getDispItem_MngItem", "画面に表示されている管理物ｺｰﾄﾞに値を設定する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getDispItem_MngItem", "画面に表示されている管理物ｺｰﾄﾞに値を設定する START")
 
         Try
             m_cliCom.setComboValue(cmb002LMS110F010, pVal)
@@ -863,7 +863,7 @@ Partial Public Class LMS110F010
     ''' <param name="pVal">設定する値</param>
     ''' <remarks></remarks>
     Private Sub setDispItem_Pre(ByVal pVal As String)
-        log(XCM.clsSysMst.logLevel.LOW, "setDispItem_Pre", "画面に表示されている作成元に値を設定する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "setDispItem_Pre", "画面に表示されている作成元に値を設定する START")
 
         Dim pre As Integer
 
@@ -891,7 +891,7 @@ Partial Public Class LMS110F010
     ''' <param name="pVal">設定する値</param>
     ''' <remarks></remarks>
     Private Sub setDispItem_Unit(ByVal pVal As String)
-        log(XCM.clsSysMst.logLevel.LOW, "getDispItem_Unit", "画面に表示されている物単位に値を設定する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getDispItem_Unit", "画面に表示されている物単位に値を設定する START")
 
         Try
             m_cliCom.setComboValue(cmb008LMS110F010, pVal)
@@ -906,7 +906,7 @@ Partial Public Class LMS110F010
     ''' <param name="pVal">設定する値</param>
     ''' <remarks></remarks>
     Private Sub setDispItem_DataType(ByVal pVal As String)
-        log(XCM.clsSysMst.logLevel.LOW, "getDispItem_DataType", "画面に表示されているデータ種別をに値を設定する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "getDispItem_DataType", "画面に表示されているデータ種別をに値を設定する START")
 
         Try
             m_cliCom.setComboValue(cmb011LMS110F010, pVal)

@@ -21,7 +21,7 @@ Partial Public Class LMS110F010
 
         ' Each setDispItem_ method takes flg, which selects the input option, and val, the stored
         ' value as a string. The method only writes to controls and never reads them back.
-        log(XCM.clsSysMst.logLevel.DEBUG, "setDispItem_Div1", "画面に表示されている区分１に値を設定する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "setDispItem_Div1", "画面に表示されている区分１に値を設定する START")
 
         Dim dr As DataRow = cmb002LMS110F010.SelectedRowValue
 
@@ -94,7 +94,7 @@ Partial Public Class LMS110F010
             Throw
         End Try
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "setDispItem_Div1", "画面に表示されている区分１に値を設定する END")
+        log(XCM.clsSysMst.logLevel.logDBG, "setDispItem_Div1", "画面に表示されている区分１に値を設定する END")
 
     End Sub
 
@@ -106,7 +106,7 @@ Partial Public Class LMS110F010
     ''' <remarks></remarks>
     Private Sub setDispItem_Div2(ByVal flg As String, ByVal val As String)
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "setDispItem_Div2", "画面に表示されている区分２に値を設定する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "setDispItem_Div2", "画面に表示されている区分２に値を設定する START")
 
         Dim dr As DataRow = cmb002LMS110F010.SelectedRowValue
 
@@ -167,7 +167,7 @@ Partial Public Class LMS110F010
             Throw
         End Try
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "setDispItem_Div2", "画面に表示されている区分２に値を設定する END")
+        log(XCM.clsSysMst.logLevel.logDBG, "setDispItem_Div2", "画面に表示されている区分２に値を設定する END")
 
     End Sub
 
@@ -179,7 +179,7 @@ Partial Public Class LMS110F010
     ''' <remarks></remarks>
     Private Sub setDispItem_Byoreki(ByVal flg As String, ByVal val As String)
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "setDispItem_Byoreki", "画面に表示されている病歴番号に値を設定する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "setDispItem_Byoreki", "画面に表示されている病歴番号に値を設定する START")
 
         Dim dr As DataRow = cmb002LMS110F010.SelectedRowValue
 
@@ -213,7 +213,7 @@ Partial Public Class LMS110F010
     ''' <remarks></remarks>
     Private Sub setDispItem_Date1(ByVal flg As String, ByVal val As String)
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "setDispItem_Date1", "画面に表示されている日付１に値を設定する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "setDispItem_Date1", "画面に表示されている日付１に値を設定する START")
 
         Dim dr As DataRow = cmb002LMS110F010.SelectedRowValue
 
@@ -257,7 +257,7 @@ Partial Public Class LMS110F010
             Throw
         End Try
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "setDispItem_Date1", "画面に表示されている日付１に値を設定する END")
+        log(XCM.clsSysMst.logLevel.logDBG, "setDispItem_Date1", "画面に表示されている日付１に値を設定する END")
 
     End Sub
 
@@ -269,7 +269,7 @@ Partial Public Class LMS110F010
     ''' <remarks></remarks>
     Private Sub setDispItem_Date2(ByVal flg As String, ByVal val As String)
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "setDispItem_Date2", "画面に表示されている日付２に値を設定する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "setDispItem_Date2", "画面に表示されている日付２に値を設定する START")
 
         Dim dr As DataRow = cmb002LMS110F010.SelectedRowValue
 
@@ -307,7 +307,7 @@ Partial Public Class LMS110F010
             Throw
         End Try
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "setDispItem_Date2", "画面に表示されている日付２に値を設定する END")
+        log(XCM.clsSysMst.logLevel.logDBG, "setDispItem_Date2", "画面に表示されている日付２に値を設定する END")
 
     End Sub
 
@@ -319,7 +319,7 @@ Partial Public Class LMS110F010
     ''' <remarks></remarks>
     Private Sub setDispItem_Cmb1(ByVal flg As String, ByVal val As String)
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "setDispItem_Cmb1", "画面に表示されているコンボ１に値を設定する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "setDispItem_Cmb1", "画面に表示されているコンボ１に値を設定する START")
 
         Dim dr As DataRow = cmb002LMS110F010.SelectedRowValue
 
@@ -344,7 +344,7 @@ Partial Public Class LMS110F010
             Throw
         End Try
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "setDispItem_Cmb1", "画面に表示されているコンボ１に値を設定する END")
+        log(XCM.clsSysMst.logLevel.logDBG, "setDispItem_Cmb1", "画面に表示されているコンボ１に値を設定する END")
 
     End Sub
 
@@ -356,7 +356,7 @@ Partial Public Class LMS110F010
     ''' <remarks></remarks>
     Private Sub setDispItem_Cmb2(ByVal flg As String, ByVal val As String)
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "setDispItem_Cmb2", "画面に表示されているコンボ２に値を設定する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "setDispItem_Cmb2", "画面に表示されているコンボ２に値を設定する START")
 
         Dim dr As DataRow = cmb002LMS110F010.SelectedRowValue
 
@@ -380,7 +380,7 @@ Partial Public Class LMS110F010
             Throw
         End Try
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "setDispItem_Cmb2", "画面に表示されているコンボ２に値を設定する END")
+        log(XCM.clsSysMst.logLevel.logDBG, "setDispItem_Cmb2", "画面に表示されているコンボ２に値を設定する END")
 
     End Sub
 
@@ -392,7 +392,7 @@ Partial Public Class LMS110F010
     ''' <remarks></remarks>
     Private Sub setDispItem_Doctor(ByVal flg As String, ByVal val As String)
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "setDispItem_Doctor", "画面に表示されている医師に値を設定する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "setDispItem_Doctor", "画面に表示されている医師に値を設定する START")
 
         Dim dr As DataRow = cmb002LMS110F010.SelectedRowValue
 
@@ -421,7 +421,7 @@ Partial Public Class LMS110F010
             Throw
         End Try
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "setDispItem_Doctor", "画面に表示されている医師に値を設定する END")
+        log(XCM.clsSysMst.logLevel.logDBG, "setDispItem_Doctor", "画面に表示されている医師に値を設定する END")
 
     End Sub
 
@@ -433,7 +433,7 @@ Partial Public Class LMS110F010
     ''' <remarks></remarks>
     Private Sub setDispItem_Text1(ByVal flg As String, ByVal val As String)
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "setDispItem_Text1", "画面に表示されているテキスト１に値を設定する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "setDispItem_Text1", "画面に表示されているテキスト１に値を設定する START")
 
         Dim dr As DataRow = cmb002LMS110F010.SelectedRowValue
 
@@ -463,7 +463,7 @@ Partial Public Class LMS110F010
     ''' <remarks></remarks>
     Private Sub setDispItem_Text2(ByVal flg As String, ByVal val As String)
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "setDispItem_Text2", "画面に表示されているテキスト２に値を設定する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "setDispItem_Text2", "画面に表示されているテキスト２に値を設定する START")
 
         Dim dr As DataRow = cmb002LMS110F010.SelectedRowValue
 
@@ -491,7 +491,7 @@ Partial Public Class LMS110F010
     ''' <remarks></remarks>
     Private Sub setDispItem_Text3(ByVal flg As String, ByVal val As String)
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "setDispItem_Text3", "画面に表示されているテキスト３に値を設定する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "setDispItem_Text3", "画面に表示されているテキスト３に値を設定する START")
 
         Dim dr As DataRow = cmb002LMS110F010.SelectedRowValue
 
@@ -519,7 +519,7 @@ Partial Public Class LMS110F010
     ''' <remarks></remarks>
     Private Sub setDispItem_Check1(ByVal flg As String, ByVal val As String)
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "setDispItem_Check1", "画面に表示されているチェック１に値を設定する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "setDispItem_Check1", "画面に表示されているチェック１に値を設定する START")
 
         Dim dr As DataRow = cmb002LMS110F010.SelectedRowValue
 
@@ -539,7 +539,7 @@ Partial Public Class LMS110F010
             Throw
         End Try
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "setDispItem_Check1", "画面に表示されているチェック１に値を設定する END")
+        log(XCM.clsSysMst.logLevel.logDBG, "setDispItem_Check1", "画面に表示されているチェック１に値を設定する END")
 
     End Sub
 
@@ -551,7 +551,7 @@ Partial Public Class LMS110F010
     ''' <remarks></remarks>
     Private Sub setDispItem_Check2(ByVal flg As String, ByVal val As String)
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "setDispItem_Check2", "画面に表示されているチェック２に値を設定する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "setDispItem_Check2", "画面に表示されているチェック２に値を設定する START")
 
         Dim dr As DataRow = cmb002LMS110F010.SelectedRowValue
 
@@ -570,7 +570,7 @@ Partial Public Class LMS110F010
             Throw
         End Try
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "setDispItem_Check2", "画面に表示されているチェック２に値を設定する END")
+        log(XCM.clsSysMst.logLevel.logDBG, "setDispItem_Check2", "画面に表示されているチェック２に値を設定する END")
 
     End Sub
 
@@ -582,7 +582,7 @@ Partial Public Class LMS110F010
     ''' <remarks></remarks>
     Private Sub setDispItem_Check3(ByVal flg As String, ByVal val As String)
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "setDispItem_Check3", "画面に表示されているチェック３に値を設定する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "setDispItem_Check3", "画面に表示されているチェック３に値を設定する START")
 
         Dim dr As DataRow = cmb002LMS110F010.SelectedRowValue
 
@@ -601,7 +601,7 @@ Partial Public Class LMS110F010
             Throw
         End Try
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "setDispItem_Check3", "画面に表示されているチェック３に値を設定する END")
+        log(XCM.clsSysMst.logLevel.logDBG, "setDispItem_Check3", "画面に表示されているチェック３に値を設定する END")
 
     End Sub
 
@@ -613,7 +613,7 @@ Partial Public Class LMS110F010
     ''' <remarks></remarks>
     Private Sub setDispItem_Check4(ByVal flg As String, ByVal val As String)
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "setDispItem_Check4", "画面に表示されているチェック４に値を設定する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "setDispItem_Check4", "画面に表示されているチェック４に値を設定する START")
 
         Dim dr As DataRow = cmb002LMS110F010.SelectedRowValue
 
@@ -632,7 +632,7 @@ Partial Public Class LMS110F010
             Throw
         End Try
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "setDispItem_Check4", "画面に表示されているチェック４に値を設定する END")
+        log(XCM.clsSysMst.logLevel.logDBG, "setDispItem_Check4", "画面に表示されているチェック４に値を設定する END")
 
     End Sub
 
@@ -644,7 +644,7 @@ Partial Public Class LMS110F010
     ''' <remarks></remarks>
     Private Sub setDispItem_FirstReceiving(ByVal flg As String, ByVal val As String)
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "setDispItem_FirstReceiving", "画面に表示されている初回受領日に値を設定する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "setDispItem_FirstReceiving", "画面に表示されている初回受領日に値を設定する START")
 
         Try
             ' The first-receipt field does not look at the selected cmb002LMS110F010 row, so it is
@@ -661,7 +661,7 @@ Partial Public Class LMS110F010
             Throw
         End Try
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "setDispItem_FirstReceiving", "画面に表示されている初回受領日に値を設定する END")
+        log(XCM.clsSysMst.logLevel.logDBG, "setDispItem_FirstReceiving", "画面に表示されている初回受領日に値を設定する END")
 
     End Sub
 
@@ -673,7 +673,7 @@ Partial Public Class LMS110F010
     ''' <remarks></remarks>
     Private Sub setDispItem_Recepient(ByVal flg As String, ByVal val As String)
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "setDispItem_Recepient", "画面に表示されている受領者に値を設定する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "setDispItem_Recepient", "画面に表示されている受領者に値を設定する START")
 
         Try
             ' Recipient, management status and storage location have no settings-row check and no
@@ -685,7 +685,7 @@ Partial Public Class LMS110F010
             Throw
         End Try
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "setDispItem_Recepient", "画面に表示されている受領者に値を設定する END")
+        log(XCM.clsSysMst.logLevel.logDBG, "setDispItem_Recepient", "画面に表示されている受領者に値を設定する END")
 
     End Sub
 
@@ -698,7 +698,7 @@ Partial Public Class LMS110F010
     ''' <remarks></remarks>
     Private Sub setDispItem_MngStatus(ByVal flg As String, ByVal val As String)
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "setDispItem_MngStatus", "画面に表示されている管理状況に値を設定する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "setDispItem_MngStatus", "画面に表示されている管理状況に値を設定する START")
 
         Try
             If flg = "0" Then
@@ -708,7 +708,7 @@ Partial Public Class LMS110F010
             Throw
         End Try
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "setDispItem_MngStatus", "画面に表示されている管理状況に値を設定する END")
+        log(XCM.clsSysMst.logLevel.logDBG, "setDispItem_MngStatus", "画面に表示されている管理状況に値を設定する END")
 
     End Sub
 
@@ -720,7 +720,7 @@ Partial Public Class LMS110F010
     ''' <remarks></remarks>
     Private Sub setDispItem_KeepLct(ByVal flg As String, ByVal val As String)
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "setDispItem_KeepLct", "画面に表示されている保管場所に値を設定する START")
+        log(XCM.clsSysMst.logLevel.logDBG, "setDispItem_KeepLct", "画面に表示されている保管場所に値を設定する START")
 
         Try
             If flg = "0" Then
@@ -730,7 +730,7 @@ Partial Public Class LMS110F010
             Throw
         End Try
 
-        log(XCM.clsSysMst.logLevel.DEBUG, "setDispItem_KeepLct", "画面に表示されている保管場所に値を設定する END")
+        log(XCM.clsSysMst.logLevel.logDBG, "setDispItem_KeepLct", "画面に表示されている保管場所に値を設定する END")
 
     End Sub 
 #End Region

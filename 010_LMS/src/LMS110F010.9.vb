@@ -20,7 +20,7 @@ Partial Public Class LMS110F010
         Dim dtMngDef As DataTable
 
 
-        log(clsSysMst.logLevel.DEBUG, "getDispNm_Div1", "区分１の表示名称を取得する START")
+        log(clsSysMst.logLevel.logDBG, "getDispNm_Div1", "区分１の表示名称を取得する START")
 
         Try
             '管理項目マスタから区分タイトルを取得
@@ -146,7 +146,7 @@ Partial Public Class LMS110F010
         Dim dtMngDef As DataTable
 
 
-        log(clsSysMst.logLevel.DEBUG, "getDispNm_Div2", "区分２の表示名称を取得する START")
+        log(clsSysMst.logLevel.logDBG, "getDispNm_Div2", "区分２の表示名称を取得する START")
 
         Try
             '管理項目マスタから区分タイトルを取得
@@ -254,7 +254,7 @@ Partial Public Class LMS110F010
         Dim dr() As DataRow
 
 
-        log(clsSysMst.logLevel.DEBUG, "getDispNm_Byoreki", "病歴番号の表示名称を取得する START")
+        log(clsSysMst.logLevel.logDBG, "getDispNm_Byoreki", "病歴番号の表示名称を取得する START")
 
         Try
             '管理項目マスタから病歴番号タイトルを取得
@@ -299,7 +299,7 @@ Partial Public Class LMS110F010
         Dim dtPreMngDef As DataTable
 
 
-        log(clsSysMst.logLevel.DEBUG, "getDispNm_Date1", "日付１の表示名称を取得する START")
+        log(clsSysMst.logLevel.logDBG, "getDispNm_Date1", "日付１の表示名称を取得する START")
 
         Try
             '管理項目マスタから日付１タイトルを取得
@@ -358,7 +358,7 @@ Partial Public Class LMS110F010
         Dim dtPreMngDef As DataTable
 
 
-        log(clsSysMst.logLevel.DEBUG, "getDispNm_Date2", "日付２の表示名称を取得する START")
+        log(clsSysMst.logLevel.logDBG, "getDispNm_Date2", "日付２の表示名称を取得する START")
 
         Try
             '管理項目マスタから日付２タイトルを取得
@@ -415,7 +415,7 @@ Partial Public Class LMS110F010
         Dim dtMngDef As DataTable
 
 
-        log(clsSysMst.logLevel.DEBUG, "getDispNm_Cmb1", "コンボ１の表示名称を取得する START")
+        log(clsSysMst.logLevel.logDBG, "getDispNm_Cmb1", "コンボ１の表示名称を取得する START")
 
         Try
             '管理項目マスタからコンボタイトルを取得
@@ -476,7 +476,7 @@ Partial Public Class LMS110F010
         Dim dtMngDef As DataTable
 
 
-        log(clsSysMst.logLevel.DEBUG, "getDispNm_Cmb2", "コンボ２の表示名称を取得する START")
+        log(clsSysMst.logLevel.logDBG, "getDispNm_Cmb2", "コンボ２の表示名称を取得する START")
 
         Try
             '管理項目マスタからコンボタイトルを取得
@@ -538,7 +538,7 @@ Partial Public Class LMS110F010
         Dim dr() As DataRow
 
 
-        log(clsSysMst.logLevel.DEBUG, "getDispNm_Doctor", "医師の表示名称を取得する START")
+        log(clsSysMst.logLevel.logDBG, "getDispNm_Doctor", "医師の表示名称を取得する START")
 
         Try
             '管理項目マスタから医師表示フラグを取得
@@ -586,7 +586,7 @@ Partial Public Class LMS110F010
         Dim dtPreMngDef As DataTable
 
 
-        log(clsSysMst.logLevel.DEBUG, "getDispNm_FirstReceiving", "初回受領日の表示名称を取得する START")
+        log(clsSysMst.logLevel.logDBG, "getDispNm_FirstReceiving", "初回受領日の表示名称を取得する START")
 
         Try
 
@@ -631,7 +631,7 @@ Partial Public Class LMS110F010
     ''' <returns>文字列</returns>
     ''' <remarks>グリッド以外は空で返す</remarks>
     Private Function getDispNm_TextXX(ByVal flg As String, ByVal val As String) As String
-        log(clsSysMst.logLevel.DEBUG, "getDispNm_TextXX", "テキストの表示名称を取得する START")
+        log(clsSysMst.logLevel.logDBG, "getDispNm_TextXX", "テキストの表示名称を取得する START")
         Try
 
             Select Case flg
@@ -657,7 +657,7 @@ Partial Public Class LMS110F010
     ''' <returns>文字列</returns>
     ''' <remarks>チェックの場合は"○"を返す</remarks>
     Private Function getDispNm_CheckXX(ByVal flg As String, ByVal val As String) As String
-        log(clsSysMst.logLevel.DEBUG, "getDispNm_CheckXX", "チェックの表示名称を取得する START")
+        log(clsSysMst.logLevel.logDBG, "getDispNm_CheckXX", "チェックの表示名称を取得する START")
         Try
 
             Select Case flg
@@ -690,7 +690,7 @@ Partial Public Class LMS110F010
         Dim dtMngDef As DataTable
 
 
-        log(clsSysMst.logLevel.DEBUG, "getDispNm_Recipient", "受領者の表示名称を取得する START")
+        log(clsSysMst.logLevel.logDBG, "getDispNm_Recipient", "受領者の表示名称を取得する START")
 
         Try
 
@@ -724,7 +724,7 @@ Partial Public Class LMS110F010
         Dim dr() As DataRow
 
 
-        log(clsSysMst.logLevel.DEBUG, "getDispNm_MngStatus", "管理状況の表示名称を取得する START")
+        log(clsSysMst.logLevel.logDBG, "getDispNm_MngStatus", "管理状況の表示名称を取得する START")
 
         Try
             ' Unlike the division and date functions, there is no title check, so any item is
@@ -758,7 +758,7 @@ Partial Public Class LMS110F010
         Dim dr() As DataRow
 
 
-        log(clsSysMst.logLevel.DEBUG, "getDispNm_KeepLct", "保管場所の表示名称を取得する START")
+        log(clsSysMst.logLevel.logDBG, "getDispNm_KeepLct", "保管場所の表示名称を取得する START")
 
         Try
             ' This is the same pattern as getDispNm_MngStatus against m_dtMngKeepLct and
@@ -794,7 +794,7 @@ Partial Public Class LMS110F010
     Public Overrides Function F7KeyProc() As Boolean
 
 
-        log(clsSysMst.logLevel.INFO, "F7KeyProc", "Ｆ７キー押下 Start")
+        log(clsSysMst.logLevel.logNML, "F7KeyProc", "Ｆ７キー押下 Start")
 
         Try
             '基底クラスの処理を呼び出す
@@ -823,7 +823,7 @@ Partial Public Class LMS110F010
     Public Overrides Function F5KeyProc() As Boolean
 
 
-        log(clsSysMst.logLevel.INFO, "F5KeyProc", "Ｆ５キー押下 Start")
+        log(clsSysMst.logLevel.logNML, "F5KeyProc", "Ｆ５キー押下 Start")
 
         Try
             '基底クラスの処理を呼び出す

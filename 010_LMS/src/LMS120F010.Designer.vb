@@ -226,7 +226,7 @@ Partial Class LMS120F010
         clsColumn1.Caption = "管理物コード"
         clsColumn1.ColumnName = "MNGITEM_CD"
         clsColumn1.Control = Me.cmb003LMS120F010
-        clsColumn1.DbType = XCM.clsDB.Enum_dbType.nvarChar
+        clsColumn1.DbType = XCM.clsDB.Enum_dbType.STRING
         clsColumn1.HeaderByteLength = 12
         clsColumn1.PrimaryKey = True
         clsColumn1.Required = True
@@ -240,7 +240,7 @@ Partial Class LMS120F010
         clsColumn2.Caption = "管理物"
         clsColumn2.ColumnName = "MNGITEM_NM"
         clsColumn2.Control = Me.lbl004LMS120F010
-        clsColumn2.DbType = XCM.clsDB.Enum_dbType.nvarChar
+        clsColumn2.DbType = XCM.clsDB.Enum_dbType.STRING
         clsColumn2.HeaderByteLength = 6
         clsColumn2.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.NONE
         clsColumn2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -249,7 +249,7 @@ Partial Class LMS120F010
         clsColumn3.ByteLength = 4
         clsColumn3.Caption = "管理物表示順"
         clsColumn3.ColumnName = "MNGITEM_DSPORDER"
-        clsColumn3.DbType = XCM.clsDB.Enum_dbType.Int
+        clsColumn3.DbType = XCM.clsDB.Enum_dbType.NUMBER
         clsColumn3.HeaderByteLength = 12
         clsColumn3.SortItemNo = 1
         clsColumn3.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.ASC
@@ -261,7 +261,7 @@ Partial Class LMS120F010
         clsColumn4.Caption = "貸出目的コード"
         clsColumn4.ColumnName = "LENDAIM_CD"
         clsColumn4.Control = Me.cmb006LMS120F010
-        clsColumn4.DbType = XCM.clsDB.Enum_dbType.nvarChar
+        clsColumn4.DbType = XCM.clsDB.Enum_dbType.STRING
         clsColumn4.HeaderByteLength = 14
         clsColumn4.PrimaryKey = True
         clsColumn4.Required = True
@@ -274,7 +274,7 @@ Partial Class LMS120F010
         clsColumn5.Caption = "貸出目的"
         clsColumn5.ColumnName = "LENDAIM_NM"
         clsColumn5.Control = Me.lbl007LMS120F010
-        clsColumn5.DbType = XCM.clsDB.Enum_dbType.nvarChar
+        clsColumn5.DbType = XCM.clsDB.Enum_dbType.STRING
         clsColumn5.HeaderByteLength = 8
         clsColumn5.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.NONE
         clsColumn5.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -284,7 +284,7 @@ Partial Class LMS120F010
         clsColumn6.ByteLength = 10
         clsColumn6.Caption = "貸出目的"
         clsColumn6.ColumnName = "LENDAIM_RNM"
-        clsColumn6.DbType = XCM.clsDB.Enum_dbType.nvarChar
+        clsColumn6.DbType = XCM.clsDB.Enum_dbType.STRING
         clsColumn6.HeaderByteLength = 8
         clsColumn6.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.NONE
         clsColumn6.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -293,7 +293,7 @@ Partial Class LMS120F010
         clsColumn7.ByteLength = 4
         clsColumn7.Caption = "貸出目的表示順"
         clsColumn7.ColumnName = "LENDAIM_DSPORDER"
-        clsColumn7.DbType = XCM.clsDB.Enum_dbType.Int
+        clsColumn7.DbType = XCM.clsDB.Enum_dbType.NUMBER
         clsColumn7.HeaderByteLength = 14
         clsColumn7.SortItemNo = 3
         clsColumn7.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.ASC
@@ -305,7 +305,7 @@ Partial Class LMS120F010
         clsColumn8.Caption = "保管場所コード"
         clsColumn8.ColumnName = "KEEPLCT_CD"
         clsColumn8.Control = Me.cmb009LMS120F010
-        clsColumn8.DbType = XCM.clsDB.Enum_dbType.nvarChar
+        clsColumn8.DbType = XCM.clsDB.Enum_dbType.STRING
         clsColumn8.HeaderByteLength = 14
         clsColumn8.Required = True
         clsColumn8.SortItemNo = 6
@@ -317,7 +317,7 @@ Partial Class LMS120F010
         clsColumn9.Caption = "保管場所"
         clsColumn9.ColumnName = "KEEPLCT_NM"
         clsColumn9.Control = Me.lbl010LMS120F010
-        clsColumn9.DbType = XCM.clsDB.Enum_dbType.nvarChar
+        clsColumn9.DbType = XCM.clsDB.Enum_dbType.STRING
         clsColumn9.HeaderByteLength = 8
         clsColumn9.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.NONE
         clsColumn9.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -327,7 +327,7 @@ Partial Class LMS120F010
         clsColumn10.ByteLength = 10
         clsColumn10.Caption = "保管場所"
         clsColumn10.ColumnName = "KEEPLCT_RNM"
-        clsColumn10.DbType = XCM.clsDB.Enum_dbType.nvarChar
+        clsColumn10.DbType = XCM.clsDB.Enum_dbType.STRING
         clsColumn10.HeaderByteLength = 8
         clsColumn10.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.NONE
         clsColumn10.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -336,7 +336,7 @@ Partial Class LMS120F010
         clsColumn11.ByteLength = 4
         clsColumn11.Caption = "保管場所表示順"
         clsColumn11.ColumnName = "KEEPLCT_DSPORDER"
-        clsColumn11.DbType = XCM.clsDB.Enum_dbType.nvarChar
+        clsColumn11.DbType = XCM.clsDB.Enum_dbType.STRING
         clsColumn11.HeaderByteLength = 14
         clsColumn11.SortItemNo = 5
         clsColumn11.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.ASC

@@ -17,7 +17,7 @@ Public Class LMS120F010
             Exit Sub
         End If
 
-        Me.log(XCM.clsSysMst.logLevel.INFO, "LMS040F010_Load", "管理物保管場所マスタ画面＿初期設定 Start")
+        Me.log(XCM.clsSysMst.logLevel.logNML, "LMS040F010_Load", "管理物保管場所マスタ画面＿初期設定 Start")
 
         Dim clsLTM_MNGITEM As XSP.clsLTM_MNGITEM
         Dim clsLTM_MNGITEMKEEPLCT As XSP.clsLTM_MNGITEMKEEPLCT
@@ -70,7 +70,7 @@ Public Class LMS120F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub cmb003LMS120F010_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb003LMS120F010.Validated
-        Me.log(XCM.clsSysMst.logLevel.INFO, "cmb002LMS120F010_Validated", "管理物コード検証時 Start")
+        Me.log(XCM.clsSysMst.logLevel.logNML, "cmb002LMS120F010_Validated", "管理物コード検証時 Start")
 
         ' The location list is reloaded before the combos are cleared, and the stored item code is
         ' updated before row selection, so a failed selection is not retried for the same code.
@@ -123,7 +123,7 @@ Public Class LMS120F010
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub cmb006LMS120F010_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb006LMS120F010.Validated
-        Me.log(XCM.clsSysMst.logLevel.INFO, "cmb006LMS120F010_Validated", "貸出目的コード検証時 Start")
+        Me.log(XCM.clsSysMst.logLevel.logNML, "cmb006LMS120F010_Validated", "貸出目的コード検証時 Start")
 
         Try
 
@@ -152,7 +152,7 @@ Public Class LMS120F010
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub setDataSelectData()
-        Me.log(XCM.clsSysMst.logLevel.DEBUG, "setDataSelectData", "データ設定、行選択 Start")
+        Me.log(XCM.clsSysMst.logLevel.logDBG, "setDataSelectData", "データ設定、行選択 Start")
 
         Try
             Using clsMstMenteCom As New XMS.clsMstMenteCom(Me)

@@ -185,7 +185,7 @@ Partial Class LMS130F010
         XMS_clsColumn1.Caption = "貸出目的コード"
         XMS_clsColumn1.ColumnName = "LENDAIM_CD"
         XMS_clsColumn1.Control = Me.cmb002LMS130F010
-        XMS_clsColumn1.DbType = XCM.clsDB.Enum_dbType.DB_VARCHAR
+        XMS_clsColumn1.DbType = XCM.clsDB.Enum_dbType.STRING
         XMS_clsColumn1.HeaderByteLength = 14
         XMS_clsColumn1.PrimaryKey = True
         XMS_clsColumn1.Required = True
@@ -198,7 +198,7 @@ Partial Class LMS130F010
         XMS_clsColumn2.Caption = "貸出目的"
         XMS_clsColumn2.ColumnName = "LENDAIM_NM"
         XMS_clsColumn2.Control = Me.lbl003LMS130F010
-        XMS_clsColumn2.DbType = XCM.clsDB.Enum_dbType.DB_VARCHAR
+        XMS_clsColumn2.DbType = XCM.clsDB.Enum_dbType.STRING
         XMS_clsColumn2.HeaderByteLength = 8
         XMS_clsColumn2.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.SORT_ORDER_NONE
         XMS_clsColumn2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -208,7 +208,7 @@ Partial Class LMS130F010
         XMS_clsColumn3.ByteLength = 10
         XMS_clsColumn3.Caption = "貸出目的"
         XMS_clsColumn3.ColumnName = "LENDAIM_RNM"
-        XMS_clsColumn3.DbType = XCM.clsDB.Enum_dbType.DB_VARCHAR
+        XMS_clsColumn3.DbType = XCM.clsDB.Enum_dbType.STRING
         XMS_clsColumn3.HeaderByteLength = 8
         XMS_clsColumn3.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.SORT_ORDER_NONE
         XMS_clsColumn3.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -217,7 +217,7 @@ Partial Class LMS130F010
         XMS_clsColumn4.ByteLength = 4
         XMS_clsColumn4.Caption = "貸出目的表示順"
         XMS_clsColumn4.ColumnName = "LENDAIM_DSPORDER"
-        XMS_clsColumn4.DbType = XCM.clsDB.Enum_dbType.DB_NUMBER
+        XMS_clsColumn4.DbType = XCM.clsDB.Enum_dbType.NUMBER
         XMS_clsColumn4.HeaderByteLength = 14
         XMS_clsColumn4.SortItemNo = 1
         XMS_clsColumn4.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.SORT_ORDER_CEND
@@ -229,7 +229,7 @@ Partial Class LMS130F010
         XMS_clsColumn5.Caption = "所在場所コード"
         XMS_clsColumn5.ColumnName = "LCT_CD"
         XMS_clsColumn5.Control = Me.cmb005LMS130F010
-        XMS_clsColumn5.DbType = XCM.clsDB.Enum_dbType.DB_VARCHAR
+        XMS_clsColumn5.DbType = XCM.clsDB.Enum_dbType.STRING
         XMS_clsColumn5.HeaderByteLength = 14
         XMS_clsColumn5.PrimaryKey = True
         XMS_clsColumn5.Required = True
@@ -242,7 +242,7 @@ Partial Class LMS130F010
         XMS_clsColumn6.Caption = "所在場所"
         XMS_clsColumn6.ColumnName = "LCT_NM"
         XMS_clsColumn6.Control = Me.lbl006LMS130F010
-        XMS_clsColumn6.DbType = XCM.clsDB.Enum_dbType.DB_VARCHAR
+        XMS_clsColumn6.DbType = XCM.clsDB.Enum_dbType.STRING
         XMS_clsColumn6.HeaderByteLength = 8
         XMS_clsColumn6.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.SORT_ORDER_NONE
         XMS_clsColumn6.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -252,7 +252,7 @@ Partial Class LMS130F010
         XMS_clsColumn7.ByteLength = 10
         XMS_clsColumn7.Caption = "所在場所"
         XMS_clsColumn7.ColumnName = "LCT_RNM"
-        XMS_clsColumn7.DbType = XCM.clsDB.Enum_dbType.DB_VARCHAR
+        XMS_clsColumn7.DbType = XCM.clsDB.Enum_dbType.STRING
         XMS_clsColumn7.HeaderByteLength = 8
         XMS_clsColumn7.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.SORT_ORDER_NONE
         XMS_clsColumn7.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -261,7 +261,7 @@ Partial Class LMS130F010
         XMS_clsColumn8.ByteLength = 4
         XMS_clsColumn8.Caption = "所在場所表示順"
         XMS_clsColumn8.ColumnName = "LCT_DSPORDER"
-        XMS_clsColumn8.DbType = XCM.clsDB.Enum_dbType.DB_VARCHAR
+        XMS_clsColumn8.DbType = XCM.clsDB.Enum_dbType.STRING
         XMS_clsColumn8.HeaderByteLength = 14
         XMS_clsColumn8.SortItemNo = 3
         XMS_clsColumn8.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.SORT_ORDER_CEND
@@ -273,7 +273,7 @@ Partial Class LMS130F010
         XMS_clsColumn9.Caption = "表示順"
         XMS_clsColumn9.ColumnName = "DSPORDER"
         XMS_clsColumn9.Control = Me.num008LMS130F010
-        XMS_clsColumn9.DbType = XCM.clsDB.Enum_dbType.DB_NUMBER
+        XMS_clsColumn9.DbType = XCM.clsDB.Enum_dbType.NUMBER
         XMS_clsColumn9.HeaderByteLength = 6
         XMS_clsColumn9.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.SORT_ORDER_NONE
         XMS_clsColumn9.TextAlign = System.Drawing.ContentAlignment.MiddleRight

@@ -24,7 +24,7 @@ Public Class LMS130F010
             ' Skip setup if the form has already been closed.
             Exit Sub
         End If
-        log(XCM.clsSysMst.logLevel.LOG_INFO, "LMS040F010_Load", "管理物保管場所マスタ画面＿初期設定 Start")
+        log(XCM.clsSysMst.logLevel.logNML, "LMS040F010_Load", "管理物保管場所マスタ画面＿初期設定 Start")
 
         Dim clsMngLct As XSP.clsLTM_MNGITEMLCT = Nothing
         Dim clsCombo As XSP.clsComboCom = Nothing
@@ -80,7 +80,7 @@ Public Class LMS130F010
 
 
     Private Sub setDataSelectData()
-        log(XCM.clsSysMst.logLevel.LOG_DETAIL, "setDataSelectData", "データ設定、行選択 Start")
+        log(XCM.clsSysMst.logLevel.logDBG, "setDataSelectData", "データ設定、行選択 Start")
         Try
             Using clsMchk As New XMS.clsMstMenteCom(Me)
                 'データ設定、行選択
