@@ -73,9 +73,19 @@ CREATE TABLE dbo.XTI_STARTSTATUS (
     PRD_NO         int            NULL,
     PRD_NM         nvarchar(40)   NULL,
     USER_CD        varchar(20)    NULL,
+    PATIENT_NO     varchar(20)    NULL,
     LASTUPDUSER_CD varchar(20)    NULL,
     LASTUPD_DT     datetime       NULL,
     CONSTRAINT PK_XTI_STARTSTATUS PRIMARY KEY (HOST_NM, FNC_CD)
+)
+GO
+CREATE TABLE dbo.XTI_LASTVALUE (
+    USER_CD        varchar(20)    NOT NULL,
+    FORM_NM        varchar(60)    NOT NULL,
+    CTRL_NM        varchar(60)    NOT NULL,
+    CTRL_VAL       nvarchar(400)  NULL,
+    LASTUPD_DT     datetime       NULL,
+    CONSTRAINT PK_XTI_LASTVALUE PRIMARY KEY (USER_CD, FORM_NM, CTRL_NM)
 )
 GO
 CREATE TABLE dbo.XTM_ACTIVATION (

@@ -155,6 +155,12 @@ Public Class BT_Date
         Return New Size(Me.Width, txtDate.Height + Me.Padding.Vertical)
     End Function
 
+    Protected Overrides Sub OnGotFocus(ByVal e As EventArgs)
+        MyBase.OnGotFocus(e)
+        '部品自体にフォーカスが来たら入力欄へ
+        txtDate.Focus()
+    End Sub
+
     Protected Overrides Sub OnEnter(ByVal e As EventArgs)
         txtDate.SelectAll()
         MyBase.OnEnter(e)

@@ -68,6 +68,12 @@ Public Class BT_Like
 #End Region
 
 #Region "イベント"
+    Protected Overrides Sub OnGotFocus(ByVal e As EventArgs)
+        MyBase.OnGotFocus(e)
+        '部品自体にフォーカスが来たら一覧へ
+        cmbCriteria.Focus()
+    End Sub
+
     Private Sub cmbCriteria_SelectionChangeCommitted(ByVal sender As Object, ByVal e As EventArgs) Handles cmbCriteria.SelectionChangeCommitted
         Dim target As Control = BT_LinkControl.findControl(Me, _linkNextFocusControl)
         If target IsNot Nothing AndAlso target.CanFocus Then

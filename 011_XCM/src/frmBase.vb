@@ -12,16 +12,16 @@ Public Class frmBase
     ''' 子画面が呼出し元へ返す処理結果（backForm → rcvData）
     ''' </summary>
     Public Enum Enum_FormReturn
-        NONE = 0                '戻り値なし（既定値）
+        CANCEL = 0              '取り消した（既定値）
         OK = 1                  '確定・実行した
-        CANCEL = 2              '取り消した
-        UPDATE = 3              '更新した
-        DELETE = 4              '削除した
-        CLOSE = 5               '閉じた・終了した
-        [ERROR] = 6             'エラーで終了した
+        DELETE = 2              '削除した
+        CLOSE = 3               '閉じた・終了した
+        UPDATE = 6              '更新した
         BACK = 7                'データを持って戻る
-        SUCCESS_NO_RET = 8      '正常終了（戻り値なし）
+        [ERROR] = 8             'エラーで終了した
         RETRY = 9               '再入力する
+        NONE = 10               '戻り値なし
+        SUCCESS_NO_RET = 11     '正常終了（戻り値なし）
     End Enum
 
     ''' <summary>
@@ -910,6 +910,7 @@ Public Class frmBase
 
                     _startStatusFlg = True
                     SyncLock _lockObj
+                        _startForms.RemoveAll(Function(frm As frmBase) frm.IsDisposed)
                         If Not _startForms.Contains(Me) Then
                             _startForms.Add(Me)
                         End If
