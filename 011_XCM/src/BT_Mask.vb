@@ -53,6 +53,18 @@ Public Class BT_Mask
     End Property
 
     ''' <summary>
+    ''' 入力文字列（Nothing は空文字として設定します。Mono の MaskedTextBox は Nothing の設定で例外になるため）
+    ''' </summary>
+    Public Overrides Property Text() As String
+        Get
+            Return MyBase.Text
+        End Get
+        Set(ByVal value As String)
+            MyBase.Text = If(value, String.Empty)
+        End Set
+    End Property
+
+    ''' <summary>
     ''' 何も入力されていない（プロンプト・リテラル・空白を除くと空）なら True
     ''' </summary>
     <System.ComponentModel.Browsable(False)> _

@@ -55,6 +55,14 @@ Public NotInheritable Class clsConst
     End Enum
 
     ''' <summary>
+    ''' チェック項目の初期値（LTM_MNGITEM_DEFINITION.MNGITEMCHKn、チェックボックスと同じ値）
+    ''' </summary>
+    Public Enum Enum_Check
+        NoCheck = 0
+        Check = -1
+    End Enum
+
+    ''' <summary>
     ''' 貸出物コード（MTM_LENDITEM.LENDITEM_CD）
     ''' </summary>
     Public Enum Enum_Lenditem
@@ -267,6 +275,17 @@ Public NotInheritable Class clsConst
     End Function
 
     ''' <summary>
+    ''' チェック項目の初期値（CHK_CD, CHK_NM）。addBlank が True なら先頭に空行。
+    ''' </summary>
+    Public Shared Function getOnYseNo(ByVal addBlank As Boolean) As DataTable
+        Dim tbl As DataTable = makeTable("CHK_CD", "CHK_NM",
+                                         CStr(Enum_Check.NoCheck), "なし",
+                                         CStr(Enum_Check.Check), "あり")
+        If addBlank Then insBlank(tbl)
+        Return tbl
+    End Function
+
+    ''' <summary>
     ''' 区分の入力方法（DIVTYPE_CD, DIVTYPE_NM）
     ''' </summary>
     Public Shared Function getDivType() As DataTable
@@ -302,6 +321,24 @@ Public NotInheritable Class clsConst
     ''' </summary>
     Public Shared Function getDiv1Fix1() As DataTable
         Return makeFixTable("", "1")
+    End Function
+
+    ''' <summary>
+    ''' 0 行・略称の表示の有無（ZERODISPUMU_CD, ZERODISPUMU_NM）
+    ''' </summary>
+    Public Shared Function getDspZeroRow() As DataTable
+        Return makeTable("ZERODISPUMU_CD", "ZERODISPUMU_NM",
+                         "0", "なし",
+                         "1", "あり")
+    End Function
+
+    ''' <summary>
+    ''' 並び順（IMPDSP_CD, IMPDSP_NM）：1 表示順、2 コード順
+    ''' </summary>
+    Public Shared Function getImpDsporder() As DataTable
+        Return makeTable("IMPDSP_CD", "IMPDSP_NM",
+                         "1", "表示順",
+                         "2", "コード順")
     End Function
 
     ''' <summary>

@@ -30,4 +30,11 @@ Public Class datXTI_BASICINFO_OneRec
     'コメント
     Public REMARKS As String = Nothing
 
+    ''' <summary>
+    ''' 同じ値の新しいインスタンス
+    ''' </summary>
+    Public Function Copy() As datXTI_BASICINFO_OneRec
+        Return CType(Me.MemberwiseClone(), datXTI_BASICINFO_OneRec)
+    End Function
+
 End Class
