@@ -13,6 +13,12 @@ if [ -n "$missing" ]; then
     DEBIAN_FRONTEND=noninteractive apt-get install -y --no-install-recommends $missing
 fi
 
+# 画面のフォント「ＭＳ ゴシック」を IPA ゴシックに割り当てる
+if ! cmp -s fonts/60-bt4-ms-gothic.conf /etc/fonts/conf.d/60-bt4-ms-gothic.conf; then
+    install -m 644 fonts/60-bt4-ms-gothic.conf /etc/fonts/conf.d/60-bt4-ms-gothic.conf
+    fc-cache -f >/dev/null 2>&1 || true
+fi
+
 dotnet build BT4.sln -nologo -v q
 
 started=""
@@ -21,7 +27,7 @@ if ! stubs/SqlServer/service.sh status >/dev/null 2>&1; then
     started=1
 fi
 rc=0
-MONO_IOMAP=all xvfb-run -a dotnet test tests/BT4.Tests/BT4.Tests.vbproj --no-build -nologo || rc=$?
+MONO_IOMAP=all xvfb-run -a dotnet test tests/BT4.Tests/BT4.Tests.vbproj --no-build -nologo --blame-hang-timeout 5m || rc=$?
 if [ -n "$started" ]; then
     stubs/SqlServer/service.sh stop
 fi

@@ -188,8 +188,8 @@ Public MustInherit Class BasePatientInfoClient
             retConfig.ODBCDriver = ODBCDriver
             retConfig.OracleDataSource = DNQ
             retConfig.Server = Server
-            retConfig.UID = UID
-            retConfig.Password = PWD
+            retConfig.UID = If(UID, String.Empty)  'UID・PWD は省略可（接続文字列では空）
+            retConfig.Password = If(PWD, String.Empty)
 
         Catch ex As Exception
             ' Rethrows with the original stack trace. Because the constructor calls this method,

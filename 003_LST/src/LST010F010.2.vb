@@ -103,7 +103,7 @@ Partial Public Class LST010F010
 
             With cliCombo
                 Using dbCtl As New XCM.clsDB(ctlConfigData, False)
-                    cmb003LST010F010.DataSource = .getCombo(dbCtl, XSP.clsComboCom.Enum_ComboType.ANL090)
+                    cmb003LST010F010.DataSource = .getCombo(dbCtl, XSP.clsComboCom.Enum_ComboType.MNGITEM)
                 End Using
                 cmb053LST010F010.DataSource = getDspZeroRow()
                 cmb056LST010F010.DataSource = getDspZeroRow()
@@ -501,7 +501,7 @@ Partial Public Class LST010F010
             Me.Cursor = Cursors.WaitCursor
             ' Opens the import file dialog, starting from the current template name as resolved by
             ' GetFileNmForStatistics.
-            pPath = Me.cliCom.getFilePath(cliLST010F010.GetFileNmForStatistics(Me, txt062LST010F010.Text, True), XSP.clsCom.Enum_FileDialogType.IMPORT)
+            pPath = Me.cliCom.getFilePath(cliLST010F010.GetFileNmForStatistics(Me, txt062LST010F010.Text, True), XSP.clsCom.Enum_FileDialogType.INPUT_FILE)
             If Not String.IsNullOrEmpty(pPath) Then
                 ' Checked before the Text assignment; an empty path means the dialog was cancelled
                 ' and nothing changes.

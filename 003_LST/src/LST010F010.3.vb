@@ -52,7 +52,7 @@ Partial Public Class LST010F010
             cmb065LST010F010.Enabled = True     'シート名
 
             Select Case eventType
-                Case Enum_Event.Load
+                Case Enum_Event.Initialize
                     btn004LST000F010.Enabled = False    '印刷ボタン
                     btn005LST000F010.Enabled = False    '設定クリアボタン
                     btn006LST000F010.Enabled = False    '並び替えボタン
@@ -77,7 +77,7 @@ Partial Public Class LST010F010
 
                     pPrintMode = clsLST010F010.Enum_PrintMode.None
 
-                Case Enum_Event.Change
+                Case Enum_Event.PrintModeSelect
                     btn048LST010F010.Enabled = False    '台帳出力ボタン
                     btn049LST010F010.Enabled = False    '保存ボタン
                     btn050LST010F010.Enabled = False    '復元ボタン
@@ -95,7 +95,7 @@ Partial Public Class LST010F010
 
                     '印刷タイプの判定
                     Select Case CInt(printType)
-                        Case CInt(clsLST010F010.Enum_PrintMode.Stat_BorrowCount)
+                        Case CInt(clsLST010F010.Enum_PrintMode.L_DivByPurpose)
                             '件数
                             '選択済ラジオボタンのクリア
                             ClearRadioButton(Me.tlp025LST010F010)
@@ -107,7 +107,7 @@ Partial Public Class LST010F010
                             rdo042LST010F010.Checked = False
                             'Windowsのバグを考慮
                             rdo042LST010F010.Checked = False
-                        Case CInt(clsLST010F010.Enum_PrintMode.Stat_WorkdayCount)
+                        Case CInt(clsLST010F010.Enum_PrintMode.L_PurposeByMonth)
                             '延べ日数
                             '選択済ラジオボタンのクリア
                             ClearRadioButton(Me.tlp025LST010F010)
@@ -125,7 +125,7 @@ Partial Public Class LST010F010
                             lbl046LST010F010.Text = lbl031LST010F010.Text '利用日数ラベル
                             'Windowsのバグを考慮
                             rdo042LST010F010.Checked = False
-                        Case CInt(clsLST010F010.Enum_PrintMode.Stat_OnBusinessWorkDay)
+                        Case CInt(clsLST010F010.Enum_PrintMode.U_BorrowerByMonth)
                             '営業日数
                             '選択済ラジオボタンのクリア
                             ClearRadioButton(Me.tlp012LST010F010)
@@ -133,7 +133,7 @@ Partial Public Class LST010F010
                             lbl046LST010F010.Text = lbl031LST010F010.Text '利用日数ラベル
                             'Windowsのバグを考慮
                             rdo042LST010F010.Checked = False
-                        Case CInt(clsLST010F010.Enum_PrintMode.Stat_Common)
+                        Case CInt(clsLST010F010.Enum_PrintMode.Stat_OnBusiness)
                             '個別設定
                             '選択済ラジオボタンのクリア
                             ClearRadioButton(Me.tlp012LST010F010)
@@ -154,7 +154,7 @@ Partial Public Class LST010F010
 
                 ' Only the selection-side controls are disabled here. The individual-setting
                 ' controls keep the Enabled state set at the top of the method.
-                Case Enum_Event.RadioButtonClick
+                Case Enum_Event.Update
                     btn004LST000F010.Enabled = False    '印刷ボタン
                     btn005LST000F010.Enabled = False    '設定クリアボタン
                     btn006LST000F010.Enabled = False    '並び替えボタン
@@ -173,7 +173,7 @@ Partial Public Class LST010F010
                     rdo042LST010F010.Enabled = False    '共通
                     btn047LST010F010.Enabled = False    '個別設定ボタン
 
-                Case Enum_Event.ComboBoxClick
+                Case Enum_Event.Cancel
                     btn048LST010F010.Enabled = False    '台帳出力ボタン
                     btn049LST010F010.Enabled = False    '保存ボタン
                     btn050LST010F010.Enabled = False    '復元ボタン

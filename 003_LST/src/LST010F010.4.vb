@@ -210,7 +210,7 @@ Partial Public Class LST010F010
             supDtStaff.Columns.Add("STAFF_NM", GetType(System.String))     '職員名称
             supDtStaff.Rows.Clear()
 
-            Using dtTemp As DataTable = cliXTM_STAFF.getStaffAllList()
+            Using dtTemp As DataTable = cliXTM_STAFF.getALL_Staff()
                 If dtTemp IsNot Nothing AndAlso dtTemp.Rows.Count > 0 Then
                     Using dv As DataView = dtTemp.DefaultView
                         ' This follows the same rule as departments: order "2" sorts by staff

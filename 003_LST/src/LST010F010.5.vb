@@ -64,7 +64,7 @@ Partial Public Class LST010F010
             End If
 
             Select Case pPrintMode
-                Case clsLST010F010.Enum_PrintMode.OUN_Stat_BrDiv
+                Case clsLST010F010.Enum_PrintMode.L_DivByPurpose
                     ' 貸出目的
 
                     Dim dtTemp As DataTable = Nothing
@@ -173,7 +173,7 @@ Partial Public Class LST010F010
             pCntTate += 1
 
             Select Case pPrintMode
-                Case clsLST010F010.Enum_PrintMode.OUN_Stat_BrDiv, clsLST010F010.Enum_PrintMode.Stat_Turn
+                Case clsLST010F010.Enum_PrintMode.L_DivByPurpose, clsLST010F010.Enum_PrintMode.U_DivByMonth
 
                     Dim dtTemp As DataTable = Nothing
 
@@ -195,7 +195,7 @@ Partial Public Class LST010F010
                         End If
                     End Try
 
-                Case clsLST010F010.Enum_PrintMode.OUN_Stat_LendAim
+                Case clsLST010F010.Enum_PrintMode.L_PurposeByMonth
 
                     Dim dtTemp As DataTable = Nothing
 
@@ -272,7 +272,7 @@ Partial Public Class LST010F010
                 ' Counts only loans issued in the range that are not yet returned (BACK_DT IS
                 ' NULL). The LEFT JOIN keeps borrowers absent from XTM_STAFF; their null
                 ' STAFFDIV_CD is counted in the NONE row.
-                Case clsLST010F010.Enum_PrintMode.OUN_Stat_BrDiv
+                Case clsLST010F010.Enum_PrintMode.L_DivByPurpose
                     ' 貸出部署別
 
                     dtMain = GetCount("SELECT " & _
@@ -294,7 +294,7 @@ Partial Public Class LST010F010
                 ' ISSUE_DT is formatted with style 112 (yyyymmdd) and cut to six characters. This
                 ' gives the same yyyyMM keys as the month columns. The WHERE range already drops
                 ' null ISSUE_DT, so the empty-string branch never reaches the result.
-                Case clsLST010F010.Enum_PrintMode.OUN_Stat_LendAim
+                Case clsLST010F010.Enum_PrintMode.L_PurposeByMonth
                     ' 貸出目的
 
                     dtMain = GetCount("SELECT " & _
@@ -316,7 +316,7 @@ Partial Public Class LST010F010
                     colYoko = "ISSUE_DT_YM"
                     colTate = "LENDAIM_CD"
 
-                Case clsLST010F010.Enum_PrintMode.Stat_Turn
+                Case clsLST010F010.Enum_PrintMode.U_DivByMonth
                     ' 貸出部署別（月別）
 
                     dtMain = GetCount("SELECT " & _
@@ -343,7 +343,7 @@ Partial Public Class LST010F010
                     colYoko = "ISSUE_DT_YM"
                     colTate = "STAFFDIV_CD"
 
-                Case clsLST010F010.Enum_PrintMode.Stat_By_Staff
+                Case clsLST010F010.Enum_PrintMode.U_BorrowerByMonth
                     ' 貸出者
 
                     dtMain = GetCount("SELECT " & _

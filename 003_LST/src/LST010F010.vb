@@ -72,11 +72,6 @@ Partial Public Class LST010F010
     Private Const CST_CSV_TITLE As String = "帳票タイトル"                                ' ファイル名置換文字(帳票タイトル)
     Private Const CST_CSV_MNGITEM As String = "管理物"                                    ' ファイル名置換文字(管理物)
     Private Const CST_CSV_DATE As String = "年月日時分秒"                                 ' ファイル名置換文字(日時)
-    ''' <summary>
-    ''' The header has 20 comma-separated columns, so every data row written under it needs the same
-    ''' 20 fields in the same order.
-    ''' </summary>
-    Private Const CST_CSV_HEADER As String = "連番,患者番号,管理物コード,管理物名称,区分１コード,区分１名称,区分２コード,区分２名称,物番号,伝票コード,貸出日,返却予定日,返却督促日,返却日,借用者コード,帯出者コード,縦軸コード,縦軸名,横軸コード,横軸名"   ' CSVヘッダ
 
 #End Region
 

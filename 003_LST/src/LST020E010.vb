@@ -5,7 +5,6 @@ Imports XCM.clsSysMst
 Imports XCM.clsComFnc
 Imports XCM.clsConst
 Imports XCM.msgConst
-Imports LST.LST010F010_Class
 Imports LST.LST010F010
 Imports LST.sqlLST010F010
 
@@ -39,7 +38,7 @@ Public NotInheritable Class LST020E010
     End Sub
 
     Private pFrm As XCM.frmBase = Nothing
-    Private cliLST010F010 As LST010F010_Class.clsLST010F010 = New LST010F010_Class.clsLST010F010
+    Private cliLST010F010 As clsLST010F010 = New clsLST010F010
     Private cliCom As XSP.clsCom = New XSP.clsCom
     Private cliExcelFunc As XSP.clsExcelFunc = New XSP.clsExcelFunc
     ''' <summary>
@@ -74,7 +73,7 @@ Public NotInheritable Class LST020E010
         Try
             ' This instance is replaced on every call, so the parameter sheet data and vertical
             ' items set below belong to this export only.
-            cliLST010F010 = New LST010F010_Class.clsLST010F010 '画面クラス
+            cliLST010F010 = New clsLST010F010 '画面クラス
             cliLST010F010.pPrmShtData = pParmSheetData '帳票出力用パラメータシートデータ設定
 
             Dim path As String

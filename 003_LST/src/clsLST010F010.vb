@@ -574,7 +574,7 @@ Public NotInheritable Class clsLST010F010
                                         ''定型書式以外のシートは削除
                                         For i As Integer = xlOSheets.Count To 1 Step -1
                                             xlOSheet.SetSheet(xlOSheets, i)
-                                            If xlOSheet.Name = pSheetName Then
+                                            If xlOSheet.getSheetName = pSheetName Then
                                                 xlOSheet.Delete()
                                                 Exit For
                                             End If

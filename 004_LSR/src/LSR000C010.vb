@@ -105,7 +105,7 @@ Public Class LSR000C010
     ''' <returns>タブ情報クラス</returns>
     ''' <remarks></remarks>
     <System.ComponentModel.Browsable(False), System.ComponentModel.Description("タブ毎の条件有無を取得します。"), System.ComponentModel.Category("カスタムプロパティ")> _
-    Public Overridable Property Condition(ByVal iTabIndex As Integer) As Boolean
+    Default Public Overridable Property Condition(ByVal iTabIndex As Integer) As Boolean
         Get
             Return False
         End Get
@@ -566,7 +566,7 @@ CHK_END:
             If TypeOf Me.ActiveControl Is XCM.BT_MultiComboBox = True Then
                 If CType(Me.ActiveControl, XCM.BT_MultiComboBox).StaffCombo Then
                     '職員検索画面呼び出し
-                    Call CType(Me.TopLevelControl, XCM.frmBase).nextForm(New XSP.XSP030F010(Me.ActiveControl.Name, CType(Me.ActiveControl, XCM.BT_MultiComboBox).LinkControl, XSP.XSP030F010.Enum_ExeMode.normal, CType(Me.ActiveControl, XCM.BT_MultiComboBox).DoctorFlg))
+                    Call CType(Me.TopLevelControl, XCM.frmBase).nextForm(New XSP.XSP030F010(Me.ActiveControl.Name, CType(Me.ActiveControl, XCM.BT_MultiComboBox).LinkControl, XSP.XSP030F010.Enum_ExeMode.Dialog, CType(Me.ActiveControl, XCM.BT_MultiComboBox).DoctorFlg))
                     ' Exit Function leaves the default False as the result, so this returns False
                     ' even after the staff form is opened.
                     Exit Function

@@ -91,7 +91,7 @@ Partial Public Class LSR010C010
             pdtMngItem = cliMngItem.getMngItemList()
             Me.cmb052LSR010C010.DataSource = pdtMngItem
 
-            pdtDoctor = cliStaff.getDoctorAllList()
+            pdtDoctor = cliStaff.getDoctorList()
             Me.cmb138LSR010C010.DataSource = pdtDoctor
             pdtStaff = cliStaff.getALL_Staff()
             Me.cmb157LSR010C010.DataSource = pdtStaff
@@ -104,7 +104,7 @@ Partial Public Class LSR010C010
 
             pdtKeepLct = clikeepLct.getMngKeepLctListAll()
 
-            pdtLendCmb = cliLendCmb.getLendCmbListAll()
+            pdtLendCmb = cliLendCmb.getAll_LendCmb()
 
             ' Condition choices: "=" with an empty display name, and "<>" shown as "以外". Index 0
             ' makes "=" the default, so a fresh screen searches for equality.
@@ -156,7 +156,7 @@ Partial Public Class LSR010C010
             pdtLendAim = cliLendAim.getLendAimList()
             Me.cmb165LSR010C010.DataSource = pdtLendAim
 
-            pdtMngItemLct = cliMngItemLct.getMngItemLctList()
+            pdtMngItemLct = cliMngItemLct.getAll_MngLct()
             Me.cmb168LSR010C010.DataSource = pdtMngItemLct
 
             ' Copies of the full staff list, one per staff combo, so each combo keeps its own
@@ -491,7 +491,7 @@ Partial Public Class LSR010C010
         DirectCast(TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.logNML, "BasicInfo_CheckedChanged", "検索条件変更時（基本）")
 
         Try
-            setTitle(clsLSR000C010.setTitleMode.BasicInfo)
+            setTitle(ENUM_TAB_NO.BasicInfo)
 
         Catch oExcept As Exception
             DirectCast(TopLevelControl, XCM.frmBase).ErrorProc(oExcept, True)
@@ -506,7 +506,7 @@ Partial Public Class LSR010C010
     Private Sub MngItemInfo_CheckedChanged(
                   ByVal sender As System.Object,
                   ByVal e As System.EventArgs) _
-                  Handles chk051LSR010C010.CheckedChanged,
+                  Handles chk051LSR010C010.CheckedChanged, chk059LSR010C010.CheckedChanged, chk067LSR010C010.CheckedChanged,
                      chk055LSR010C010.CheckedChanged,
                      chk072LSR010C010.CheckedChanged,
                      chk076LSR010C010.CheckedChanged,
@@ -534,7 +534,7 @@ Partial Public Class LSR010C010
         DirectCast(TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.logNML, "MngItemInfo_CheckedChanged", "検索条件変更時（管理物）")
 
         Try
-            setTitle(clsLSR000C010.setTitleMode.MngItemInfo)
+            setTitle(ENUM_TAB_NO.MngItemInfo)
 
         Catch oExcept As Exception
             DirectCast(TopLevelControl, XCM.frmBase).ErrorProc(oExcept, True)
@@ -580,7 +580,7 @@ Partial Public Class LSR010C010
         DirectCast(TopLevelControl, XCM.frmBase).log(XCM.clsSysMst.logLevel.logNML, "LendInfo_CheckedChanged", "検索条件変更時（貸出）")
 
         Try
-            setTitle(clsLSR000C010.setTitleMode.LendInfo)
+            setTitle(ENUM_TAB_NO.LendInfo)
 
         Catch oExcept As Exception
             DirectCast(TopLevelControl, XCM.frmBase).ErrorProc(oExcept, True)

@@ -587,7 +587,7 @@ Partial Public Class LSR010C010
             cliStaffButton.dspStaffForm(TopLevelControl, _
                                 cmb138LSR010C010.Name, _
                                 lbl139LSR010C010.Name, _
-                                Enum_DspMode.LSR, _
+                                Enum_DspMode.DSPMODE_SEARCH, _
                                 cmb138LSR010C010.DoctorFlg)
 
             Exit Sub
@@ -618,7 +618,7 @@ Partial Public Class LSR010C010
             cliStaffButton.dspStaffForm(Me.TopLevelControl, _
                                         cmb157LSR010C010.Name, _
                                         lbl158LSR010C010.Name, _
-                                        Enum_DspMode.LSR, _
+                                        Enum_DspMode.DSPMODE_SEARCH, _
                                         cmb157LSR010C010.DoctorFlg)
 
             Exit Sub
@@ -648,7 +648,7 @@ Partial Public Class LSR010C010
             cliStaffButton.dspStaffForm(Me.TopLevelControl, _
                                         cmb184LSR010C010.Name, _
                                         lbl185LSR010C010.Name, _
-                                        Enum_DspMode.LSR, _
+                                        Enum_DspMode.DSPMODE_SEARCH, _
                                         cmb191LSR010C010.DoctorFlg)
 
             Exit Sub
@@ -678,7 +678,7 @@ Partial Public Class LSR010C010
             cliStaffButton.dspStaffForm(Me.TopLevelControl, _
                                         cmb191LSR010C010.Name, _
                                         lbl192LSR010C010.Name, _
-                                        Enum_DspMode.LSR, _
+                                        Enum_DspMode.DSPMODE_SEARCH, _
                                         cmb191LSR010C010.DoctorFlg)
 
             Exit Sub
@@ -708,7 +708,7 @@ Partial Public Class LSR010C010
             cliStaffButton.dspStaffForm(Me.TopLevelControl, _
                                         cmb205LSR010C010.Name, _
                                         lbl206LSR010C010.Name, _
-                                        Enum_DspMode.LSR, _
+                                        Enum_DspMode.DSPMODE_SEARCH, _
                                         cmb205LSR010C010.DoctorFlg)
 
             Exit Sub

@@ -40,7 +40,7 @@ Partial Public Class LSR010C010
             ' those controls. The doctor flag is taken from the combo itself.
             cliStaffButton.dspStaffForm(TopLevelControl, _
                                          Me.cmb220LSR010C010.Name, Me.lbl221LSR010C010.Name, _
-                                        XSP.clsStaff.Enum_DspMode.QuitDay, _
+                                        XSP.clsStaff.Enum_DspMode.DSPMODE_SEARCH, _
                                         Me.cmb220LSR010C010.DoctorFlg)
 
         Catch ex As Exception
@@ -71,7 +71,7 @@ Partial Public Class LSR010C010
             ' Same as the returner picker, but the choice is written to cmb224 and lbl225.
             cliStaffButton.dspStaffForm(TopLevelControl, _
                     Me.cmb224LSR010C010.Name, Me.lbl225LSR010C010.Name, _
-                    XSP.clsStaff.Enum_DspMode.QuitDay, _
+                    XSP.clsStaff.Enum_DspMode.DSPMODE_SEARCH, _
                     Me.cmb224LSR010C010.DoctorFlg)
 
         Catch ex As Exception

@@ -1,8 +1,8 @@
 Option Explicit On
 
-Imports XSP = XSP
-Imports XCM = XCM
-Imports PRINELIN = PRINELIN
+Imports XSP
+Imports XCM
+Imports PRINELIN
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class LSR010C010

@@ -780,7 +780,7 @@ Public Class LSR010F010
                             ' Each tab that holds conditions runs searchInfo.SQL once, followed by
                             ' that tab's WHERE clause. Tabs without conditions run nothing and
                             ' therefore do not take part in the match across tabs.
-                            .setSQL(strSQL & Me.getSqlWhere(fLSR000C010.get_Table_Cd(i), dbParam), False)
+                            .setSQL(strSQL & Me.getSqlWhere(fLSR000C010.Table_Cd(i), dbParam), False)
                             .setParam("@USER_CD", clsDB.Enum_dbType.STRING)
                             .setVal("@USER_CD", _userID)
                             .setParam("@TABLE_CD", clsDB.Enum_dbType.INTEGER)
@@ -793,7 +793,7 @@ Public Class LSR010F010
                             ' getSqlWhere added for the same table code. Entries with an empty
                             ' Param_Name add clause text but no value.
                             For Each param As clsLSR000COut.clsDBPARAM In dbParam
-                                If param.Table_Cd = fLSR000C010.get_Table_Cd(i) Then
+                                If param.Table_Cd = fLSR000C010.Table_Cd(i) Then
                                     If Not String.IsNullOrEmpty(param.Param_Name) Then
                                         .setParam(param.Param_Name, CType(param.dbType, Integer))
                                         .setVal(param.Param_Name, param.Value)

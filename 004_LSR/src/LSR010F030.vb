@@ -685,30 +685,30 @@ Public Class LSR010F030
 
         Try
 
-            ' Each list button is disabled when its count is nonzero and no more than
-            ' PAGE_UPDOWN_CNT, and enabled when the count is "0" or above it. With PAGE_UPDOWN_CNT
-            ' at 50, a count of 30 disables the button, while 0 or 120 enables it. The labels must
+            ' Each list button is enabled when its count is nonzero and no more than
+            ' PAGE_UPDOWN_CNT, and disabled when the count is "0" or above it. With PAGE_UPDOWN_CNT
+            ' at 50, a count of 30 enables the button, while 0 or 120 disables it. The labels must
             ' already hold the counts written by setDspCnt.
-            If lbl007LSR010F030.Text <> "0" AndAlso CInt(lbl007LSR010F030.Text) <= CLng(ctlEnvData.getEnv(datEnv.Enum_ENV.PAGE_UPDOWN_CNT)) Then
+            If lbl007LSR010F030.Text = "0" OrElse CInt(lbl007LSR010F030.Text) > CLng(ctlEnvData.getEnv(datEnv.Enum_ENV.PAGE_UPDOWN_CNT)) Then
                 Me.btn008LSR010F030.Enabled = False
             Else
                 Me.btn008LSR010F030.Enabled = True
             End If
-            If lbl011LSR010F030.Text <> "0" AndAlso CInt(lbl011LSR010F030.Text) <= CLng(ctlEnvData.getEnv(datEnv.Enum_ENV.PAGE_UPDOWN_CNT)) Then
+            If lbl011LSR010F030.Text = "0" OrElse CInt(lbl011LSR010F030.Text) > CLng(ctlEnvData.getEnv(datEnv.Enum_ENV.PAGE_UPDOWN_CNT)) Then
                 Me.btn012LSR010F030.Enabled = False
             Else
                 Me.btn012LSR010F030.Enabled = True
             End If
             ' The lending-history count drives both the all and latest buttons. The conditional
             ' button follows the separate count in lbl017.
-            If lbl015LSR010F030.Text <> "0" AndAlso CInt(lbl015LSR010F030.Text) <= CLng(ctlEnvData.getEnv(datEnv.Enum_ENV.PAGE_UPDOWN_CNT)) Then
+            If lbl015LSR010F030.Text = "0" OrElse CInt(lbl015LSR010F030.Text) > CLng(ctlEnvData.getEnv(datEnv.Enum_ENV.PAGE_UPDOWN_CNT)) Then
                 Me.btn016LSR010F030.Enabled = False
                 Me.btn019LSR010F030.Enabled = False
             Else
                 Me.btn016LSR010F030.Enabled = True
                 Me.btn019LSR010F030.Enabled = True
             End If
-            If lbl017LSR010F030.Text <> "0" AndAlso CInt(lbl017LSR010F030.Text) <= CLng(ctlEnvData.getEnv(datEnv.Enum_ENV.PAGE_UPDOWN_CNT)) Then
+            If lbl017LSR010F030.Text = "0" OrElse CInt(lbl017LSR010F030.Text) > CLng(ctlEnvData.getEnv(datEnv.Enum_ENV.PAGE_UPDOWN_CNT)) Then
                 Me.btn018LSR010F030.Enabled = False
             Else
                 Me.btn018LSR010F030.Enabled = True

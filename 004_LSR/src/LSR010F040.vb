@@ -437,7 +437,7 @@ Public Class LSR010F040
         log(1, "btn016LSR000F020_Click", "検索へボタンクリック START")
 
         Try
-            Call EndProc(XCM.frmBase.Enum_FormReturn.RETRY)
+            Call EndProc(XCM.frmBase.Enum_FormReturn.OK)
         Catch ex As Exception
             ErrorProc(ex, True)
         End Try
@@ -626,9 +626,9 @@ Public Class LSR010F040
             ' by date as plain text: "1985/03/02" comes before "1990/01/15".
             If dgv001LSR010F040.Columns(e.ColumnIndex).DataPropertyName = "BIRTH_DT" Then
                 '生年月日である場合は、表示項目から一時項目へカラムヘッダーデータをセット
-                arSortCol.Add(New DictionaryEntry("BIRTH_DT_WST", XSP.clsGridSort.Enum_SortType.SortType_Short))
+                arSortCol.Add(New DictionaryEntry("BIRTH_DT_WST", XSP.clsGridSort.Enum_SortType.NONE))
             Else
-                arSortCol.Add(New DictionaryEntry(dgv001LSR010F040.Columns(e.ColumnIndex).DataPropertyName, XSP.clsGridSort.Enum_SortType.SortType_Short))
+                arSortCol.Add(New DictionaryEntry(dgv001LSR010F040.Columns(e.ColumnIndex).DataPropertyName, XSP.clsGridSort.Enum_SortType.NONE))
             End If
             '一覧ソートクラス作成
             cliGridSort.Add(dgv001LSR010F040.Columns(e.ColumnIndex).Name, arSortCol)
@@ -755,14 +755,14 @@ Public Class LSR010F040
 
                 pShownValuePatientNo = strPatientNo
 
-                ' With the refer radio button checked, the patient screen opens read-only;
-                ' otherwise it opens in update mode.
-                If rdo019LSR000F020.Checked Then
+                ' With the refer radio button (参照へ) checked, the patient screen opens read-only;
+                ' otherwise (登録へ) it opens in update mode.
+                If rdo020LSR000F020.Checked Then
                     '患者参照の場合
                     pShowMode = XSP.XSP000F030.Enum_XSP000F030_ExeMode.Refer_Mode
                 Else
                     '患者参照以外の場合
-                    pShowMode = XSP.XSP000F030.Enum_XSP000F030_ExeMode.Update_Mode
+                    pShowMode = XSP.XSP000F030.Enum_XSP000F030_ExeMode._2_SELECT
                 End If
 
             End If
@@ -1266,7 +1266,7 @@ Public Class LSR010F040
         log(1, "ShiftF12keyProc", "ShiftF12キークリック START")
         Try
             ' Shift+F12 behaves like the back-to-search button and returns CONTINUE.
-            EndProc(XCM.frmBase.Enum_FormReturn.RETRY)
+            EndProc(XCM.frmBase.Enum_FormReturn.OK)
             Return True
         Catch ex As Exception
             ErrorProc(ex, True)
@@ -1299,7 +1299,7 @@ Public Class LSR010F040
                             Select Case dEntry.pExeMode
                                 ' pExeMode arrives as the text of the mode's integer value, so it
                                 ' is compared against the enum converted to a string.
-                                Case CInt(XSP.XSP000F030.Enum_XSP000F030_ExeMode.Dlt_Mode).ToString
+                                Case CInt(XSP.XSP000F030.Enum_XSP000F030_ExeMode._3_DELETE).ToString
                                     ' The child may report a patient that is not in this list. In
                                     ' that case the list is left alone.
                                     If chkFindRecord(dEntry.pPatientNo) = True Then
@@ -1314,7 +1314,7 @@ Public Class LSR010F040
                                         End If
 
                                     End If
-                                Case CInt(XSP.XSP000F030.Enum_XSP000F030_ExeMode.Update_Mode).ToString
+                                Case CInt(XSP.XSP000F030.Enum_XSP000F030_ExeMode._2_SELECT).ToString
                                     If chkFindRecord(dEntry.pPatientNo) = True Then
 
                                         dataEditFlg = True

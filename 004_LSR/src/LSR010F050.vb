@@ -509,7 +509,7 @@ Public Class LSR010F050
 
             strDirectory = XSP.clsCSV.getCSVPath()
             'CSVパス取得
-            strFilePath = clsCom.setSaveFileDialog(strFileName, strDirectory, XSP.clsCom.Enum_FileDialogType.SAVE_FILE)
+            strFilePath = clsCom.setSaveFileDialog(strFileName, strDirectory, XSP.clsCom.Enum_FileDialogType.CSV)
             ' An empty path means the save dialog was cancelled, and nothing is written.
             If String.IsNullOrEmpty(strFilePath) Then
                 Exit Sub

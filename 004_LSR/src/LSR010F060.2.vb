@@ -560,7 +560,7 @@ Partial Public Class LSR010F060
 
             ' Returns to the search screen rather than closing outright, which the close button
             ' does.
-            Call Me.EndProc(XCM.frmBase.Enum_FormReturn.CLOSE, True)
+            Call Me.EndProc(XCM.frmBase.Enum_FormReturn.OK, True)
 
         Catch ex As Exception
 

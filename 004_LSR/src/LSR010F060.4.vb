@@ -61,9 +61,9 @@ Partial Public Class LSR010F060
 
                 ' When the radio button is not checked, the next screen opens read-only.
                 If rdo019LSR000F020.Checked = True Then
-                    pShownValueFuncMode = PRINELIN010F060.Enum_ShowMode.Normal
+                    pShownValueFuncMode = PRINELIN010F060.Enum_ShowMode.eIns
                 Else
-                    pShownValueFuncMode = PRINELIN010F060.Enum_ShowMode.ReadOnlyMode
+                    pShownValueFuncMode = PRINELIN010F060.Enum_ShowMode.eReference
                 End If
 
                 Exit Sub

@@ -490,7 +490,7 @@ Partial Public Class LSR010F080
         Try
 
             ' Going back to the search returns eRetry, while the close button returns eCancel.
-            EndProc(XCM.frmBase.Enum_FormReturn.RETRY, True)
+            EndProc(XCM.frmBase.Enum_FormReturn.OK, True)
 
         Catch ex As Exception
 

@@ -78,7 +78,7 @@ Partial Public Class LSR010F080
                 ' throws. By that point the patient number and item code have already been
                 ' updated.
                 pShownValueSerialNo = CInt(_SERIALNO)
-                pShownValueFuncMode = Enum_ShowMode.Show_Mode
+                pShownValueFuncMode = Enum_ShowMode.eReference
 
             End If
 

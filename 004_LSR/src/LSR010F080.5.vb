@@ -39,7 +39,7 @@ Private Function GridSet() As Boolean
                 ' All mode lists every loan of every item that the search found, not only the
                 ' loans the search matched. Example: if the search hit loan 2 of an item with
                 ' loans 1, 2 and 3, all three rows are shown.
-                Case Enum_LSR010F080_SearchMode.All
+                Case Enum_LSR010F080_SearchMode.eAll
                     db.setSQLDa(" SELECT" & _
                      "      @CHK AS SELECTED," & _
                      "      A.PATIENT_NO," & _
@@ -202,7 +202,7 @@ Private Function GridSet() As Boolean
                     '保健ＡＰ対応 2017/6/5　ここまで
 
 
-                Case Enum_LSR010F080_SearchMode.Detail
+                Case Enum_LSR010F080_SearchMode.eConfidion
                     '52918_LSR010_台帳から戻った時に貸出情報が不要に増える事象を解消 20170620
                     db.setSQLDa(" SELECT" & _
                      "      @CHK AS SELECTED," & _
@@ -357,7 +357,7 @@ Private Function GridSet() As Boolean
                 ' that number to fetch the loan's columns. Example: for an item with loans 1,
                 ' 2 and 3 where the search hit loan 1, only loan 3 is shown. Items without any
                 ' loan are dropped by the inner join.
-                Case Enum_LSR010F080_SearchMode.MaxLend
+                Case Enum_LSR010F080_SearchMode.eNew
                     '事前に「LSR010_台帳参照申し送り対応」を行う事！
 
                     ' SELECT文ここから（台帳最新貸出履歴のみ）

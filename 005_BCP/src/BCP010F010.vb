@@ -813,7 +813,7 @@ Public Class BCP010F010
         Try
             ' The ID passed here is the key rcvData matches to treat the returned value as a
             ' patient number.
-            Dim nextForm As New XSP.XSP010F010(CST_SHOW_XSP010F010_ID, Me.msk008BCP010F010.Name, XSP.XSP010F010.Enum_XSP010F010_Prd.Coupling)
+            Dim nextForm As New XSP.XSP010F010(CST_SHOW_XSP010F010_ID, Me.msk008BCP010F010.Name, XSP.XSP010F010.Enum_XSP010F010_Prd.Normal)
             Call Me.nextForm(nextForm)
         Catch ex As Exception
             Throw
@@ -1044,7 +1044,7 @@ Public Class BCP010F010
                 Call db.setValDa("@PATIENT_NO", Me.msk008BCP010F010.Text)
                 ' Checked is written into every row's SELECTED through the query itself.
                 Call db.setValDa("@SELECTED", XCM.clsConst.Enum_CheckBox_Flg.Checked)
-                Call db.setValDa("@LENDITEM_CD", Enum_LendItem.bar)
+                Call db.setValDa("@LENDITEM_CD", XCM.clsConst.Enum_Lenditem.KS)
                 'パラメータのセット終了------------------
 
                 Call db.execQueryDa(dt)
@@ -1127,7 +1127,18 @@ Public Class BCP010F010
                 If wStrSql Is Nothing OrElse dtTo.Select(wStrSql).Length = 0 Then
                     '重複している物は弾く
                     wNewRow = rowDt.NewRow
-                    wNewRow.ItemArray = wrow.ItemArray
+                    ' Values are copied by column name, because the lookup (GetData) and the
+                    ' detail search return different column sets; a text date column takes the
+                    ' yyyy/mm/dd text of style 111.
+                    For Each wCol As DataColumn In dtFrom.Columns
+                        If rowDt.Columns.Contains(wCol.ColumnName) Then
+                            If rowDt.Columns(wCol.ColumnName).DataType Is GetType(String) AndAlso TypeOf wrow(wCol) Is Date Then
+                                wNewRow(wCol.ColumnName) = CDate(wrow(wCol)).ToString("yyyy/MM/dd")
+                            Else
+                                wNewRow(wCol.ColumnName) = wrow(wCol)
+                            End If
+                        End If
+                    Next
                     ' Each new row is inserted at the top, so new rows end up above the old ones
                     ' in reverse source order. Source rows for admissions 3, 2, 1 appear at the
                     ' top as 1, 2, 3.
@@ -1306,10 +1317,13 @@ Public Class BCP010F010
                     Me.btn019BCP010F010.Enabled = True
             End Select
 
+            ' dgvTrueList holds the department-stay, admission and patient lists in that order
+            ' (see Load), so the list is picked by that order, not by the enum's value.
+            Dim wTrueList() As String = Me.dgvTrueList(Array.IndexOf({XCM.clsConst.Enum_LendUnit.cli, XCM.clsConst.Enum_LendUnit.hsp, XCM.clsConst.Enum_LendUnit.pat}, setInt))
             For Each wCol In Me.dgv024BCP010F010.Columns
                 ' The visible set is looked up by column Name, not by DataPropertyName, so the
                 ' designer names in the constants must match.
-                If Array.IndexOf(Me.dgvTrueList(CInt(setInt)), wCol.Name) > -1 Then
+                If Array.IndexOf(wTrueList, wCol.Name) > -1 Then
                     wCol.Visible = True
                 Else
                     wCol.Visible = False
@@ -1589,7 +1603,7 @@ Public Class BCP010F010
 
                 'パラメータセット------------------------
                 oDb.setValDa("@SELECTED", XCM.clsConst.Enum_CheckBox_Flg.Checked)
-                oDb.setValDa("@LENDITEM_CD", Enum_LendItem.bar)
+                oDb.setValDa("@LENDITEM_CD", XCM.clsConst.Enum_Lenditem.KS)
                 'パラメータのセット終了------------------
 
                 'SQL実行

@@ -285,7 +285,7 @@ Partial Public Class BCP010F020
             Using clsDB As New clsDB(clsSysMst.ctlConfigData, False)
 
                 '表示整列
-                tbl = oCombo.getCombo(clsDB, clsComboCom.Enum_ComboType.DISPALIGN)
+                tbl = oCombo.getCombo(clsDB, clsComboCom.Enum_ComboType.GENDER)
                 Me.cmb012BCP010F020.DataSource = tbl.Copy
                 tbl.Dispose()
                 tbl = Nothing
@@ -308,7 +308,7 @@ Partial Public Class BCP010F020
                 tbl = Nothing
 
                 '職員
-                tbl = oCombo.getCombo(clsDB, clsComboCom.Enum_ComboType.STAFFINFO)
+                tbl = oCombo.getCombo(clsDB, clsComboCom.Enum_ComboType.STAFF)
                 Me.cmb039BCP010F020.DataSource = tbl.Copy
                 Me.cmb062BCP010F020.DataSource = tbl.Copy
                 tbl.Dispose()
@@ -347,7 +347,7 @@ Partial Public Class BCP010F020
 
 
                 '受領者_作成者
-                tbl = oCombo.getCombo(clsDB, clsComboCom.Enum_ComboType.RECEIPT_WRITEUSER)
+                tbl = oCombo.getCombo(clsDB, clsComboCom.Enum_ComboType.STAFF)
                 Me.cmb083BCP010F020.DataSource = tbl.Copy
                 Me.cmb100BCP010F020.DataSource = tbl.Copy
                 tbl.Dispose()
@@ -484,7 +484,7 @@ Partial Public Class BCP010F020
             objStaff = New XSP.clsStaff
 
             With CType(ctl, BT_MultiComboBox)
-                objStaff.dspStaffForm(Me, .Name, .LinkControl, clsStaff.Enum_DspMode.STAFF, .DoctorFlg)
+                objStaff.dspStaffForm(Me, .Name, .LinkControl, clsStaff.Enum_DspMode.DSPMODE_SEARCH, .DoctorFlg)
             End With
 
         Catch ex As Exception

@@ -713,33 +713,33 @@ Public NotInheritable Class BCP010R010
                 ' HOST_NM is the key that the work delete in exeReport uses to clear this host's
                 ' rows.
                 .setVal("@HOST_NM", clsConst.CST_HOST_NM)              'HOST名
-                .setVal("@PATIENT_ID_V3", Nothing)            '患者ID
-                .setVal("@PATIENT_NM", Nothing)               '患者名
-                .setVal("@PATIENT_KNM", Nothing)              '患者名カナ
-                .setVal("@DEPT_CD", Nothing)               '診療科コード
-                .setVal("@DEPT_NM", Nothing)              '診療科名
-                .setVal("@GENDER_CD", Nothing)             '性別コード
-                .setVal("@BYOREKI_NO", Nothing)               '病歴№
-                .setVal("@HSP_DT", Nothing)               '入院日
-                .setVal("@OUT_HSP_DT", Nothing)              '退院日
-                .setVal("@REMARKS1", Nothing)              '備考１
-                .setVal("@REMARKS2", Nothing)              '備考２
-                .setVal("@BARCODE", Nothing)              'バーコード
-                .setVal("@CHECK_FLG", Nothing)             'チェックフラグ
-                .setVal("@PATIENT_NO", Nothing)           '患者番号
-                .setVal("@HSP_HISTORY_NO", Nothing)    '入院履歴№
-                .setVal("@CH_NO", Nothing)             '診療科履歴№
-                .setVal("@WARD_CD", Nothing)          '病棟コード
-                .setVal("@WARD_NM", Nothing)          '病棟名
-                .setVal("@HSP_CNL_CD", Nothing)          '入院経路コード
-                .setVal("@HSP_CNL_NM", Nothing)          '入院経路名
-                .setVal("@OUT_HSP_CNL_CD", Nothing)          '退院経路コード
-                .setVal("@HOUT_HSP_CNL_NM", Nothing)          '退院経路名
-                .setVal("@OUT_HSP_OUTCOME_CD", Nothing)          '退院転帰コード
-                .setVal("@OUT_HSP_OUTCOME_NM", Nothing)          '退院転帰名
-                .setVal("@RECORD_MNGSTATUS_CD", Nothing)          '記録管理状態コード
-                .setVal("@MNGSTATUS_NM", Nothing)          '管理状態名称
-                .setVal("@DSPORDER", Nothing)          '表示順
+                .setVal("@PATIENT_ID_V3")            '患者ID
+                .setVal("@PATIENT_NM")               '患者名
+                .setVal("@PATIENT_KNM")              '患者名カナ
+                .setVal("@DEPT_CD")               '診療科コード
+                .setVal("@DEPT_NM")              '診療科名
+                .setVal("@GENDER_CD")             '性別コード
+                .setVal("@BYOREKI_NO")               '病歴№
+                .setVal("@HSP_DT")               '入院日
+                .setVal("@OUT_HSP_DT")              '退院日
+                .setVal("@REMARKS1")              '備考１
+                .setVal("@REMARKS2")              '備考２
+                .setVal("@BARCODE")              'バーコード
+                .setVal("@CHECK_FLG")             'チェックフラグ
+                .setVal("@PATIENT_NO")           '患者番号
+                .setVal("@HSP_HISTORY_NO")    '入院履歴№
+                .setVal("@CH_NO")             '診療科履歴№
+                .setVal("@WARD_CD")          '病棟コード
+                .setVal("@WARD_NM")          '病棟名
+                .setVal("@HSP_CNL_CD")          '入院経路コード
+                .setVal("@HSP_CNL_NM")          '入院経路名
+                .setVal("@OUT_HSP_CNL_CD")          '退院経路コード
+                .setVal("@HOUT_HSP_CNL_NM")          '退院経路名
+                .setVal("@OUT_HSP_OUTCOME_CD")          '退院転帰コード
+                .setVal("@OUT_HSP_OUTCOME_NM")          '退院転帰名
+                .setVal("@RECORD_MNGSTATUS_CD")          '記録管理状態コード
+                .setVal("@MNGSTATUS_NM")          '管理状態名称
+                .setVal("@DSPORDER")          '表示順
                 .setVal("@LASTUPDUSER_CD", clsSysMst.getLoginId)    '最終更新者コード
                 ' This is set once per run, so every row written by one call shares the same
                 ' LASTUPD_DT.

@@ -181,7 +181,7 @@ Partial Public Class BCP020F010
                 .DisplayMemberEx = "MNGITEM_NM"
                 .ValueMember = "MNGITEM_CD"
                 Using cDB As New clsDB(clsSysMst.ctlConfigData, False)
-                    Dim TempTable As DataTable = cliCombo.getCombo(cDB, clsComboCom.Enum_ComboType.CMB110_管理物_貸出)
+                    Dim TempTable As DataTable = cliCombo.getCombo(cDB, clsComboCom.Enum_ComboType.MNGITEM)
                     .DataSource = TempTable
                     Fixed_MngIndex = 0
                     For i As Integer = 0 To TempTable.Rows.Count - 1
@@ -944,7 +944,7 @@ Partial Public Class BCP020F010
             ' search form which box to fill.
             frm = New XSP.XSP010F010(CST_SHOW_XSP010F010_ID _
                                     , msk014BCP020F010.Name _
-                                     , XSP010F010.Enum_XSP010F010_Prd.利用科モード)
+                                     , XSP010F010.Enum_XSP010F010_Prd.Normal)
 
             nextForm(frm)
 
@@ -1693,7 +1693,7 @@ Partial Public Class BCP020F010
 
                 Case CST_SHOW_XSP010F010_ID    '患者検索
 
-                    If ret = ClsComVb.ExecResult Then
+                    If ret = Enum_FormReturn.OK Then
                         ' de.Value is late-bound, and its PATIENT_NO member is read with Option
                         ' Strict Off.
                         strPatient_No = de.Value.PATIENT_NO
@@ -1704,14 +1704,14 @@ Partial Public Class BCP020F010
                     End If
                 Case CST_SHOW_BCP020F020_ID    '詳細検索
 
-                    If ret = ClsComVb.ExecResult Then
+                    If ret = Enum_FormReturn.OK Then
                         '詳細検索結果
                         setGridData(Schdt, False)
                     End If
 
                 Case CST_SHOW_XSP020F010_ID    '一覧項目並べ替え
 
-                    If ret = ClsComVb.ExecResult _
+                    If ret = Enum_FormReturn.OK _
                         AndAlso Not dgv025BCP020F010.DataSource Is Nothing Then
 
                         '一覧のソート状態を設定

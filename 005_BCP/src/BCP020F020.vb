@@ -44,25 +44,25 @@ Public Class BCP020F020
     Private ReadOnly TABCONTROLS_001() As XSP.datSearchInput = {
     New XSP.datSearchInput(
         "chk005BCP020F020", Enum_Tbl_CD.XTI_BASICINFO, "XTI_BASICINFO.PATIENT_NO",
-        XSP.clsSearch.ENUM_SEARCH_TYPE.DBL,
+        XSP.clsSearch.ENUM_SEARCH_TYPE.SEARCH_RANGE,
                  {New XSP.datSearchInput.clsLinkControls(
-                  "msk006BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.GTE, XCM.clsDB.Enum_dbType.STRING),
+                  "msk006BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.SQL_START, XCM.clsDB.Enum_dbType.STRING),
                   New XSP.datSearchInput.clsLinkControls(
-                  "msk008BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.LTE, XCM.clsDB.Enum_dbType.STRING)}
+                  "msk008BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.SQL_END, XCM.clsDB.Enum_dbType.STRING)}
                  ),
     New XSP.datSearchInput(
         "chk009BCP020F020", Enum_Tbl_CD.XTI_BASICINFO, "XTI_BASICINFO.PATIENT_KNM",
-        XSP.clsSearch.ENUM_SEARCH_TYPE.PRL,
+        XSP.clsSearch.ENUM_SEARCH_TYPE.SEARCH_LIKE,
                 {New XSP.datSearchInput.clsLinkControls(
-                 "txt010BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.IN_STR, XCM.clsDB.Enum_dbType.STRING),
+                 "txt010BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.SQL_CONDITION, XCM.clsDB.Enum_dbType.STRING),
                  New XSP.datSearchInput.clsLinkControls(
-                 "lik011BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.LIK, XCM.clsDB.Enum_dbType.STRING)}
+                 "lik011BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.SQL_LIKE, XCM.clsDB.Enum_dbType.STRING)}
                 ),
     New XSP.datSearchInput(
         "chk012BCP020F020", Enum_Tbl_CD.XTI_BASICINFO, "XTI_BASICINFO.GENDER_CD",
-        XSP.clsSearch.ENUM_SEARCH_TYPE.IN_STR,
+        XSP.clsSearch.ENUM_SEARCH_TYPE.SEARCH_EQUAL,
                 {New XSP.datSearchInput.clsLinkControls(
-                 "cmb013BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.IN_STR, XCM.clsDB.Enum_dbType.STRING)}
+                 "cmb013BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.SQL_CONDITION, XCM.clsDB.Enum_dbType.STRING)}
                 )
 }
 
@@ -73,42 +73,42 @@ Public Class BCP020F020
     Private ReadOnly TABCONTROLS_002() As XSP.datSearchInput = {
     New XSP.datSearchInput(
         "chk016BCP020F020", Enum_Tbl_CD.LTI_MNGITEMINFO, "LTI_MNGITEMINFO.MNGITEM_CD",
-        XSP.clsSearch.ENUM_SEARCH_TYPE.IN_STR,
+        XSP.clsSearch.ENUM_SEARCH_TYPE.SEARCH_EQUAL,
         {New XSP.datSearchInput.clsLinkControls(
-         "cmb017BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.IN_STR, XCM.clsDB.Enum_dbType.STRING)
+         "cmb017BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.SQL_CONDITION, XCM.clsDB.Enum_dbType.STRING)
         }
     ),
     New XSP.datSearchInput(
         "chk019BCP020F020", Enum_Tbl_CD.LTI_MNGITEMINFO, "LTI_MNGITEMINFO.MNGSTATUS_CD",
-        XSP.clsSearch.ENUM_SEARCH_TYPE.IN_STR,
+        XSP.clsSearch.ENUM_SEARCH_TYPE.SEARCH_EQUAL,
         {New XSP.datSearchInput.clsLinkControls(
-         "cmb020BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.IN_STR, XCM.clsDB.Enum_dbType.STRING)
+         "cmb020BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.SQL_CONDITION, XCM.clsDB.Enum_dbType.STRING)
     }
 ),
     New XSP.datSearchInput(
         "chk022BCP020F020", Enum_Tbl_CD.LTI_MNGITEMINFO, "LTI_MNGITEMINFO.KEEPLCT_CD",
-        XSP.clsSearch.ENUM_SEARCH_TYPE.IN_STR,
+        XSP.clsSearch.ENUM_SEARCH_TYPE.SEARCH_EQUAL,
         {New XSP.datSearchInput.clsLinkControls(
-         "cmb023BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.IN_STR, XCM.clsDB.Enum_dbType.STRING)
+         "cmb023BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.SQL_CONDITION, XCM.clsDB.Enum_dbType.STRING)
         }
     ),
     New XSP.datSearchInput(
         "chk025BCP020F020", Enum_Tbl_CD.LTI_MNGITEMINFO, "LTI_MNGITEMINFO.FIRSTRECEIVING_DT",
-        XSP.clsSearch.ENUM_SEARCH_TYPE.IN_STR,
+        XSP.clsSearch.ENUM_SEARCH_TYPE.SEARCH_EQUAL,
         {New XSP.datSearchInput.clsLinkControls(
-         "dte026BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.IN_STR, XCM.clsDB.Enum_dbType.DATE)}
+         "dte026BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.SQL_CONDITION, XCM.clsDB.Enum_dbType.DATE)}
     ),
     New XSP.datSearchInput(
         "chk027BCP020F020", Enum_Tbl_CD.LTI_MNGITEMINFO, "LTI_MNGITEMINFO.LASTRECEIVING_DT",
-        XSP.clsSearch.ENUM_SEARCH_TYPE.IN_STR,
+        XSP.clsSearch.ENUM_SEARCH_TYPE.SEARCH_EQUAL,
         {New XSP.datSearchInput.clsLinkControls(
-         "dte028BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.IN_STR, XCM.clsDB.Enum_dbType.DATE)}
+         "dte028BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.SQL_CONDITION, XCM.clsDB.Enum_dbType.DATE)}
     ),
     New XSP.datSearchInput(
         "chk029BCP020F020", Enum_Tbl_CD.LTI_MNGITEMINFO, "LTI_MNGITEMINFO.RECIPIENT_CD",
-        XSP.clsSearch.ENUM_SEARCH_TYPE.IN_STR,
+        XSP.clsSearch.ENUM_SEARCH_TYPE.SEARCH_EQUAL,
         {New XSP.datSearchInput.clsLinkControls(
-         "cmb031BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.IN_STR, XCM.clsDB.Enum_dbType.STRING)
+         "cmb031BCP020F020", XSP.clsSearch.ENUM_SQL_CTYPE.SQL_CONDITION, XCM.clsDB.Enum_dbType.STRING)
     }
 )
 }
@@ -503,7 +503,7 @@ Public Class BCP020F020
             clsStaff = New XSP.clsStaff
 
             With ctl
-                clsStaff.dspStaffForm(Me, .Name, .LinkControl, XSP.clsStaff.Enum_DspMode.SearchMode, .DoctorFlg)
+                clsStaff.dspStaffForm(Me, .Name, .LinkControl, XSP.clsStaff.Enum_DspMode.DSPMODE_SEARCH, .DoctorFlg)
             End With
 
 
@@ -551,9 +551,6 @@ Public Class BCP020F020
                         ' string fills {1}.
                         strWhereClause = strWhereClause & clsSch.getSqlWhere(Enum_Tbl_CD.LTI_MNGITEMINFO, False)
 
-                        If Mid(strWhereClause, 1, 4) = "AND " Then
-                            strWhereClause = "WHERE " & Mid(strWhereClause, 4)
-                        End If
 
 
                         '管理物ごとに１件目のみ

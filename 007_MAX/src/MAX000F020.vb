@@ -206,67 +206,67 @@ Public Class MAX000F020
     ''' インスタンスは使用しないので追加処理専用。
     ''' </remarks>
     Private ReadOnly clsScInpCommon() As XSP.datSearchInput = New XSP.datSearchInput() { _
-        New XSP.datSearchInput("chk007MAX000F020", "MTI_CH", CST_END_DT, XSP.clsSearch.ENUM_SEARCH_TYPE.TYPE_DATE _
+        New XSP.datSearchInput("chk007MAX000F020", "MTI_CH", CST_END_DT, XSP.clsSearch.ENUM_SEARCH_TYPE.SEARCH_RANGE _
         , New XSP.datSearchInput.clsLinkControls() { _
             New XSP.datSearchInput.clsLinkControls("dte008MAX000F020" _
-                                                    , XSP.clsSearch.ENUM_SQL_CTYPE.CTYPE_DATE_FROM _
+                                                    , XSP.clsSearch.ENUM_SQL_CTYPE.SQL_START _
                                                     , XCM.clsDB.Enum_dbType.DATE) _
             , New XSP.datSearchInput.clsLinkControls("dte010MAX000F020" _
-                                                    , XSP.clsSearch.ENUM_SQL_CTYPE.CTYPE_DATE_TO _
+                                                    , XSP.clsSearch.ENUM_SQL_CTYPE.SQL_END _
                                                     , XCM.clsDB.Enum_dbType.DATE) _
         }) _
-        , New XSP.datSearchInput("chk011MAX000F020", "MTI_CH", CST_REG_STATUS_CD, XSP.clsSearch.ENUM_SEARCH_TYPE.TYPE_STR _
+        , New XSP.datSearchInput("chk011MAX000F020", "MTI_CH", CST_REG_STATUS_CD, XSP.clsSearch.ENUM_SEARCH_TYPE.SEARCH_EQUAL _
         , New XSP.datSearchInput.clsLinkControls() { _
             New XSP.datSearchInput.clsLinkControls("cmb012MAX000F020" _
-                                                    , XSP.clsSearch.ENUM_SQL_CTYPE.CTYPE_STRING _
+                                                    , XSP.clsSearch.ENUM_SQL_CTYPE.SQL_CONDITION _
                                                     , XCM.clsDB.Enum_dbType.STRING) _
         }) _
-        , New XSP.datSearchInput("chk014MAX000F020", "MTI_CH", CST_PATIENT_NO_CH, XSP.clsSearch.ENUM_SEARCH_TYPE.TYPE_STR _
+        , New XSP.datSearchInput("chk014MAX000F020", "MTI_CH", CST_PATIENT_NO_CH, XSP.clsSearch.ENUM_SEARCH_TYPE.SEARCH_EQUAL _
         , New XSP.datSearchInput.clsLinkControls() { _
             New XSP.datSearchInput.clsLinkControls("msk015MAX000F020" _
-                                                    , XSP.clsSearch.ENUM_SQL_CTYPE.CTYPE_STRING _
+                                                    , XSP.clsSearch.ENUM_SQL_CTYPE.SQL_CONDITION _
                                                     , XCM.clsDB.Enum_dbType.STRING) _
         }) _
-        , New XSP.datSearchInput("chk016MAX000F020", "MTI_CH", CST_REG_FINISHED_DT, XSP.clsSearch.ENUM_SEARCH_TYPE.TYPE_DATE _
+        , New XSP.datSearchInput("chk016MAX000F020", "MTI_CH", CST_REG_FINISHED_DT, XSP.clsSearch.ENUM_SEARCH_TYPE.SEARCH_RANGE _
         , New XSP.datSearchInput.clsLinkControls() { _
             New XSP.datSearchInput.clsLinkControls("dte017MAX000F020" _
-                                                    , XSP.clsSearch.ENUM_SQL_CTYPE.CTYPE_DATE_FROM _
+                                                    , XSP.clsSearch.ENUM_SQL_CTYPE.SQL_START _
                                                     , XCM.clsDB.Enum_dbType.DATE) _
             , New XSP.datSearchInput.clsLinkControls("dte019MAX000F020" _
-                                                    , XSP.clsSearch.ENUM_SQL_CTYPE.CTYPE_DATE_TO _
+                                                    , XSP.clsSearch.ENUM_SQL_CTYPE.SQL_END _
                                                     , XCM.clsDB.Enum_dbType.DATE) _
         }) _
-        , New XSP.datSearchInput("chk020MAX000F020", "MTI_CH", CST_LASTUPD_DT_CH, XSP.clsSearch.ENUM_SEARCH_TYPE.TYPE_DATE _
+        , New XSP.datSearchInput("chk020MAX000F020", "MTI_CH", CST_LASTUPD_DT_CH, XSP.clsSearch.ENUM_SEARCH_TYPE.SEARCH_RANGE _
         , New XSP.datSearchInput.clsLinkControls() { _
             New XSP.datSearchInput.clsLinkControls("dte021MAX000F020" _
-                                                    , XSP.clsSearch.ENUM_SQL_CTYPE.CTYPE_DATE_FROM _
+                                                    , XSP.clsSearch.ENUM_SQL_CTYPE.SQL_START _
                                                     , XCM.clsDB.Enum_dbType.DATE) _
             , New XSP.datSearchInput.clsLinkControls("dte023MAX000F020" _
-                                                    , XSP.clsSearch.ENUM_SQL_CTYPE.CTYPE_DATE_TO _
+                                                    , XSP.clsSearch.ENUM_SQL_CTYPE.SQL_END _
                                                     , XCM.clsDB.Enum_dbType.DATE) _
         }) _
-        , New XSP.datSearchInput("chk025MAX000F020", "MTI_HSP", CST_OUT_HSP_DT, XSP.clsSearch.ENUM_SEARCH_TYPE.TYPE_DATE _
+        , New XSP.datSearchInput("chk025MAX000F020", "MTI_HSP", CST_OUT_HSP_DT, XSP.clsSearch.ENUM_SEARCH_TYPE.SEARCH_RANGE _
         , New XSP.datSearchInput.clsLinkControls() { _
             New XSP.datSearchInput.clsLinkControls("dte026MAX000F020" _
-                                                    , XSP.clsSearch.ENUM_SQL_CTYPE.CTYPE_DATE_FROM _
+                                                    , XSP.clsSearch.ENUM_SQL_CTYPE.SQL_START _
                                                     , XCM.clsDB.Enum_dbType.DATE) _
             , New XSP.datSearchInput.clsLinkControls("dte028MAX000F020" _
-                                                    , XSP.clsSearch.ENUM_SQL_CTYPE.CTYPE_DATE_TO _
+                                                    , XSP.clsSearch.ENUM_SQL_CTYPE.SQL_END _
                                                     , XCM.clsDB.Enum_dbType.DATE) _
         }) _
-        , New XSP.datSearchInput("chk029MAX000F020", "MTI_HSP", CST_PATIENT_NO_HSP, XSP.clsSearch.ENUM_SEARCH_TYPE.TYPE_STR _
+        , New XSP.datSearchInput("chk029MAX000F020", "MTI_HSP", CST_PATIENT_NO_HSP, XSP.clsSearch.ENUM_SEARCH_TYPE.SEARCH_EQUAL _
         , New XSP.datSearchInput.clsLinkControls() { _
             New XSP.datSearchInput.clsLinkControls("msk030MAX000F020" _
-                                                    , XSP.clsSearch.ENUM_SQL_CTYPE.CTYPE_STRING _
+                                                    , XSP.clsSearch.ENUM_SQL_CTYPE.SQL_CONDITION _
                                                     , XCM.clsDB.Enum_dbType.STRING) _
         }) _
-        , New XSP.datSearchInput("chk031MAX000F020", "MTI_HSP", CST_LASTUPD_DT_HSP, XSP.clsSearch.ENUM_SEARCH_TYPE.TYPE_DATE _
+        , New XSP.datSearchInput("chk031MAX000F020", "MTI_HSP", CST_LASTUPD_DT_HSP, XSP.clsSearch.ENUM_SEARCH_TYPE.SEARCH_RANGE _
         , New XSP.datSearchInput.clsLinkControls() { _
             New XSP.datSearchInput.clsLinkControls("dte032MAX000F020" _
-                                                    , XSP.clsSearch.ENUM_SQL_CTYPE.CTYPE_DATE_FROM _
+                                                    , XSP.clsSearch.ENUM_SQL_CTYPE.SQL_START _
                                                     , XCM.clsDB.Enum_dbType.DATE) _
             , New XSP.datSearchInput.clsLinkControls("dte034MAX000F020" _
-                                                    , XSP.clsSearch.ENUM_SQL_CTYPE.CTYPE_DATE_TO _
+                                                    , XSP.clsSearch.ENUM_SQL_CTYPE.SQL_END _
                                                     , XCM.clsDB.Enum_dbType.DATE) _
         }) _
     }

@@ -291,7 +291,7 @@ Partial Public Class MAX020R020
             Using dat
                 ' setSQL must come before the parameter calls and execQueryDa, which all act on
                 ' the command it prepares on db.
-                setSQL(db, Nothing, Enum_SQLID.SQLID_GET_PRT_DAT_CNT)
+                setSQL(db, Nothing, Enum_SQLID.SQLID_SEL_MTW_CHK_CH_OBJECT)
 
                 'Output
                 db.setParamDa("@HOST_NM", 5)

@@ -101,7 +101,7 @@ Partial Public Class MAX030F010
             '------------------------------------------------------------------------------------
             'チェック表示をクリア
             '------------------------------------------------------------------------------------
-            ClearDsp()
+            ClearDsp(MAX000F020.ENUM_SET_CONTROL.ENUM_LOAD)
 
         Catch ex As Exception
             '共通例外処理(キャンセルして終了）
@@ -427,7 +427,7 @@ Partial Public Class MAX030F010
                 Dim iHsp_history_no As Integer
                 Dim strPatient_no As String
                 Dim strhsp_Dt, strOutHsp_Dt As String
-                setSQL(db, Nothing, Enum_SQLID.SQL_000)
+                setSQL(db, Nothing, Enum_SQLID.SQLID_MTI_HSP_BASE)
                 db.execQueryDa(dtDB)
 
                 For Each drDB In dtDB.Rows
@@ -449,7 +449,7 @@ Partial Public Class MAX030F010
                     dtDB2.Clear()
                     ' The SQL is set again before each lookup, and the parameters are set after
                     ' it.
-                    setSQL(db, Nothing, Enum_SQLID.SQL_030)
+                    setSQL(db, Nothing, Enum_SQLID.SQLID_MTI_HSP_CHK1)
                     db.setParamDa("@PATIENT_NO", 5)
                     db.setParamDa("@HSP_HISTORY_NO", 0)
                     db.setValDa("@PATIENT_NO", strPatient_no)

@@ -1090,7 +1090,7 @@ Public Class MAX030R010
             db.setParam("@DOCTOR_CD", 5)
             db.setParam("@OUT_HSP_DT", 2)
             db.setParam("@CODE", 5)
-            db.setParam("@RECORD_MNGSTATUS_CD ", 5)
+            db.setParam("@RECORD_MNGSTATUS_CD", 5)
             db.setParam("@REG_PERSON_CD", 5)
             db.setParam("@LASTUPDUSER_CD", 5)
             db.setParam("@LASTUPD_DT", 2)
@@ -1103,7 +1103,7 @@ Public Class MAX030R010
             db.setVal("@DOCTOR_CD", sDOCTOR_CD)
             db.setVal("@OUT_HSP_DT", sOUT_HSP_DT)
             db.setVal("@CODE", sCODE)
-            db.setVal("@RECORD_MNGSTATUS_CD ", sRECORD_MNGSTATUS_CD)
+            db.setVal("@RECORD_MNGSTATUS_CD", sRECORD_MNGSTATUS_CD)
             db.setVal("@REG_PERSON_CD", sREG_PERSON_CD)
             ' Every work row carries the login ID and the current time, whichever check
             ' produced it.

@@ -2236,7 +2236,7 @@ Public Class MAX030R020
             db.setParam("@DOCTOR_CD", XCM.clsDB.Enum_dbType.STRING)  '主治医コード
             db.setParam("@END_DT", XCM.clsDB.Enum_dbType.DATE)  '科歴終了日
             db.setParam("@CODE", XCM.clsDB.Enum_dbType.STRING)  'コード(2：術前、4：術後)
-            db.setParam("@RECORD_MNGSTATUS_CD ", XCM.clsDB.Enum_dbType.STRING)  'カルテ管理状態コード
+            db.setParam("@RECORD_MNGSTATUS_CD", XCM.clsDB.Enum_dbType.STRING)  'カルテ管理状態コード
             db.setParam("@REG_PERSON_CD", XCM.clsDB.Enum_dbType.STRING)  '登録者
             db.setParam("@LASTUPDUSER_CD", XCM.clsDB.Enum_dbType.STRING)
             db.setParam("@LASTUPD_DT", XCM.clsDB.Enum_dbType.DATE)
@@ -2253,7 +2253,7 @@ Public Class MAX030R020
             ' END_DT was NULL.
             db.setVal("@END_DT", sEND_DT)
             db.setVal("@CODE", sCODE)
-            db.setVal("@RECORD_MNGSTATUS_CD ", sRECORD_MNGSTATUS_CD)
+            db.setVal("@RECORD_MNGSTATUS_CD", sRECORD_MNGSTATUS_CD)
             db.setVal("@REG_PERSON_CD", sREG_PERSON_CD)
             db.setVal("@LASTUPDUSER_CD", XCM.clsSysMst.getLoginId)
             db.setVal("@LASTUPD_DT", Date.Now)

@@ -151,10 +151,10 @@ Public Class MAX060F010
 
     '検索項目
     Private ReadOnly clsScInpCommon() As datSearchInput = {
-        New datSearchInput("chk003MAX060F010", CST_TABLECD_MTI_MED_COST_DETAILS, CST_DATA_CAPTURE_DT, clsSearch.ENUM_SEARCH_TYPE.Range, {New datSearchInput.clsLinkControls("dte004MAX060F010", clsSearch.ENUM_SQL_CTYPE.Start, clsDB.Enum_dbType.DATE), New datSearchInput.clsLinkControls("dte006MAX060F010", clsSearch.ENUM_SQL_CTYPE.Last, clsDB.Enum_dbType.DATE)}),
-        New datSearchInput("chk007MAX060F010", CST_TABLECD_MTI_MED_COST_DETAILS, CST_MED_COST_DATE, clsSearch.ENUM_SEARCH_TYPE.Range, {New datSearchInput.clsLinkControls("dte008MAX060F010", clsSearch.ENUM_SQL_CTYPE.Start, clsDB.Enum_dbType.DATE), New datSearchInput.clsLinkControls("dte010MAX060F010", clsSearch.ENUM_SQL_CTYPE.Last, clsDB.Enum_dbType.DATE)}),
-        New datSearchInput("chk011MAX060F010", CST_TABLECD_MTI_MED_COST_DETAILS, CST_PATIENT_NO, clsSearch.ENUM_SEARCH_TYPE.Range, {New datSearchInput.clsLinkControls("msk012MAX060F010", clsSearch.ENUM_SQL_CTYPE.Start, clsDB.Enum_dbType.STRING), New datSearchInput.clsLinkControls("msk014MAX060F010", clsSearch.ENUM_SQL_CTYPE.Last, clsDB.Enum_dbType.STRING)}),
-        New datSearchInput("chk015MAX060F010", CST_TABLECD_MTI_MED_COST_DETAILS, CST_MNG_NO, clsSearch.ENUM_SEARCH_TYPE.Range, {New datSearchInput.clsLinkControls("num016MAX060F010", clsSearch.ENUM_SQL_CTYPE.Start, clsDB.Enum_dbType.INTEGER), New datSearchInput.clsLinkControls("num018MAX060F010", clsSearch.ENUM_SQL_CTYPE.Last, clsDB.Enum_dbType.INTEGER)})
+        New datSearchInput("chk003MAX060F010", CST_TABLECD_MTI_MED_COST_DETAILS, CST_DATA_CAPTURE_DT, clsSearch.ENUM_SEARCH_TYPE.SEARCH_RANGE, {New datSearchInput.clsLinkControls("dte004MAX060F010", clsSearch.ENUM_SQL_CTYPE.SQL_START, clsDB.Enum_dbType.DATE), New datSearchInput.clsLinkControls("dte006MAX060F010", clsSearch.ENUM_SQL_CTYPE.SQL_END, clsDB.Enum_dbType.DATE)}),
+        New datSearchInput("chk007MAX060F010", CST_TABLECD_MTI_MED_COST_DETAILS, CST_MED_COST_DATE, clsSearch.ENUM_SEARCH_TYPE.SEARCH_RANGE, {New datSearchInput.clsLinkControls("dte008MAX060F010", clsSearch.ENUM_SQL_CTYPE.SQL_START, clsDB.Enum_dbType.DATE), New datSearchInput.clsLinkControls("dte010MAX060F010", clsSearch.ENUM_SQL_CTYPE.SQL_END, clsDB.Enum_dbType.DATE)}),
+        New datSearchInput("chk011MAX060F010", CST_TABLECD_MTI_MED_COST_DETAILS, CST_PATIENT_NO, clsSearch.ENUM_SEARCH_TYPE.SEARCH_RANGE, {New datSearchInput.clsLinkControls("msk012MAX060F010", clsSearch.ENUM_SQL_CTYPE.SQL_START, clsDB.Enum_dbType.STRING), New datSearchInput.clsLinkControls("msk014MAX060F010", clsSearch.ENUM_SQL_CTYPE.SQL_END, clsDB.Enum_dbType.STRING)}),
+        New datSearchInput("chk015MAX060F010", CST_TABLECD_MTI_MED_COST_DETAILS, CST_MNG_NO, clsSearch.ENUM_SEARCH_TYPE.SEARCH_RANGE, {New datSearchInput.clsLinkControls("num016MAX060F010", clsSearch.ENUM_SQL_CTYPE.SQL_START, clsDB.Enum_dbType.INTEGER), New datSearchInput.clsLinkControls("num018MAX060F010", clsSearch.ENUM_SQL_CTYPE.SQL_END, clsDB.Enum_dbType.INTEGER)})
     }
 
 #End Region
@@ -423,13 +423,13 @@ Public Class MAX060F010
                 '0列目を除く場合
                 If 0 < e.ColumnIndex AndAlso Not .Columns(e.ColumnIndex).DataPropertyName = "SELECTED" Then
                     ' Sorting is by one column at a time: the previous key is cleared and the
-                    ' clicked column is sorted with Enum_SortType.Increace. The tick box column is
+                    ' clicked column is sorted with Enum_SortType.ASC. The tick box column is
                     ' excluded both by index 0 and by its SELECTED property name.
                     Me.cliGridSort.Clear()
 
                     ht = New ArrayList
 
-                    ht.Add(New DictionaryEntry(.Columns(e.ColumnIndex).DataPropertyName, clsGridSort.Enum_SortType.Increace))
+                    ht.Add(New DictionaryEntry(.Columns(e.ColumnIndex).DataPropertyName, clsGridSort.Enum_SortType.ASC))
                     Me.cliGridSort.Add(.Columns(e.ColumnIndex).Name, ht)
 
                     Me.cliGridSort.SortRow(Me.dgv030MAX060F010, .Columns(e.ColumnIndex).Name, e.ColumnIndex)
@@ -692,7 +692,7 @@ Public Class MAX060F010
                         ' recalculates the patients copied in earlier passes. Every step deletes
                         ' the matching MTI_MED_COST rows before inserting, so those patients are
                         ' rebuilt rather than added twice.
-                        If alChkStart Is Nothing OrElse alChkStart.IndexOf(pid) <> -1 Then
+                        If alChkStart IsNot Nothing AndAlso alChkStart.IndexOf(pid) <> -1 Then
                             Continue For
                         End If
 
@@ -2762,7 +2762,7 @@ Public Class MAX060F010
             ClearInput()
 
             dattbl = New DataTable
-            Using dattbl
+            If dattbl IsNot Nothing Then   ' 一覧に表示中の表は破棄しない
 
                 ' データ取得
                 intDataCnt = SelData(dattbl)
@@ -2784,7 +2784,7 @@ Public Class MAX060F010
                     dgv030MAX060F010.Select()
 
                 End If
-            End Using
+            End If
 
         Catch ex As Exception
             Throw

@@ -90,7 +90,7 @@ Public Class MAX090F010
             Me.Cursor = Cursors.WaitCursor
 
             '使用状況チェック 
-            cliXSP010F010 = New XSP.XSP010F010(CST_SHOW_XSP010F010_ID1, msk002MAX090F010.Name, XSP.XSP010F010.Enum_XSP010F010_Prd.patientNo)
+            cliXSP010F010 = New XSP.XSP010F010(CST_SHOW_XSP010F010_ID1, msk002MAX090F010.Name, XSP.XSP010F010.Enum_XSP010F010_Prd.Normal)
             ' The key CST_SHOW_XSP010F010_ID1 is what tells rcvData to fill the source field.
             nextForm(cliXSP010F010)
             msk002MAX090F010.Select()
@@ -117,7 +117,7 @@ Public Class MAX090F010
             Me.Cursor = Cursors.WaitCursor
 
             '使用状況チェック 
-            cliXSP010F010 = New XSP.XSP010F010(CST_SHOW_XSP010F010_ID2, msk006MAX090F010.Name, XSP.XSP010F010.Enum_XSP010F010_Prd.patientNo)
+            cliXSP010F010 = New XSP.XSP010F010(CST_SHOW_XSP010F010_ID2, msk006MAX090F010.Name, XSP.XSP010F010.Enum_XSP010F010_Prd.Normal)
             ' The key CST_SHOW_XSP010F010_ID2 tells rcvData to fill the target field.
             nextForm(cliXSP010F010)
             msk006MAX090F010.Select()
@@ -2620,9 +2620,9 @@ END_PROC:
                     ' field has focus.
                     Select Case True
                         Case Me.ActiveControl Is msk002MAX090F010
-                            cliXSP010F010 = New XSP.XSP010F010(CST_SHOW_XSP010F010_ID1, msk002MAX090F010.Name, XSP.XSP010F010.Enum_XSP010F010_Prd.patientNo)
+                            cliXSP010F010 = New XSP.XSP010F010(CST_SHOW_XSP010F010_ID1, msk002MAX090F010.Name, XSP.XSP010F010.Enum_XSP010F010_Prd.Normal)
                         Case Me.ActiveControl Is msk006MAX090F010
-                            cliXSP010F010 = New XSP.XSP010F010(CST_SHOW_XSP010F010_ID2, msk006MAX090F010.Name, XSP.XSP010F010.Enum_XSP010F010_Prd.patientNo)
+                            cliXSP010F010 = New XSP.XSP010F010(CST_SHOW_XSP010F010_ID2, msk006MAX090F010.Name, XSP.XSP010F010.Enum_XSP010F010_Prd.Normal)
                         Case Else
                     End Select
 

@@ -79,7 +79,7 @@ Public Class MAX100F010
             ' The connection is needed only for the query and is closed before the combos are
             ' bound.
             Using db As New XCM.clsDB(XCM.clsSysMst.ctlConfigData, False)
-                dt = cli.getCombo(db, XSP.clsComboCom.Enum_ComboType.ComboType_STAFF)
+                dt = cli.getCombo(db, XSP.clsComboCom.Enum_ComboType.STAFF)
             End Using
             ' Each combo gets its own copy. The source table is disposed in Finally. Two combos
             ' bound to one table in the same binding context would also share one current

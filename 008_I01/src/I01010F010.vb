@@ -506,6 +506,7 @@ Public Class I01010F010
                                     datPRINELIN_BASICINFO = clsPRINELIN010.datPATIENT.Copy
                                     btn001I01010F010.Text = datPRINELIN_BASICINFO.PATIENT_NO
                                     lbl002I01010F010.Text = datPRINELIN_BASICINFO.PATIENT_NM
+                                    pValuePkjid = datPRINELIN_BASICINFO.PATIENT_NO
                             End Select
 
                             ' Copies are stored because clsPRINELIN010 and clsPRINELIN010_FLG are disposed
@@ -548,6 +549,11 @@ Public Class I01010F010
                             fXSP070F010 = Nothing
                         End If
                 End Select
+
+                '選んだ患者の履歴を表示し直す
+                If blnEND Then
+                    repaint()
+                End If
 
                 ' The screen closes only after the lookup form has been disposed above.
                 If blnExe Then

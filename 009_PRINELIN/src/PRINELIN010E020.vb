@@ -366,7 +366,7 @@ Partial Public NotInheritable Class PRINELIN010E020
             '管理場所取得
             dtMngLct = cliMngItemLct.getAll_MngLct()
             '貸出目的
-            dtLendAim = cliLendAim.getAll_LendAim()
+            dtLendAim = cliLendAim.getLendAimList()
             'コンボマスタ取得
             dtLendCmb = cliLendCmb.getAll_LendCmb()
             ' 自院名の取得
@@ -522,7 +522,7 @@ Partial Public NotInheritable Class PRINELIN010E020
             '件数チェック
             If i > 10000L Then
                 ' The message only informs. All rows are still written and printed.
-                pFrm.showMsg("I0023", {10000L, 10001L, Nothing})
+                pFrm.showMsg("I0023", {CStr(10000L), CStr(10001L), Nothing})
             End If
 
             'Developer 20170907 end
@@ -890,23 +890,23 @@ Partial Public NotInheritable Class PRINELIN010E020
                                             ' calls override single columns with date or General.
                                             ' Moving this line after the others would turn those
                                             ' columns back to text.
-                                            SetFormat(cliExcel, xlRgParam, xlSheet, XSP.clsExcelFunc.Enum_PosX.ColA, XSP.clsExcelFunc.Enum_PosX.ColCC, i, "@")      '（テキスト）
-                                            SetFormat(cliExcel, xlRgParam, xlSheet, XSP.clsExcelFunc.Enum_PosX.ColY, XSP.clsExcelFunc.Enum_PosX.ColY, i, "yyyy/MM/dd") '(日付)
-                                            SetFormat(cliExcel, xlRgParam, xlSheet, XSP.clsExcelFunc.Enum_PosX.ColAB, XSP.clsExcelFunc.Enum_PosX.ColAB, i, "yyyy/MM/dd") '(日付)
-                                            SetFormat(cliExcel, xlRgParam, xlSheet, XSP.clsExcelFunc.Enum_PosX.ColAF, XSP.clsExcelFunc.Enum_PosX.ColAG, i, "yyyy/MM/dd") '(日付)
-                                            SetFormat(cliExcel, xlRgParam, xlSheet, XSP.clsExcelFunc.Enum_PosX.ColD, XSP.clsExcelFunc.Enum_PosX.ColD, i, "General") '(標準)
-                                            SetFormat(cliExcel, xlRgParam, xlSheet, XSP.clsExcelFunc.Enum_PosX.ColP, XSP.clsExcelFunc.Enum_PosX.ColP, i, "General") '(標準)
-                                            SetFormat(cliExcel, xlRgParam, xlSheet, XSP.clsExcelFunc.Enum_PosX.ColV, XSP.clsExcelFunc.Enum_PosX.ColV, i, "General") '(標準)
-                                            SetFormat(cliExcel, xlRgParam, xlSheet, XSP.clsExcelFunc.Enum_PosX.ColAE, XSP.clsExcelFunc.Enum_PosX.ColAE, i, "General") '(標準)
-                                            SetFormat(cliExcel, xlRgParam, xlSheet, XSP.clsExcelFunc.Enum_PosX.ColAJ, XSP.clsExcelFunc.Enum_PosX.ColAJ, i, "General") '(標準)
-                                            SetFormat(cliExcel, xlRgParam, xlSheet, XSP.clsExcelFunc.Enum_PosX.ColAN, XSP.clsExcelFunc.Enum_PosX.ColAN, i, "General") '(標準)
-                                            SetFormat(cliExcel, xlRgParam, xlSheet, XSP.clsExcelFunc.Enum_PosX.ColAR, XSP.clsExcelFunc.Enum_PosX.ColAS, i, "General") '(標準)
-                                            SetFormat(cliExcel, xlRgParam, xlSheet, XSP.clsExcelFunc.Enum_PosX.ColAZ, XSP.clsExcelFunc.Enum_PosX.ColAZ, i, "General") '(標準)
-                                            SetFormat(cliExcel, xlRgParam, xlSheet, XSP.clsExcelFunc.Enum_PosX.ColBF, XSP.clsExcelFunc.Enum_PosX.ColBF, i, "General") '(標準)
-                                            SetFormat(cliExcel, xlRgParam, xlSheet, XSP.clsExcelFunc.Enum_PosX.ColBP, XSP.clsExcelFunc.Enum_PosX.ColBP, i, "General") '(標準)
-                                            SetFormat(cliExcel, xlRgParam, xlSheet, XSP.clsExcelFunc.Enum_PosX.ColBT, XSP.clsExcelFunc.Enum_PosX.ColBT, i, "General") '(標準)
-                                            SetFormat(cliExcel, xlRgParam, xlSheet, XSP.clsExcelFunc.Enum_PosX.ColBX, XSP.clsExcelFunc.Enum_PosX.ColBX, i, "General") '(標準)
-                                            SetFormat(cliExcel, xlRgParam, xlSheet, XSP.clsExcelFunc.Enum_PosX.ColCB, XSP.clsExcelFunc.Enum_PosX.ColCB, i, "General") '(標準)
+                                            SetFormat(cliExcel, xlRgParam, xlSheet, XSP.clsExcelFunc.Enum_PosX.A, XSP.clsExcelFunc.Enum_PosX.CC, i, "@")      '（テキスト）
+                                            SetFormat(cliExcel, xlRgParam, xlSheet, XSP.clsExcelFunc.Enum_PosX.Y, XSP.clsExcelFunc.Enum_PosX.Y, i, "yyyy/MM/dd") '(日付)
+                                            SetFormat(cliExcel, xlRgParam, xlSheet, XSP.clsExcelFunc.Enum_PosX.AB, XSP.clsExcelFunc.Enum_PosX.AB, i, "yyyy/MM/dd") '(日付)
+                                            SetFormat(cliExcel, xlRgParam, xlSheet, XSP.clsExcelFunc.Enum_PosX.AF, XSP.clsExcelFunc.Enum_PosX.AG, i, "yyyy/MM/dd") '(日付)
+                                            SetFormat(cliExcel, xlRgParam, xlSheet, XSP.clsExcelFunc.Enum_PosX.D, XSP.clsExcelFunc.Enum_PosX.D, i, "General") '(標準)
+                                            SetFormat(cliExcel, xlRgParam, xlSheet, XSP.clsExcelFunc.Enum_PosX.P, XSP.clsExcelFunc.Enum_PosX.P, i, "General") '(標準)
+                                            SetFormat(cliExcel, xlRgParam, xlSheet, XSP.clsExcelFunc.Enum_PosX.V, XSP.clsExcelFunc.Enum_PosX.V, i, "General") '(標準)
+                                            SetFormat(cliExcel, xlRgParam, xlSheet, XSP.clsExcelFunc.Enum_PosX.AE, XSP.clsExcelFunc.Enum_PosX.AE, i, "General") '(標準)
+                                            SetFormat(cliExcel, xlRgParam, xlSheet, XSP.clsExcelFunc.Enum_PosX.AJ, XSP.clsExcelFunc.Enum_PosX.AJ, i, "General") '(標準)
+                                            SetFormat(cliExcel, xlRgParam, xlSheet, XSP.clsExcelFunc.Enum_PosX.AN, XSP.clsExcelFunc.Enum_PosX.AN, i, "General") '(標準)
+                                            SetFormat(cliExcel, xlRgParam, xlSheet, XSP.clsExcelFunc.Enum_PosX.AR, XSP.clsExcelFunc.Enum_PosX.AS, i, "General") '(標準)
+                                            SetFormat(cliExcel, xlRgParam, xlSheet, XSP.clsExcelFunc.Enum_PosX.AZ, XSP.clsExcelFunc.Enum_PosX.AZ, i, "General") '(標準)
+                                            SetFormat(cliExcel, xlRgParam, xlSheet, XSP.clsExcelFunc.Enum_PosX.BF, XSP.clsExcelFunc.Enum_PosX.BF, i, "General") '(標準)
+                                            SetFormat(cliExcel, xlRgParam, xlSheet, XSP.clsExcelFunc.Enum_PosX.BP, XSP.clsExcelFunc.Enum_PosX.BP, i, "General") '(標準)
+                                            SetFormat(cliExcel, xlRgParam, xlSheet, XSP.clsExcelFunc.Enum_PosX.BT, XSP.clsExcelFunc.Enum_PosX.BT, i, "General") '(標準)
+                                            SetFormat(cliExcel, xlRgParam, xlSheet, XSP.clsExcelFunc.Enum_PosX.BX, XSP.clsExcelFunc.Enum_PosX.BX, i, "General") '(標準)
+                                            SetFormat(cliExcel, xlRgParam, xlSheet, XSP.clsExcelFunc.Enum_PosX.CB, XSP.clsExcelFunc.Enum_PosX.CB, i, "General") '(標準)
 
                                             ' Writes columns 1 to 81 starting at row 2, so row 1
                                             ' of the data sheet is left untouched. With i = 3, the

@@ -227,7 +227,7 @@ Partial Public NotInheritable Class PRINELIN010E030
             tblStaff = cliXTMStaff.getALL_Staff()
             tblFree = cliLFI.getLendFreeItemOneRec()
             tblMngLct = cliMngItemLct.getAll_MngLct
-            tblAim = cliLendAim.getAll_LendAim()
+            tblAim = cliLendAim.getLendAimList()
             tblCmb = cliLendCmb.getAll_LendCmb
             dtlHspName = cliHspName.getHspName_OneRec_DataClass
 #End Region

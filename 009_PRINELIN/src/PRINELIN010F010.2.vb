@@ -117,11 +117,11 @@ Partial Public Class PRINELIN010F010
             ' without it.
             Using db As New XCM.clsDB(XCM.clsSysMst.ctlConfigData, False)
                 '泌尿器科医師コンボボックス(開始)
-                pdtDoctor = cliComboCom.getCombo(db, XSP.clsComboCom.Enum_ComboType.主治医)
+                pdtDoctor = cliComboCom.getCombo(db, XSP.clsComboCom.Enum_ComboType.Doctor)
 
                 '泌尿器科医師コンボボックス(終了)
                 '### 2011.01.10 変更 開始 #################################################################################
-                pdtStaff = cliComboCom.getCombo(db, XSP.clsComboCom.Enum_ComboType.スタッフ)
+                pdtStaff = cliComboCom.getCombo(db, XSP.clsComboCom.Enum_ComboType.STAFF)
                 'スタッフコンボボックス(終了)
                 '### 2011.01.10 変更 開始 #################################################################################
                 'フリー項目リストの取得
@@ -132,7 +132,7 @@ Partial Public Class PRINELIN010F010
                 ' cmb308).
                 pdtLendCmb3 = cliLendCmb.getLendCmbList(db, "XX", 3)
                 pdtLendCmb4 = cliLendCmb.getLendCmbList(db, "XX", 4)
-                pdtLendCmb = cliLendCmb.getLendCmbListAll(db)
+                pdtLendCmb = cliLendCmb.getAll_LendCmb(db)
                 pdtMngStatus = cliMngItemMngStatus.getMngItemMngStatusAllList(db)
 
                 'Div1項目
@@ -362,7 +362,7 @@ Partial Public Class PRINELIN010F010
 
             '配置状況を設定する  ↓
             '管理項目配置マスタ全件返却
-            pdtMngItemLct = cliMngItemLct.getMngItemLctList()
+            pdtMngItemLct = cliMngItemLct.getAll_MngLct()
             'コンボデータセット
             cmb109PRINELIN010F010.DataSource = pdtMngItemLct
             '貸出会計

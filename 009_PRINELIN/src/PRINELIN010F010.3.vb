@@ -345,7 +345,7 @@ Partial Public Class PRINELIN010F010
                                     isFirst = False
                                 End If
                                 strWork &= " AND MII.MNGITEM_CD = @MNGITEM_CD"
-                                strWork &= " AND MII.PATIENT_NO = @PATIENT_NO"
+                                ' (患者番号は上で条件にしているため重複させない) strWork &= " AND MII.PATIENT_NO = @PATIENT_NO"
                             End If
                         End If
 
@@ -378,6 +378,9 @@ Partial Public Class PRINELIN010F010
                         strWork &= Replace(cliPRINELIN010F020.setDetailSql(frmPRINELIN010F020, True, True, False), " AND", "", , 1)
                     End If
 
+                    '条件の無い WHERE・先頭の AND を整える
+                    strWork = strWork.Replace(" WHERE  AND ", " WHERE ")
+                    If strWork.EndsWith(" WHERE ") Then strWork = strWork.Substring(0, strWork.Length - " WHERE ".Length)
                     'ソート
                     strWork &= " ORDER BY MII.MNGITEM_CD, MII.SERIAL_NO DESC, MII.PATIENT_NO"
 
@@ -434,6 +437,9 @@ Partial Public Class PRINELIN010F010
                                 If Not String.IsNullOrEmpty(pdatLendBarcode.MngItem_Cd) Then
                                     .setParamDa("@MNGITEM_CD", 5)
                                     .setValDa("@MNGITEM_CD", pdatLendBarcode.MngItem_Cd)
+                                ElseIf chk402PRINELIN010F010.Checked Then
+                                    .setParamDa("@MNGITEM_CD", 5)
+                                    .setValDa("@MNGITEM_CD", Me.cmb403PRINELIN010F010.Text)
                                 End If
                                 If Not String.IsNullOrEmpty(pdatLendBarcode.Div1_Cd) Then
                                     .setParamDa("@DIV1_CD", 5)

@@ -64,7 +64,7 @@ Partial Public Class PRINELIN010F020
             ' These tables are loaded whatever the flags are, because the item-code handler
             ' filters keep locations, statuses and both category lists from them.
             Me.pdtDoctor = Me.cliXTMStaff.getDoctorList()
-            Me.pdtStaff = Me.cliXTMStaff.getStaffList()
+            Me.pdtStaff = Me.cliXTMStaff.getALL_Staff()
             Me.pdtMngStatus = Me.cliMngStatus.getMngItemMngStatusAllList()
             Me.pdtDiv1 = Me.cliDiv1.getDiv1ListAll()
             Me.pdtDiv2 = Me.cliDiv2.getDiv2ListAll()
@@ -97,7 +97,7 @@ Partial Public Class PRINELIN010F020
 
                 Me.cmb056PRINELIN010F020.DataSource = w_LendAimTable
 
-                Dim w_MngItemLctTable As DataTable = Me.cliLct.getMngItemLctList()
+                Dim w_MngItemLctTable As DataTable = Me.cliLct.getAll_MngLct()
 
                 Me.cmb059PRINELIN010F020.DataSource = w_MngItemLctTable
 
@@ -667,7 +667,7 @@ Partial Public Class PRINELIN010F020
                     Me, _
                     Me.cmb042PRINELIN010F020.Name, _
                     Me.lbl043PRINELIN010F020.Name, _
-                    XSP.clsStaff.Enum_DspMode.CST_INPUT, _
+                    XSP.clsStaff.Enum_DspMode.DSPMODE_SEARCH, _
                     Me.cmb042PRINELIN010F020.DoctorFlg)
 
         Catch ex As Exception

@@ -25,7 +25,7 @@ Partial Public Class PRINELIN010F020
 
             'Staff入力フォームを起動
             cliStaff.dspStaffForm(Me, cmb066PRINELIN010F020.Name, lbl067PRINELIN010F020.Name,
-                                  XSP.clsStaff.Enum_DspMode.Select, cmb066PRINELIN010F020.DoctorFlg)
+                                  XSP.clsStaff.Enum_DspMode.DSPMODE_SEARCH, cmb066PRINELIN010F020.DoctorFlg)
 
         Catch ex As Exception
             ' Click handlers report errors here, while the helper methods rethrow so their errors

@@ -96,7 +96,7 @@ Partial Public Class PRINELIN010F030
                 dtbDMng = Me.cliXTM_STAFF.getDoctorList()
 
                 'スタッフマスタより事務員一覧を取得
-                dtbStaff = Me.cliXTM_STAFF.getStaffList()
+                dtbStaff = Me.cliXTM_STAFF.getALL_Staff()
 
                 ' 管理状況コード取得
                 dtbMngStt = cliLTM_MNGITEMMNGSTATUS.getMngItemMngStatusList(Me.pValueMngcd)
@@ -349,7 +349,7 @@ Partial Public Class PRINELIN010F030
             'スピン処理(開始)
             Me.Cursor = Cursors.WaitCursor
             'スタッフフォームの表示
-            Me.cliStaff.dspStaffForm(Me, Me.cmb038PRINELIN010F030.Name, Me.lbl039PRINELIN010F030.Name, XSP.clsStaff.Enum_DspMode.ShortMode, Me.cmb038PRINELIN010F030.DoctorFlg)
+            Me.cliStaff.dspStaffForm(Me, Me.cmb038PRINELIN010F030.Name, Me.lbl039PRINELIN010F030.Name, XSP.clsStaff.Enum_DspMode.DSPMODE_SEARCH, Me.cmb038PRINELIN010F030.DoctorFlg)
         Catch ex As Exception
             Me.ErrorProc(ex, True)
         Finally
@@ -374,7 +374,7 @@ Partial Public Class PRINELIN010F030
             'スピン処理(開始)
             Me.Cursor = Cursors.WaitCursor
             'スタッフフォームの表示
-            Me.cliStaff.dspStaffForm(Me, Me.cmb042PRINELIN010F030.Name, Me.lbl043PRINELIN010F030.Name, XSP.clsStaff.Enum_DspMode.ShortMode, Me.cmb042PRINELIN010F030.DoctorFlg)
+            Me.cliStaff.dspStaffForm(Me, Me.cmb042PRINELIN010F030.Name, Me.lbl043PRINELIN010F030.Name, XSP.clsStaff.Enum_DspMode.DSPMODE_SEARCH, Me.cmb042PRINELIN010F030.DoctorFlg)
         Catch ex As Exception
             Me.ErrorProc(ex, True)
         Finally
@@ -399,7 +399,7 @@ Partial Public Class PRINELIN010F030
             'スピン処理(開始)
             Me.Cursor = Cursors.WaitCursor
             'スタッフフォームの表示
-            Me.cliStaff.dspStaffForm(Me, Me.cmb077PRINELIN010F030.Name, Me.lbl078PRINELIN010F030.Name, XSP.clsStaff.Enum_DspMode.ShortMode, Me.cmb077PRINELIN010F030.DoctorFlg)
+            Me.cliStaff.dspStaffForm(Me, Me.cmb077PRINELIN010F030.Name, Me.lbl078PRINELIN010F030.Name, XSP.clsStaff.Enum_DspMode.DSPMODE_SEARCH, Me.cmb077PRINELIN010F030.DoctorFlg)
         Catch ex As Exception
             Me.ErrorProc(ex, True)
         Finally
@@ -424,7 +424,7 @@ Partial Public Class PRINELIN010F030
             'スピン処理(開始)
             Me.Cursor = Cursors.WaitCursor
             'スタッフフォームの表示
-            Me.cliStaff.dspStaffForm(Me, Me.cmb081PRINELIN010F030.Name, Me.lbl082PRINELIN010F030.Name, XSP.clsStaff.Enum_DspMode.ShortMode, Me.cmb081PRINELIN010F030.DoctorFlg)
+            Me.cliStaff.dspStaffForm(Me, Me.cmb081PRINELIN010F030.Name, Me.lbl082PRINELIN010F030.Name, XSP.clsStaff.Enum_DspMode.DSPMODE_SEARCH, Me.cmb081PRINELIN010F030.DoctorFlg)
         Catch ex As Exception
             Me.ErrorProc(ex, True)
         Finally
@@ -454,7 +454,7 @@ Partial Public Class PRINELIN010F030
             fXSP070F010 = Nothing
             ' The patient number is taken from this button's caption, so the caption must hold the
             ' number when clicked. The form is kept in a field so FormClosing can dispose it.
-            fXSP070F010 = New XSP.XSP070F010(XSP.XSP000F030.Enum_XSP000F030_ExeMode.Read, Me.btn002PRINELIN010F030.Text, Nothing, False)
+            fXSP070F010 = New XSP.XSP070F010(XSP.XSP000F030.Enum_XSP000F030_ExeMode._2_SELECT, Me.btn002PRINELIN010F030.Text, Nothing, False)
             Me.nextForm(fXSP070F010)
         Catch ex As Exception
             Me.ErrorProc(ex, True)

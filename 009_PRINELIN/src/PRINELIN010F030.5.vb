@@ -189,7 +189,7 @@ Partial Public Class PRINELIN010F030
             fXSP030F010 = New XSP.XSP030F010( _
                             DirectCast(ActiveControl, XCM.BT_MultiComboBox).Name, _
                             DirectCast(ActiveControl, XCM.BT_MultiComboBox).LinkControl, _
-                            XSP.XSP030F010.Enum_ExeMode.StaffSearch, _
+                            XSP.XSP030F010.Enum_ExeMode.Dialog, _
                             DirectCast(ActiveControl, XCM.BT_MultiComboBox).DoctorFlg)
             nextForm(fXSP030F010)
 
@@ -534,7 +534,7 @@ Partial Public Class PRINELIN010F030
                     If Not .Value Is Nothing AndAlso TypeOf (.Value) Is XSP.clsXSP000F030 Then
                         ' Only a return in Shoukai mode hands a patient number back, with pExeFlg
                         ' set to "0".
-                        If DirectCast(.Value, XSP.clsXSP000F030).pExeMode = CStr(XSP.clsXSP000F030.Enum_ExeMode.Shoukai) Then
+                        If DirectCast(.Value, XSP.clsXSP000F030).pExeMode = CStr(XSP.clsXSP000F030.Enum_ExeMode.eUpdate) Then
                             oClsPRINELIN010 = New clsPRINELIN010
                             oClsPRINELIN010Flg = New clsPRINELIN010_FLG
                             oClsPRINELIN010.PATIENT_NO = DirectCast(.Value, XSP.clsXSP000F030).pPatientNo

@@ -11,9 +11,9 @@ Partial Public Class PRINELIN010F050
 
 #Region "ローカル定数"
     '''<summary>非表示項目（管理物）</summary>
-    Private ReadOnly NotSetClm_Mng As String() = {CST_CLM_DGV013_MNGITEM, "c02013PRINELIN010F050", CST_CLM_DGV013_KBN1, CST_CLM_DGV013_KBN2}
+    ' (PRINELIN010F050.2.vb で宣言済み) Private ReadOnly NotSetClm_Mng As String() = {CST_CLM_DGV013_MNGITEM, "c02013PRINELIN010F050", CST_CLM_DGV013_KBN1, CST_CLM_DGV013_KBN2}
     '''<summary>非表示項目（貸出）</summary>
-    Private ReadOnly NotSetClm_Lend As String() = {CST_CLM_DGV017_MNGITEM, "c02017PRINELIN010F050", CST_CLM_DGV017_KBN1, CST_CLM_DGV017_KBN2}
+    ' (PRINELIN010F050.2.vb で宣言済み) Private ReadOnly NotSetClm_Lend As String() = {CST_CLM_DGV017_MNGITEM, "c02017PRINELIN010F050", CST_CLM_DGV017_KBN1, CST_CLM_DGV017_KBN2}
 #End Region
 
 #Region "プロパティ変数"
@@ -22,7 +22,7 @@ Partial Public Class PRINELIN010F050
     '別画面
 
     'フォーム間情報保持
-    Private retStrExeFlg As Enum_FormReturn = Enum_FormReturn.NONE
+    ' (PRINELIN010F050.2.vb で宣言済み) Private retStrExeFlg As Enum_FormReturn = Enum_FormReturn.NONE
 #End Region
 
 #Region "List、テーブル"
@@ -233,7 +233,7 @@ Partial Public Class PRINELIN010F050
             Me.Cursor = Cursors.WaitCursor
             'XSP070F010を生成する
             fXSP070F010 = Nothing                    '初期化
-            fXSP070F010 = New XSP.XSP070F010(XSP.XSP000F030.Enum_XSP000F030_ExeMode.eExeJump, btn002PRINELIN010F050.Text, Nothing, False)
+            fXSP070F010 = New XSP.XSP070F010(XSP.XSP000F030.Enum_XSP000F030_ExeMode._2_SELECT, btn002PRINELIN010F050.Text, Nothing, False)
             'フォーム起動
             nextForm(fXSP070F010)
 
@@ -318,9 +318,9 @@ Partial Public Class PRINELIN010F050
                     ' The clicked column is the first key, registered with eNone.
                     ' VOLUMEKEY_PEARENT and then SERIAL_NO, both ascending, break ties, so
                     ' rows of one volume stay together in serial order.
-                    alSort.Add(New DictionaryEntry(dgv013PRINELIN010F050.Columns(e.ColumnIndex).DataPropertyName, XSP.clsGridSort.Enum_SortType.eNone))
-                    alSort.Add(New DictionaryEntry("VOLUMEKEY_PEARENT", XSP.clsGridSort.Enum_SortType.eASC))
-                    alSort.Add(New DictionaryEntry("SERIAL_NO", XSP.clsGridSort.Enum_SortType.eASC))
+                    alSort.Add(New DictionaryEntry(dgv013PRINELIN010F050.Columns(e.ColumnIndex).DataPropertyName, XSP.clsGridSort.Enum_SortType.NONE))
+                    alSort.Add(New DictionaryEntry("VOLUMEKEY_PEARENT", XSP.clsGridSort.Enum_SortType.ASC))
+                    alSort.Add(New DictionaryEntry("SERIAL_NO", XSP.clsGridSort.Enum_SortType.ASC))
                     cliGridSort.Add(dgv013PRINELIN010F050.Columns(e.ColumnIndex).Name, alSort)               'ソート対象の条件登録
                     cliGridSort.SortRow(dgv013PRINELIN010F050, dgv013PRINELIN010F050.Columns(e.ColumnIndex).Name, e.ColumnIndex)      'ソート
 
@@ -328,12 +328,12 @@ Partial Public Class PRINELIN010F050
 
                     cliGridSort.Clear()         '初期化
 
-                    alSort.Add(New DictionaryEntry(dgv017PRINELIN010F050.Columns(e.ColumnIndex).DataPropertyName, XSP.clsGridSort.Enum_SortType.eNone))
-                    alSort.Add(New DictionaryEntry("VOLUMEKEY_PEARENT", XSP.clsGridSort.Enum_SortType.eASC))
-                    alSort.Add(New DictionaryEntry("SERIAL_NO", XSP.clsGridSort.Enum_SortType.eASC))
+                    alSort.Add(New DictionaryEntry(dgv017PRINELIN010F050.Columns(e.ColumnIndex).DataPropertyName, XSP.clsGridSort.Enum_SortType.NONE))
+                    alSort.Add(New DictionaryEntry("VOLUMEKEY_PEARENT", XSP.clsGridSort.Enum_SortType.ASC))
+                    alSort.Add(New DictionaryEntry("SERIAL_NO", XSP.clsGridSort.Enum_SortType.ASC))
                     ' The lend grid adds a fourth tie-breaker: within one serial, rows with
                     ' the higher LENDSERIAL_NO come first.
-                    alSort.Add(New DictionaryEntry("LENDSERIAL_NO", XSP.clsGridSort.Enum_SortType.eDSC))
+                    alSort.Add(New DictionaryEntry("LENDSERIAL_NO", XSP.clsGridSort.Enum_SortType.DESC))
                     cliGridSort.Add(dgv017PRINELIN010F050.Columns(e.ColumnIndex).Name, alSort)               'ソート対象の条件登録
                     cliGridSort.SortRow(dgv017PRINELIN010F050, dgv017PRINELIN010F050.Columns(e.ColumnIndex).Name, e.ColumnIndex)      'ソート
 

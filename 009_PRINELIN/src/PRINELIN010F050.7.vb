@@ -249,7 +249,7 @@ Partial Public Class PRINELIN010F050
                     ' XSP070F010 returns a clsXSP000F030; pExeMode eClose means no patient was
                     ' chosen and nothing is merged.
                     If Not de.Value Is Nothing AndAlso TypeOf de.Value Is XSP.clsXSP000F030 Then
-                        If CType(de.Value, XSP.clsXSP000F030).pExeMode <> CStr(Enum_ExeMode.eClose) Then
+                        If CType(de.Value, XSP.clsXSP000F030).pExeMode <> CStr(clsXSP000F030.Enum_ExeMode.eClose) Then
                             Dim strMode As String
 
                             clsADDInfo = New clsPRINELIN010

@@ -103,7 +103,7 @@ Partial Public Class PRINELIN010F060
             Me.cmb045PRINELIN010F060.DataSource = dtblDoctor.Copy
             Me.cmb045PRINELIN010F060.setDropDownWidth()
             '業務担当者コンボ
-            dtblStaff = clsStaff.getStaffList()
+            dtblStaff = clsStaff.getALL_Staff()
             Me.cmb049PRINELIN010F060.DataSource = dtblStaff.Copy
             Me.cmb049PRINELIN010F060.setDropDownWidth()
             'ボタンの表示
@@ -332,7 +332,7 @@ Partial Public Class PRINELIN010F060
             fXSP070F010 = Nothing
             ' This opens patient information in reference mode for the patient number shown on the
             ' button.
-            fXSP070F010 = New XSP.XSP070F010(XSP.XSP000F030.Enum_XSP000F030_ExeMode.eReference, btn003PRINELIN010F060.Text, Nothing, False)
+            fXSP070F010 = New XSP.XSP070F010(XSP.XSP000F030.Enum_XSP000F030_ExeMode._2_SELECT, btn003PRINELIN010F060.Text, Nothing, False)
             nextForm(fXSP070F010)
         Catch ex As Exception
             Call ErrorProc(ex, True)
@@ -437,7 +437,7 @@ Partial Public Class PRINELIN010F060
         Try
             Me.Cursor = Cursors.WaitCursor
             ' cliStaff is created in Load, so this button depends on Load having completed.
-            cliStaff.dspStaffForm(Me, cmb045PRINELIN010F060.Name, lbl046PRINELIN010F060.Name, XSP.clsStaff.Enum_DspMode.eDtlPrinelinDoc, cmb045PRINELIN010F060.DoctorFlg)
+            cliStaff.dspStaffForm(Me, cmb045PRINELIN010F060.Name, lbl046PRINELIN010F060.Name, XSP.clsStaff.Enum_DspMode.DSPMODE_SEARCH, cmb045PRINELIN010F060.DoctorFlg)
 
         Catch ex As Exception
             Call ErrorProc(ex, True)
@@ -456,7 +456,7 @@ Partial Public Class PRINELIN010F060
             Me.Cursor = Cursors.WaitCursor
             ' The handler picker uses the same display mode as the doctor button, but it targets
             ' the handler combo and its label.
-            cliStaff.dspStaffForm(Me, cmb049PRINELIN010F060.Name, lbl050PRINELIN010F060.Name, XSP.clsStaff.Enum_DspMode.eDtlPrinelinDoc, cmb049PRINELIN010F060.DoctorFlg)
+            cliStaff.dspStaffForm(Me, cmb049PRINELIN010F060.Name, lbl050PRINELIN010F060.Name, XSP.clsStaff.Enum_DspMode.DSPMODE_SEARCH, cmb049PRINELIN010F060.DoctorFlg)
 
         Catch ex As Exception
             Call ErrorProc(ex, True)

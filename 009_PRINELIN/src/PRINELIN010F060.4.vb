@@ -183,7 +183,7 @@ Partial Public Class PRINELIN010F060
             wData = New clsPRINELIN010
             With db
                 'SQL作成
-                .setSQL(QUERY_SEL_LENDINFO_LOCK)
+                .setSQL(sqlPRINELIN010F060.sqlPRINELIN010F060_LendInfo_Lock)
                 'パラメータの設定
                 setSqlParam(db, Enum_SqlParamIndex.sqlSelLendInfo_Lock, pValueSerialNo)
                 ' The caller's db instance runs this query, so it uses the same connection and
@@ -253,7 +253,7 @@ Partial Public Class PRINELIN010F060
                 wBunsatu = getBunsatuGrpInKu()
 
                 'UPDATEロックするときは、SELECT文に ',ROWLOCK,UPDLOCK,NOWAIT を指定する
-                wSQL = QUERY_SEL_MNGITEMINFO_ByorekiNo_LOCK.Replace("#JYOUKEN#", wBunsatu)
+                wSQL = sqlPRINELIN010F060.sqlPRINELIN010F060_MngInfo_BunsatuGrp_Lock.Replace("#JYOUKEN#", wBunsatu)
                 ' db2 is assigned db, so the locking SELECT runs through the caller's instance and
                 ' any transaction it holds.
                 Dim db2 As clsDB
@@ -307,7 +307,7 @@ Partial Public Class PRINELIN010F060
             Else
                 '前回検索したキー値に該当するレコードが存在することのチェック
                 '更新・削除処理用：UPDロック専用のSELECT文を発行する
-                wSQL = QUERY_SEL_MNGITEMINFO_LOCK
+                wSQL = sqlPRINELIN010F060.sqlPRINELIN010F060_MngInfo_Lock
                 Dim db2 As clsDB
 
                 db2 = db

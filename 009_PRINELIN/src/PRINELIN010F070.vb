@@ -336,7 +336,7 @@ Partial Public Class PRINELIN010F070
             Me.Cursor = Cursors.WaitCursor
             Me.fXSP070F010 = Nothing
             ' The patient number shown on the button is the key for the patient screen.
-            Me.fXSP070F010 = New XSP.XSP070F010(XSP000F030.Enum_XSP000F030_ExeMode.eShow, Me.btn001PRINELIN010F070.Text, Nothing, False)
+            Me.fXSP070F010 = New XSP.XSP070F010(XSP000F030.Enum_XSP000F030_ExeMode._2_SELECT, Me.btn001PRINELIN010F070.Text, Nothing, False)
             Me.nextForm(Me.fXSP070F010)
         Catch ex As Exception
             Me.ErrorProc(ex, True)
@@ -796,16 +796,16 @@ Partial Public Class PRINELIN010F070
                     End If
                     'データ返却されている場合
                     If Not de.Value Is Nothing AndAlso TypeOf (de.Value) Is clsXSP000F030 Then
-                        If CType(de.Value, clsXSP000F030).pExeMode <> CStr(Enum_DifferentExeType.eInsert) Then
+                        If CType(de.Value, clsXSP000F030).pExeMode <> CStr(Enum_ExeMode.eClose) Then
                             cntPRINELIN010 = New clsPRINELIN010
                             retFlg = New clsPRINELIN010_FLG
 
                             cntPRINELIN010.PATIENT_NO = CType(de.Value, clsXSP000F030).pPatientNo
                             Dim ExeMode As String = CType(de.Value, clsXSP000F030).pExeMode
-                            If ExeMode = CStr(Enum_DifferentExeType.eDelete) Then
+                            If ExeMode = CStr(Enum_ExeMode.eDelete) Then
                                 retFlg.pExeFlg = CStr(Enum_FormReturn.CANCEL)
                                 cancelflg = True
-                            ElseIf ExeMode = CStr(Enum_DifferentExeType.eUpdate) Then
+                            ElseIf ExeMode = CStr(Enum_ExeMode.eUpdate) Then
                                 patientflg = True
                                 retFlg.pExeFlg = CStr(Enum_FormReturn.CLOSE)
 

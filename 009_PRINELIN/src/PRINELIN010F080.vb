@@ -301,7 +301,7 @@ Public Class PRINELIN010F080
             fXSP070F010 = Nothing
             ' Opens the patient screen in reference mode for the number shown on the button. The
             ' result comes back through rcvData, which disposes the instance kept in fXSP070F010.
-            fXSP070F010 = New XSP.XSP070F010(XSP.XSP000F030.Enum_XSP000F030_ExeMode.eReference, btn002PRINELIN010F080.Text, Nothing, False)
+            fXSP070F010 = New XSP.XSP070F010(XSP.XSP000F030.Enum_XSP000F030_ExeMode._2_SELECT, btn002PRINELIN010F080.Text, Nothing, False)
             Call nextForm(fXSP070F010)
 
         Catch ex As Exception

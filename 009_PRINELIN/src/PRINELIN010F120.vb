@@ -652,36 +652,36 @@ Public Class PRINELIN010F120
             arysort = New ArrayList
             ' Each key must equal a column's DataPropertyName, because the header click passes
             ' that name to SortRow. SORT1 and SORT2 follow as tie-breakers.
-            arysort.Add(New DictionaryEntry("SLIP_CD", XSP.clsGridSort.Enum_SortType.eSort_ASC)) '伝票CD順
-            arysort.Add(New DictionaryEntry("SORT1", XSP.clsGridSort.Enum_SortType.eSort_ASC)) '予備予約順
-            arysort.Add(New DictionaryEntry("SORT2", XSP.clsGridSort.Enum_SortType.eSort_ASC)) '予定日順
+            arysort.Add(New DictionaryEntry("SLIP_CD", XSP.clsGridSort.Enum_SortType.ASC)) '伝票CD順
+            arysort.Add(New DictionaryEntry("SORT1", XSP.clsGridSort.Enum_SortType.ASC)) '予備予約順
+            arysort.Add(New DictionaryEntry("SORT2", XSP.clsGridSort.Enum_SortType.ASC)) '予定日順
             m_cliGridSort.Add("SLIP_CD", arysort)
             arysort = New ArrayList
-            arysort.Add(New DictionaryEntry("SORT2", XSP.clsGridSort.Enum_SortType.eSort_ASC)) '予定日順
-            arysort.Add(New DictionaryEntry("SORT1", XSP.clsGridSort.Enum_SortType.eSort_ASC)) '予備予約順
+            arysort.Add(New DictionaryEntry("SORT2", XSP.clsGridSort.Enum_SortType.ASC)) '予定日順
+            arysort.Add(New DictionaryEntry("SORT1", XSP.clsGridSort.Enum_SortType.ASC)) '予備予約順
             m_cliGridSort.Add("SORT2", arysort)
             arysort = New ArrayList
-            arysort.Add(New DictionaryEntry("LCT_NM", XSP.clsGridSort.Enum_SortType.eSort_ASC)) '部門場所名称順
-            arysort.Add(New DictionaryEntry("SORT1", XSP.clsGridSort.Enum_SortType.eSort_ASC)) '予備予約順
-            arysort.Add(New DictionaryEntry("SORT2", XSP.clsGridSort.Enum_SortType.eSort_ASC)) '予定日順
+            arysort.Add(New DictionaryEntry("LCT_NM", XSP.clsGridSort.Enum_SortType.ASC)) '部門場所名称順
+            arysort.Add(New DictionaryEntry("SORT1", XSP.clsGridSort.Enum_SortType.ASC)) '予備予約順
+            arysort.Add(New DictionaryEntry("SORT2", XSP.clsGridSort.Enum_SortType.ASC)) '予定日順
             m_cliGridSort.Add("LCT_NM", arysort)
             arysort = New ArrayList
-            arysort.Add(New DictionaryEntry("MEISAICNT", XSP.clsGridSort.Enum_SortType.eSort_ASC)) '明細数順
-            arysort.Add(New DictionaryEntry("SORT1", XSP.clsGridSort.Enum_SortType.eSort_ASC)) '予備予約順
-            arysort.Add(New DictionaryEntry("SORT2", XSP.clsGridSort.Enum_SortType.eSort_ASC)) '予定日順
+            arysort.Add(New DictionaryEntry("MEISAICNT", XSP.clsGridSort.Enum_SortType.ASC)) '明細数順
+            arysort.Add(New DictionaryEntry("SORT1", XSP.clsGridSort.Enum_SortType.ASC)) '予備予約順
+            arysort.Add(New DictionaryEntry("SORT2", XSP.clsGridSort.Enum_SortType.ASC)) '予定日順
             m_cliGridSort.Add("MEISAICNT", arysort)
             arysort = New ArrayList
-            arysort.Add(New DictionaryEntry("RESULT_DT", XSP.clsGridSort.Enum_SortType.eSort_ASC)) '処理日順
-            arysort.Add(New DictionaryEntry("SORT1", XSP.clsGridSort.Enum_SortType.eSort_ASC)) '予備予約順
-            arysort.Add(New DictionaryEntry("SORT2", XSP.clsGridSort.Enum_SortType.eSort_ASC)) '予定日順
+            arysort.Add(New DictionaryEntry("RESULT_DT", XSP.clsGridSort.Enum_SortType.ASC)) '処理日順
+            arysort.Add(New DictionaryEntry("SORT1", XSP.clsGridSort.Enum_SortType.ASC)) '予備予約順
+            arysort.Add(New DictionaryEntry("SORT2", XSP.clsGridSort.Enum_SortType.ASC)) '予定日順
             m_cliGridSort.Add("RESULT_DT", arysort)
             arysort = New ArrayList
             ' The staff name column sorts by the staff display order and then the staff code, not
             ' by the name text.
-            arysort.Add(New DictionaryEntry("RESULTUSER_DSPORDER", XSP.clsGridSort.Enum_SortType.eSort_ASC)) '職員表示順順
-            arysort.Add(New DictionaryEntry("RESULTUSER_CD", XSP.clsGridSort.Enum_SortType.eSort_ASC)) '職員コード順
-            arysort.Add(New DictionaryEntry("SORT1", XSP.clsGridSort.Enum_SortType.eSort_ASC)) '予備予約順
-            arysort.Add(New DictionaryEntry("SORT2", XSP.clsGridSort.Enum_SortType.eSort_ASC)) '予定日順
+            arysort.Add(New DictionaryEntry("RESULTUSER_DSPORDER", XSP.clsGridSort.Enum_SortType.ASC)) '職員表示順順
+            arysort.Add(New DictionaryEntry("RESULTUSER_CD", XSP.clsGridSort.Enum_SortType.ASC)) '職員コード順
+            arysort.Add(New DictionaryEntry("SORT1", XSP.clsGridSort.Enum_SortType.ASC)) '予備予約順
+            arysort.Add(New DictionaryEntry("SORT2", XSP.clsGridSort.Enum_SortType.ASC)) '予定日順
             m_cliGridSort.Add("RESULTUSER_NAME", arysort)
         Catch ex As Exception
             Throw

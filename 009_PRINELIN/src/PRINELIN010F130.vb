@@ -327,20 +327,20 @@ Partial Public Class PRINELIN010F130
                     Me.cliGridSort.Clear()
 
                     '主ソートキー　クリックヘッダー
-                    ArTyp.Add(New DictionaryEntry(CStr(Me.dgv008PRINELIN010F130.Columns(e.ColumnIndex).DataPropertyName), XSP.clsGridSort.Enum_SortType.STRING_T))
+                    ArTyp.Add(New DictionaryEntry(CStr(Me.dgv008PRINELIN010F130.Columns(e.ColumnIndex).DataPropertyName), XSP.clsGridSort.Enum_SortType.NONE))
                     '副ソートキー
                     '表示順
-                    ArTyp.Add(New DictionaryEntry("MNG_DSPORDER", XSP.clsGridSort.Enum_SortType.STRING_F))
+                    ArTyp.Add(New DictionaryEntry("MNG_DSPORDER", XSP.clsGridSort.Enum_SortType.ASC))
                     If (Me.dgv008PRINELIN010F130.Columns(e.ColumnIndex).DataPropertyName <> "BYOREKI_NO") Then
                         '物番号
-                        ArTyp.Add(New DictionaryEntry("BYOREKI_NO", XSP.clsGridSort.Enum_SortType.STRING_F))
+                        ArTyp.Add(New DictionaryEntry("BYOREKI_NO", XSP.clsGridSort.Enum_SortType.ASC))
                     End If
                     If (Me.dgv008PRINELIN010F130.Columns(e.ColumnIndex).DataPropertyName <> "PATIENT_NO") Then
                         '患者番号
-                        ArTyp.Add(New DictionaryEntry("PATIENT_NO", XSP.clsGridSort.Enum_SortType.STRING_F))
+                        ArTyp.Add(New DictionaryEntry("PATIENT_NO", XSP.clsGridSort.Enum_SortType.ASC))
                     End If
                     '枝番
-                    ArTyp.Add(New DictionaryEntry("SERIAL_NO", XSP.clsGridSort.Enum_SortType.INT))
+                    ArTyp.Add(New DictionaryEntry("SERIAL_NO", XSP.clsGridSort.Enum_SortType.ASC))
 
                     Call Me.cliGridSort.Add(Me.dgv008PRINELIN010F130.Columns(e.ColumnIndex).Name, ArTyp)
                     Call Me.cliGridSort.SortRow(Me.dgv008PRINELIN010F130, Me.dgv008PRINELIN010F130.Columns(e.ColumnIndex).Name, e.ColumnIndex)
@@ -540,7 +540,7 @@ Partial Public Class PRINELIN010F130
         Try
 
             '***管理物情報取得（DB）***
-            dt_LTM_MNGITEM = cliPRINELIN_MNGITEM.getMngItemList(True)
+            dt_LTM_MNGITEM = cliPRINELIN_MNGITEM.getMngItemList()
 
             '取得チェック
             If Not (dt_LTM_MNGITEM Is Nothing) Then
@@ -579,7 +579,7 @@ Partial Public Class PRINELIN010F130
                 If (arrDataRow.Length = 0) Then
                     dgv008PRINELIN010F130.Columns(Me.c18008PRINELIN010F130.Name).Visible = False
                 End If
-                arrDataRow = dt_LTM_MNGITEM.Select("DOCTORDSP_FLG = " & (XCM.clsLTM_MNGITEM.Enum_FLG.OFF))
+                arrDataRow = dt_LTM_MNGITEM.Select("DOCTORDSP_FLG = " & (XSP.clsLTM_MNGITEM.Enum_FLG.OFF))
                 If (arrDataRow.Length = 0) Then
                     dgv008PRINELIN010F130.Columns(Me.c08008PRINELIN010F130.Name).Visible = False
                 End If

@@ -286,12 +286,12 @@ Public Class PRINELIN010F140
             ' Sorting uses only the clicked column. Clear drops any earlier sort, and the second
             ' key keeps equal rows in a stable order: admission number for the admission grid,
             ' CH_NO for the department grid.
-            sortList.Add(New DictionaryEntry(DirectCast(sender, DataGridView).Columns(e.ColumnIndex).DataPropertyName, XSP.clsGridSort.Enum_SortType.NORMAL))
+            sortList.Add(New DictionaryEntry(DirectCast(sender, DataGridView).Columns(e.ColumnIndex).DataPropertyName, XSP.clsGridSort.Enum_SortType.NONE))
 
             If DirectCast(sender, DataGridView).Name = dgv002PRINELIN010F140.Name Then
-                sortList.Add(New DictionaryEntry("HSP_HISTORY_NO", XSP.clsGridSort.Enum_SortType.NUMBER))
+                sortList.Add(New DictionaryEntry("HSP_HISTORY_NO", XSP.clsGridSort.Enum_SortType.ASC))
             Else
-                sortList.Add(New DictionaryEntry("CH_NO", XSP.clsGridSort.Enum_SortType.DATETIME))
+                sortList.Add(New DictionaryEntry("CH_NO", XSP.clsGridSort.Enum_SortType.ASC))
             End If
 
             m_cliGridSort.Add(DirectCast(sender, DataGridView).Columns(e.ColumnIndex).Name, sortList)

@@ -725,7 +725,7 @@ Public NotInheritable Class PRINELIN010R020
             ' separately.
             datDB = cliLFI.getLendFreeItemOneRec
             dbMngItemLct = cliMngItemLct.getAll_MngLct
-            dbLendAim = cliLendAim.getAll_LendAim
+            dbLendAim = cliLendAim.getLendAimList
             dbLendCmb = cliLendCmb.getAll_LendCmb
 
             'タイトル

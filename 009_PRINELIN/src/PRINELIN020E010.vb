@@ -347,13 +347,13 @@ Public NotInheritable Class PRINELIN020E010
                         ' SetIndex compares each key only with the previous row's key.
                         Select Case eTokusaki
 
-                            Case PRINELIN020F010.Enum_Tokusaki.eDoc_Nm
+                            Case PRINELIN020F010.Enum_Tokusaki.eBor_Div
                                 Call SetIndex(strSTDDIV1_CD, strSTDDIV2_CD, strSTDLCT_CD, intIndex, .Item("STAFFDIV_CD").ToString, Nothing, Nothing, arr, blnFirst)
                             Case PRINELIN020F010.Enum_Tokusaki.eBor_Nm
                                 Call SetIndex(strSTDDIV1_CD, strSTDDIV2_CD, strSTDLCT_CD, intIndex, .Item("BORROWER_NM").ToString, .Item("BORROWER_CD").ToString, .Item("STAFFDIV_CD").ToString, arr, blnFirst)
                             Case PRINELIN020F010.Enum_Tokusaki.eLct
                                 Call SetIndex(strSTDDIV1_CD, strSTDDIV2_CD, strSTDLCT_CD, intIndex, .Item("LCT_CD").ToString, Nothing, Nothing, arr, blnFirst)
-                            Case PRINELIN020F010.Enum_Tokusaki.eReg
+                            Case PRINELIN020F010.Enum_Tokusaki.eNone
                                 Call SetIndex(strSTDDIV1_CD, strSTDDIV2_CD, strSTDLCT_CD, intIndex, Nothing, Nothing, Nothing, arr, blnFirst)
 
                         End Select
@@ -504,7 +504,7 @@ Public NotInheritable Class PRINELIN020E010
                                         ' In eDoc_Nm and eBor_Nm modes the group heading is
                                         ' the borrower's staff division name.
                                         Select Case eTokusaki
-                                            Case PRINELIN020F010.Enum_Tokusaki.eDoc_Nm
+                                            Case PRINELIN020F010.Enum_Tokusaki.eBor_Div
                                                 arrOut2(intIndex, 0) = dr(0)(arrHead2(wCnt)).ToString
                                             Case PRINELIN020F010.Enum_Tokusaki.eBor_Nm
                                                 arrOut2(intIndex, 0) = dr(0)(arrHead2(wCnt)).ToString

@@ -325,7 +325,7 @@ Partial Public Class PRINELIN020F010
             al = setGridSortCriteriaURGED()
             al.Add(New DictionaryEntry("MNGITEM_CD", Enum_SortType.ASC))
             al.Add(New DictionaryEntry("PATIENT_NO", Enum_SortType.ASC))
-            al.Add(New DictionaryEntry("SERIAL_NO", Enum_SortType.DSC))
+            al.Add(New DictionaryEntry("SERIAL_NO", Enum_SortType.DESC))
             cliGridSort.Add("MNGITEM_RNM", al)
 
             'コード項目
@@ -448,7 +448,7 @@ Partial Public Class PRINELIN020F010
         Try
             ar.Add(New DictionaryEntry("PATIENT_NO", Enum_SortType.ASC))
             ar.Add(New DictionaryEntry("MNGITEM_CD", Enum_SortType.ASC))
-            ar.Add(New DictionaryEntry("SERIAL_NO", Enum_SortType.DSC))
+            ar.Add(New DictionaryEntry("SERIAL_NO", Enum_SortType.DESC))
 
             Return ar
         Catch ex As Exception

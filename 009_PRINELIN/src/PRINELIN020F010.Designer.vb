@@ -101,42 +101,42 @@ Partial Class PRINELIN020F010
     Private cliCom As XSP.clsCom
     Private cliMngItem As XSP.clsLTM_MNGITEM
     Private cliMngItemMngStatus As XSP.clsLTM_MNGITEMMNGSTATUS
-    Private cliPRINELIN010F020 As clsPRINELIN010F020
+    ' (PRINELIN020F010.vb で宣言済み) Private cliPRINELIN010F020 As clsPRINELIN010F020
     Private cliBmp As XCM.clsBmp
-    Private frmPRINELIN010F020 As PRINELIN010F020
-    Private pMngItmNone As Boolean
+    ' (PRINELIN020F010.vb で宣言済み) Private frmPRINELIN010F020 As PRINELIN010F020
+    ' (PRINELIN020F010.vb で宣言済み) Private pMngItmNone As Boolean
     Private pdtSelData As System.Data.DataTable
     Private pdtMngItem As System.Data.DataTable
     Private pdtMngStatus As System.Data.DataTable
-    Private LastValueCtl As String()
-    Private ReadOnly SortBefore As String()
-    Private ReadOnly SortAfter As String()
-    Private csSelected As System.Windows.Forms.DataGridViewCellStyle()
+    ' (PRINELIN020F010.vb で宣言済み) Private LastValueCtl As String()
+    ' (PRINELIN020F010.vb で宣言済み) Private ReadOnly SortBefore As String()
+    ' (PRINELIN020F010.vb で宣言済み) Private ReadOnly SortAfter As String()
+    ' (PRINELIN020F010.vb で宣言済み) Private csSelected As System.Windows.Forms.DataGridViewCellStyle()
     Private csMngStatusIndex As System.Collections.ArrayList
     Private csMngStatus As System.Collections.ArrayList
     Private csRowIndex As System.Collections.ArrayList
     Private csRowEnabled As System.Collections.ArrayList
     Private csRowDisabled As System.Collections.ArrayList
     Private datHenkyakuUpd As datPRINELIN020F010_HenkyakuUpd
-    Private piSearch_No As Integer
-    Private pbByoreki_No As Boolean
-    Private pbDiv1 As Boolean
-    Private pbDiv2 As Boolean
-    Private pbDate1 As Boolean
-    Private pbDate2 As Boolean
-    Private DisplayChangeCtl As String()
-    Private pbExclusive As Boolean
-    Private pbLoadLastValue As Boolean
-    Private CR_DEFAULTFORECOLOR As System.Drawing.Color
-    Private CR_DISABLEFORECOLOR As System.Drawing.Color
-    Private CR_CHKDISABLEDFORECOLOR As Object
-    Private CR_DEFAULTBACKCOLOR As System.Drawing.Color
-    Private CR_UPDATEDBACKCOLOR As System.Drawing.Color
-    Private CR_UPDATEERRORBACKCOLOR As System.Drawing.Color
-    Private CR_TRANSPARENTBACKCOLOR As System.Drawing.Color
-    Private DT_MINDATE As String
-    Private DT_MAXDATE As String
-    Private DT_EMPTYDATE As String
+    ' (PRINELIN020F010.vb で宣言済み) Private piSearch_No As Integer
+    ' (PRINELIN020F010.vb で宣言済み) Private pbByoreki_No As Boolean
+    ' (PRINELIN020F010.vb で宣言済み) Private pbDiv1 As Boolean
+    ' (PRINELIN020F010.vb で宣言済み) Private pbDiv2 As Boolean
+    ' (PRINELIN020F010.vb で宣言済み) Private pbDate1 As Boolean
+    ' (PRINELIN020F010.vb で宣言済み) Private pbDate2 As Boolean
+    ' (PRINELIN020F010.vb で宣言済み) Private DisplayChangeCtl As String()
+    ' (PRINELIN020F010.vb で宣言済み) Private pbExclusive As Boolean
+    ' (PRINELIN020F010.vb で宣言済み) Private pbLoadLastValue As Boolean
+    ' (PRINELIN020F010.vb で宣言済み) Private CR_DEFAULTFORECOLOR As System.Drawing.Color
+    ' (PRINELIN020F010.vb で宣言済み) Private CR_DISABLEFORECOLOR As System.Drawing.Color
+    ' (PRINELIN020F010.vb で宣言済み) Private CR_CHKDISABLEDFORECOLOR As Object
+    ' (PRINELIN020F010.vb で宣言済み) Private CR_DEFAULTBACKCOLOR As System.Drawing.Color
+    ' (PRINELIN020F010.vb で宣言済み) Private CR_UPDATEDBACKCOLOR As System.Drawing.Color
+    ' (PRINELIN020F010.vb で宣言済み) Private CR_UPDATEERRORBACKCOLOR As System.Drawing.Color
+    ' (PRINELIN020F010.vb で宣言済み) Private CR_TRANSPARENTBACKCOLOR As System.Drawing.Color
+    ' (PRINELIN020F010.vb で宣言済み) Private DT_MINDATE As String
+    ' (PRINELIN020F010.vb で宣言済み) Private DT_MAXDATE As String
+    ' (PRINELIN020F010.vb で宣言済み) Private DT_EMPTYDATE As String
 
     Private Const DIV1_TEXT As String = "区分１"
     Private Const DIV2_TEXT As String = "区分２"

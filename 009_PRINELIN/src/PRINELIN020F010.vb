@@ -4,28 +4,28 @@ Imports System.Data.SqlClient
 Partial Public Class PRINELIN020F010
     Inherits PRINELIN000F010
 
-    Friend WithEvents rdo016PRINELIN020F010 As System.Windows.Forms.RadioButton
-    Friend WithEvents c01035PRINELIN020F010 As System.Windows.Forms.DataGridViewCheckBoxColumn
-    Friend WithEvents c02035PRINELIN020F010 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents c05035PRINELIN020F010 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents c06035PRINELIN020F010 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents c20035PRINELIN020F010 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents c21035PRINELIN020F010 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents c03035PRINELIN020F010 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents c04035PRINELIN020F010 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents c22035PRINELIN020F010 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents c07035PRINELIN020F010 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents c08035PRINELIN020F010 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents c09035PRINELIN020F010 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents c10035PRINELIN020F010 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents c11035PRINELIN020F010 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents c12035PRINELIN020F010 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents c13035PRINELIN020F010 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents c14035PRINELIN020F010 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents c15035PRINELIN020F010 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents c17035PRINELIN020F010 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents c18035PRINELIN020F010 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents c19035PRINELIN020F010 As System.Windows.Forms.DataGridViewTextBoxColumn
+    ' (Designer で宣言済み) Friend WithEvents rdo016PRINELIN020F010 As System.Windows.Forms.RadioButton
+    ' (Designer で宣言済み) Friend WithEvents c01035PRINELIN020F010 As System.Windows.Forms.DataGridViewCheckBoxColumn
+    ' (Designer で宣言済み) Friend WithEvents c02035PRINELIN020F010 As System.Windows.Forms.DataGridViewTextBoxColumn
+    ' (Designer で宣言済み) Friend WithEvents c05035PRINELIN020F010 As System.Windows.Forms.DataGridViewTextBoxColumn
+    ' (Designer で宣言済み) Friend WithEvents c06035PRINELIN020F010 As System.Windows.Forms.DataGridViewTextBoxColumn
+    ' (Designer で宣言済み) Friend WithEvents c20035PRINELIN020F010 As System.Windows.Forms.DataGridViewTextBoxColumn
+    ' (Designer で宣言済み) Friend WithEvents c21035PRINELIN020F010 As System.Windows.Forms.DataGridViewTextBoxColumn
+    ' (Designer で宣言済み) Friend WithEvents c03035PRINELIN020F010 As System.Windows.Forms.DataGridViewTextBoxColumn
+    ' (Designer で宣言済み) Friend WithEvents c04035PRINELIN020F010 As System.Windows.Forms.DataGridViewTextBoxColumn
+    ' (Designer で宣言済み) Friend WithEvents c22035PRINELIN020F010 As System.Windows.Forms.DataGridViewTextBoxColumn
+    ' (Designer で宣言済み) Friend WithEvents c07035PRINELIN020F010 As System.Windows.Forms.DataGridViewTextBoxColumn
+    ' (Designer で宣言済み) Friend WithEvents c08035PRINELIN020F010 As System.Windows.Forms.DataGridViewTextBoxColumn
+    ' (Designer で宣言済み) Friend WithEvents c09035PRINELIN020F010 As System.Windows.Forms.DataGridViewTextBoxColumn
+    ' (Designer で宣言済み) Friend WithEvents c10035PRINELIN020F010 As System.Windows.Forms.DataGridViewTextBoxColumn
+    ' (Designer で宣言済み) Friend WithEvents c11035PRINELIN020F010 As System.Windows.Forms.DataGridViewTextBoxColumn
+    ' (Designer で宣言済み) Friend WithEvents c12035PRINELIN020F010 As System.Windows.Forms.DataGridViewTextBoxColumn
+    ' (Designer で宣言済み) Friend WithEvents c13035PRINELIN020F010 As System.Windows.Forms.DataGridViewTextBoxColumn
+    ' (Designer で宣言済み) Friend WithEvents c14035PRINELIN020F010 As System.Windows.Forms.DataGridViewTextBoxColumn
+    ' (Designer で宣言済み) Friend WithEvents c15035PRINELIN020F010 As System.Windows.Forms.DataGridViewTextBoxColumn
+    ' (Designer で宣言済み) Friend WithEvents c17035PRINELIN020F010 As System.Windows.Forms.DataGridViewTextBoxColumn
+    ' (Designer で宣言済み) Friend WithEvents c18035PRINELIN020F010 As System.Windows.Forms.DataGridViewTextBoxColumn
+    ' (Designer で宣言済み) Friend WithEvents c19035PRINELIN020F010 As System.Windows.Forms.DataGridViewTextBoxColumn
 
 #Region " 定数定義 "
 
@@ -74,7 +74,7 @@ Partial Public Class PRINELIN020F010
     Dim csSelected(2) As DataGridViewCellStyle
 
     '変数
-    Dim datHenkyakuUpd As DateTime = Nothing                'オープン時返却予定日
+    ' (Designer で宣言済み) Dim datHenkyakuUpd As DateTime = Nothing                'オープン時返却予定日
 #If DEBUG Then
     Dim piSearch_No As Integer = 0                             '受付No
 #Else

@@ -1039,7 +1039,7 @@ Public NotInheritable Class PRINELIN020R010
                                     ' lending location. Any other value leaves the key null.
                                     Case "@GROOPKEY1"
                                         Select Case eTokusaki
-                                            Case PRINELIN020F010.Enum_Tokusaki.eSeq
+                                            Case PRINELIN020F010.Enum_Tokusaki.eBor_Div
                                                 ' Display orders are zero-padded to 10 characters so
                                                 ' that text sorting follows numeric order. For
                                                 ' example, order 7 with code "A1" gives
@@ -1051,7 +1051,7 @@ Public NotInheritable Class PRINELIN020R010
                                                 & daRow_Lend(0).Item("ST_BOR_STAFFDIV_CD").ToString)
                                             Case PRINELIN020F010.Enum_Tokusaki.eBor_Nm
                                                 .setVal(strParm_Mnginfo(i), daRow_Lend(0).Item("BORROWER_NM").ToString)
-                                            Case PRINELIN020F010.Enum_Tokusaki.eLct_Cd
+                                            Case PRINELIN020F010.Enum_Tokusaki.eLct
                                                 .setVal(strParm_Mnginfo(i), daRow_Lend(0).Item("LCT_DSPORDER").ToString.PadLeft(10, "0"c) _
                                                 & daRow_Lend(0).Item("LCT_CD").ToString)
                                             Case Else
@@ -1084,11 +1084,11 @@ Public NotInheritable Class PRINELIN020R010
                                         blnWorkGet = DestinationPut
                                         If blnWorkGet = True Then
                                             Select Case eTokusaki
-                                                Case PRINELIN020F010.Enum_Tokusaki.eSeq
+                                                Case PRINELIN020F010.Enum_Tokusaki.eBor_Div
                                                     .setVal(strParm_Mnginfo(i), daRow_Lend(0).Item("STD_BOR_STAFFDIV_NM").ToString)
                                                 Case PRINELIN020F010.Enum_Tokusaki.eBor_Nm
                                                     .setVal(strParm_Mnginfo(i), daRow_Lend(0).Item("STD_BOR_STAFFDIV_NM").ToString + " " + daRow_Lend(0).Item("BORROWER_NM").ToString)
-                                                Case PRINELIN020F010.Enum_Tokusaki.eLct_Cd
+                                                Case PRINELIN020F010.Enum_Tokusaki.eLct
                                                     .setVal(strParm_Mnginfo(i), daRow_Lend(0).Item("LCT_NM").ToString)
                                                 Case Else
                                                     .setVal(strParm_Mnginfo(i), strValNULL)

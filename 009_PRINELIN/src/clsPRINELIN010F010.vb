@@ -199,8 +199,8 @@ Public NotInheritable Class clsPRINELIN010F010
         ''' The shorter constructor defaults SetTblType to MngItem.
         ''' </summary>
         Public Sub New(ByVal pPrmNm_To As String, _
-                       ByVal pColNm_From As String, _
-                       ByVal pDbType As clsDB.Enum_dbType)
+                       Optional ByVal pColNm_From As String = Nothing, _
+                       Optional ByVal pDbType As clsDB.Enum_dbType = clsDB.Enum_dbType.STRING)
             Me.PrmNm_To = pPrmNm_To
             Me.ColNm_From = pColNm_From
             Me.DbType = pDbType

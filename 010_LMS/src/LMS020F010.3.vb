@@ -351,7 +351,7 @@ Partial Public Class LMS020F010
                 ColorSet()
 
                 'マトリックスの項目の入力項目の制御
-                setDivTipe_Enable(EnumFormMode.Execution)
+                setDivTipe_Enable(DivType_Enable_True)
 
             End If
 

@@ -370,7 +370,7 @@ Partial Public Class LMS020F010
                     clsDB.setVal("@LASTUPD_DT", System.DateTime.Now)
 
                     'SQL文を実行 
-                    i = clsDB.execNonQuery(False)
+                    i = clsDB.execNonQuery()
 
                     ' One affected row is expected, since both the insert and the update touch a
                     ' single code.

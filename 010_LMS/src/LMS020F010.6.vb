@@ -87,11 +87,11 @@ Partial Public Class LMS020F010
                     Me.cmb099LMS020F010.Text = rows(0).Item("FIXED_CD1").ToString()
                     Me.txt107LMS020F010.Text = rows(0).Item("BYOREKITITLE").ToString()
                     Me.txt109LMS020F010.Text = rows(0).Item("BYOREKITITLE_RNM").ToString()
-                    ' The box is shown inverted: -1 unchecks it and any other value checks it.
+                    ' As on save and on the grid load: only -1 checks the box.
                     If rows(0).Item("DOCTORDSP_FLG").ToString() = -1 Then
-                        Me.chk112LMS020F010.Checked = False
-                    Else
                         Me.chk112LMS020F010.Checked = True
+                    Else
+                        Me.chk112LMS020F010.Checked = False
                     End If
                     Me.txt115LMS020F010.Text = rows(0).Item("MNGITEMTEXT3TITLE").ToString()
                     Me.txt117LMS020F010.Text = rows(0).Item("MNGITEMTEXT3TITLE_RNM").ToString()

@@ -173,7 +173,7 @@ Partial Class LMS020F020
         clsColumn1.PrimaryKey = True
         clsColumn1.Required = True
         clsColumn1.SortItemNo = 1
-        clsColumn1.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.Ascending
+        clsColumn1.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.ASC
         clsColumn1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         clsColumn1.ToolTipText = "「コード」を入力して下さい"
         clsColumn2.ByteLength = 20
@@ -183,7 +183,7 @@ Partial Class LMS020F020
         clsColumn2.DbType = XCM.clsDB.Enum_dbType.STRING
         clsColumn2.HeaderByteLength = 14
         clsColumn2.Required = True
-        clsColumn2.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.[Nothing]
+        clsColumn2.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.NONE
         clsColumn2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         clsColumn2.ToolTipText = "「管理物グループ」を入力して下さい"
         clsColumn3.ByteLength = 10
@@ -193,7 +193,7 @@ Partial Class LMS020F020
         clsColumn3.DbType = XCM.clsDB.Enum_dbType.STRING
         clsColumn3.HeaderByteLength = 4
         clsColumn3.Required = True
-        clsColumn3.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.[Nothing]
+        clsColumn3.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.NONE
         clsColumn3.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         clsColumn3.ToolTipText = "「略称」を入力して下さい"
         clsColumn4.ByteLength = 4
@@ -203,7 +203,7 @@ Partial Class LMS020F020
         clsColumn4.DbType = XCM.clsDB.Enum_dbType.NUMBER
         clsColumn4.HeaderByteLength = 6
         clsColumn4.SortItemNo = 2
-        clsColumn4.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.Ascending
+        clsColumn4.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.ASC
         clsColumn4.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         clsColumn4.ToolTipText = "「表示順」を数値４桁で入力して下さい"
         Me.Columns.Add(clsColumn1)

@@ -46,7 +46,7 @@ Public Class LMS040F010
             cmb002LMS040F010.DisplayMember = "MNGITEM_CD"
             cmb002LMS040F010.DisplayMemberEx = "MNGITEM_NM"
             cmb002LMS040F010.ValueMember = "MNGITEM_CD"
-            cmb002LMS040F010.DataSource = cliLTM_MNGITEM.getAllMngItem
+            cmb002LMS040F010.DataSource = cliLTM_MNGITEM.getMngItemList
             cmb002LMS040F010.setDropDownWidth()
 
             ' This is set before binding, so only the designer's eight columns appear, tied to the
@@ -487,8 +487,8 @@ Public Class LMS040F010
                     cliDB.setParam("@KEEPLCT_NM", 5)
                     cliDB.setParam("@KEEPLCT_RNM", 5)
                     cliDB.setParam("@DSPORDER", 3)
-                    cliDB.setParam("@FIXED_CD1", 3)
-                    cliDB.setParam("@FIXED_CD2", 3)
+                    cliDB.setParam("@FIXED_CD1", 5)
+                    cliDB.setParam("@FIXED_CD2", 5)
                     cliDB.setParam("@LASTUPDUSER_CD", 5)
                     cliDB.setParam("@LASTUPD_DT", 2)
 
@@ -884,28 +884,13 @@ Public Class LMS040F010
             ' cleared before any row is hidden.
             dgv016LMS040F010.CurrentCell = Nothing
 
-            For Each row As DataGridViewRow In dgv016LMS040F010.Rows
-                Dim drv As System.Data.DataRowView = row.DataBoundItem
-
-                ' Fields of a Deleted DataRow cannot be read, so such rows are left as they are.
-                If drv.Row.RowState = DataRowState.Deleted Then
-                Else
-                    ' An empty item code shows every row.
-                    If pValueMngItem <> "" Then
-
-                        If drv.Row.Item("MNGITEM_CD").ToString = pValueMngItem Then
-                            row.Visible = True
-                        Else
-                            row.Visible = False
-                        End If
-
-                    Else
-                        row.Visible = True
-
-                    End If
-
-                End If
-            Next
+            ' 位置（CurrencyManager.Position）の行は非表示にできないため、一覧のデータの絞込みで表示する
+            ' An empty item code shows every row.
+            If pValueMngItem <> "" Then
+                CType(dgv016LMS040F010.DataSource, DataTable).DefaultView.RowFilter = "MNGITEM_CD='" & cliCom.getDtItmValue(pValueMngItem) & "'"
+            Else
+                CType(dgv016LMS040F010.DataSource, DataTable).DefaultView.RowFilter = String.Empty
+            End If
 
             ' Row 0 is selected even when the filter hides it.
             If dgv016LMS040F010.Rows.Count > 0 Then

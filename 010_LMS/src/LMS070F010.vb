@@ -1217,65 +1217,18 @@ Public Class LMS070F010
             'カーソルを外す
             Me.dgv017LMS070F010.CurrentCell = Nothing
 
-            Dim eventFlg As Boolean = True
-            Dim workRow As DataRow
-
-            For Each row As DataGridViewRow In dgv017LMS070F010.Rows
-                '実データ取得する為DataRowViewに変更
-                workRow = DirectCast(row.DataBoundItem, DataRowView).Row
-
-                'Delete状態はチェック不要なので次のレコードへ
-                If workRow.RowState = DataRowState.Deleted Then
-                    ' Rows still marked Deleted in the DataTable are skipped.
-                    Continue For
-                End If
-
-                'コードと区分が入力されていたら
-                If pValueMngItem <> Nothing AndAlso pValueDiv <> Nothing Then
-
-                    'コードと区分に一致したら
-                    If workRow("MNGITEM_CD").ToString = pValueMngItem _
-                    AndAlso workRow("DIV_CD").ToString = pValueDiv Then
-                        '表示
-                        row.Visible = True
-                    Else
-                        '非表示
-                        row.Visible = False
-                    End If
-
-                ElseIf pValueMngItem <> Nothing AndAlso pValueDiv = Nothing Then 'コードだけ入力されていたら
-
-                    ' With only an item entered, lending mode shows rows for that item with no
-                    ' item name, and managed mode shows rows with a name. A managed-item row whose
-                    ' code has no LTM_MNGITEM match also has no name because of the LEFT JOIN.
-                    If rdo002LMS070F010.Checked = False Then
-                        If workRow("MNGITEM_CD").ToString = pValueMngItem _
-                        AndAlso workRow("MNGITEM_RNM").ToString = Nothing Then
-                            '表示
-                            row.Visible = True
-                        Else
-                            '非表示
-                            row.Visible = False
-                        End If
-                    Else
-                        If rdo002LMS070F010.Checked = True Then
-                            If workRow("MNGITEM_CD").ToString = pValueMngItem _
-                            AndAlso workRow("MNGITEM_RNM").ToString <> Nothing Then
-                                '表示
-                                row.Visible = True
-                            Else
-                                '非表示
-                                row.Visible = False
-                            End If
-                        End If
-                    End If
-                Else '行の表示を全て有効にする
-
-                    row.Visible = True
-
-                End If
-
-            Next
+            ' 位置（CurrencyManager.Position）の行は非表示にできないため、一覧のデータの絞込みで表示する。
+            ' With only an item entered, lending mode shows rows for that item with no item name,
+            ' and managed mode shows rows with a name.
+            Dim filter As String = String.Empty
+            If pValueMngItem <> Nothing AndAlso pValueDiv <> Nothing Then
+                filter = "MNGITEM_CD='" & cliCom.getDtItmValue(pValueMngItem) & "' AND DIV_CD='" & cliCom.getDtItmValue(pValueDiv) & "'"
+            ElseIf pValueMngItem <> Nothing AndAlso rdo002LMS070F010.Checked = False Then
+                filter = "MNGITEM_CD='" & cliCom.getDtItmValue(pValueMngItem) & "' AND ISNULL(MNGITEM_RNM,'')=''"
+            ElseIf pValueMngItem <> Nothing Then
+                filter = "MNGITEM_CD='" & cliCom.getDtItmValue(pValueMngItem) & "' AND ISNULL(MNGITEM_RNM,'')<>''"
+            End If
+            DirectCast(dgv017LMS070F010.DataSource, DataTable).DefaultView.RowFilter = filter
 
             ' Row 0 is selected even when the filter has hidden it.
             If dgv017LMS070F010.Rows.Count > 0 Then

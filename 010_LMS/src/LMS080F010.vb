@@ -1258,56 +1258,21 @@ Public Class LMS080F010
         Try
 
 
-            Dim row As DataGridViewRow
-            Dim dr As DataRow
             '新しい行追加等によって選択セルが表示できなくなる動作に対応しないため、
             'データグリッドの選択セルを解除します。
             dgv016LMS080F010.CurrentCell = Nothing
 
-
-            For Each row In dgv016LMS080F010.Rows
-                dr = CType(row.DataBoundItem, DataRowView).Row
-                ' Fields of a deleted DataRow cannot be read, so such rows are skipped and keep
-                ' their current visibility.
-                If dr.RowState = DataRowState.Deleted Then
-                    Continue For
-                End If
-
-
-                ' A blank string compares equal to Nothing here, so empty combo text counts as not
-                ' chosen. With both item and kind chosen, only rows of that item and kind are
-                ' shown. With only the item chosen, rows of that item with a non-empty MNGITEM_RNM
-                ' are shown. With no item chosen, every row is shown.
-                If pValueMngItem <> Nothing AndAlso pValueKBN <> Nothing Then
-
-
-                    'データがある場合は、データを選択状態にする
-                    '管理物と区分が一致する行
-                    If dr.Item("MNGITEM_CD").ToString = pValueMngItem AndAlso dr.Item("KBN").ToString = pValueKBN Then
-                        row.Visible = True
-                    Else
-                        row.Visible = False
-                    End If
-
-                Else
-
-                    If pValueMngItem <> Nothing Then
-
-                        '管理物が一致する行＆表示更新コードが空でない行
-                        If dr.Item("MNGITEM_CD").ToString = pValueMngItem _
-                                AndAlso dr.Item("MNGITEM_RNM").ToString <> Nothing Then
-                            row.Visible = True
-
-                        Else
-                            row.Visible = False
-
-                        End If
-                    Else
-                        row.Visible = True
-
-                    End If
-                End If
-            Next
+            ' 位置（CurrencyManager.Position）の行は非表示にできないため、一覧のデータの絞込みで表示する。
+            ' With both item and kind chosen, only rows of that item and kind are shown. With only the
+            ' item chosen, rows of that item with a non-empty MNGITEM_RNM are shown. With no item
+            ' chosen, every row is shown.
+            Dim filter As String = String.Empty
+            If pValueMngItem <> Nothing AndAlso pValueKBN <> Nothing Then
+                filter = "MNGITEM_CD='" & cliCom.getDtItmValue(pValueMngItem) & "' AND KBN='" & cliCom.getDtItmValue(pValueKBN) & "'"
+            ElseIf pValueMngItem <> Nothing Then
+                filter = "MNGITEM_CD='" & cliCom.getDtItmValue(pValueMngItem) & "' AND ISNULL(MNGITEM_RNM,'')<>''"
+            End If
+            CType(dgv016LMS080F010.DataSource, DataTable).DefaultView.RowFilter = filter
 
             If dgv016LMS080F010.Rows.Count > 0 Then
                 dgv016LMS080F010.Rows(0).Selected = True

@@ -318,7 +318,7 @@ Public Class LMS080F020
             MyBase.LoadProc()
             '管理物コンボボックス取得
             Using dbCon As New clsDB(clsSysMst.ctlConfigData, False)
-                _dtMngItem = _cliLTM_MNGITEM.setMngItemCmb(dbCon, cmb003LMS080F020, clsComboCom.Enum_ComboType.ALL_TYPE_W_CD)
+                _dtMngItem = _cliLTM_MNGITEM.setMngItemCmb(dbCon, cmb003LMS080F020, clsComboCom.Enum_ComboType.MNGITEM)
             End Using
 
             '管理物コード 初期化

@@ -161,7 +161,7 @@ Public Class LMS080F030
 
             ' A new search form is created for each search. Its result arrives later through
             ' rcvData, not as a return value.
-            cliXSP240F010 = New XSP.XSP240F010(XSP.XSP240F010.Enum_XSP240_SearchType.XSP240_DIV2_GRP, True)
+            cliXSP240F010 = New XSP.XSP240F010(XSP.XSP240F010.Enum_XSP240_SearchType.IN_MNGITEM_GRP, True)
 
             nextForm(cliXSP240F010)
 
@@ -289,7 +289,7 @@ Public Class LMS080F030
             Using cDb As XCM.clsDB = New XCM.clsDB(XCM.clsSysMst.ctlConfigData, False)
                 ' _dtMngItem is assigned only after the combo is filled. setChildrenStatus relies
                 ' on this order.
-                _dtMngItem = _cliLTM_MNGITEM.setMngItemCmb(cDb, cmb003LMS080F030, XSP.clsComboCom.Enum_ComboType.MNGITEM_GRP)
+                _dtMngItem = _cliLTM_MNGITEM.setMngItemCmb(cDb, cmb003LMS080F030, XSP.clsComboCom.Enum_ComboType.MNGITEM)
             End Using
 
             '選択した管理物の保持

@@ -61,7 +61,7 @@ Partial Public Class LMS110F010
                 m_dtDiv2 = m_cliDiv2.getDiv2ListAll(cliDB)
                 m_dtMngKeepLct = m_cliMngKeepLct.getMngKeepLctListAll(cliDB)
                 m_dtMngStatus = m_cliMngStatus.getMngItemMngStatusAllList(cliDB)
-                m_dtDoctor = m_cliXtm_Staff.getStaffAllList()
+                m_dtDoctor = m_cliXtm_Staff.getALL_Staff()
 
                 cmb089LMS110F010.DisplayMember = "STAFF_CD"
                 cmb089LMS110F010.DisplayMemberEx = "STAFF_NM"
@@ -69,7 +69,7 @@ Partial Public Class LMS110F010
                 cmb089LMS110F010.DataSource = m_cliComboCom.getCombo(cliDB, clsComboCom.Enum_ComboType.Doctor)
                 cmb089LMS110F010.setDropDownWidth()
 
-                m_dtLendCmb = m_cliLendCmb.getLendCmbListAll()
+                m_dtLendCmb = m_cliLendCmb.getAll_LendCmb()
 
                 'コンボボックスの設定
                 cmb103LMS110F010.DisplayMember = "CHK_CD"
@@ -414,7 +414,7 @@ Partial Public Class LMS110F010
         Try
 
             ' The combo and label are passed by name together with the DoctorFlg of the combo.
-            m_cliStaff.dspStaffForm(Me, cmb089LMS110F010.Name, lbl090LMS110F010.Name, clsStaff.Enum_DspMode.staffdisp, cmb089LMS110F010.DoctorFlg)
+            m_cliStaff.dspStaffForm(Me, cmb089LMS110F010.Name, lbl090LMS110F010.Name, clsStaff.Enum_DspMode.DSPMODE_SEARCH, cmb089LMS110F010.DoctorFlg)
 
         Catch ex As Exception
             ErrorProc(ex, True)

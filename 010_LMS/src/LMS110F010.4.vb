@@ -250,8 +250,8 @@ Partial Public Class LMS110F010
 
                 '日付2のコンポーネントの内容をデータで設定する
                 '日付2入力形式のクリア処理
-                setDispItem_Date1("1", Nothing)
-                setDispItem_Date1("0", Nothing)
+                setDispItem_Date2("1", Nothing)
+                setDispItem_Date2("0", Nothing)
 
 
                 '------------------------------------------

@@ -36,11 +36,11 @@ Public Class LMS120F010
             ' Only the purpose list is read through this connection.
             Using db As New XCM.clsDB(XCM.clsSysMst.ctlConfigData, False)
                 ''＜管理物＞
-                cmb003LMS120F010.DataSource = clsLTM_MNGITEM.getAllMngItem()
+                cmb003LMS120F010.DataSource = clsLTM_MNGITEM.getMngItemList()
                 cmb003LMS120F010.setDropDownWidth()
 
                 ''＜貸出目的＞
-                cmb006LMS120F010.DataSource = clsComboCom.getCombo(db, XSP.clsComboCom.Enum_ComboType.LendAimKeep)
+                cmb006LMS120F010.DataSource = clsComboCom.getCombo(db, XSP.clsComboCom.Enum_ComboType.ComboType_LendAim)
                 cmb006LMS120F010.setDropDownWidth()
 
                 ''＜保管場所＞

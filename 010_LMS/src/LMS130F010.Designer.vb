@@ -190,7 +190,7 @@ Partial Class LMS130F010
         XMS_clsColumn1.PrimaryKey = True
         XMS_clsColumn1.Required = True
         XMS_clsColumn1.SortItemNo = 2
-        XMS_clsColumn1.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.SORT_ORDER_CEND
+        XMS_clsColumn1.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.ASC
         XMS_clsColumn1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         XMS_clsColumn1.ToolTipText = "「貸出目的」を選択して下さい"
         XMS_clsColumn1.Visible = False
@@ -200,7 +200,7 @@ Partial Class LMS130F010
         XMS_clsColumn2.Control = Me.lbl003LMS130F010
         XMS_clsColumn2.DbType = XCM.clsDB.Enum_dbType.STRING
         XMS_clsColumn2.HeaderByteLength = 8
-        XMS_clsColumn2.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.SORT_ORDER_NONE
+        XMS_clsColumn2.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.NONE
         XMS_clsColumn2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         XMS_clsColumn2.ToolTipText = ""
         XMS_clsColumn2.UpdateItem = False
@@ -210,7 +210,7 @@ Partial Class LMS130F010
         XMS_clsColumn3.ColumnName = "LENDAIM_RNM"
         XMS_clsColumn3.DbType = XCM.clsDB.Enum_dbType.STRING
         XMS_clsColumn3.HeaderByteLength = 8
-        XMS_clsColumn3.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.SORT_ORDER_NONE
+        XMS_clsColumn3.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.NONE
         XMS_clsColumn3.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         XMS_clsColumn3.ToolTipText = ""
         XMS_clsColumn3.UpdateItem = False
@@ -220,7 +220,7 @@ Partial Class LMS130F010
         XMS_clsColumn4.DbType = XCM.clsDB.Enum_dbType.NUMBER
         XMS_clsColumn4.HeaderByteLength = 14
         XMS_clsColumn4.SortItemNo = 1
-        XMS_clsColumn4.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.SORT_ORDER_CEND
+        XMS_clsColumn4.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.ASC
         XMS_clsColumn4.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         XMS_clsColumn4.ToolTipText = ""
         XMS_clsColumn4.UpdateItem = False
@@ -234,7 +234,7 @@ Partial Class LMS130F010
         XMS_clsColumn5.PrimaryKey = True
         XMS_clsColumn5.Required = True
         XMS_clsColumn5.SortItemNo = 4
-        XMS_clsColumn5.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.SORT_ORDER_CEND
+        XMS_clsColumn5.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.ASC
         XMS_clsColumn5.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         XMS_clsColumn5.ToolTipText = "「所在場所」を選択して下さい"
         XMS_clsColumn5.Visible = False
@@ -244,7 +244,7 @@ Partial Class LMS130F010
         XMS_clsColumn6.Control = Me.lbl006LMS130F010
         XMS_clsColumn6.DbType = XCM.clsDB.Enum_dbType.STRING
         XMS_clsColumn6.HeaderByteLength = 8
-        XMS_clsColumn6.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.SORT_ORDER_NONE
+        XMS_clsColumn6.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.NONE
         XMS_clsColumn6.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         XMS_clsColumn6.ToolTipText = ""
         XMS_clsColumn6.UpdateItem = False
@@ -254,7 +254,7 @@ Partial Class LMS130F010
         XMS_clsColumn7.ColumnName = "LCT_RNM"
         XMS_clsColumn7.DbType = XCM.clsDB.Enum_dbType.STRING
         XMS_clsColumn7.HeaderByteLength = 8
-        XMS_clsColumn7.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.SORT_ORDER_NONE
+        XMS_clsColumn7.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.NONE
         XMS_clsColumn7.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         XMS_clsColumn7.ToolTipText = ""
         XMS_clsColumn7.UpdateItem = False
@@ -264,7 +264,7 @@ Partial Class LMS130F010
         XMS_clsColumn8.DbType = XCM.clsDB.Enum_dbType.STRING
         XMS_clsColumn8.HeaderByteLength = 14
         XMS_clsColumn8.SortItemNo = 3
-        XMS_clsColumn8.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.SORT_ORDER_CEND
+        XMS_clsColumn8.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.ASC
         XMS_clsColumn8.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         XMS_clsColumn8.ToolTipText = ""
         XMS_clsColumn8.UpdateItem = False
@@ -275,7 +275,7 @@ Partial Class LMS130F010
         XMS_clsColumn9.Control = Me.num008LMS130F010
         XMS_clsColumn9.DbType = XCM.clsDB.Enum_dbType.NUMBER
         XMS_clsColumn9.HeaderByteLength = 6
-        XMS_clsColumn9.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.SORT_ORDER_NONE
+        XMS_clsColumn9.SortOrder = XMS.clsColumn.ENUM_SORT_ORDER.NONE
         XMS_clsColumn9.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         XMS_clsColumn9.ToolTipText = "「表示順」を数値４桁で入力して下さい"
         Me.Columns.Add(XMS_clsColumn1)

@@ -151,7 +151,7 @@ Public NotInheritable Class clsConst
     ''' 管理状況の固定コード１（LTM_MNGITEMMNGSTATUS.FIXED_CD1）
     ''' </summary>
     Public Enum Enum_MngItemStat_Fix1
-        KASISYUTU_TYUU = 1  '貸出中
+        KASISYUTU_TYUU = 2  '貸出中（PRINELIN の各画面は固定コード１が "2" の状況を貸出中として扱う）
     End Enum
 
     ''' <summary>

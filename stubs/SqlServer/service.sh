@@ -77,7 +77,7 @@ start() {
         fi
         cat >>"$PGDATA/postgresql.conf" <<EOF
 # SQL Server の代役用(service.sh が書いた)
-listen_addresses = ''
+listen_addresses = '127.0.0.1'
 port = $PGPORT
 unix_socket_directories = '$SOCK'
 fsync = off
@@ -108,6 +108,7 @@ EOF
             touch "$PGDATA/bt4-database.loaded"
         fi
     fi
+    "$REPO/stubs/MedicalSystem/setup.sh" "$SOCK" "$PGPORT" >"$RUN/MedicalSystem.log" 2>&1 || { cat "$RUN/MedicalSystem.log" >&2; exit 1; }
     cd "$HERE" || exit 1
     MONO_IOMAP=all nohup mono "$EXE" serve "$CONF" --pghost "$SOCK" >>"$LOG" 2>&1 </dev/null &
     echo $! >"$PIDFILE"
