@@ -117,7 +117,7 @@ Partial Public Class LST010F010
                             rdo042LST010F010.Checked = False
                             'Windowsのバグを考慮
                             rdo042LST010F010.Checked = False
-                        Case CInt(clsLST010F010.Enum_PrintMode.Stat_OnBusiness)
+                        Case CInt(clsLST010F010.Enum_PrintMode.U_DivByMonth)
                             '共通
                             '選択済ラジオボタンのクリア
                             ClearRadioButton(Me.tlp012LST010F010)

@@ -622,7 +622,7 @@ Partial Public Class LST010F010
                 Select Case pPrintMode
                     Case clsLST010F010.Enum_PrintMode.L_DivByPurpose
                         For j As Integer = 0 To csv_L_DivByPurpose.Length - 1
-                            If cmb056LST010F010.Text = "1" AndAlso csvCommon(j) = "LENDAIM_NM" Then
+                            If cmb056LST010F010.Text = "1" AndAlso csv_L_DivByPurpose(j) = "LENDAIM_NM" Then
                                 pArData.Add(ConvComma(.Item("LENDAIM_RNM").ToString))
                             Else
                                 pArData.Add(ConvComma(.Item(csv_L_DivByPurpose(j)).ToString))

@@ -817,7 +817,7 @@ Public Class MAX060F010
                     ' not been committed yet exists only in the edited value, so both must be
                     ' read.
                     If (.Cells(Enum_GRIDCOLUMN.COLUMN_CHECK).Value = True OrElse _
-                        .Cells(Enum_GRIDCOLUMN.COLUMN_CHECK).GetEditedFormattedValue(intIdx, DataGridViewDataErrorContexts.Formatting) = True) AndAlso _
+                        CBool(.Cells(Enum_GRIDCOLUMN.COLUMN_CHECK).GetEditedFormattedValue(intIdx, DataGridViewDataErrorContexts.Formatting))) AndAlso _
                        (errPtn Is Nothing OrElse errPtn.IndexOf(.Cells(Enum_GRIDCOLUMN.COLUMN_PATIENT_NO).Value) = -1) Then
 
                         Dim strPatNo As String = CStr(.Cells(Enum_GRIDCOLUMN.COLUMN_PATIENT_NO).Value)
@@ -1618,7 +1618,7 @@ Public Class MAX060F010
                 With dgv030MAX060F010.Rows(intIdx)
 
                     If (.Cells(Enum_GRIDCOLUMN.COLUMN_CHECK).Value = True OrElse _
-                        .Cells(Enum_GRIDCOLUMN.COLUMN_CHECK).GetEditedFormattedValue(intIdx, DataGridViewDataErrorContexts.Formatting) = True) AndAlso _
+                        CBool(.Cells(Enum_GRIDCOLUMN.COLUMN_CHECK).GetEditedFormattedValue(intIdx, DataGridViewDataErrorContexts.Formatting))) AndAlso _
                        (errPtn Is Nothing OrElse errPtn.IndexOf(.Cells(Enum_GRIDCOLUMN.COLUMN_PATIENT_NO).Value) = -1) Then
 
 
@@ -2640,7 +2640,7 @@ Public Class MAX060F010
             For intIdx As Integer = 0 To dgv030MAX060F010.Rows.Count - 1
                 With dgv030MAX060F010.Rows(intIdx)
                     If .Cells(Enum_GRIDCOLUMN.COLUMN_CHECK).Value = True OrElse _
-                       .Cells(Enum_GRIDCOLUMN.COLUMN_CHECK).GetEditedFormattedValue(intIdx, DataGridViewDataErrorContexts.Formatting) = True Then
+                       CBool(.Cells(Enum_GRIDCOLUMN.COLUMN_CHECK).GetEditedFormattedValue(intIdx, DataGridViewDataErrorContexts.Formatting)) Then
 
                         Dim strPatNo As String = CStr(.Cells(Enum_GRIDCOLUMN.COLUMN_PATIENT_NO).Value)
 
@@ -2729,7 +2729,7 @@ Public Class MAX060F010
                 For rIDX As Integer = 0 To dgv030MAX060F010.Rows.Count - 1
                     dr = dgv030MAX060F010.Rows(rIDX)
 
-                    If dr.Cells(Enum_GRIDCOLUMN.COLUMN_CHECK).GetEditedFormattedValue(rIDX, DataGridViewDataErrorContexts.Formatting) = True Then
+                    If CBool(dr.Cells(Enum_GRIDCOLUMN.COLUMN_CHECK).GetEditedFormattedValue(rIDX, DataGridViewDataErrorContexts.Formatting)) Then
                         intCnt += 1
                     End If
                 Next

@@ -160,7 +160,7 @@ Partial Public Class PRINELIN010F010
                                 .setParam("@RECIPIENT_CD", clsDB.Enum_dbType.STRING)
                                 ' Unlike the other fields, a blank recipient always keeps the
                                 ' stored code and does not go through getRcvEmpty.
-                                .setVal("@RECIPIENT_CD", IIf(String.IsNullOrEmpty(Me.cmb456PRINELIN010F010.Text), rcvData.RECIPIENT_CD, Me.cmb456PRINELIN010F010.Text))
+                                .setVal("@RECIPIENT_CD", IIf(String.IsNullOrEmpty(Me.cmb456PRINELIN010F010.Text), rcvData.RECIPIENT_CD & "", Me.cmb456PRINELIN010F010.Text))
                                 ' 保管場所
                                 .setParam("@KEEPLCT_CD", clsDB.Enum_dbType.STRING)
                                 .setVal("@KEEPLCT_CD", IIf(String.IsNullOrEmpty(Me.cmb432PRINELIN010F010.Text), getRcvEmpty(Me.rdo475PRINELIN010F010, rcvData.KEEPLCT_CD), Me.cmb432PRINELIN010F010.Text))

@@ -179,9 +179,9 @@ Partial Public Class PRINELIN010F010
                                     ' Unlike the other fields, the two receiving dates fall back
                                     ' to the stored value only when Text is Nothing. An empty
                                     ' string is passed on as entered.
-                                    .setVal("@FIRSTRECEIVING_DT", IIf(dte238PRINELIN010F010.Text Is Nothing, getEmptyDate(drwMngItemInfoUpd.FIRSTRECEIVING_DT), dte238PRINELIN010F010.Text))
+                                    .setVal("@FIRSTRECEIVING_DT", IIf(String.IsNullOrEmpty(dte238PRINELIN010F010.Text), getEmptyDate(drwMngItemInfoUpd.FIRSTRECEIVING_DT), dte238PRINELIN010F010.Text))
                                     .setParam("@LASTRECEIVING_DT", clsDB.Enum_dbType.DATE)
-                                    .setVal("@LASTRECEIVING_DT", IIf(dte240PRINELIN010F010.Text Is Nothing, getEmptyDate(drwMngItemInfoUpd.LASTRECEIVING_DT), dte240PRINELIN010F010.Text))
+                                    .setVal("@LASTRECEIVING_DT", IIf(String.IsNullOrEmpty(dte240PRINELIN010F010.Text), getEmptyDate(drwMngItemInfoUpd.LASTRECEIVING_DT), dte240PRINELIN010F010.Text))
                                     .setParam("@RECIPIENT_CD", clsDB.Enum_dbType.STRING)
                                     .setVal("@RECIPIENT_CD", IIf(String.IsNullOrEmpty(cmb242PRINELIN010F010.Text), getEmpty(drwMngItemInfoUpd.RECIPIENT_CD), cmb242PRINELIN010F010.Text))
                                     .setParam("@KEEPLCT_CD", clsDB.Enum_dbType.STRING)

@@ -65,8 +65,14 @@ Partial Public Class PRINELIN010F010
     ''' 各タブの初期表示（管理物の既定値、入力欄と一覧のボタンの状態）
     ''' </summary>
     Private Sub initScreen()
-        If piDef_MngItemIndex >= 0 AndAlso piDef_MngItemIndex < cmb006PRINELIN010F010.Items.Count Then
-            cmb006PRINELIN010F010.SelectedIndex = piDef_MngItemIndex
+        '管理物の既定値（管理物マスタの固定コード１が 1 のもの）
+        For Each c As ComboBox In New ComboBox() {cmb006PRINELIN010F010, cmb079PRINELIN010F010, cmb204PRINELIN010F010, cmb403PRINELIN010F010}
+            If piDef_MngItemIndex >= 0 AndAlso piDef_MngItemIndex < c.Items.Count Then
+                c.SelectedIndex = piDef_MngItemIndex
+            End If
+        Next
+        If pProcess = ENUM_PROCESS.eUpdate AndAlso Not String.IsNullOrEmpty(pstrMngItem_Cd) Then
+            cliCom.setComboValue(cmb204PRINELIN010F010, pstrMngItem_Cd)
         End If
         setAddMeisaiItemControls()
         For Each c As ComboBox In New ComboBox() {cmb036PRINELIN010F010, cmb235PRINELIN010F010, cmb242PRINELIN010F010, cmb442PRINELIN010F010, _
@@ -738,7 +744,7 @@ Partial Public Class PRINELIN010F010
             '空文字は NULL として登録される（Nothing は遅延バインドの setVal で型を決められない）
             Return ""
         End If
-        Return strValue
+        Return If(strValue, "")
     End Function
 
     ''' <summary>
@@ -768,7 +774,7 @@ Partial Public Class PRINELIN010F010
         If rdo.Checked Then
             Return ""
         End If
-        Return strValue
+        Return If(strValue, "")
     End Function
 
     ''' <summary>

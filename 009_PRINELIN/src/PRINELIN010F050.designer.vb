@@ -193,7 +193,7 @@ Partial Class PRINELIN010F050
         Me.tlp009PRINELIN010F050.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.tlp009PRINELIN010F050.ColumnCount = 1
         Me.tlp009PRINELIN010F050.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
-        Me.tlp009PRINELIN010F050.Controls.Add(Me.dgv013PRINELIN010F050, 0, 2)
+        Me.tlp009PRINELIN010F050.Controls.Add(Me.dgv013PRINELIN010F050, 0, 1)
         Me.tlp009PRINELIN010F050.Controls.Add(Me.pnl010PRINELIN010F050, 0, 0)
         Me.tlp009PRINELIN010F050.Dock = System.Windows.Forms.DockStyle.Fill
         Me.tlp009PRINELIN010F050.Location = New System.Drawing.Point(0, 0)

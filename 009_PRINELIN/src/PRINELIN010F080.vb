@@ -419,7 +419,7 @@ Public Class PRINELIN010F080
                     .MNGITEM_CD = pValueMngItemCd
                     .SERIAL_NO = CInt(pValueSerialNo)
                     '貸出情報キー
-                    .LENDSERIAL_NO = CInt(pValueSerialNo)
+                    .LENDSERIAL_NO = CInt(pValueLendSerialNo)
                     '返却日
                     .BACK_DT = dte047PRINELIN010F080.DateValue
                 End With
@@ -1204,7 +1204,7 @@ Public Class PRINELIN010F080
                             .MNGITEM_CD = pValueMngItemCd
                             .SERIAL_NO = CInt(pValueSerialNo)
                             '貸出情報キー
-                            .LENDSERIAL_NO = CInt(pValueSerialNo)
+                            .LENDSERIAL_NO = CInt(pValueLendSerialNo)
                             '絞込み条件（最新返却情報を取得するため、明示的にクリア）
                             .BACK_DT = DateTime.MinValue
                             .PERSONOFBACK_CD = Nothing

@@ -167,8 +167,10 @@ Public Class PRINELIN010F120
             ' The owner is reselected before backForm so focus returns to it while this form
             ' closes.
             Me.setCloseFlg()
-            Me.m_Frm.Select()
-            m_Frm.backForm(False, m_OutValueReturn, rtnvalue)
+            If m_Frm IsNot Nothing Then  'メニューから開いた場合は戻り先なし
+                Me.m_Frm.Select()
+                m_Frm.backForm(False, m_OutValueReturn, rtnvalue)
+            End If
             If Not m_daKasiDai Is Nothing Then
                 m_daKasiDai.Dispose()
             End If

@@ -93,7 +93,7 @@ Partial Public Class PRINELIN020F010
                 ' it is either Updated (1) or UpdateError (9).
                 If dgvr.Cells(COL_SELECTED).Value = -1 AndAlso dgvr.Cells(COL_UPDATED).Value <> ENUM_UPDATED.UnUpdated Then
                     dgvr.Cells(COL_SELECTED).ReadOnly = True
-                    CType(dgvr.Cells(COL_SELECTED), DataGridViewCheckBoxCell).FlatStyle = FlatStyle.Popup
+                    CType(dgvr.Cells(COL_SELECTED), DataGridViewCheckBoxCell).FlatStyle = FlatStyle.Flat   ' Mono のチェックボックスセルは Popup を受け付けない
                     CType(dgvr.Cells(COL_SELECTED), DataGridViewCheckBoxCell).Style.ForeColor = CR_CHKDISABLEDFORECOLOR
                     ' Updated rows get csSelected(0). Every other locked row gets csSelected(1),
                     ' and in practice that means UpdateError.

@@ -68,7 +68,7 @@ Public Class LMS020F020
 
             ' Only EndProc sets fret to refreshData. Otherwise the parent receives the enum's
             ' default value.
-            pFrm.backForm(False, fret, obj)
+            If pFrm IsNot Nothing Then pFrm.backForm(False, fret, obj) 'メニューから開いた場合は呼出し元なし
 
             ' Exit Sub still runs the Finally block, so pFrm is cleared on every path.
             Exit Sub

@@ -72,7 +72,7 @@ Public Class LMS080F020
             de.Value = Nothing
             ' fret holds FROM_BTN1_CLICK only when EndProc ran. Closing the form any other way
             ' passes the enum's default value.
-            pFrm.backForm(False, fret, de)          '呼び出し元に戻る
+            If pFrm IsNot Nothing Then pFrm.backForm(False, fret, de) '呼び出し元に戻る
         Catch ex As Exception
             ErrorProc(ex, True)
         Finally

@@ -48,7 +48,7 @@ Public Class LMS080F030
             ret.Value = Nothing
             ' fret is FRM_RET_OK only when EndProc ran first. Otherwise it keeps the enum's
             ' default.
-            pFrm.backForm(False, fret, ret)
+            If pFrm IsNot Nothing Then pFrm.backForm(False, fret, ret) 'メニューから開いた場合は呼出し元なし
         Catch ex As Exception
             ErrorProc(ex, True)
         Finally

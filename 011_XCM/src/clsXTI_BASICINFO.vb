@@ -35,7 +35,8 @@ Public Class clsXTI_BASICINFO
     ''' </summary>
     Public Function getPatientOneRecDa(ByVal patientNo As String) As DataTable
         Dim tbl As New DataTable
-        db.setSQLDa(CST_SQL_SEL, False)
+        '全項目（患者番号統合は基本情報の全項目を引き継ぐ）
+        db.setSQLDa("SELECT * FROM XTI_BASICINFO WHERE PATIENT_NO=@PATIENT_NO", False)
         db.setParamDa("@PATIENT_NO", clsDB.Enum_dbType.STRING)
         db.setValDa("@PATIENT_NO", patientNo, False)
         db.execQueryDa(tbl)
