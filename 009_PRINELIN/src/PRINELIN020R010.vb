@@ -929,7 +929,8 @@ Public NotInheritable Class PRINELIN020R010
         Catch ex As Exception
             Throw
         Finally
-            If Not getHedderData Is Nothing Then getHedderData = Nothing
+            ' 戻り値を Finally で Nothing にしない（ヘッダーが渡らず exeHeaderIns が落ちる）
+            'If Not getHedderData Is Nothing Then getHedderData = Nothing
             If Not cliPremises Is Nothing Then cliPremises = Nothing
             If Not dpr Is Nothing Then dpr = Nothing
         End Try

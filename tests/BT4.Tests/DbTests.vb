@@ -27,7 +27,7 @@ Public Class DbTests
     Public Sub TypedParametersRoundTripIntoRecordAndDataTable()
         exec("DELETE FROM XTI_BASICINFO WHERE PATIENT_NO LIKE 'TDB%'")
         exec("DELETE FROM MTI_ASST2 WHERE PATIENT_NO LIKE 'TDB%'")
-        exec("DELETE FROM MTM_STATISTICS_DEFINITION WHERE DEFINITION_CD = 8000001011")
+        exec("DELETE FROM MTM_STATISTICS_DEFINITION WHERE DEFINITION_CD = 9000009011")
         Dim birth As New DateTime(1970, 2, 3, 4, 5, 6)
         Using db As New clsDB(clsSysMst.ctlConfigData, False)
             db.setSQL("INSERT INTO XTI_BASICINFO (PATIENT_NO, PATIENT_NM, GENDER_CD, BIRTH_DT, SMOKING_COUNT, REMARKS) VALUES (@PATIENT_NO, @PATIENT_NM, @GENDER_CD, @BIRTH_DT, @SMOKING_COUNT, @REMARKS)")
@@ -53,7 +53,7 @@ Public Class DbTests
             db.execNonQuery()
             db.setSQL("INSERT INTO MTM_STATISTICS_DEFINITION (DEFINITION_CD, LEDGERSHEET_TITLE) VALUES (@DEFINITION_CD, N'統計')")
             db.setParam("@DEFINITION_CD", clsDB.Enum_dbType.NUMBER)
-            db.setVal("@DEFINITION_CD", 8000001011D)
+            db.setVal("@DEFINITION_CD", 9000009011D)
             db.execNonQuery()
 
             Dim lst As New ArrayList
@@ -67,12 +67,12 @@ Public Class DbTests
             Assert.Null(rec.REMARKS)
 
             lst.Clear()
-            db.setSQL("SELECT D.DEFINITION_CD, A.NUMBER7, COUNT(*) AS CNT FROM MTI_ASST2 A CROSS JOIN MTM_STATISTICS_DEFINITION D WHERE A.PATIENT_NO = @PATIENT_NO AND D.DEFINITION_CD = 8000001011 GROUP BY D.DEFINITION_CD, A.NUMBER7")
+            db.setSQL("SELECT D.DEFINITION_CD, A.NUMBER7, COUNT(*) AS CNT FROM MTI_ASST2 A CROSS JOIN MTM_STATISTICS_DEFINITION D WHERE A.PATIENT_NO = @PATIENT_NO AND D.DEFINITION_CD = 9000009011 GROUP BY D.DEFINITION_CD, A.NUMBER7")
             db.setParam("@PATIENT_NO", clsDB.Enum_dbType.STRING)
             db.setVal("@PATIENT_NO", "TDB0001")
             db.execQuery(GetType(datNumRec), lst)
             Dim num As datNumRec = CType(lst(0), datNumRec)
-            Assert.Equal(8000001011L, num.DEFINITION_CD)
+            Assert.Equal(9000009011L, num.DEFINITION_CD)
             Assert.Equal(123.4567D, num.NUMBER7)
             Assert.Equal(1, num.CNT)
 
@@ -87,7 +87,7 @@ Public Class DbTests
             Assert.Equal(20, tbl.Rows(0)("SMOKING_COUNT"))
             Assert.Equal(DBNull.Value, tbl.Rows(0)("REMARKS"))
         End Using
-        exec("DELETE FROM MTM_STATISTICS_DEFINITION WHERE DEFINITION_CD = 8000001011")
+        exec("DELETE FROM MTM_STATISTICS_DEFINITION WHERE DEFINITION_CD = 9000009011")
     End Sub
 
     <Fact>
