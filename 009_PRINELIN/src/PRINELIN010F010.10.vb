@@ -538,10 +538,10 @@ Partial Public Class PRINELIN010F010
     End Function
 
     ''' <summary>
-    ''' 新しい伝票番号（"E" ＋ 年月（yyMM）＋ 連番５桁、年月ごとに 1 から）
+    ''' 新しい伝票番号（"E" ＋ 年月（yyMM）＋ "-" ＋ 連番４桁、年月ごとに 1 から。伝票番号欄のマスク E0000-0000 の形）
     ''' </summary>
     Private Function getNewSlipCd(ByVal db As XCM.clsDB, ByVal dtIssue As Date) As String
-        Dim strPrefix As String = C_SLIP_CD_1 & dtIssue.ToString("yyMM")
+        Dim strPrefix As String = C_SLIP_CD_1 & dtIssue.ToString("yyMM") & "-"
         Dim ar As New ArrayList
         db.setSQL(sqlPRINELIN010F010.strSqlMaxSlipCD)
         db.setParam(sqlPRINELIN010F010.prmSLIP_CD_YYMM, clsDB.Enum_dbType.STRING)
@@ -552,7 +552,7 @@ Partial Public Class PRINELIN010F010
         If Not String.IsNullOrEmpty(strMax) AndAlso strMax.Length > strPrefix.Length Then
             Integer.TryParse(strMax.Substring(strPrefix.Length), intSeq)
         End If
-        Return strPrefix & (intSeq + 1).ToString("00000")
+        Return strPrefix & (intSeq + 1).ToString("0000")
     End Function
 
     ''' <summary>

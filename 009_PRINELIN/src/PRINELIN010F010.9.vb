@@ -291,6 +291,42 @@ Partial Public Class PRINELIN010F010
         End Try
     End Function
 
+
+    ''' <summary>
+    ''' 検索欄の種類（患者番号・物番号・伝票番号・バーコード）に合わせて番号入力欄のマスクを切り替えます。
+    ''' 患者番号は数字 10 桁、伝票番号は E0000-0000、物番号・バーコードは自由入力。
+    ''' </summary>
+    Private Sub rdoSearchKind_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) _
+        Handles rdo089PRINELIN010F010.CheckedChanged, rdo391PRINELIN010F010.CheckedChanged, rdo394PRINELIN010F010.CheckedChanged, _
+                rdo161PRINELIN010F010.CheckedChanged, rdo162PRINELIN010F010.CheckedChanged, rdo392PRINELIN010F010.CheckedChanged, rdo395PRINELIN010F010.CheckedChanged, _
+                rdo206PRINELIN010F010.CheckedChanged, rdo393PRINELIN010F010.CheckedChanged, rdo396PRINELIN010F010.CheckedChanged, _
+                rdo280PRINELIN010F010.CheckedChanged, rdo281PRINELIN010F010.CheckedChanged, rdo397PRINELIN010F010.CheckedChanged, _
+                rdo405PRINELIN010F010.CheckedChanged, rdo406PRINELIN010F010.CheckedChanged, rdo488PRINELIN010F010.CheckedChanged
+        Try
+            Dim rdo As RadioButton = CType(sender, RadioButton)
+            If Not rdo.Checked Then Exit Sub
+            Dim msk As XCM.BT_Mask
+            Select Case True
+                Case rdo Is rdo089PRINELIN010F010, rdo Is rdo391PRINELIN010F010, rdo Is rdo394PRINELIN010F010 : msk = msk090PRINELIN010F010
+                Case rdo Is rdo161PRINELIN010F010, rdo Is rdo162PRINELIN010F010, rdo Is rdo392PRINELIN010F010, rdo Is rdo395PRINELIN010F010 : msk = msk163PRINELIN010F010
+                Case rdo Is rdo206PRINELIN010F010, rdo Is rdo393PRINELIN010F010, rdo Is rdo396PRINELIN010F010 : msk = msk207PRINELIN010F010
+                Case rdo Is rdo280PRINELIN010F010, rdo Is rdo281PRINELIN010F010, rdo Is rdo397PRINELIN010F010 : msk = msk282PRINELIN010F010
+                Case Else : msk = msk407PRINELIN010F010
+            End Select
+            msk.Text = ""
+            If rdo Is rdo089PRINELIN010F010 OrElse rdo Is rdo161PRINELIN010F010 OrElse rdo Is rdo206PRINELIN010F010 _
+               OrElse rdo Is rdo280PRINELIN010F010 OrElse rdo Is rdo405PRINELIN010F010 Then
+                msk.Mask = "9999999999"
+            ElseIf rdo Is rdo162PRINELIN010F010 OrElse rdo Is rdo281PRINELIN010F010 Then
+                msk.Mask = "E0000-0000"
+            Else
+                msk.Mask = ""
+            End If
+        Catch ex As Exception
+            ErrorProc(ex, True)
+        End Try
+    End Sub
+
 #End Region
 
 #Region "子画面からの戻り"

@@ -775,7 +775,7 @@ Public Class PRINELIN010F120
             clsStyle = New DataGridViewCellStyle
             ' repaint loads nothing until Load has stored the owner, so a form shown without an
             ' owner always shows an empty list.
-            If Not m_Frm Is Nothing Then
+            If m_daKasiDai IsNot Nothing Then   'メニューから開いた（Owner なし）場合も Load 後なら一覧を読む
                 ' Order matters here. The grid is still bound to this same table, so clearing its
                 ' rows first brings the grid's row count to zero. That stops the next line from
                 ' clearing a data-bound grid, which the grid does not allow.

@@ -6,7 +6,7 @@ Imports System.IO
 ''' テストの行は患者番号 9092…、管理物 Q91 / Q92、貸出目的 Q1 / Q2、配置場所 Q01、職員 PRNQ1 で作り、終わりに消す。
 ''' </summary>
 <Collection("XSY")>
-Public Class PrinelinTests
+Partial Public Class PrinelinTests
     Implements IDisposable
 
     Private Const PT1 As String = "9092000001"
@@ -28,7 +28,7 @@ Public Class PrinelinTests
         For Each sql As String In {
             "INSERT INTO XTI_BASICINFO (PATIENT_NO, PATIENT_NM, PATIENT_KNM, GENDER_CD, BIRTH_DT) VALUES ('9092000001', N'登録　一郎', N'ﾄｳﾛｸ ｲﾁﾛｳ', '1', '1970-04-01')",
             "INSERT INTO XTI_BASICINFO (PATIENT_NO, PATIENT_NM, PATIENT_KNM, GENDER_CD, BIRTH_DT) VALUES ('9092000002', N'貸出　二郎', N'ｶｼﾀﾞｼ ｼﾞﾛｳ', '1', '1980-05-05')",
-            "INSERT INTO LTM_MNGITEM (MNGITEM_CD, MNGITEM_NM, MNGITEM_RNM, DIV1TITLE, DIV1TITLE_RNM, DIV1TEXT_FLG, DIV2TITLE, DIV2TITLE_RNM, DIV2TEXT_FLG, DATE1TITLE, DATE1TITLE_RNM, BYOREKITITLE, BYOREKITITLE_RNM, DSPORDER, FIXED_CD1) VALUES ('Q91', N'試験カルテ', N'試カ', N'診療科', N'科', '0', N'冊番号', N'冊', '1', N'入院日', N'入院', N'病歴番号', N'病歴', 1, '0')",
+            "INSERT INTO LTM_MNGITEM (MNGITEM_CD, MNGITEM_NM, MNGITEM_RNM, DIV1TITLE, DIV1TITLE_RNM, DIV1TEXT_FLG, DIV2TITLE, DIV2TITLE_RNM, DIV2TEXT_FLG, DATE1TITLE, DATE1TITLE_RNM, BYOREKITITLE, BYOREKITITLE_RNM, MNGITEMTEXT3TITLE, MNGITEMTEXT3TITLE_RNM, DSPORDER, FIXED_CD1) VALUES ('Q91', N'試験カルテ', N'試カ', N'診療科', N'科', '0', N'冊番号', N'冊', '1', N'入院日', N'入院', N'病歴番号', N'病歴', N'備考', N'備考', 1, '0')",
             "INSERT INTO LTM_DIV1 (MNGITEM_CD, DIV1_CD, DIV1_NM, DIV1_RNM, DSPORDER) VALUES ('Q91', '01', N'内科', N'内', 1)",
             "INSERT INTO LTM_MNGITEMMNGSTATUS (MNGITEM_CD, MNGSTATUS_CD, MNGSTATUS_NM, MNGSTATUS_RNM, DSPORDER, FIXED_CD1, FIXED_CD2, FIXED_CD3) VALUES ('Q91', '01', N'保管中', N'保管', 1, '1', '0', '1')",
             "INSERT INTO LTM_MNGITEMMNGSTATUS (MNGITEM_CD, MNGSTATUS_CD, MNGSTATUS_NM, MNGSTATUS_RNM, DSPORDER, FIXED_CD1, FIXED_CD2, FIXED_CD3) VALUES ('Q91', '02', N'貸出中', N'貸出', 2, '2', '0', '0')",
@@ -56,6 +56,10 @@ Public Class PrinelinTests
             "DELETE FROM LTI_LENDINFO WHERE PATIENT_NO IN ('9092000001', '9092000002')",
             "DELETE FROM LTI_MNGITEMINFO WHERE PATIENT_NO IN ('9092000001', '9092000002')",
             "DELETE FROM LTI_MNGITEM_RETVALUE WHERE MNGITEM_CD = 'Q91'",
+            "DELETE FROM LTM_MNGITEM_DEFINITION WHERE MNGITEM_CD = 'Q91'",
+            "DELETE FROM MTI_HSP WHERE PATIENT_NO IN ('9092000001', '9092000002')",
+            "DELETE FROM LTI_LENDPREPARE_DETAIL WHERE SLIP_CD = 'R0101-9101'",
+            "DELETE FROM LTI_LENDPREPARE WHERE SLIP_CD = 'R0101-9101'",
             "DELETE FROM LTM_MNGITEMKEEPLCT WHERE MNGITEM_CD = 'Q91'",
             "DELETE FROM LTM_MNGITEMMNGSTATUS WHERE MNGITEM_CD = 'Q91'",
             "DELETE FROM LTM_DIV1 WHERE MNGITEM_CD = 'Q91'",
@@ -113,7 +117,9 @@ Public Class PrinelinTests
     ''' <summary>メニューと同じ手順（setParam → Show）で画面を開く。</summary>
     Private Function show(Of T As frmBase)(ByVal frm As T) As T
         opened.Add(frm)
-        frm.setParam(Nothing, New Action(Of Integer, Integer)(Sub(r, c)
+        frm.setParam(New Action(Of clsSysMst.logLevel, String, String, String, String, String, String)(Sub(l, a, c, m, g, f, msg)
+                                                                                                           If l = clsSysMst.logLevel.logERR Then Console.WriteLine("ERRLOG " & c & "." & m & " " & msg)
+                                                                                                       End Sub), New Action(Of Integer, Integer)(Sub(r, c)
                                                                   End Sub), 0, 0, "登録／貸出", frm.Name, 9, "登録／貸出")
         frm.Show()
         Application.DoEvents()
@@ -160,77 +166,271 @@ Public Class PrinelinTests
     End Function
 #End Region
 
+    ''' <summary>開いている子画面（Owner が parent のもの）</summary>
+    Private Function opening(Of T As Form)(ByVal parent As Form) As T
+        Dim frm As T = Application.OpenForms.OfType(Of T)().SingleOrDefault(Function(f) f.Owner Is parent)
+        If frm IsNot Nothing Then opened.Add(frm)
+        Return frm
+    End Function
+
     <Fact>
-    Public Sub Register_AddsChartsWithNextSerialAndListsThem()
+    Public Sub Lend_NumbersSlipInIssueMonth_SetsExpectedReturnAndOnLoan_RefusesUnlendable()
+        addItem(PT1, 1)
+        addItem(PT1, 2)
+        ' 同じ月（2001/04）の既存伝票 E0104-0007（返却済み）
+        addItem(PT2, 1)
+        addLend(PT2, 1, 1, "E0104-0007", #4/2/2001#, #4/9/2001#)
+        exec("UPDATE LTI_LENDINFO SET BACK_DT = '2001-04-05' WHERE PATIENT_NO = '" & PT2 & "'")
+
         Dim frm As PRINELIN.PRINELIN010F010 = show(New PRINELIN.PRINELIN010F010)
-        enter(frm, "msk058PRINELIN010F010", PT1)
-        Assert.Equal("登録　一郎", ctl(Of Label)(frm, "lbl059PRINELIN010F010").Text)
-        setCombo(frm, "cmb006PRINELIN010F010", ITEM)
-        setCombo(frm, "cmb009PRINELIN010F010", "01")
-        ctl(Of TextBox)(frm, "txt015PRINELIN010F010").Text = "1"
-        ctl(Of TextBox)(frm, "txt017PRINELIN010F010").Text = "A-100"
-        Using w As New MsgBoxWatcher()
-            ctl(Of Button)(frm, "btn060PRINELIN010F010").PerformClick()
-            ctl(Of TextBox)(frm, "txt015PRINELIN010F010").Text = "2"
-            ctl(Of Button)(frm, "btn060PRINELIN010F010").PerformClick()
-            Assert.Empty(w.Texts)
+        tab(frm, "tpg077PRINELIN010F010")
+        ctl(Of RadioButton)(frm, "rdo089PRINELIN010F010").Checked = True
+        enter(frm, "msk090PRINELIN010F010", PT1)
+        Assert.Equal(2, listRows(frm, "dgv104PRINELIN010F010").Length)
+        ctl(Of Button)(frm, "btn095PRINELIN010F010").PerformClick()
+        ' 一覧に出した後、別の端末で 2 が廃棄（貸出不可）になった
+        exec("UPDATE LTI_MNGITEMINFO SET MNGSTATUS_CD = '03' WHERE PATIENT_NO = '" & PT1 & "' AND SERIAL_NO = 2")
+
+        ctl(Of BT_Date)(frm, "dte118PRINELIN010F010").DateValue = #4/10/2001#
+        setCombo(frm, "cmb106PRINELIN010F010", "Q1")
+        Assert.Equal(#4/17/2001#, ctl(Of BT_Date)(frm, "dte120PRINELIN010F010").DateValue)
+        setCombo(frm, "cmb109PRINELIN010F010", "Q01")
+        setCombo(frm, "cmb126PRINELIN010F010", "PRNQ1")
+        Using w As New MsgBoxWatcher(DialogResult.Yes)
+            ctl(Of Button)(frm, "btn139PRINELIN010F010").PerformClick()
+            Application.DoEvents()
+            Assert.True(w.Saw("E0104-0008"), String.Join("|", w.Texts))
         End Using
 
-        Dim rows As DataRow() = query("SELECT * FROM LTI_MNGITEMINFO WHERE PATIENT_NO = '" & PT1 & "' ORDER BY SERIAL_NO")
-        Assert.Equal({1, 2}, rows.Select(Function(r) CInt(r("SERIAL_NO"))).ToArray())
-        Assert.Equal({"1", "2"}, rows.Select(Function(r) r("DIV2_CD").ToString).ToArray())
-        Assert.All(rows, Sub(r) Assert.Equal("01", r("MNGSTATUS_CD")))
-        Dim added As DataRow() = listRows(frm, "dgv063PRINELIN010F010")
-        Assert.Equal({"追", "追"}, added.Select(Function(r) r("PROCDIV").ToString).ToArray())
-        Assert.Equal({PT1, PT1}, added.Select(Function(r) r("PATIENT_NO").ToString).ToArray())
-        Assert.Equal(2, listRows(frm, "dgv386PRINELIN010F010").Length)
+        Dim lend As DataRow() = query("SELECT * FROM LTI_LENDINFO WHERE PATIENT_NO = '" & PT1 & "'")
+        Assert.Single(lend)
+        Assert.Equal(1, CInt(lend(0)("SERIAL_NO")))
+        Assert.Equal(1, CInt(lend(0)("LENDSERIAL_NO")))
+        Assert.Equal("E0104-0008", lend(0)("SLIP_CD"))
+        Assert.Equal(#4/17/2001#, CDate(lend(0)("EXPECTBACK_DT")))
+        Assert.Equal("試験　係員", lend(0)("BORROWER_NM"))
+        Assert.Equal("試験外来室", lend(0)("LCT_NM"))
+        Assert.Equal({"02", "03"}, query("SELECT MNGSTATUS_CD FROM LTI_MNGITEMINFO WHERE PATIENT_NO = '" & PT1 & "' ORDER BY SERIAL_NO").Select(Function(r) r(0).ToString).ToArray())
+        ' 貸し出せなかった 2 はエラー一覧（F100）に出る
+        Dim errs As PRINELIN.PRINELIN010F100 = opening(Of PRINELIN.PRINELIN010F100)(frm)
+        Assert.NotNull(errs)
+        Assert.Equal(1, ctl(Of DataGridView)(errs, "dgv001PRINELIN010F100").Rows.Count)
+        errs.Close()
+        Application.DoEvents()
+
+        ' 貸出票（Excel）と貸出一覧（レポート）を印刷
+        Dim before As HashSet(Of String) = printFiles()
+        ctl(Of RadioButton)(frm, "rdo146PRINELIN010F010").Checked = True
+        Using w As New MsgBoxWatcher()
+            ctl(Of Button)(frm, "btn152PRINELIN010F010").PerformClick()
+            Application.DoEvents()
+            Assert.All(w.Texts, Sub(t) Assert.StartsWith("印刷処理が終了", t))
+        End Using
+        Assert.Contains("PRINELIN010R020 PRINT", newRequests(before))
+        Assert.Contains(printFiles().Except(before), Function(f) f.EndsWith(".xlsx"))
     End Sub
 
-    <Fact(Skip:="PRINELIN の作業中の変更の後、新しいデータベースで止まる（メッセージ ボックス待ち）。原因を調べる")>
-    Public Sub Remind_SelectsOverdueUnreturnedLendings_RecordsDateAndPrintsList()
-        ' 2001/03/01～02 の貸出：1 は予定日超過、2 は予定日前、3 は返却済み
-        For i As Integer = 1 To 3
-            addItem(PT2, i)
-        Next
-        addLend(PT2, 1, 1, "EQ0000001", #3/1/2001#, #3/8/2001#)
-        addLend(PT2, 2, 1, "EQ0000002", #3/2/2001#, Today.AddDays(5))
-        addLend(PT2, 3, 1, "EQ0000003", #3/1/2001#, #3/8/2001#)
-        exec("UPDATE LTI_LENDINFO SET BACK_DT = '2001-03-05' WHERE PATIENT_NO = '" & PT2 & "' AND SERIAL_NO = 3")
-
-        Dim frm As PRINELIN.PRINELIN020F010 = show(New PRINELIN.PRINELIN020F010)
-        ctl(Of CheckBox)(frm, "chk005PRINELIN020F010").Checked = True
-        ctl(Of NumericUpDown)(frm, "nud006PRINELIN020F010").Value = 1
-        ctl(Of CheckBox)(frm, "chk007PRINELIN020F010").Checked = True
-        ctl(Of BT_Date)(frm, "dte008PRINELIN020F010").DateValue = #3/1/2001#
-        ctl(Of BT_Date)(frm, "dte010PRINELIN020F010").DateValue = #3/2/2001#
-        Using w As New MsgBoxWatcher(DialogResult.Yes)
-            ctl(Of Button)(frm, "btn011PRINELIN020F010").PerformClick()
-            Application.DoEvents()
-            Dim found As DataRow() = listRows(frm, "dgv035PRINELIN020F010")
-            Assert.Equal({PT2 & " 1"}, found.Select(Function(r) r("PATIENT_NO").ToString & " " & r("SERIAL_NO").ToString).ToArray())
-
-            ctl(Of BT_Date)(frm, "dte037PRINELIN020F010").DateValue = Today
-            ctl(Of Button)(frm, "btn038PRINELIN020F010").PerformClick()
-            Application.DoEvents()
-            Assert.True(w.Saw("返却督促"), String.Join("|", w.Texts))
-            Console.WriteLine("MSGS " & String.Join("|", w.Texts))
+    <Fact>
+    Public Sub Lend_ChartHeldByAnotherTerminal_IsNotLent()
+        addItem(PT1, 1)
+        Dim frm As PRINELIN.PRINELIN010F010 = show(New PRINELIN.PRINELIN010F010)
+        tab(frm, "tpg077PRINELIN010F010")
+        ctl(Of RadioButton)(frm, "rdo089PRINELIN010F010").Checked = True
+        enter(frm, "msk090PRINELIN010F010", PT1)
+        ctl(Of Button)(frm, "btn095PRINELIN010F010").PerformClick()
+        setCombo(frm, "cmb106PRINELIN010F010", "Q1")
+        setCombo(frm, "cmb126PRINELIN010F010", "PRNQ1")
+        Using other As New clsDB(clsSysMst.ctlConfigData, False)
+            other.ctlTran(clsDB.Enum_TranCtl.tranStart, False)
+            other.setSQL("SELECT SERIAL_NO FROM LTI_MNGITEMINFO WITH(UPDLOCK,ROWLOCK) WHERE PATIENT_NO = '" & PT1 & "' AND MNGITEM_CD = 'Q91' AND SERIAL_NO = 1", False)
+            other.execNonQuery(False)
+            Using w As New MsgBoxWatcher(DialogResult.Yes)
+                ctl(Of Button)(frm, "btn139PRINELIN010F010").PerformClick()
+                Application.DoEvents()
+                Assert.True(w.Saw("他の端末で更新中"), String.Join("|", w.Texts))
+            End Using
+            other.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
         End Using
-        Dim lend As DataRow() = query("SELECT SERIAL_NO, URGEDBACK_DT FROM LTI_LENDINFO WHERE PATIENT_NO = '" & PT2 & "' ORDER BY SERIAL_NO")
-        Assert.Equal(Today, CDate(lend(0)("URGEDBACK_DT")))
-        Assert.True(IsDBNull(lend(1)("URGEDBACK_DT")) AndAlso IsDBNull(lend(2)("URGEDBACK_DT")), "督促対象外")
+        Assert.Empty(query("SELECT * FROM LTI_LENDINFO WHERE PATIENT_NO = '" & PT1 & "'"))
+        Assert.Equal("01", query("SELECT MNGSTATUS_CD FROM LTI_MNGITEMINFO WHERE PATIENT_NO = '" & PT1 & "'")(0)(0))
+    End Sub
 
-        ' 督促後の一覧を印刷（レポート）と Excel に出す
-        Dim g As DataGridView = ctl(Of DataGridView)(frm, "dgv035PRINELIN020F010")
-        Assert.True(ctl(Of Button)(frm, "btn046PRINELIN020F010").Enabled, "印刷ボタン" & ctl(Of Control)(frm, "pnl062PRINELIN020F010").Enabled & ctl(Of Button)(frm, "btn045PRINELIN020F010").Enabled & String.Join(",", g.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Format("{0}:{1}/{2}:{3}/{4}", r.Cells("c01035PRINELIN020F010").Value, If(r.Cells("c01035PRINELIN020F010").Value Is Nothing, "", r.Cells("c01035PRINELIN020F010").Value.GetType.Name), r.Cells("c18035PRINELIN020F010").Value, If(r.Cells("c18035PRINELIN020F010").Value Is Nothing, "", r.Cells("c18035PRINELIN020F010").Value.GetType.Name), g.Columns("c18035PRINELIN020F010").DataPropertyName))))
-        Dim before As HashSet(Of String) = printFiles()
-        ctl(Of RadioButton)(frm, "rdo042PRINELIN020F010").Checked = True
-        ctl(Of Button)(frm, "btn046PRINELIN020F010").PerformClick()
-        ctl(Of RadioButton)(frm, "rdo043PRINELIN020F010").Checked = True
-        ctl(Of Button)(frm, "btn046PRINELIN020F010").PerformClick()
+    <Fact>
+    Public Sub Return_RecordsBackDateAndRestoresKept_RefusesDateBeforeIssue()
+        addItem(PT1, 1)
+        addItem(PT1, 2)
+        addLend(PT1, 1, 1, "EQ0000011", Today.AddDays(-3), Today.AddDays(4))
+        addLend(PT1, 2, 1, "EQ0000011", Today.AddDays(2), Today.AddDays(9))
+        Dim frm As PRINELIN.PRINELIN010F010 = show(New PRINELIN.PRINELIN010F010)
+        tab(frm, "tpg159PRINELIN010F010")
+        ctl(Of RadioButton)(frm, "rdo161PRINELIN010F010").Checked = True
+        enter(frm, "msk163PRINELIN010F010", PT1)
+        Assert.Equal(2, listRows(frm, "dgv178PRINELIN010F010").Length)
+        ctl(Of Button)(frm, "btn169PRINELIN010F010").PerformClick()
+        ctl(Of BT_Date)(frm, "dte180PRINELIN010F010").DateValue = Today
+        Using w As New MsgBoxWatcher(DialogResult.Yes)
+            ctl(Of Button)(frm, "btn187PRINELIN010F010").PerformClick()
+            Application.DoEvents()
+            Assert.True(w.Saw("返却"), String.Join("|", w.Texts))
+        End Using
+        Dim lend As DataRow() = query("SELECT SERIAL_NO, BACK_DT FROM LTI_LENDINFO WHERE PATIENT_NO = '" & PT1 & "' ORDER BY SERIAL_NO")
+        Assert.Equal(Today, CDate(lend(0)("BACK_DT")))
+        Assert.True(IsDBNull(lend(1)("BACK_DT")), "貸出日より前の返却日")
+        Assert.Equal({"01", "02"}, query("SELECT MNGSTATUS_CD FROM LTI_MNGITEMINFO WHERE PATIENT_NO = '" & PT1 & "' ORDER BY SERIAL_NO").Select(Function(r) r(0).ToString).ToArray())
+        opening(Of PRINELIN.PRINELIN010F100)(frm).Close()
         Application.DoEvents()
-        Dim made As String() = newRequests(before)
-        Assert.Contains("PRINELIN020R010 PRINT", made)
+
+        ' 返却一覧（Excel）
+        Dim before As HashSet(Of String) = printFiles()
+        ctl(Of RadioButton)(frm, "rdo192PRINELIN010F010").Checked = True
+        Using w As New MsgBoxWatcher()
+            ctl(Of Button)(frm, "btn194PRINELIN010F010").PerformClick()
+            Application.DoEvents()
+            Assert.All(w.Texts, Sub(t) Assert.StartsWith("印刷処理が終了", t))
+        End Using
         Assert.Contains(printFiles().Except(before), Function(f) f.EndsWith(".xlsx"))
+    End Sub
+
+    <Fact>
+    Public Sub LendUpdate_ChangesPurposeAndExpectedDate_KeepsBlankFields()
+        addItem(PT1, 1)
+        addLend(PT1, 1, 1, "EQ0000021", Today.AddDays(-1), Today.AddDays(6))
+        Dim frm As PRINELIN.PRINELIN010F010 = show(New PRINELIN.PRINELIN010F010)
+        tab(frm, "tpg278PRINELIN010F010")
+        ctl(Of RadioButton)(frm, "rdo280PRINELIN010F010").Checked = True
+        enter(frm, "msk282PRINELIN010F010", PT1)
+        Assert.Single(listRows(frm, "dgv297PRINELIN010F010"))
+        ctl(Of Button)(frm, "btn288PRINELIN010F010").PerformClick()
+        setCombo(frm, "cmb299PRINELIN010F010", "Q2")
+        ctl(Of BT_Date)(frm, "dte313PRINELIN010F010").DateValue = Today.AddDays(30)
+        Using w As New MsgBoxWatcher(DialogResult.Yes)
+            ctl(Of Button)(frm, "btn332PRINELIN010F010").PerformClick()
+            Application.DoEvents()
+            Assert.True(w.Saw("貸出更新"), String.Join("|", w.Texts))
+        End Using
+        Dim lend As DataRow = query("SELECT * FROM LTI_LENDINFO WHERE PATIENT_NO = '" & PT1 & "'")(0)
+        Assert.Equal("Q2", lend("LENDAIM_CD"))
+        Assert.Equal(Today.AddDays(30), CDate(lend("EXPECTBACK_DT")))
+        Assert.Equal(Today.AddDays(-1), CDate(lend("ISSUE_DT")))
+        Assert.Equal("試験　係員", lend("BORROWER_NM"))
+        Assert.Equal("EQ0000021", lend("SLIP_CD"))
+    End Sub
+
+    <Fact>
+    Public Sub Update_WritesItemDataOfSelectedCharts()
+        addItem(PT1, 1)
+        addItem(PT1, 2)
+        Dim frm As PRINELIN.PRINELIN010F010 = show(New PRINELIN.PRINELIN010F010)
+        tab(frm, "tpg201PRINELIN010F010")
+        setCombo(frm, "cmb204PRINELIN010F010", ITEM)
+        ctl(Of RadioButton)(frm, "rdo206PRINELIN010F010").Checked = True
+        enter(frm, "msk207PRINELIN010F010", PT1)
+        Assert.Equal(2, listRows(frm, "dgv220PRINELIN010F010").Length)
+        ctl(Of Button)(frm, "btn211PRINELIN010F010").PerformClick()
+        ctl(Of TextBox)(frm, "txt223PRINELIN010F010").Text = "A-300"
+        ctl(Of TextBox)(frm, "txt259PRINELIN010F010").Text = "更新の備考"
+        Using w As New MsgBoxWatcher(DialogResult.Yes)
+            ctl(Of Button)(frm, "btn265PRINELIN010F010").PerformClick()
+            Application.DoEvents()
+            Assert.True(w.Saw("更新"), String.Join("|", w.Texts))
+        End Using
+        Dim rows As DataRow() = query("SELECT * FROM LTI_MNGITEMINFO WHERE PATIENT_NO = '" & PT1 & "' ORDER BY SERIAL_NO")
+        Assert.All(rows, Sub(r) Assert.Equal("A-300", r("BYOREKI_NO")))
+        Assert.All(rows, Sub(r) Assert.Equal("更新の備考", r("REMARKS")))
+        Assert.All(rows, Sub(r) Assert.Equal("01", r("MNGSTATUS_CD")))
+
+        ' 更新一覧（レポート）
+        Dim before As HashSet(Of String) = printFiles()
+        ctl(Of RadioButton)(frm, "rdo269PRINELIN010F010").Checked = True
+        ctl(Of Button)(frm, "btn273PRINELIN010F010").PerformClick()
+        Assert.Contains("PRINELIN010R050 PREVIEW", newRequests(before))
+    End Sub
+
+    <Fact>
+    Public Sub Receive_SetsFirstAndLastReceivingDateAndRecipient()
+        addItem(PT1, 1)
+        Dim frm As PRINELIN.PRINELIN010F010 = show(New PRINELIN.PRINELIN010F010)
+        tab(frm, "tpg400PRINELIN010F010")
+        ctl(Of CheckBox)(frm, "chk402PRINELIN010F010").Checked = False
+        ctl(Of RadioButton)(frm, "rdo405PRINELIN010F010").Checked = True
+        enter(frm, "msk407PRINELIN010F010", PT1)
+        Assert.Single(listRows(frm, "dgv420PRINELIN010F010"))
+        ctl(Of Button)(frm, "btn410PRINELIN010F010").PerformClick()
+        ctl(Of BT_Date)(frm, "dte452PRINELIN010F010").DateValue = Today
+        setCombo(frm, "cmb456PRINELIN010F010", "PRNQ1")
+        Using w As New MsgBoxWatcher(DialogResult.Yes)
+            ctl(Of Button)(frm, "btn476PRINELIN010F010").PerformClick()
+            Application.DoEvents()
+            Assert.True(w.Saw("受領"), String.Join("|", w.Texts))
+        End Using
+        Dim r As DataRow = query("SELECT * FROM LTI_MNGITEMINFO WHERE PATIENT_NO = '" & PT1 & "'")(0)
+        Assert.Equal(Today, CDate(r("FIRSTRECEIVING_DT")))
+        Assert.Equal(Today, CDate(r("LASTRECEIVING_DT")))
+        Assert.Equal("PRNQ1", r("RECIPIENT_CD"))
+
+        ' 受領一覧（レポート）
+        Dim before As HashSet(Of String) = printFiles()
+        ctl(Of RadioButton)(frm, "rdo480PRINELIN010F010").Checked = True
+        ctl(Of Button)(frm, "btn483PRINELIN010F010").PerformClick()
+        Assert.Contains("PRINELIN010R060 PREVIEW", newRequests(before))
+    End Sub
+
+    ''' <summary>一覧のセルをクリック（CellClick と CellContentClick）</summary>
+    Private Shared Sub clickCell(ByVal dgv As DataGridView, ByVal col As Integer, ByVal row As Integer)
+        dgv.CurrentCell = dgv.Rows(row).Cells(col)
+        Dim e As New DataGridViewCellEventArgs(col, row)
+        For Each m As String In {"OnCellClick", "OnCellContentClick"}
+            GetType(DataGridView).GetMethod(m, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dgv, New Object() {e})
+        Next
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Function rowOf(ByVal dgv As DataGridView, ByVal column As String, ByVal value As String) As Integer
+        Return dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CType(r.DataBoundItem, DataRowView).Row(column).ToString = value).Index
+    End Function
+
+    <Fact>
+    Public Sub DetailSearch_F020_FillsLendListAndReminderList()
+        addItem(PT1, 1)
+        addItem(PT2, 1)
+        addLend(PT2, 1, 1, "E0105-0041", #5/1/2001#, #5/8/2001#)
+
+        ' 貸出タブの詳細条件：患者番号
+        Dim frm As PRINELIN.PRINELIN010F010 = show(New PRINELIN.PRINELIN010F010)
+        tab(frm, "tpg077PRINELIN010F010")
+        Dim f020 As PRINELIN.PRINELIN010F020 = child(Of PRINELIN.PRINELIN010F020)(frm, "btn092PRINELIN010F010")
+        ctl(Of CheckBox)(f020, "chk003PRINELIN010F020").Checked = True
+        ctl(Of MaskedTextBox)(f020, "msk004PRINELIN010F020").Text = PT1
+        ctl(Of Button)(f020, "btn006PRINELIN000F010").PerformClick()
+        Application.DoEvents()
+        Assert.Equal({PT1}, listRows(frm, "dgv104PRINELIN010F010").Select(Function(r) r("PATIENT_NO").ToString).ToArray())
+        frm.Close()
+        Application.DoEvents()
+
+        ' 返却督促の詳細条件：伝票番号
+        Dim urge As PRINELIN.PRINELIN020F010 = show(New PRINELIN.PRINELIN020F010)
+        f020 = child(Of PRINELIN.PRINELIN010F020)(urge, "btn019PRINELIN020F010")
+        ctl(Of CheckBox)(f020, "chk049PRINELIN010F020").Checked = True
+        ctl(Of MaskedTextBox)(f020, "msk050PRINELIN010F020").Text = "E0105-0041"
+        ctl(Of Button)(f020, "btn006PRINELIN000F010").PerformClick()
+        Application.DoEvents()
+        Assert.Equal({PT2}, listRows(urge, "dgv035PRINELIN020F010").Select(Function(r) r("PATIENT_NO").ToString).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub Prepare_F120ListsSlipsAndF130ShowsItsCharts()
+        addItem(PT1, 1)
+        exec("INSERT INTO LTI_LENDPREPARE (SLIP_CD, RESULT_DT, RESULTUSER_CD) VALUES ('R0101-9101', '" & Today.ToString("yyyy-MM-dd") & "', 'PRNQ1')")
+        exec("INSERT INTO LTI_LENDPREPARE_DETAIL (SLIP_CD, PATIENT_NO, MNGITEM_CD, SERIAL_NO, LENDAIM_CD, LCT_CD, LCT_NM, APPOINTMENT_DT, DEL_FLG) VALUES ('R0101-9101', '" & PT1 & "', 'Q91', 1, 'Q1', 'Q01', N'試験外来室', '" & Today.ToString("yyyy-MM-dd") & "', '0')")
+        Dim f120 As PRINELIN.PRINELIN010F120 = show(New PRINELIN.PRINELIN010F120)
+        ctl(Of RadioButton)(f120, "rdo003PRINELIN010F120").Checked = True
+        Application.DoEvents()
+        Dim slips As DataGridView = ctl(Of DataGridView)(f120, "dgv004PRINELIN010F120")
+        Dim i As Integer = rowOf(slips, "SLIP_CD", "R0101-9101")
+        Assert.Equal("1", CType(slips.Rows(i).DataBoundItem, DataRowView).Row("MEISAICNT").ToString)
+        clickCell(slips, 0, i)
+        Dim f130 As PRINELIN.PRINELIN010F130 = opening(Of PRINELIN.PRINELIN010F130)(f120)
+        Assert.Equal({PT1}, listRows(f130, "dgv008PRINELIN010F130").Select(Function(r) r("PATIENT_NO").ToString).ToArray())
     End Sub
 
 End Class

@@ -1,0 +1,190 @@
+Imports System.IO
+
+''' <summary>
+''' 009_PRINELIN：明細登録タブと明細一覧・明細情報（F030／F050／F060／F070／F080／F110／F140）（行と補助は PrinelinTests.vb）。
+''' </summary>
+Partial Public Class PrinelinTests
+
+    <Fact>
+    Public Sub Register_AddsChartsWithNextSerialAndListsThem()
+        Dim frm As PRINELIN.PRINELIN010F010 = show(New PRINELIN.PRINELIN010F010)
+        enter(frm, "msk058PRINELIN010F010", PT1)
+        Assert.Equal("登録　一郎", ctl(Of Label)(frm, "lbl059PRINELIN010F010").Text)
+        setCombo(frm, "cmb006PRINELIN010F010", ITEM)
+        setCombo(frm, "cmb009PRINELIN010F010", "01")
+        ctl(Of TextBox)(frm, "txt015PRINELIN010F010").Text = "1"
+        ctl(Of TextBox)(frm, "txt017PRINELIN010F010").Text = "A-100"
+        Using w As New MsgBoxWatcher()
+            ctl(Of Button)(frm, "btn060PRINELIN010F010").PerformClick()
+            ctl(Of TextBox)(frm, "txt015PRINELIN010F010").Text = "2"
+            ctl(Of Button)(frm, "btn060PRINELIN010F010").PerformClick()
+            Assert.Empty(w.Texts)
+        End Using
+
+        Dim rows As DataRow() = query("SELECT * FROM LTI_MNGITEMINFO WHERE PATIENT_NO = '" & PT1 & "' ORDER BY SERIAL_NO")
+        Assert.Equal({1, 2}, rows.Select(Function(r) CInt(r("SERIAL_NO"))).ToArray())
+        Assert.Equal({"1", "2"}, rows.Select(Function(r) r("DIV2_CD").ToString).ToArray())
+        Assert.All(rows, Sub(r) Assert.Equal("01", r("MNGSTATUS_CD")))
+        Dim added As DataRow() = listRows(frm, "dgv063PRINELIN010F010")
+        Assert.Equal({"追", "追"}, added.Select(Function(r) r("PROCDIV").ToString).ToArray())
+        Assert.Equal({PT1, PT1}, added.Select(Function(r) r("PATIENT_NO").ToString).ToArray())
+        Assert.Equal(2, listRows(frm, "dgv386PRINELIN010F010").Length)
+    End Sub
+
+    <Fact>
+    Public Sub Detail_F060UpdatesChart_F070F080EditReturnDate_CancelReturn_DeleteLending_ThenDeletesChart()
+        addItem(PT1, 1)
+        addLend(PT1, 1, 1, "EQ0000031", Today.AddDays(-20), Today.AddDays(-13))
+        addLend(PT1, 1, 2, "EQ0000032", Today.AddDays(-5), Today.AddDays(2))
+        exec("UPDATE LTI_LENDINFO SET BACK_DT = ISSUE_DT + 3 WHERE PATIENT_NO = '" & PT1 & "'")
+        exec("UPDATE LTI_MNGITEMINFO SET MNGSTATUS_CD = '01' WHERE PATIENT_NO = '" & PT1 & "'")
+        Dim frm As PRINELIN.PRINELIN010F010 = show(New PRINELIN.PRINELIN010F010)
+        enter(frm, "msk058PRINELIN010F010", PT1)
+        Dim list As DataGridView = ctl(Of DataGridView)(frm, "dgv386PRINELIN010F010")
+
+        ' 明細情報（F060）で病歴番号と備考を更新
+        clickCell(list, list.Columns("c01386PRINELIN010F010").Index, 0)
+        Dim f060 As PRINELIN.PRINELIN010F060 = opening(Of PRINELIN.PRINELIN010F060)(frm)
+        ctl(Of TextBox)(f060, "txt016PRINELIN010F060").Text = "D-1"
+        ctl(Of TextBox)(f060, "txt052PRINELIN010F060").Text = "明細の備考"
+        ctl(Of BT_Date)(f060, "dte032PRINELIN010F060").DateValue = Today     ' 保管中は初回受領日が必須
+        Using w As New MsgBoxWatcher(DialogResult.Yes)
+            ctl(Of Button)(f060, "btn005PRINELIN000F010").PerformClick()
+            Application.DoEvents()
+        End Using
+        Dim item As DataRow = query("SELECT * FROM LTI_MNGITEMINFO WHERE PATIENT_NO = '" & PT1 & "'")(0)
+        Assert.Equal("D-1", item("BYOREKI_NO"))
+        Assert.Equal("明細の備考", item("REMARKS"))
+
+        ' 貸出履歴（F070）→ 貸出情報（F080）：返却日の変更
+        clickCell(list, list.Columns("c01386PRINELIN010F010").Index, 0)
+        f060 = opening(Of PRINELIN.PRINELIN010F060)(frm)
+        Dim f070 As PRINELIN.PRINELIN010F070 = child(Of PRINELIN.PRINELIN010F070)(f060, "btn006PRINELIN000F010")
+        Dim hist As DataGridView = ctl(Of DataGridView)(f070, "dgv004PRINELIN010F070")
+        Assert.Equal(2, hist.Rows.Count)
+        clickCell(hist, 0, rowOf(hist, "LENDSERIAL_NO", "2"))
+        Dim f080 As PRINELIN.PRINELIN010F080 = opening(Of PRINELIN.PRINELIN010F080)(f070)
+        ctl(Of BT_Date)(f080, "dte047PRINELIN010F080").DateValue = Today.AddDays(-1)
+        Using w As New MsgBoxWatcher(DialogResult.Yes)
+            ctl(Of Button)(f080, "btn006PRINELIN000F010").PerformClick()
+            Application.DoEvents()
+        End Using
+        Assert.Equal(Today.AddDays(-1), CDate(query("SELECT BACK_DT FROM LTI_LENDINFO WHERE PATIENT_NO = '" & PT1 & "' AND LENDSERIAL_NO = 2")(0)(0)))
+
+        ' 返却取消：返却日が消え、貸出中に戻る
+        clickCell(hist, 0, rowOf(hist, "LENDSERIAL_NO", "2"))
+        f080 = opening(Of PRINELIN.PRINELIN010F080)(f070)
+        Using w As New MsgBoxWatcher(DialogResult.Yes)
+            ctl(Of Button)(f080, "btn004PRINELIN000F010").PerformClick()
+            Application.DoEvents()
+        End Using
+        Assert.True(IsDBNull(query("SELECT BACK_DT FROM LTI_LENDINFO WHERE PATIENT_NO = '" & PT1 & "' AND LENDSERIAL_NO = 2")(0)(0)))
+        Assert.Equal("02", query("SELECT MNGSTATUS_CD FROM LTI_MNGITEMINFO WHERE PATIENT_NO = '" & PT1 & "'")(0)(0))
+
+        ' 貸出情報の削除（古い貸出）
+        clickCell(hist, 0, rowOf(hist, "LENDSERIAL_NO", "1"))
+        f080 = opening(Of PRINELIN.PRINELIN010F080)(f070)
+        Using w As New MsgBoxWatcher(DialogResult.Yes)
+            ctl(Of Button)(f080, "btn005PRINELIN000F010").PerformClick()
+            Application.DoEvents()
+        End Using
+        Assert.Equal({"2"}, query("SELECT LENDSERIAL_NO FROM LTI_LENDINFO WHERE PATIENT_NO = '" & PT1 & "'").Select(Function(r) r(0).ToString).ToArray())
+        f070.Close()
+        f060.Close()
+        Application.DoEvents()
+
+        ' 明細情報（F060）で管理物を削除
+        exec("DELETE FROM LTI_LENDINFO WHERE PATIENT_NO = '" & PT1 & "'")
+        exec("UPDATE LTI_MNGITEMINFO SET MNGSTATUS_CD = '01' WHERE PATIENT_NO = '" & PT1 & "'")
+        clickCell(list, list.Columns("c01386PRINELIN010F010").Index, 0)
+        f060 = opening(Of PRINELIN.PRINELIN010F060)(frm)
+        Using w As New MsgBoxWatcher(DialogResult.Yes)
+            ctl(Of Button)(f060, "btn004PRINELIN000F010").PerformClick()
+            Application.DoEvents()
+        End Using
+        Assert.Empty(query("SELECT * FROM LTI_MNGITEMINFO WHERE PATIENT_NO = '" & PT1 & "'"))
+    End Sub
+
+    <Fact>
+    Public Sub ItemList_F050_ListsChartsAndLendings_OpensDetail()
+        addItem(PT1, 1)
+        addItem(PT1, 2)
+        addLend(PT1, 2, 1, "EQ0000051", Today.AddDays(-1), Today.AddDays(6))
+        Dim frm As PRINELIN.PRINELIN010F010 = show(New PRINELIN.PRINELIN010F010)
+        enter(frm, "msk058PRINELIN010F010", PT1)
+        Dim f050 As PRINELIN.PRINELIN010F050 = child(Of PRINELIN.PRINELIN010F050)(frm, "btn006PRINELIN000F010")
+        Dim items As DataGridView = ctl(Of DataGridView)(f050, "dgv013PRINELIN010F050")
+        Assert.Equal(2, items.Rows.Count)
+        Assert.Equal(1, ctl(Of DataGridView)(f050, "dgv017PRINELIN010F050").Rows.Count)
+        clickCell(items, 0, 0)
+        Dim f060 As PRINELIN.PRINELIN010F060 = opening(Of PRINELIN.PRINELIN010F060)(f050)
+        Assert.NotNull(f060)
+        Assert.Equal(PT1, ctl(Of Button)(f060, "btn003PRINELIN010F060").Text)
+    End Sub
+
+    <Fact>
+    Public Sub Register_Bunsatu_F050PicksSourceAndF030AddsVolume()
+        addItem(PT1, 1)
+        exec("UPDATE LTI_MNGITEMINFO SET DATE1 = '2001-01-01', FIRSTRECEIVING_DT = '2001-01-05' WHERE PATIENT_NO = '" & PT1 & "'")
+        Dim frm As PRINELIN.PRINELIN010F010 = show(New PRINELIN.PRINELIN010F010)
+        enter(frm, "msk058PRINELIN010F010", PT1)
+        setCombo(frm, "cmb006PRINELIN010F010", ITEM)
+        ctl(Of RadioButton)(frm, "rdo056PRINELIN010F010").Checked = True
+        Dim f050 As PRINELIN.PRINELIN010F050 = child(Of PRINELIN.PRINELIN010F050)(frm, "btn060PRINELIN010F010")
+        Dim items As DataGridView = ctl(Of DataGridView)(f050, "dgv013PRINELIN010F050")
+        items.CurrentCell = items.Rows(0).Cells(0)
+        Dim f030 As PRINELIN.PRINELIN010F030 = child(Of PRINELIN.PRINELIN010F030)(f050, "btn012PRINELIN010F050")
+        ctl(Of BT_Date)(f030, "dte050PRINELIN010F030").DateValue = #2/1/2001#
+        setCombo(f030, "cmb066PRINELIN010F030", "01")
+        ctl(Of BT_Date)(f030, "dte064PRINELIN010F030").DateValue = Today
+        Using w As New MsgBoxWatcher(DialogResult.Yes)
+            ctl(Of Button)(f030, "btn006PRINELIN000F010").PerformClick()
+            Application.DoEvents()
+            Assert.True(w.Saw("登録"), String.Join("|", w.Texts))
+        End Using
+        Dim rows As DataRow() = query("SELECT * FROM LTI_MNGITEMINFO WHERE PATIENT_NO = '" & PT1 & "' ORDER BY SERIAL_NO")
+        Assert.Equal(2, rows.Length)
+        Assert.Equal(#2/1/2001#, CDate(rows(1)("DATE1")))
+        Assert.False(IsDBNull(rows(1)("VOLUMEKEY")))
+        Assert.Equal(rows(0)("VOLUMEKEY").ToString, rows(1)("VOLUMEKEY").ToString)
+    End Sub
+
+    <Fact>
+    Public Sub Register_F140BulkCreatesChartFromAdmission()
+        exec("INSERT INTO LTM_MNGITEM_DEFINITION (MNGITEM_CD, UNIT_CD, DATATYPE_CD, DIV1_CD, MNGSTATUS_CD, KEEPLCT_CD, DATE1_FLG, DATE1) VALUES ('Q91', '1', '0', '01', '01', 'Q01', '1', '02')")
+        exec("INSERT INTO MTI_HSP (PATIENT_NO, HSP_HISTORY_NO, HSP_DT, OUT_HSP_DT) VALUES ('" & PT1 & "', 1, '2024-01-10', '2024-01-20')")
+        Dim frm As PRINELIN.PRINELIN010F010 = show(New PRINELIN.PRINELIN010F010)
+        enter(frm, "msk058PRINELIN010F010", PT1)
+        setCombo(frm, "cmb006PRINELIN010F010", ITEM)
+        ctl(Of RadioButton)(frm, "rdo055PRINELIN010F010").Checked = True
+        Dim f140 As PRINELIN.PRINELIN010F140 = child(Of PRINELIN.PRINELIN010F140)(frm, "btn060PRINELIN010F010")
+        Assert.Equal(1, ctl(Of DataGridView)(f140, "dgv002PRINELIN010F140").Rows.Count)
+        Using w As New MsgBoxWatcher(DialogResult.Yes)
+            ctl(Of Button)(f140, "btn002PRINELIN010F140").PerformClick()
+            Application.DoEvents()
+            Assert.Empty(w.Texts)
+        End Using
+        Dim r As DataRow = query("SELECT * FROM LTI_MNGITEMINFO WHERE PATIENT_NO = '" & PT1 & "'").Single()
+        Assert.Equal(#1/10/2024#, CDate(r("DATE1")))
+        Assert.Equal("01", r("DIV1_CD"))
+        Assert.Equal("Q01", r("KEEPLCT_CD"))
+    End Sub
+
+    <Fact>
+    Public Sub Register_F110KeepsChosenInputs()
+        Dim frm As PRINELIN.PRINELIN010F010 = show(New PRINELIN.PRINELIN010F010)
+        setCombo(frm, "cmb006PRINELIN010F010", ITEM)
+        Dim f110 As PRINELIN.PRINELIN010F110 = child(Of PRINELIN.PRINELIN010F110)(frm, "btn353PRINELIN010F010")
+        Dim n As Integer = ctl(Of DataGridView)(f110, "dgv010PRINELIN010F110").Rows.Count
+        Assert.True(n > 0)
+        ctl(Of Button)(f110, "btn008PRINELIN010F110").PerformClick()
+        Using w As New MsgBoxWatcher(DialogResult.Yes)
+            f110.F7KeyProc()
+            Application.DoEvents()
+        End Using
+        Dim kept As DataRow() = query("SELECT * FROM LTI_MNGITEM_RETVALUE WHERE USER_CD = 'ADMIN' AND SCREEN_CD = 'PRINELIN010F010' AND MNGITEM_CD = 'Q91'")
+        Assert.Equal(n, kept.Length)
+        Assert.All(kept, Sub(r) Assert.Equal("-1", r("SAVE_FLG").ToString))
+    End Sub
+
+End Class
