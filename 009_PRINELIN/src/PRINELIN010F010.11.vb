@@ -32,7 +32,7 @@ Partial Public Class PRINELIN010F010
     ''' <summary>
     ''' 患者番号の管理物（登録済一覧）を表示します。
     ''' </summary>
-    ''' <param name="blnChgPatient">患者が変わった場合 True（起動状況の患者番号も変える）</param>
+    ''' <param name="blnChgPatient">患者が変わった場合 True（患者を読み直す）</param>
     Private Sub LoadMnginfoPatient(Optional ByVal blnChgPatient As Boolean = True)
         log(clsSysMst.logLevel.logDBG, "LoadMnginfoPatient", "（明細登録）患者の管理物の表示")
         Dim dt As New DataTable
@@ -51,14 +51,6 @@ Partial Public Class PRINELIN010F010
                     lbl059PRINELIN010F010.Text = ""
                     dgv386PRINELIN010F010.DataSource = Nothing
                     msk058PRINELIN010F010.Focus()
-                    setControlStyleAddMeisai()
-                    Exit Sub
-                End If
-                '他の端末・画面で使用中の患者は扱わない
-                If Not updStartStatus(strPatient) Then
-                    msk058PRINELIN010F010.Text = ""
-                    lbl059PRINELIN010F010.Text = ""
-                    dgv386PRINELIN010F010.DataSource = Nothing
                     setControlStyleAddMeisai()
                     Exit Sub
                 End If
@@ -720,8 +712,7 @@ Partial Public Class PRINELIN010F010
     Private Sub exeShownPRINELIN010F060(ByVal strPatient_No As String, ByVal strMngItem_Cd As String, ByVal intSerial_No As Integer)
         Try
             Me.Cursor = Cursors.WaitCursor
-            frmPRINELIN010F060 = New PRINELIN010F060(PRINELIN010F060.Enum_ShowMode.eHistoryIns, strPatient_No, strMngItem_Cd, intSerial_No, False, _
-                                                     strPatient_No <> msk058PRINELIN010F010.Text)
+            frmPRINELIN010F060 = New PRINELIN010F060(PRINELIN010F060.Enum_ShowMode.eHistoryIns, strPatient_No, strMngItem_Cd, intSerial_No, False, True)
             nextForm(frmPRINELIN010F060)
         Catch ex As Exception
             ErrorProc(ex, True)

@@ -110,9 +110,12 @@ Partial Public Class PrinelinTests
         addItem(PT1, 1)
         addItem(PT1, 2)
         addLend(PT1, 2, 1, "EQ0000051", Today.AddDays(-1), Today.AddDays(6))
-        Dim frm As PRINELIN.PRINELIN010F010 = show(New PRINELIN.PRINELIN010F010)
-        enter(frm, "msk058PRINELIN010F010", PT1)
-        Dim f050 As PRINELIN.PRINELIN010F050 = child(Of PRINELIN.PRINELIN010F050)(frm, "btn006PRINELIN000F010")
+        ' メニューから開くと、まず患者選択（XSP170F010）
+        Dim f050 As PRINELIN.PRINELIN010F050 = show(New PRINELIN.PRINELIN010F050)
+        Dim pick As XSP.XSP170F010 = opening(Of XSP.XSP170F010)(f050)
+        ctl(Of TextBox)(pick, "txt006XSP170F010").Text = PT1
+        pick.F7KeyProc()
+        Application.DoEvents()
         Dim items As DataGridView = ctl(Of DataGridView)(f050, "dgv013PRINELIN010F050")
         Assert.Equal(2, items.Rows.Count)
         Assert.Equal(1, ctl(Of DataGridView)(f050, "dgv017PRINELIN010F050").Rows.Count)
@@ -145,8 +148,11 @@ Partial Public Class PrinelinTests
         Dim rows As DataRow() = query("SELECT * FROM LTI_MNGITEMINFO WHERE PATIENT_NO = '" & PT1 & "' ORDER BY SERIAL_NO")
         Assert.Equal(2, rows.Length)
         Assert.Equal(#2/1/2001#, CDate(rows(1)("DATE1")))
-        Assert.False(IsDBNull(rows(1)("VOLUMEKEY")))
-        Assert.Equal(rows(0)("VOLUMEKEY").ToString, rows(1)("VOLUMEKEY").ToString)
+        Assert.True(IsDBNull(rows(0)("VOLUMEKEY")))
+        Assert.Equal(1, CInt(rows(1)("VOLUMEKEY")))
+        ' 分冊登録で分冊元選択も閉じ、登録した分冊が登録一覧に「分」で載る
+        Assert.True(f050.IsDisposed)
+        Assert.Equal({"分"}, listRows(frm, "dgv063PRINELIN010F010").Select(Function(r) r("PROCDIV").ToString).ToArray())
     End Sub
 
     <Fact>
