@@ -32,6 +32,34 @@ Partial Public Class PrinelinTests
     End Sub
 
     <Fact>
+    Public Sub Register_PrintsRegisteredList_ReportWithoutNames_Excel()
+        Dim frm As PRINELIN.PRINELIN010F010 = show(New PRINELIN.PRINELIN010F010)
+        enter(frm, "msk058PRINELIN010F010", PT1)
+        setCombo(frm, "cmb006PRINELIN010F010", ITEM)
+        setCombo(frm, "cmb009PRINELIN010F010", "01")
+        ctl(Of TextBox)(frm, "txt015PRINELIN010F010").Text = "1"
+        ctl(Of Button)(frm, "btn060PRINELIN010F010").PerformClick()
+        ctl(Of Button)(frm, "btn351PRINELIN010F010").PerformClick()
+        Dim before As HashSet(Of String) = printFiles()
+        Using w As New MsgBoxWatcher()
+            ' レポート（氏名印字なし）・Excel（氏名印字あり）
+            ctl(Of RadioButton)(frm, "rdo067PRINELIN010F010").Checked = True
+            ctl(Of RadioButton)(frm, "rdo075PRINELIN010F010").Checked = True
+            ctl(Of Button)(frm, "btn070PRINELIN010F010").PerformClick()
+            Dim work As DataRow() = query("SELECT PATIENT_NM, DIV1_NM FROM LTW_ADDLIST_WORK WHERE PATIENT_NO = '" & PT1 & "'")
+            Assert.Equal({"＊＊　＊＊＊ 内科"}, work.Select(Function(r) r(0).ToString & " " & r(1).ToString).ToArray())
+            ctl(Of RadioButton)(frm, "rdo068PRINELIN010F010").Checked = True
+            ctl(Of RadioButton)(frm, "rdo074PRINELIN010F010").Checked = True
+            ctl(Of Button)(frm, "btn070PRINELIN010F010").PerformClick()
+            Application.DoEvents()
+            Assert.All(w.Texts, Sub(t) Assert.StartsWith("印刷処理が終了", t))
+        End Using
+        Assert.Contains("PRINELIN010R010 PRINT", newRequests(before))
+        Assert.Contains(printFiles().Except(before), Function(f) f.EndsWith(".xlsx"))
+        exec("DELETE FROM LTW_ADDLIST_WORK WHERE PATIENT_NO = '" & PT1 & "'")
+    End Sub
+
+    <Fact>
     Public Sub Detail_F060UpdatesChart_F070F080EditReturnDate_CancelReturn_DeleteLending_ThenDeletesChart()
         addItem(PT1, 1)
         addLend(PT1, 1, 1, "EQ0000031", Today.AddDays(-20), Today.AddDays(-13))
