@@ -219,6 +219,14 @@ Partial Public Class PrinelinTests
         Dim kept As DataRow() = query("SELECT * FROM LTI_MNGITEM_RETVALUE WHERE USER_CD = 'ADMIN' AND SCREEN_CD = 'PRINELIN010F010' AND MNGITEM_CD = 'Q91'")
         Assert.Equal(n, kept.Length)
         Assert.All(kept, Sub(r) Assert.Equal("-1", r("SAVE_FLG").ToString))
+
+        ' 登録後も保持項目の入力が残る
+        enter(frm, "msk058PRINELIN010F010", PT1)
+        setCombo(frm, "cmb009PRINELIN010F010", "01")
+        ctl(Of TextBox)(frm, "txt017PRINELIN010F010").Text = "A-100"
+        ctl(Of Button)(frm, "btn060PRINELIN010F010").PerformClick()
+        Assert.Single(query("SELECT * FROM LTI_MNGITEMINFO WHERE PATIENT_NO = '" & PT1 & "'"))
+        Assert.Equal("A-100", ctl(Of TextBox)(frm, "txt017PRINELIN010F010").Text)
     End Sub
 
 End Class
