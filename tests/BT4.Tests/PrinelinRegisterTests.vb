@@ -32,6 +32,34 @@ Partial Public Class PrinelinTests
     End Sub
 
     <Fact>
+    Public Sub Register_PrintsRegisteredList_ReportWithoutNames_Excel()
+        Dim frm As PRINELIN.PRINELIN010F010 = show(New PRINELIN.PRINELIN010F010)
+        enter(frm, "msk058PRINELIN010F010", PT1)
+        setCombo(frm, "cmb006PRINELIN010F010", ITEM)
+        setCombo(frm, "cmb009PRINELIN010F010", "01")
+        ctl(Of TextBox)(frm, "txt015PRINELIN010F010").Text = "1"
+        ctl(Of Button)(frm, "btn060PRINELIN010F010").PerformClick()
+        ctl(Of Button)(frm, "btn351PRINELIN010F010").PerformClick()
+        Dim before As HashSet(Of String) = printFiles()
+        Using w As New MsgBoxWatcher()
+            ' レポート（氏名印字なし）・Excel（氏名印字あり）
+            ctl(Of RadioButton)(frm, "rdo067PRINELIN010F010").Checked = True
+            ctl(Of RadioButton)(frm, "rdo075PRINELIN010F010").Checked = True
+            ctl(Of Button)(frm, "btn070PRINELIN010F010").PerformClick()
+            Dim work As DataRow() = query("SELECT PATIENT_NM, DIV1_NM FROM LTW_ADDLIST_WORK WHERE PATIENT_NO = '" & PT1 & "'")
+            Assert.Equal({"＊＊　＊＊＊ 内科"}, work.Select(Function(r) r(0).ToString & " " & r(1).ToString).ToArray())
+            ctl(Of RadioButton)(frm, "rdo068PRINELIN010F010").Checked = True
+            ctl(Of RadioButton)(frm, "rdo074PRINELIN010F010").Checked = True
+            ctl(Of Button)(frm, "btn070PRINELIN010F010").PerformClick()
+            Application.DoEvents()
+            Assert.All(w.Texts, Sub(t) Assert.StartsWith("印刷処理が終了", t))
+        End Using
+        Assert.Contains("PRINELIN010R010 PRINT", newRequests(before))
+        Assert.Contains(printFiles().Except(before), Function(f) f.EndsWith(".xlsx"))
+        exec("DELETE FROM LTW_ADDLIST_WORK WHERE PATIENT_NO = '" & PT1 & "'")
+    End Sub
+
+    <Fact>
     Public Sub Detail_F060UpdatesChart_F070F080EditReturnDate_CancelReturn_DeleteLending_ThenDeletesChart()
         addItem(PT1, 1)
         addLend(PT1, 1, 1, "EQ0000031", Today.AddDays(-20), Today.AddDays(-13))
@@ -110,9 +138,12 @@ Partial Public Class PrinelinTests
         addItem(PT1, 1)
         addItem(PT1, 2)
         addLend(PT1, 2, 1, "EQ0000051", Today.AddDays(-1), Today.AddDays(6))
-        Dim frm As PRINELIN.PRINELIN010F010 = show(New PRINELIN.PRINELIN010F010)
-        enter(frm, "msk058PRINELIN010F010", PT1)
-        Dim f050 As PRINELIN.PRINELIN010F050 = child(Of PRINELIN.PRINELIN010F050)(frm, "btn006PRINELIN000F010")
+        ' メニューから開くと、まず患者選択（XSP170F010）
+        Dim f050 As PRINELIN.PRINELIN010F050 = show(New PRINELIN.PRINELIN010F050)
+        Dim pick As XSP.XSP170F010 = opening(Of XSP.XSP170F010)(f050)
+        ctl(Of TextBox)(pick, "txt006XSP170F010").Text = PT1
+        pick.F7KeyProc()
+        Application.DoEvents()
         Dim items As DataGridView = ctl(Of DataGridView)(f050, "dgv013PRINELIN010F050")
         Assert.Equal(2, items.Rows.Count)
         Assert.Equal(1, ctl(Of DataGridView)(f050, "dgv017PRINELIN010F050").Rows.Count)
@@ -145,8 +176,11 @@ Partial Public Class PrinelinTests
         Dim rows As DataRow() = query("SELECT * FROM LTI_MNGITEMINFO WHERE PATIENT_NO = '" & PT1 & "' ORDER BY SERIAL_NO")
         Assert.Equal(2, rows.Length)
         Assert.Equal(#2/1/2001#, CDate(rows(1)("DATE1")))
-        Assert.False(IsDBNull(rows(1)("VOLUMEKEY")))
-        Assert.Equal(rows(0)("VOLUMEKEY").ToString, rows(1)("VOLUMEKEY").ToString)
+        Assert.True(IsDBNull(rows(0)("VOLUMEKEY")))
+        Assert.Equal(1, CInt(rows(1)("VOLUMEKEY")))
+        ' 分冊登録で分冊元選択も閉じ、登録した分冊が登録一覧に「分」で載る
+        Assert.True(f050.IsDisposed)
+        Assert.Equal({"分"}, listRows(frm, "dgv063PRINELIN010F010").Select(Function(r) r("PROCDIV").ToString).ToArray())
     End Sub
 
     <Fact>
@@ -185,6 +219,14 @@ Partial Public Class PrinelinTests
         Dim kept As DataRow() = query("SELECT * FROM LTI_MNGITEM_RETVALUE WHERE USER_CD = 'ADMIN' AND SCREEN_CD = 'PRINELIN010F010' AND MNGITEM_CD = 'Q91'")
         Assert.Equal(n, kept.Length)
         Assert.All(kept, Sub(r) Assert.Equal("-1", r("SAVE_FLG").ToString))
+
+        ' 登録後も保持項目の入力が残る
+        enter(frm, "msk058PRINELIN010F010", PT1)
+        setCombo(frm, "cmb009PRINELIN010F010", "01")
+        ctl(Of TextBox)(frm, "txt017PRINELIN010F010").Text = "A-100"
+        ctl(Of Button)(frm, "btn060PRINELIN010F010").PerformClick()
+        Assert.Single(query("SELECT * FROM LTI_MNGITEMINFO WHERE PATIENT_NO = '" & PT1 & "'"))
+        Assert.Equal("A-100", ctl(Of TextBox)(frm, "txt017PRINELIN010F010").Text)
     End Sub
 
 End Class
