@@ -60,6 +60,8 @@ Public Class clsLTM_MNGITEM
     Public Function setMngItemCmb(ByVal db As clsDB, ByVal combo As BT_MultiComboBox, ByVal type As clsComboCom.Enum_ComboType) As DataTable
         Dim tbl As DataTable = New clsComboCom().getCombo(db, type)
         combo.DataSource = tbl
+        '結び付けで先頭行が選ばれるので、選択なしで始めます（呼出し側は空のコンボから始まる前提）
+        combo.SelectedIndex = -1
         combo.setDropDownWidth()
         Return tbl
     End Function

@@ -690,7 +690,7 @@ Public Class LmsTests
     ''' 使用中の設定の保護：一度登録した区分１の見出しは空にできない（E0003）。コピー管理物は区分グループを
     ''' 保存・削除できない（ボタンと入力が使えない）。
     ''' </summary>
-    <Fact(Skip:="新しいデータベースでは使用中の確認が効かない（共有データベースでは通る）。原因を調べる")>
+    <Fact>
     Public Sub InUseSettingsAreProtected()
         insItem(ITEM, Nothing)
         insItem(ITEM_COPY, ITEM)
