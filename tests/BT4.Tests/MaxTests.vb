@@ -6,8 +6,8 @@ Imports ClosedXML.Excel
 ''' 画面はメニューと同じく setParam → Show で開き、ボタン（PerformClick）で操作する。
 ''' テストの行は患者番号 57100000nn、診療科・病棟・区分 MXT、職員 MXT1/MXT2、診療圏 MXT1/MXT2、
 ''' 日付は 2097 年（貸出は 1950 年より前）で作り、終わりに消す。他の行に掛からない条件で動かす。
-''' 矛盾データ削除の実行（F7）は DB 全体の矛盾データを消すので、共有 DB では確認（F11）の件数と、
-''' 確認に「いいえ」で何も消えないことだけを確かめる。
+''' 矛盾データ削除の実行（F7）は DB 全体の矛盾データを消すので、確かめるのはこのテストの患者番号の行と
+''' その CSV の行だけにする（件数の表示は他の行も数える）。
 ''' </summary>
 <Collection("XSY")>
 Public Class MaxTests
@@ -345,6 +345,47 @@ Public Class MaxTests
         Dim texts As List(Of String) = click(frm, "btn005MAX000F010", DialogResult.No)
         Assert.Equal({"削除しますか？"}, texts)
         Assert.Equal(3, count("SELECT (SELECT COUNT(*) FROM MTI_CH WHERE PATIENT_NO = '" & PT & "05') + (SELECT COUNT(*) FROM MTI_DISEASE WHERE PATIENT_NO = '" & PT & "05') + (SELECT COUNT(*) FROM MTI_LEND WHERE PATIENT_NO = '" & PT & "05') AS CNT"))
+    End Sub
+
+    <Fact>
+    Public Sub Max050_F7DeletesOrphansDownTheChain_WritesThemToCsv_AndKeepsWholePatients()
+        ' 13：基本情報の無い患者（入退院歴 → 科歴 → 病名が順に親を失う）、14：そろった患者（残る）
+        insStay("13", 1, "2097-09-01", "2097-09-10", "9713")
+        insPatient("14", "試験　十四郎")
+        insStay("14", 1, "2097-09-01", "2097-09-10", "9714")
+        For Each no As String In {"13", "14"}
+            exec("INSERT INTO MTI_DISEASE (PATIENT_NO, HSP_HISTORY_NO, CH_NO, DISEASE_SERIAL_NO, DISEASE) VALUES ('" & PT & no & "', 1, 1, 1, N'胃炎')")
+        Next
+        Dim csvDir As String = XSP.clsCSV.getCSVPath
+        Directory.CreateDirectory(csvDir)
+        Dim before As New HashSet(Of String)(Directory.GetFiles(csvDir))
+        Dim frm As MAX.MAX050F010 = show(New MAX.MAX050F010)
+
+        Dim texts As List(Of String)
+        Using w As New MsgBoxWatcher(DialogResult.Yes)
+            frm.F7KeyProc()
+            Application.DoEvents()
+            texts = w.Texts
+        End Using
+
+        Dim made As String() = Directory.GetFiles(csvDir).Except(before).ToArray()
+        Try
+            Assert.Equal("削除しますか？", texts(0))
+            Assert.Contains(texts, Function(t) t.Contains(csvDir))
+            For Each tbl As String In {"MTI_HSP", "MTI_CH", "MTI_DISEASE"}
+                Assert.Equal({PT & "14"}, values("SELECT PATIENT_NO FROM " & tbl & " WHERE PATIENT_NO IN ('" & PT & "13', '" & PT & "14')"))
+            Next
+            For Each kind As String In {"入退院矛盾データ", "科歴矛盾データ抽出", "病名矛盾データ抽出"}
+                Dim csv As String = made.Single(Function(f) Path.GetFileName(f).StartsWith(kind))
+                Dim lines As String() = File.ReadAllLines(csv, System.Text.Encoding.GetEncoding("shift_jis"))
+                Assert.Contains(lines, Function(l) l.Contains(PT & "13"))
+                Assert.DoesNotContain(lines, Function(l) l.Contains(PT & "14"))
+            Next
+        Finally
+            For Each f As String In made
+                File.Delete(f)
+            Next
+        End Try
     End Sub
 
     <Fact>
