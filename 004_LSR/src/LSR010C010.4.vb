@@ -89,7 +89,6 @@ Partial Public Class LSR010C010
             End If
 
             pdtMngItem = cliMngItem.getMngItemList()
-            Me.cmb052LSR010C010.DataSource = pdtMngItem
 
             pdtDoctor = cliStaff.getDoctorList()
             Me.cmb138LSR010C010.DataSource = pdtDoctor
@@ -105,6 +104,8 @@ Partial Public Class LSR010C010
             pdtKeepLct = clikeepLct.getMngKeepLctListAll()
 
             pdtLendCmb = cliLendCmb.getAll_LendCmb()
+            '管理物の一覧は、選んだ管理物で絞り込むマスタを読んでから設定する（設定で先頭の管理物が選ばれる）
+            Me.cmb052LSR010C010.DataSource = pdtMngItem
 
             ' Condition choices: "=" with an empty display name, and "<>" shown as "以外". Index 0
             ' makes "=" the default, so a fresh screen searches for equality.

@@ -352,17 +352,18 @@ Public Class BCP020F020
                 dt.Dispose()
                 dt = Nothing
 
-                '- 管理項目管理物
-                dt = clsCombo.getCombo(clsDB, XSP.clsComboCom.Enum_ComboType.MNGITEM)
-                cmb017BCP020F020.DataSource = dt.Copy
-                dt.Dispose()
-                dt = Nothing
-
                 '-- 管理状況は、管理物を選択後に設定する。
                 cmb020BCP020F020.DataSource = pdtMngStatus.Clone
 
                 '-- 保管場所は、管理物部門を選択後に設定する。
                 cmb023BCP020F020.DataSource = pdtMngItemKeepLct.Clone
+
+                '- 管理項目管理物
+                '  （設定で先頭の管理物が選ばれ、管理状況・保管場所がその管理物で絞られるので、空の一覧の後に設定する）
+                dt = clsCombo.getCombo(clsDB, XSP.clsComboCom.Enum_ComboType.MNGITEM)
+                cmb017BCP020F020.DataSource = dt.Copy
+                dt.Dispose()
+                dt = Nothing
 
                 '- 受領者
                 dt = clsCombo.getCombo(clsDB, XSP.clsComboCom.Enum_ComboType.STAFF)

@@ -370,7 +370,7 @@ Public Class BcpTests
         End Using
     End Sub
 
-    <Fact(Skip:="新しいデータベースでは 2 つ目のタブの条件が効かない（共有データベースでは通る）。原因を調べる")>
+    <Fact>
     Public Sub Bcp020F020_Search_NeedsACondition_AndAppliesBothTabs()
         Dim frm As BCP.BCP020F010 = Nothing
         Dim search As BCP.BCP020F020 = Nothing

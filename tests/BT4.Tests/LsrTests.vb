@@ -275,7 +275,7 @@ Public Class LsrTests
 
 #Region "検索処理（LSR010F010）"
     ''' <summary>条件の入力：一覧はマスタから、管理物を選ぶとそのマスタの区分１の見せ方（コンボ／文字）に切り替わる。</summary>
-    <Fact(Skip:="新しいデータベースでは管理物コンボの一覧が空（共有データベースでは通る）。原因を調べる")>
+    <Fact>
     Public Sub Lsr010_ConditionPanel_ListsComeFromTheMasters_TheItemDecidesWhichFieldsShow()
         Dim frm As LSR.LSR010F010 = showLsr()
         Dim tab As TabControl = ctl(Of TabControl)(frm, "tab001LSR000C010")
