@@ -83,4 +83,99 @@ Public Class BT_DataGridView
         End Sub
     End Class
 
+#Region "チェックボックス列（Mono）"
+    ''' <summary>
+    ''' Mono の DataGridViewCheckBoxCell は TrueValue／FalseValue を見ません（Boolean でない値は未チェックと描き、
+    ''' クリック・スペースでは値によらずチェックにして 1 を書きます）。parent の中の一覧の、TrueValue を持つ
+    ''' チェックボックス列を、描画・切替え・確定とも TrueValue／FalseValue で扱うようにします（.NET Framework では何もしません）。
+    ''' </summary>
+    Public Shared Sub setCheckBoxValue(ByVal parent As Control)
+        If Type.GetType("Mono.Runtime") Is Nothing Then
+            Exit Sub
+        End If
+        For Each ctl As Control In parent.Controls
+            If TypeOf ctl Is DataGridView Then
+                Dim grid As DataGridView = CType(ctl, DataGridView)
+                AddHandler grid.CellMouseDown, Sub(sender, e) prepareCheck(grid, e.ColumnIndex, e.RowIndex)
+                AddHandler grid.KeyDown, Sub(sender, e) If e.KeyCode = Keys.Space AndAlso grid.CurrentCell IsNot Nothing Then prepareCheck(grid, grid.CurrentCell.ColumnIndex, grid.CurrentCell.RowIndex)
+                AddHandler grid.CellValueChanged, AddressOf checkValueChanged
+                AddHandler grid.CellPainting, AddressOf checkPainting
+            Else
+                setCheckBoxValue(ctl)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' TrueValue を持つ（3 状態でない）チェックボックス列のセル（ほかは Nothing）
+    ''' </summary>
+    Private Shared Function getCheckCell(ByVal grid As DataGridView, ByVal col As Integer, ByVal row As Integer) As DataGridViewCheckBoxCell
+        If col < 0 OrElse row < 0 OrElse col >= grid.Columns.Count OrElse row >= grid.Rows.Count Then
+            Return Nothing
+        End If
+        Dim cell As DataGridViewCheckBoxCell = TryCast(grid.Rows(row).Cells(col), DataGridViewCheckBoxCell)
+        If cell Is Nothing OrElse cell.TrueValue Is Nothing OrElse cell.ThreeState Then
+            Return Nothing
+        End If
+        Return cell
+    End Function
+
+    Private Shared Function isValue(ByVal value As Object, ByVal flg As Object) As Boolean
+        Return value IsNot Nothing AndAlso flg IsNot Nothing AndAlso Not IsDBNull(value) AndAlso value.ToString = flg.ToString
+    End Function
+
+    ''' <summary>
+    ''' クリック・スペースの前に、切替えの元を「値が TrueValue か」にします（確定前の切替え中はそのまま）。
+    ''' </summary>
+    Private Shared Sub prepareCheck(ByVal grid As DataGridView, ByVal col As Integer, ByVal row As Integer)
+        Dim cell As DataGridViewCheckBoxCell = getCheckCell(grid, col, row)
+        If cell Is Nothing OrElse cell.EditingCellValueChanged Then
+            Exit Sub
+        End If
+        cell.EditingCellFormattedValue = isValue(cell.Value, cell.TrueValue)
+        cell.EditingCellValueChanged = True
+    End Sub
+
+    ''' <summary>
+    ''' 確定で書かれた 1／True（0／False）を TrueValue（FalseValue）に置き換え、行の編集を終えて一覧の元の表に書きます
+    ''' （Mono は一覧を離れても行の編集を終えないので、表の Select などに映りません）。
+    ''' </summary>
+    Private Shared Sub checkValueChanged(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
+        Dim cell As DataGridViewCheckBoxCell = getCheckCell(CType(sender, DataGridView), e.ColumnIndex, e.RowIndex)
+        If cell Is Nothing OrElse cell.Value Is Nothing Then
+            Exit Sub
+        End If
+        If isValue(cell.Value, cell.TrueValue) OrElse isValue(cell.Value, cell.FalseValue) Then
+            Dim item As System.ComponentModel.IEditableObject = TryCast(cell.OwningRow.DataBoundItem, System.ComponentModel.IEditableObject)
+            If item IsNot Nothing Then
+                item.EndEdit()
+            End If
+            Exit Sub
+        End If
+        Select Case cell.Value.ToString
+            Case "1", Boolean.TrueString
+                cell.Value = cell.TrueValue
+            Case "0", Boolean.FalseString
+                If cell.FalseValue IsNot Nothing Then
+                    cell.Value = cell.FalseValue
+                End If
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' チェックボックスを TrueValue（切替え中はその状態）で描きます。
+    ''' </summary>
+    Private Shared Sub checkPainting(ByVal sender As Object, ByVal e As DataGridViewCellPaintingEventArgs)
+        Dim cell As DataGridViewCheckBoxCell = getCheckCell(CType(sender, DataGridView), e.ColumnIndex, e.RowIndex)
+        If cell Is Nothing Then
+            Exit Sub
+        End If
+        Dim checked As Boolean = If(cell.EditingCellValueChanged, CBool(cell.EditingCellFormattedValue), isValue(e.Value, cell.TrueValue))
+        e.Paint(e.ClipBounds, e.PaintParts And Not DataGridViewPaintParts.ContentForeground)
+        CheckBoxRenderer.DrawCheckBox(e.Graphics, New Point(e.CellBounds.X + (e.CellBounds.Width - 13) \ 2, e.CellBounds.Y + (e.CellBounds.Height - 13) \ 2),
+                                      If(checked, VisualStyles.CheckBoxState.CheckedNormal, VisualStyles.CheckBoxState.UncheckedNormal))
+        e.Handled = True
+    End Sub
+#End Region
+
 End Class

@@ -105,6 +105,16 @@ Public Class frmBase
     End Sub
 #End Region
 
+#Region "ロード"
+    ''' <summary>
+    ''' 一覧のチェックボックス列を TrueValue／FalseValue で扱うようにしてから、派生画面の Load に進みます。
+    ''' </summary>
+    Protected Overrides Sub OnLoad(ByVal e As EventArgs)
+        BT_DataGridView.setCheckBoxValue(Me)
+        MyBase.OnLoad(e)
+    End Sub
+#End Region
+
 #Region "メニューからの起動"
     ''' <summary>
     ''' メニュー（clsMenuCtrl.displayPG）から起動時の情報を受け取ります。

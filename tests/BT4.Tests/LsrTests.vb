@@ -207,6 +207,17 @@ Public Class LsrTests
         Application.DoEvents()
     End Sub
 
+    ''' <summary>一覧のチェックボックスを手でクリックする（セルの中央でマウスを押して離し、クリックする。一覧がクリックで受けるのと同じ）。</summary>
+    Private Shared Sub tickByHand(ByVal grid As DataGridView, ByVal rowIndex As Integer, ByVal dataProperty As String)
+        Dim col As DataGridViewColumn = grid.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.DataPropertyName = dataProperty)
+        Dim r As Rectangle = grid.GetCellDisplayRectangle(col.Index, rowIndex, False)
+        Dim ea As New MouseEventArgs(MouseButtons.Left, 1, r.X + r.Width \ 2, r.Y + r.Height \ 2, 0)
+        For Each m As String In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
+            GetType(DataGridView).GetMethod(m, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, New Object() {ea})
+        Next
+        Application.DoEvents()
+    End Sub
+
     Private Shared Function gridValues(ByVal grid As DataGridView, ByVal dataProperty As String) As String()
         Return grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(CType(r.DataBoundItem, DataRowView)(dataProperty).ToString)).ToArray()
     End Function
@@ -489,6 +500,21 @@ Public Class LsrTests
         '患者番号のクリックで患者画面（登録へ＝更新）
         clickCell(grid, 0, "PATIENT_NO")
         Assert.Single(Application.OpenForms.OfType(Of XSP.XSP070F010)())
+    End Sub
+
+    ''' <summary>患者一覧：全解除の後に手でチェックした行は TrueValue（-1）で表に入り、出力がその行を対象にする。</summary>
+    <Fact>
+    Public Sub Lsr040_TickedByHand_TheOutputTakesTheRow()
+        Dim frm As LSR.LSR010F010 = showLsr()
+        click(showSummary(frm), "btn008LSR010F030")
+        Dim lst As LSR.LSR010F040 = child(Of LSR.LSR010F040)()
+        Dim grid As DataGridView = ctl(Of DataGridView)(lst, "dgv001LSR010F040")
+        click(lst, "btn005LSR000F020")
+
+        tickByHand(grid, 1, "SELECTED")
+        Assert.Equal({P2}, CType(grid.DataSource, DataTable).Select("SELECTED = -1").Select(Function(r) r("PATIENT_NO").ToString).ToArray())
+        Assert.Empty(press(lst, "btn014LSR000F020"))
+        Assert.Single(Application.OpenForms.OfType(Of LSR.LSR010F050)())
     End Sub
 
     ''' <summary>患者一覧の出力：プレビュー・印刷（帳票 R050、作業表）、Excel（E050）、CSV。氏名「無し」は伏せる。</summary>
