@@ -96,7 +96,15 @@ Public Class BT_DataGridView
         For Each ctl As Control In parent.Controls
             If TypeOf ctl Is DataGridView Then
                 Dim grid As DataGridView = CType(ctl, DataGridView)
+                ' .NET Framework では一覧が ReadOnly の間は列の ReadOnly が外れ、設定も効きません。Mono は列の設定を残すので、
+                ' 画面が後で一覧の ReadOnly を外してもチェックボックス列が編集できません。.NET Framework と同じにします。
+                If grid.ReadOnly Then
+                    For Each col As DataGridViewColumn In grid.Columns
+                        col.ReadOnly = False
+                    Next
+                End If
                 AddHandler grid.CellMouseDown, Sub(sender, e) prepareCheck(grid, e.ColumnIndex, e.RowIndex)
+                AddHandler grid.CellBeginEdit, Sub(sender, e) prepareCheck(grid, e.ColumnIndex, e.RowIndex)
                 AddHandler grid.KeyDown, Sub(sender, e) If e.KeyCode = Keys.Space AndAlso grid.CurrentCell IsNot Nothing Then prepareCheck(grid, grid.CurrentCell.ColumnIndex, grid.CurrentCell.RowIndex)
                 AddHandler grid.CellValueChanged, AddressOf checkValueChanged
                 AddHandler grid.CellPainting, AddressOf checkPainting
@@ -125,7 +133,8 @@ Public Class BT_DataGridView
     End Function
 
     ''' <summary>
-    ''' クリック・スペースの前に、切替えの元を「値が TrueValue か」にします（確定前の切替え中はそのまま）。
+    ''' 編集の開始（EditOnEnter で入っただけのときも、編集の終わりに確定されます）とクリック・スペースの前に、
+    ''' 切替えの元を「値が TrueValue か」にします（確定前の切替え中はそのまま）。
     ''' </summary>
     Private Shared Sub prepareCheck(ByVal grid As DataGridView, ByVal col As Integer, ByVal row As Integer)
         Dim cell As DataGridViewCheckBoxCell = getCheckCell(grid, col, row)

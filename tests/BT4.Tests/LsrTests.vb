@@ -208,7 +208,7 @@ Public Class LsrTests
     End Sub
 
     ''' <summary>一覧のチェックボックスを手でクリックする（セルの中央でマウスを押して離し、クリックする。一覧がクリックで受けるのと同じ）。</summary>
-    Private Shared Sub tickByHand(ByVal grid As DataGridView, ByVal rowIndex As Integer, ByVal dataProperty As String)
+    Friend Shared Sub tickByHand(ByVal grid As DataGridView, ByVal rowIndex As Integer, ByVal dataProperty As String)
         Dim col As DataGridViewColumn = grid.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.DataPropertyName = dataProperty)
         Dim r As Rectangle = grid.GetCellDisplayRectangle(col.Index, rowIndex, False)
         Dim ea As New MouseEventArgs(MouseButtons.Left, 1, r.X + r.Width \ 2, r.Y + r.Height \ 2, 0)

@@ -79,7 +79,7 @@ Partial Public Class PrinelinTests
 
     <Fact>
     Public Sub Remind_ByPatientNumber_RowsReturnedDeletedOrLentAfterTheDateGoToTheErrorList()
-        For i As Integer = 1 To 4
+        For i As Integer = 1 To 5
             addItem(PT2, i)
             addLend(PT2, i, 1, "EQ000001" & i, If(i = 2, #3/10/2001#, #3/1/2001#), #3/8/2001#)
         Next
@@ -89,7 +89,10 @@ Partial Public Class PrinelinTests
             enter(frm, "msk015PRINELIN020F010", PT2)
             Assert.Empty(w.Texts)
         End Using
-        Assert.Equal({1, 2, 3, 4}, listRows(frm, "dgv035PRINELIN020F010").Select(Function(r) CInt(r("SERIAL_NO"))).OrderBy(Function(n) n).ToArray())
+        Dim found As DataRow() = listRows(frm, "dgv035PRINELIN020F010")
+        Assert.Equal({1, 2, 3, 4, 5}, found.Select(Function(r) CInt(r("SERIAL_NO"))).OrderBy(Function(n) n).ToArray())
+        ' 5 は一覧のチェックを手で外す
+        LsrTests.tickByHand(ctl(Of DataGridView)(frm, "dgv035PRINELIN020F010"), Array.FindIndex(found, Function(r) CInt(r("SERIAL_NO")) = 5), "SELECTED")
 
         ' 一覧に出した後、別の端末で 3 が返却され 4 が削除された。2 は督促日より後の貸出
         exec("UPDATE LTI_LENDINFO SET BACK_DT = '2001-03-04' WHERE PATIENT_NO = '" & PT2 & "' AND SERIAL_NO = 3")
@@ -103,6 +106,7 @@ Partial Public Class PrinelinTests
         Dim lend As DataRow() = query("SELECT SERIAL_NO, URGEDBACK_DT FROM LTI_LENDINFO WHERE PATIENT_NO = '" & PT2 & "' ORDER BY SERIAL_NO")
         Assert.Equal(#3/5/2001#, CDate(lend(0)("URGEDBACK_DT")))
         Assert.True(IsDBNull(lend(1)("URGEDBACK_DT")) AndAlso IsDBNull(lend(2)("URGEDBACK_DT")), "督促日より後の貸出・返却済み")
+        Assert.True(IsDBNull(lend(3)("URGEDBACK_DT")), "チェックを外した行")
         Dim errs As PRINELIN.PRINELIN010F100 = opening(Of PRINELIN.PRINELIN010F100)(frm)
         Assert.NotNull(errs)
         Assert.Equal(3, ctl(Of DataGridView)(errs, "dgv001PRINELIN010F100").Rows.Count)
