@@ -585,7 +585,7 @@ Public Class PRINELIN010F120
                         Case rdo002PRINELIN010F120.Checked
                             .setValDa("@DISPTYPE", CInt(Enum_DispType.eAppointment))
                         Case Else
-                            .setValDa("@DISPTYPE", CInt(Enum_DispType.eAll))
+                            .setValDa("@DISPTYPE", CInt(Enum_DispType.eAll), False)   '0 は NULL にしない
                     End Select
                     'SELECTの実行(データセットに取得)
                     .execQueryDa(getPrepareData)
