@@ -278,13 +278,14 @@ Partial Public Class PRINELIN010F010
                         End If
 
                         If rdo488PRINELIN010F010.Checked = False Then
-                            If rdo405PRINELIN010F010.Checked = True Then
+                            '番号が空の場合は管理物だけで検索する
+                            If rdo405PRINELIN010F010.Checked = True AndAlso msk407PRINELIN010F010.Text <> "" Then
                                 If isFirst Then
                                     strWork &= Replace(" AND MII.PATIENT_NO = @PATIENT_NO", " AND", "", , 1)
                                 Else
                                     strWork &= " AND MII.PATIENT_NO = @PATIENT_NO"
                                 End If
-                            ElseIf rdo406PRINELIN010F010.Checked = True Then
+                            ElseIf rdo406PRINELIN010F010.Checked = True AndAlso msk407PRINELIN010F010.Text <> "" Then
                                 If isFirst Then
                                     strWork &= Replace(" AND MII.BYOREKI_NO = @BYOREKI_NO", " AND", "", , 1)
                                 Else
@@ -419,10 +420,10 @@ Partial Public Class PRINELIN010F010
                             .setParamDa("@MNGITEM_CD", 5)
                             .setValDa("@MNGITEM_CD", Me.cmb403PRINELIN010F010.Text)
 
-                            If rdo405PRINELIN010F010.Checked = True Then
+                            If rdo405PRINELIN010F010.Checked = True AndAlso msk407PRINELIN010F010.Text <> "" Then
                                 .setParamDa("@PATIENT_NO", 5)
                                 .setValDa("@PATIENT_NO", Me.msk407PRINELIN010F010.Text)
-                            ElseIf rdo406PRINELIN010F010.Checked = True Then
+                            ElseIf rdo406PRINELIN010F010.Checked = True AndAlso msk407PRINELIN010F010.Text <> "" Then
                                 .setParamDa("@BYOREKI_NO", 5)
                                 .setValDa("@BYOREKI_NO", Me.msk407PRINELIN010F010.Text)
                             End If

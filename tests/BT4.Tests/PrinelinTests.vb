@@ -349,11 +349,19 @@ Partial Public Class PrinelinTests
     <Fact>
     Public Sub Receive_SetsFirstAndLastReceivingDateAndRecipient()
         addItem(PT1, 1)
+        addItem(PT1, 2)
+        exec("UPDATE LTI_MNGITEMINFO SET FIRSTRECEIVING_DT = '2001-04-01' WHERE PATIENT_NO = '" & PT1 & "' AND SERIAL_NO = 2")
         Dim frm As PRINELIN.PRINELIN010F010 = show(New PRINELIN.PRINELIN010F010)
         tab(frm, "tpg400PRINELIN010F010")
-        ctl(Of CheckBox)(frm, "chk402PRINELIN010F010").Checked = False
+        ' 番号なし・管理物だけで、受領できるもの（初回受領のみ）を検索：受領済の 2 は出ない
+        ctl(Of CheckBox)(frm, "chk402PRINELIN010F010").Checked = True
+        setCombo(frm, "cmb403PRINELIN010F010", ITEM)
+        ctl(Of CheckBox)(frm, "chk491PRINELIN010F010").Checked = True
+        ctl(Of RadioButton)(frm, "rdo489PRINELIN010F010").Checked = True
         ctl(Of RadioButton)(frm, "rdo405PRINELIN010F010").Checked = True
-        enter(frm, "msk407PRINELIN010F010", PT1)
+        Using New MsgBoxWatcher()
+            enter(frm, "msk407PRINELIN010F010", "")
+        End Using
         Assert.Single(listRows(frm, "dgv420PRINELIN010F010"))
         ctl(Of Button)(frm, "btn410PRINELIN010F010").PerformClick()
         ctl(Of BT_Date)(frm, "dte452PRINELIN010F010").DateValue = Today
@@ -363,7 +371,7 @@ Partial Public Class PrinelinTests
             Application.DoEvents()
             Assert.True(w.Saw("受領"), String.Join("|", w.Texts))
         End Using
-        Dim r As DataRow = query("SELECT * FROM LTI_MNGITEMINFO WHERE PATIENT_NO = '" & PT1 & "'")(0)
+        Dim r As DataRow = query("SELECT * FROM LTI_MNGITEMINFO WHERE PATIENT_NO = '" & PT1 & "' AND SERIAL_NO = 1")(0)
         Assert.Equal(Today, CDate(r("FIRSTRECEIVING_DT")))
         Assert.Equal(Today, CDate(r("LASTRECEIVING_DT")))
         Assert.Equal("PRNQ1", r("RECIPIENT_CD"))
@@ -373,6 +381,46 @@ Partial Public Class PrinelinTests
         ctl(Of RadioButton)(frm, "rdo480PRINELIN010F010").Checked = True
         ctl(Of Button)(frm, "btn483PRINELIN010F010").PerformClick()
         Assert.Contains("PRINELIN010R060 PREVIEW", newRequests(before))
+    End Sub
+
+    <Fact>
+    Public Sub Receive_MultipleItemKinds_SetsCommonDateAndRecipientOnEach()
+        Try
+            exec("INSERT INTO LTM_MNGITEM (MNGITEM_CD, MNGITEM_NM, MNGITEM_RNM, DIV1TEXT_FLG, DIV2TEXT_FLG, DSPORDER, FIXED_CD1) VALUES ('Q92', N'試験フィルム', N'試フ', '1', '1', 2, '0')")
+            exec("INSERT INTO LTM_MNGITEMMNGSTATUS (MNGITEM_CD, MNGSTATUS_CD, MNGSTATUS_NM, MNGSTATUS_RNM, DSPORDER, FIXED_CD1, FIXED_CD2, FIXED_CD3) VALUES ('Q92', '01', N'保管中', N'保管', 1, '1', '0', '1')")
+            addItem(PT1, 1)
+            exec("INSERT INTO LTI_MNGITEMINFO (PATIENT_NO, MNGITEM_CD, SERIAL_NO, BYOREKI_NO, MNGSTATUS_CD, KEEPLCT_CD) VALUES ('" & PT1 & "', 'Q92', 1, 'F1', '01', 'Q01')")
+            Dim frm As PRINELIN.PRINELIN010F010 = show(New PRINELIN.PRINELIN010F010)
+            tab(frm, "tpg400PRINELIN010F010")
+            ctl(Of CheckBox)(frm, "chk402PRINELIN010F010").Checked = False
+            ctl(Of RadioButton)(frm, "rdo405PRINELIN010F010").Checked = True
+            enter(frm, "msk407PRINELIN010F010", PT1)
+            Assert.Equal(2, listRows(frm, "dgv420PRINELIN010F010").Length)
+            ' 管理物が複数：１件ごとの入力欄は使えず、共通の受領日・受領者で受領する
+            Assert.False(ctl(Of GroupBox)(frm, "grp421PRINELIN010F010").Enabled)
+            ctl(Of Button)(frm, "btn410PRINELIN010F010").PerformClick()
+            ctl(Of BT_Date)(frm, "dte462PRINELIN010F010").DateValue = Today
+            setCombo(frm, "cmb464PRINELIN010F010", "PRNQ1")
+            Using w As New MsgBoxWatcher(DialogResult.Yes)
+                ctl(Of Button)(frm, "btn476PRINELIN010F010").PerformClick()
+                Application.DoEvents()
+                Assert.True(w.Saw("受領"), String.Join("|", w.Texts))
+            End Using
+            Dim rows As DataRow() = query("SELECT * FROM LTI_MNGITEMINFO WHERE PATIENT_NO = '" & PT1 & "' ORDER BY MNGITEM_CD")
+            Assert.Equal(2, rows.Length)
+            Assert.All(rows, Sub(r) Assert.Equal(Today, CDate(r("LASTRECEIVING_DT"))))
+            Assert.All(rows, Sub(r) Assert.Equal("PRNQ1", r("RECIPIENT_CD")))
+
+            ' 一括受入一覧（レポート）
+            Dim before As HashSet(Of String) = printFiles()
+            ctl(Of RadioButton)(frm, "rdo480PRINELIN010F010").Checked = True
+            ctl(Of Button)(frm, "btn483PRINELIN010F010").PerformClick()
+            Assert.Contains("PRINELIN010R061 PREVIEW", newRequests(before))
+        Finally
+            exec("DELETE FROM LTI_MNGITEMINFO WHERE MNGITEM_CD = 'Q92'")
+            exec("DELETE FROM LTM_MNGITEMMNGSTATUS WHERE MNGITEM_CD = 'Q92'")
+            exec("DELETE FROM LTM_MNGITEM WHERE MNGITEM_CD = 'Q92'")
+        End Try
     End Sub
 
     ''' <summary>一覧のセルをクリック（CellClick と CellContentClick）</summary>
