@@ -134,11 +134,11 @@ Public Class BT_DataGridView
 
     ''' <summary>
     ''' 編集の開始（EditOnEnter で入っただけのときも、編集の終わりに確定されます）とクリック・スペースの前に、
-    ''' 切替えの元を「値が TrueValue か」にします（確定前の切替え中はそのまま）。
+    ''' 切替えの元を「値が TrueValue か」にします（確定前の切替え中と、画面が値を切り替える読取り専用のセルはそのまま）。
     ''' </summary>
     Private Shared Sub prepareCheck(ByVal grid As DataGridView, ByVal col As Integer, ByVal row As Integer)
         Dim cell As DataGridViewCheckBoxCell = getCheckCell(grid, col, row)
-        If cell Is Nothing OrElse cell.EditingCellValueChanged Then
+        If cell Is Nothing OrElse cell.ReadOnly OrElse cell.EditingCellValueChanged Then
             Exit Sub
         End If
         cell.EditingCellFormattedValue = isValue(cell.Value, cell.TrueValue)

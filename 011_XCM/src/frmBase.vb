@@ -107,11 +107,31 @@ Public Class frmBase
 
 #Region "ロード"
     ''' <summary>
-    ''' 一覧のチェックボックス列を TrueValue／FalseValue で扱うようにしてから、派生画面の Load に進みます。
+    ''' 一覧のチェックボックス列を TrueValue／FalseValue で扱うようにし、ボタンの見出しが描かれるようにしてから、派生画面の Load に進みます。
     ''' </summary>
     Protected Overrides Sub OnLoad(ByVal e As EventArgs)
         BT_DataGridView.setCheckBoxValue(Me)
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then
+            fitButtonText(Me)
+        End If
         MyBase.OnLoad(e)
+    End Sub
+
+    ''' <summary>
+    ''' Mono のボタンは、文字の高さが枠の内側（上下 4 ずつを除く）に収まらないと見出しを描きません。
+    ''' 1 行の見出しがそうなるボタンは、収まる大きさの同じ書体にします。
+    ''' </summary>
+    Private Shared Sub fitButtonText(ByVal parent As Control)
+        For Each ctl As Control In parent.Controls
+            If TypeOf ctl Is Button AndAlso Not ctl.Text.Contains(vbLf) Then
+                Dim size As Single = ctl.Font.SizeInPoints
+                Do While ctl.Font.Height > ctl.Height - 9 AndAlso size > 6
+                    size -= 0.75F
+                    ctl.Font = New Font(ctl.Font.FontFamily, size, ctl.Font.Style, GraphicsUnit.Point, ctl.Font.GdiCharSet)
+                Loop
+            End If
+            fitButtonText(ctl)
+        Next
     End Sub
 #End Region
 
