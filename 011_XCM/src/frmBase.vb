@@ -112,16 +112,17 @@ Public Class frmBase
     Protected Overrides Sub OnLoad(ByVal e As EventArgs)
         BT_DataGridView.setCheckBoxValue(Me)
         If Type.GetType("Mono.Runtime") IsNot Nothing Then
-            fitButtonText(Me)
+            setMonoDrawing(Me)
         End If
         MyBase.OnLoad(e)
     End Sub
 
     ''' <summary>
-    ''' Mono のボタンは、文字の高さが枠の内側（上下 4 ずつを除く）に収まらないと見出しを描きません。
-    ''' 1 行の見出しがそうなるボタンは、収まる大きさの同じ書体にします。
+    ''' Mono が描かない文字を描かせます。
+    ''' ボタンは文字の高さが枠の内側（上下 4 ずつを除く）に収まらないと見出しを描かないので、1 行の見出しがそうなるボタンは
+    ''' 収まる大きさの同じ書体にします。右寄せの NumericUpDown は値を描かないので左寄せにします。
     ''' </summary>
-    Private Shared Sub fitButtonText(ByVal parent As Control)
+    Private Shared Sub setMonoDrawing(ByVal parent As Control)
         For Each ctl As Control In parent.Controls
             If TypeOf ctl Is Button AndAlso Not ctl.Text.Contains(vbLf) Then
                 Dim size As Single = ctl.Font.SizeInPoints
@@ -129,8 +130,10 @@ Public Class frmBase
                     size -= 0.75F
                     ctl.Font = New Font(ctl.Font.FontFamily, size, ctl.Font.Style, GraphicsUnit.Point, ctl.Font.GdiCharSet)
                 Loop
+            ElseIf TypeOf ctl Is NumericUpDown AndAlso CType(ctl, NumericUpDown).TextAlign = HorizontalAlignment.Right Then
+                CType(ctl, NumericUpDown).TextAlign = HorizontalAlignment.Left
             End If
-            fitButtonText(ctl)
+            setMonoDrawing(ctl)
         Next
     End Sub
 #End Region
