@@ -293,8 +293,8 @@ Partial Public Class PRINELIN010F010
 
 
     ''' <summary>
-    ''' 検索欄の種類（患者番号・物番号・伝票番号・バーコード）に合わせて番号入力欄のマスクを切り替えます。
-    ''' 患者番号は数字 10 桁、伝票番号は E0000-0000、物番号・バーコードは自由入力。
+    ''' 検索欄の種類（患者番号・物番号・伝票番号・バーコード）に合わせて番号入力欄の入力の種類（MaskMode）を切り替えます。
+    ''' 患者番号は ID、伝票番号は前ゼロ数字、物番号・バーコードは自由入力。
     ''' </summary>
     Private Sub rdoSearchKind_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) _
         Handles rdo089PRINELIN010F010.CheckedChanged, rdo391PRINELIN010F010.CheckedChanged, rdo394PRINELIN010F010.CheckedChanged, _
@@ -316,11 +316,11 @@ Partial Public Class PRINELIN010F010
             msk.Text = ""
             If rdo Is rdo089PRINELIN010F010 OrElse rdo Is rdo161PRINELIN010F010 OrElse rdo Is rdo206PRINELIN010F010 _
                OrElse rdo Is rdo280PRINELIN010F010 OrElse rdo Is rdo405PRINELIN010F010 Then
-                msk.Mask = "9999999999"
+                msk.MaskMode = BT_Mask.Enm_MaskMode.ePatternInputB
             ElseIf rdo Is rdo162PRINELIN010F010 OrElse rdo Is rdo281PRINELIN010F010 Then
-                msk.Mask = "E0000-0000"
+                msk.MaskMode = BT_Mask.Enm_MaskMode.eNumberZero
             Else
-                msk.Mask = ""
+                msk.MaskMode = BT_Mask.Enm_MaskMode.eFree
             End If
         Catch ex As Exception
             ErrorProc(ex, True)

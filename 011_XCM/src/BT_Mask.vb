@@ -34,6 +34,15 @@ Public Class BT_Mask
         End Get
         Set(ByVal value As Enm_MaskMode)
             _maskMode = value
+            '画面が検索の種類に合わせて切り替える種類は、その書式にします（ID：患者番号 10 桁、自由入力、伝票番号 E0000-0000）
+            Select Case value
+                Case Enm_MaskMode.ePatternInputB
+                    Me.Mask = "9999999999"
+                Case Enm_MaskMode.eFree
+                    Me.Mask = ""
+                Case Enm_MaskMode.eNumberZero
+                    Me.Mask = "E0000-0000"
+            End Select
         End Set
     End Property
 
