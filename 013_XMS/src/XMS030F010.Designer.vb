@@ -43,11 +43,11 @@ Partial Class XMS030F010
         '
         'btn004XMS000F010
         '
-        Me.btn004XMS000F010.Location = New System.Drawing.Point(273, 2)
+        Me.btn004XMS000F010.Visible = False
         '
         'btn005XMS000F010
         '
-        Me.btn005XMS000F010.Location = New System.Drawing.Point(391, 2)
+        Me.btn005XMS000F010.Visible = False
         '
         'btn006XMS000F010
         '

@@ -180,6 +180,8 @@ Public Class XmsTests
         Dim owner As New OwnerForm
         Try
             Dim frm As XMS.XMS020F010 = openScreen(owner, New XMS.XMS020F010)
+            '職員の帳票は無いので、ﾌﾟﾚﾋﾞｭｰ・印刷のボタンは出さない
+            Assert.False(ctl(Of Button)(frm, "btn004XMS000F010").Visible Or ctl(Of Button)(frm, "btn005XMS000F010").Visible)
 
             '追加：コード・名前・職員区分（コンボ）・表示順を入力して保存(F7)
             ctl(Of TextBox)(frm, "txt002XMS020F010").Text = STAFF_CD
@@ -234,6 +236,8 @@ Public Class XmsTests
         Dim owner As New OwnerForm
         Try
             Dim frm As XMS.XMS030F010 = openScreen(owner, New XMS.XMS030F010)
+            '使用者の帳票は無いので、ﾌﾟﾚﾋﾞｭｰ・印刷のボタンは出さない
+            Assert.False(ctl(Of Button)(frm, "btn004XMS000F010").Visible Or ctl(Of Button)(frm, "btn005XMS000F010").Visible)
             Dim rights As DataGridView = ctl(Of DataGridView)(frm, "dgv009XMS030F010")
             Assert.NotEmpty(rights.Rows)
             Dim fncNo As Integer = CInt(rights.Rows(0).Tag)
