@@ -425,8 +425,8 @@ Public Class I01010F010
                 dgv004I01010F010.ReadOnly = True
                 dgv004I01010F010.AutoGenerateColumns = False
                 daKasiDai = getLendinfoPatient()
-                ' An empty result leaves DataSource unassigned.
-                If Not daKasiDai Is Nothing AndAlso daKasiDai.Rows.Count > 0 Then
+                ' An empty result is bound as well, so the previous patient's rows do not stay behind.
+                If Not daKasiDai Is Nothing Then
                     dgv004I01010F010.DataSource = daKasiDai
                 End If
 
@@ -498,7 +498,7 @@ Public Class I01010F010
                                     clsPRINELIN010_FLG.pExeFlg = XSP.XSP000F030.Enum_XSP000F030_ExeMode._0_DEFAULT
                                     blnExe = True
                                 ' Select mode is recorded with flag _3_DELETE. The header switches
-                                ' to the chosen patient, and the screen stays open.
+                                ' to the chosen patient, and the screen stays open while that patient has the item.
                                 Case XSP.XSP000F030.Enum_XSP000F030_ExeMode._2_SELECT
                                     blnEND = True
                                     clsPRINELIN010_FLG.pExeFlg = XSP.XSP000F030.Enum_XSP000F030_ExeMode._3_DELETE
@@ -550,9 +550,15 @@ Public Class I01010F010
                         End If
                 End Select
 
-                '選んだ患者の履歴を表示し直す
+                '選んだ患者の管理物を読み直して履歴を表示し直す（無ければロード時と同じく E0003 を出して閉じる）
                 If blnEND Then
-                    repaint()
+                    datLTI_MNGITEMINFO = New XSP.clsLTI_MNGITEMINFO().getMngiteminfoJoinOneRec(pValuePkjid, pValueMngcd, pValueSerialno)
+                    If datLTI_MNGITEMINFO Is Nothing Then
+                        showMsg("E0003", New String() {"管理物情報が存在しない", "表示", Nothing})
+                        blnExe = True
+                    Else
+                        repaint()
+                    End If
                 End If
 
                 ' The screen closes only after the lookup form has been disposed above.

@@ -22,8 +22,10 @@ Public Class I01Tests
         exec("INSERT INTO XTI_BASICINFO (PATIENT_NO, PATIENT_NM, GENDER_CD) VALUES ('TI01000001', N'ＴＩ０１一郎', '1')")
         exec("INSERT INTO XTI_BASICINFO (PATIENT_NO, PATIENT_NM, GENDER_CD) VALUES ('TI01000002', N'ＴＩ０１次郎', '1')")
         exec("INSERT INTO XTI_BASICINFO (PATIENT_NO, PATIENT_NM, GENDER_CD) VALUES ('TI01000003', N'ＴＩ０１三郎', '2')")
+        exec("INSERT INTO XTI_BASICINFO (PATIENT_NO, PATIENT_NM, GENDER_CD) VALUES ('TI01000004', N'ＴＩ０１四郎', '1')")
         '管理物 000：1 と 2 は区分1 が同じ組（90～95）で文字1・病歴番号も同じ。4 は病歴番号、5 は文字1 が違う。
         '6・7 は組の無い区分1。管理物 T01 の 1・2 は組の区分1 でも 000 ではない。
+        '患者 2 の 000 の 1・2 は病歴番号 B9 の組。患者 3 は管理物だけで履歴が無く、患者 4 は管理物も無い。
         mngItem("TI01000001", "000", 1, "90", "A", "B1")
         mngItem("TI01000001", "000", 2, "95", "A", "B1")
         mngItem("TI01000001", "000", 4, "91", "A", "B2")
@@ -33,6 +35,8 @@ Public Class I01Tests
         mngItem("TI01000001", "T01", 1, "90", "A", "B1")
         mngItem("TI01000001", "T01", 2, "90", "A", "B1")
         mngItem("TI01000002", "000", 1, "90", "A", "B9")
+        mngItem("TI01000002", "000", 2, "91", "A", "B9")
+        mngItem("TI01000003", "000", 1, "90", "A", "B1")
         For Each serial As Integer In New Integer() {4, 5, 6, 7}
             hst("TI01000001", "000", serial, "1", "0", "20000101")
         Next
@@ -44,6 +48,7 @@ Public Class I01Tests
         hst("TI01000001", "T01", 2, "1", "0", "20000101")
         hst("TI01000002", "000", 1, "1", "0", "19990101")
         hst("TI01000002", "000", 1, "2", "0", "19990201")
+        hst("TI01000002", "000", 2, "1", "0", "19990301")
         owner = New RcvOwner
         owner.Show()
         Application.DoEvents()
@@ -159,6 +164,14 @@ Public Class I01Tests
             Assert.Null(open("TI01000001", "000", 99))
             Assert.True(w.Saw("管理物情報が存在しないため、表示できません。"))
         End Using
+        '選び直した患者に管理物が無いときも E0003 を出して閉じる
+        Dim frm As I01.I01010F010 = open("TI01000001", "000", 1)
+        Using w As New MsgBoxWatcher()
+            frm.rcvData(frmBase.Enum_FormReturn.OK, New DictionaryEntry("XSP070F010", New clsXSP000F030(clsXSP000F030.Enum_ExeMode.eUpdate, "TI01000004")))
+            Application.DoEvents()
+            Assert.True(w.Saw("管理物情報が存在しないため、表示できません。"))
+        End Using
+        Assert.True(frm.IsDisposed)
     End Sub
 
     <Fact>
@@ -171,11 +184,17 @@ Public Class I01Tests
 
         Assert.Equal("TI01000002", ctl(Of Button)(frm, "btn001I01010F010").Text)
         Assert.Equal("ＴＩ０１次郎", ctl(Of Label)(frm, "lbl002I01010F010").Text)
-        Assert.Equal(New String() {"TI01000002/2", "TI01000002/1"}, rows(frm, "PATIENT_NO"))
+        'その患者の管理物（病歴番号 B9）と、その組（シリアル 1・2）の履歴
+        Assert.Equal("B9", ctl(Of Label)(frm, "lbl009I01010F010").Text)
+        Assert.Equal(New String() {"1/2", "1/1", "2/1"}, rows(frm))
         '履歴の無い患者を選び直すと一覧は空
         frm.rcvData(frmBase.Enum_FormReturn.OK, New DictionaryEntry("XSP070F010", New clsXSP000F030(clsXSP000F030.Enum_ExeMode.eUpdate, "TI01000003")))
         Application.DoEvents()
         Assert.Equal("TI01000003", ctl(Of Button)(frm, "btn001I01010F010").Text)
+        '（見出しを押して並べ直しても前の患者の行は戻らない）
+        Dim dgv As DataGridView = ctl(Of DataGridView)(frm, "dgv004I01010F010")
+        GetType(DataGridView).GetMethod("OnColumnHeaderMouseClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) _
+            .Invoke(dgv, New Object() {New DataGridViewCellMouseEventArgs(dgv.Columns("c22004I01010F010").Index, -1, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))})
         Assert.Empty(rows(frm))
 
         frm.F12KeyProc()
