@@ -27,7 +27,9 @@ if ! stubs/SqlServer/service.sh status >/dev/null 2>&1; then
     started=1
 fi
 rc=0
-MONO_IOMAP=all xvfb-run -a dotnet test tests/BT4.Tests/BT4.Tests.vbproj --no-build -nologo --blame-hang-timeout 5m || rc=$?
+# プログラムは日本語環境（短い日付 yyyy/MM/dd）向けなので、テストも利用時と同じ ja-JP で動かす
+# （dotnet test の表示は英語のまま: .ci/run が Passed/Failed の行を数える）
+LANG=ja_JP.UTF-8 DOTNET_CLI_UI_LANGUAGE=en MONO_IOMAP=all xvfb-run -a dotnet test tests/BT4.Tests/BT4.Tests.vbproj --no-build -nologo --blame-hang-timeout 5m || rc=$?
 if [ -n "$started" ]; then
     stubs/SqlServer/service.sh stop
 fi

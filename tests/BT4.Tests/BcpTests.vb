@@ -6,6 +6,7 @@ Imports System.IO
 ''' 画面はメニューと同じく setParam → Show で開き、詳細検索は画面のボタンから開く。
 ''' テストの行は患者番号 779…、診療科 TBD、病棟 TBW、管理物 TB1、管理状況 TB1 で作り、終わりに消す。
 ''' 印刷は BTW_PRINT_TABLE / LTW_PRINT_TABLE（この端末の行）と印刷フォルダーの依頼ファイルで確かめる。
+''' ラベルのバーコード書式（環境マスタ Env_BCFormat）は患者番号＋日付（ID）にし、終わりに I に戻す。
 ''' </summary>
 <Collection("XSY")>
 Public Class BcpTests
@@ -19,9 +20,6 @@ Public Class BcpTests
     Shared Sub New()
         clsSysMst.ctlConfigData = New clsConfig().getConfig
         Call New clsMsg().setData()
-        Using db As New clsDB(clsSysMst.ctlConfigData, False)
-            clsSysMst.ctlEnvData = New clsEnv().getEnv(db)
-        End Using
     End Sub
 
     Public Sub New()
@@ -48,9 +46,13 @@ Public Class BcpTests
             "INSERT INTO LTM_MNGITEMMNGSTATUS (MNGITEM_CD, MNGSTATUS_CD, MNGSTATUS_NM, MNGSTATUS_RNM, DSPORDER) VALUES ('TB1', '2', N'貸出中', N'貸出', 2)",
             "INSERT INTO LTI_MNGITEMINFO (PATIENT_NO, MNGITEM_CD, SERIAL_NO, BYOREKI_NO, DIV1_CD, DIV2_CD, MNGSTATUS_CD) VALUES ('7790000001', 'TB1', 1, 'T001', 'X', '2024/01/12', '1')",
             "INSERT INTO LTI_MNGITEMINFO (PATIENT_NO, MNGITEM_CD, SERIAL_NO, BYOREKI_NO, DIV1_CD, DIV2_CD, MNGSTATUS_CD) VALUES ('7790000001', 'TB1', 2, 'T001', 'X', '2024/02/01', '2')",
-            "INSERT INTO LTI_MNGITEMINFO (PATIENT_NO, MNGITEM_CD, SERIAL_NO, DIV1_CD, DIV2_CD, MNGSTATUS_CD) VALUES ('77903', 'TB1', 1, 'X', '2024/03/03', '1')"}
+            "INSERT INTO LTI_MNGITEMINFO (PATIENT_NO, MNGITEM_CD, SERIAL_NO, DIV1_CD, DIV2_CD, MNGSTATUS_CD) VALUES ('77903', 'TB1', 1, 'X', '2024/03/03', '1')",
+            "UPDATE XTM_ENV SET ENV_VALUE = 'ID' WHERE ENV_ID = 'Env_BCFormat'"}
             exec(sql)
         Next
+        Using db As New clsDB(clsSysMst.ctlConfigData, False)
+            clsSysMst.ctlEnvData = New clsEnv().getEnv(db)
+        End Using
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -59,6 +61,9 @@ Public Class BcpTests
         Next
         Application.DoEvents()
         cleanup()
+        Using db As New clsDB(clsSysMst.ctlConfigData, False)
+            clsSysMst.ctlEnvData = New clsEnv().getEnv(db)
+        End Using
     End Sub
 
 #Region "補助"
@@ -74,7 +79,8 @@ Public Class BcpTests
             "DELETE FROM MTM_LENDITEM_MNGSTATUS WHERE MNGSTATUS_CD = 'TB1'",
             "DELETE FROM MTM_WARD WHERE WARD_CD = 'TBW'",
             "DELETE FROM MTM_DEPT WHERE DEPT_CD = 'TBD'",
-            "DELETE FROM XTI_BASICINFO WHERE PATIENT_NO IN ('7790000001', '7790000002', '77903')"}
+            "DELETE FROM XTI_BASICINFO WHERE PATIENT_NO IN ('7790000001', '7790000002', '77903')",
+            "UPDATE XTM_ENV SET ENV_VALUE = 'I' WHERE ENV_ID = 'Env_BCFormat'"}
             exec(sql)
         Next
     End Sub
@@ -188,7 +194,8 @@ Public Class BcpTests
                 Assert.Equal(1, CInt(r("HSP_HISTORY_NO")))
                 Assert.Equal("T001", r("BYOREKI_NO"))
                 Assert.Equal(New Date(2024, 1, 10), CDate(r("HSP_DT")))
-                Assert.Equal("a" & PT1 & "a", r("BARCODE"))
+                ' 日付部分は入院日の yyyyMMdd（日本語環境の短い日付から / を除いたもの）
+                Assert.Equal("a" & PT1 & "20240110a", r("BARCODE"))
                 Assert.Equal("試験保管", r("MNGSTATUS_NM"))
             Next
             Assert.Equal({"BCP010R010 PRINT"}, newRequests(before))

@@ -62,6 +62,8 @@ Partial Public Class PrinelinTests
             Assert.Contains(printFiles().Except(before), Function(f) f.EndsWith(".xlsx"))
             Dim work As String = " WHERE HOST_NM = '" & clsConst.CST_HOST_NM & "' AND PRT_ID = 'PRINELIN020R010'"
             Assert.Equal("試験の督促", query("SELECT COMMENT_TOP FROM XTW_HEADER_WORK" & work)(0)(0))
+            ' ヘッダーの督促日は日本語環境の短い日付（yyyy/MM/dd）
+            Assert.Equal(Today.ToString("yyyy/MM/dd"), query("SELECT STR1 FROM XTW_HEADER_WORK" & work)(0)(0))
             Assert.Equal({PT2}, query("SELECT PATIENT_NO FROM LTW_URGEDBACK_LIST_WORK" & work).Select(Function(r) r(0).ToString).ToArray())
         Finally
             restorePremises(premises)
