@@ -51,8 +51,11 @@ Partial Class frmBase
         '
         'frmBase
         '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 15.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(284, 262)
         Me.Controls.Add(Me.sst001frmBase)
+        Me.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.Name = "frmBase"
         Me.sst001frmBase.ResumeLayout(False)
         Me.sst001frmBase.PerformLayout()
