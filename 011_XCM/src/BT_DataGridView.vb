@@ -104,7 +104,10 @@ Public Class BT_DataGridView
                     Next
                 End If
                 AddHandler grid.CellMouseDown, Sub(sender, e) prepareCheck(grid, e.ColumnIndex, e.RowIndex)
-                AddHandler grid.CellBeginEdit, Sub(sender, e) prepareCheck(grid, e.ColumnIndex, e.RowIndex)
+                ' Mono は EditOnEnter の一覧を、フォーカスが無くても（表の AcceptChanges などで行を作り直したときも）編集中にします。
+                ' 編集中のまま表の行が消えると確定できずに消えた行を現在のセルに残し、次のバインドで例外になります。
+                ' .NET Framework と同じく、フォーカスのある一覧だけ編集を始めます。
+                AddHandler grid.CellBeginEdit, Sub(sender, e) If grid.ContainsFocus Then prepareCheck(grid, e.ColumnIndex, e.RowIndex) Else e.Cancel = True
                 AddHandler grid.KeyDown, Sub(sender, e) If e.KeyCode = Keys.Space AndAlso grid.CurrentCell IsNot Nothing Then prepareCheck(grid, grid.CurrentCell.ColumnIndex, grid.CurrentCell.RowIndex)
                 AddHandler grid.CellValueChanged, AddressOf checkValueChanged
                 AddHandler grid.CellPainting, AddressOf checkPainting

@@ -207,10 +207,11 @@ Public Class LsrTests
         Application.DoEvents()
     End Sub
 
-    ''' <summary>一覧のチェックボックスを手でクリックする（セルの中央でマウスを押して離し、クリックする。一覧がクリックで受けるのと同じ）。</summary>
+    ''' <summary>一覧のチェックボックスを手でクリックする（一覧にフォーカスを移し、セルの中央でマウスを押して離し、クリックする。一覧がクリックで受けるのと同じ）。</summary>
     Friend Shared Sub tickByHand(ByVal grid As DataGridView, ByVal rowIndex As Integer, ByVal dataProperty As String)
         Dim col As DataGridViewColumn = grid.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.DataPropertyName = dataProperty)
         Dim r As Rectangle = grid.GetCellDisplayRectangle(col.Index, rowIndex, False)
+        grid.Focus()
         Dim ea As New MouseEventArgs(MouseButtons.Left, 1, r.X + r.Width \ 2, r.Y + r.Height \ 2, 0)
         For Each m As String In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
             GetType(DataGridView).GetMethod(m, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, New Object() {ea})

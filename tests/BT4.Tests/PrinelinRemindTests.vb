@@ -68,6 +68,44 @@ Partial Public Class PrinelinTests
         End Try
     End Sub
 
+    ''' <summary>督促を記録した後の全クリア・選択外クリアと再検索（日付、番号）</summary>
+    <Fact>
+    Public Sub Remind_ClearAfterRecording_SearchesAgainByDateAndNumber()
+        For i As Integer = 1 To 2
+            addItem(PT2, i)
+            addLend(PT2, i, 1, "EQ000004" & i, #3/1/2001#, #3/8/2001#)
+        Next
+        Dim frm As PRINELIN.PRINELIN020F010 = show(New PRINELIN.PRINELIN020F010)
+        ctl(Of CheckBox)(frm, "chk005PRINELIN020F010").Checked = True
+        ctl(Of NumericUpDown)(frm, "nud006PRINELIN020F010").Value = 1
+        ctl(Of CheckBox)(frm, "chk007PRINELIN020F010").Checked = True
+        ctl(Of BT_Date)(frm, "dte008PRINELIN020F010").DateValue = #3/1/2001#
+        ctl(Of BT_Date)(frm, "dte010PRINELIN020F010").DateValue = #3/1/2001#
+        Dim serials As Func(Of Integer()) = Function() listRows(frm, "dgv035PRINELIN020F010").Select(Function(r) CInt(r("SERIAL_NO"))).OrderBy(Function(n) n).ToArray()
+        Using w As New MsgBoxWatcher(DialogResult.Yes)
+            ctl(Of Button)(frm, "btn011PRINELIN020F010").PerformClick()
+            Application.DoEvents()
+            ctl(Of BT_Date)(frm, "dte037PRINELIN020F010").DateValue = Today
+            ctl(Of Button)(frm, "btn038PRINELIN020F010").PerformClick()
+            Application.DoEvents()
+            Assert.True(w.Saw("返却督促処理が終了"), String.Join("|", w.Texts))
+        End Using
+        Using w As New MsgBoxWatcher()
+            ' 全クリア、選択外クリアのそれぞれの後に日付で検索し、最後に全クリアして番号で検索する
+            For Each clear As String In {"btn030PRINELIN020F010", "btn029PRINELIN020F010"}
+                ctl(Of Button)(frm, clear).PerformClick()
+                ctl(Of Button)(frm, "btn011PRINELIN020F010").PerformClick()
+                Application.DoEvents()
+                Assert.Equal({1, 2}, serials())
+            Next
+            ctl(Of Button)(frm, "btn030PRINELIN020F010").PerformClick()
+            ctl(Of RadioButton)(frm, "rdo013PRINELIN020F010").Checked = True
+            enter(frm, "msk015PRINELIN020F010", PT2)
+            Assert.Equal({1, 2}, serials())
+            Assert.Empty(w.Texts)
+        End Using
+    End Sub
+
     ''' <summary>頭書（XTM_PREMISES の PRINELIN020F010・識別番号 1）をテスト前の行に戻す</summary>
     Private Shared Sub restorePremises(ByVal saved As DataRow)
         exec("DELETE FROM XTM_PREMISES WHERE FORM_ID = 'PRINELIN020F010' AND ID_NO = 1")
