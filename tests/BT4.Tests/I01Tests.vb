@@ -128,6 +128,8 @@ Public Class I01Tests
 
         Assert.Equal("TI01000001", ctl(Of Button)(frm, "btn001I01010F010").Text)
         Assert.Equal("ＴＩ０１一郎", ctl(Of Label)(frm, "lbl002I01010F010").Text)
+        '画面は設計の書体の大きさで開き、氏名の欄は文字の高さを保つ（低いと Mono は文字を描かない）
+        Assert.True(ctl(Of Label)(frm, "lbl002I01010F010").Height >= ctl(Of Label)(frm, "lbl002I01010F010").Font.Height)
         '000 の組（シリアル 1・2）、履歴通番は数値の降順、削除区分 1 は出ない
         Assert.Equal(New String() {"1/10", "1/9", "2/1"}, rows(frm))
 
