@@ -85,13 +85,6 @@ Public Class BcpTests
         Next
     End Sub
 
-    Private Shared Sub exec(ByVal sql As String)
-        Using db As New clsDB(clsSysMst.ctlConfigData, False)
-            db.setSQL(sql)
-            db.execNonQuery()
-        End Using
-    End Sub
-
     ''' <summary>この端末の印刷ワークの行（表示順）</summary>
     Private Shared Function workRows(ByVal table As String) As DataRow()
         Dim dt As New DataTable
@@ -141,10 +134,6 @@ Public Class BcpTests
             Application.DoEvents()
             Return w.Texts
         End Using
-    End Function
-
-    Private Shared Function ctl(Of T As Control)(ByVal frm As Form, ByVal name As String) As T
-        Return CType(frm.Controls.Find(name, True)(0), T)
     End Function
 
     ''' <summary>患者番号を入れて Enter（画面の EnterProc）</summary>

@@ -16,13 +16,6 @@ Public Class DbTests
         clsSysMst.ctlConfigData = New clsConfig().getConfig
     End Sub
 
-    Private Shared Sub exec(ByVal sql As String)
-        Using db As New clsDB(clsSysMst.ctlConfigData, False)
-            db.setSQL(sql)
-            db.execNonQuery()
-        End Using
-    End Sub
-
     <Fact>
     Public Sub TypedParametersRoundTripIntoRecordAndDataTable()
         exec("DELETE FROM XTI_BASICINFO WHERE PATIENT_NO LIKE 'TDB%'")

@@ -31,13 +31,6 @@ Public Class ExcelTests
         exec("DELETE FROM XTM_PRINTSETTING_EXCEL WHERE SCREEN_CD = '" & SCREEN_CD & "'")
     End Sub
 
-    Private Shared Sub exec(ByVal sql As String)
-        Using db As New clsDB(clsSysMst.ctlConfigData, False)
-            db.setSQL(sql)
-            db.execNonQuery()
-        End Using
-    End Sub
-
     Private Shared Function printFiles() As String()
         Dim dir As String = clsSysMst.ctlConfigData.PrintDir
         If Not Directory.Exists(dir) Then

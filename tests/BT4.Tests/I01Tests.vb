@@ -74,13 +74,6 @@ Public Class I01Tests
         End Sub
     End Class
 
-    Private Shared Sub exec(ByVal sql As String)
-        Using db As New clsDB(clsSysMst.ctlConfigData, False)
-            db.setSQL(sql)
-            db.execNonQuery()
-        End Using
-    End Sub
-
     Private Shared Sub cleanup()
         exec("DELETE FROM KARTE_HST_ALL WHERE PATIENT_NO LIKE 'TI01%'")
         exec("DELETE FROM LTI_MNGITEMINFO WHERE PATIENT_NO LIKE 'TI01%'")
@@ -111,14 +104,10 @@ Public Class I01Tests
         Return frm
     End Function
 
-    Private Shared Function ctl(Of T As Control)(ByVal frm As Form, ByVal name As String) As T
-        Return CType(frm.Controls.Find(name, True)(0), T)
-    End Function
-
     ''' <summary>一覧の行の（シリアル番号, 履歴通番）</summary>
-    Private Shared Function rows(ByVal frm As Form, Optional ByVal col As String = "SERIAL_NO") As String()
+    Private Shared Function rows(ByVal frm As Form) As String()
         Return ctl(Of DataGridView)(frm, "dgv004I01010F010").Rows.Cast(Of DataGridViewRow)() _
-            .Select(Function(r) CType(r.DataBoundItem, DataRowView)(col).ToString & "/" & CType(r.DataBoundItem, DataRowView)("履歴通番").ToString).ToArray()
+            .Select(Function(r) CType(r.DataBoundItem, DataRowView)("SERIAL_NO").ToString & "/" & CType(r.DataBoundItem, DataRowView)("履歴通番").ToString).ToArray()
     End Function
 #End Region
 

@@ -30,13 +30,6 @@ Public Class LaxTests
     End Sub
 
 #Region "補助・データの準備"
-    Private Shared Sub exec(ByVal sql As String)
-        Using db As New clsDB(clsSysMst.ctlConfigData, False)
-            db.setSQL(sql)
-            db.execNonQuery()
-        End Using
-    End Sub
-
     ''' <summary>貸出1件（backDt が Nothing なら貸出中）</summary>
     Private Shared Sub insLend(ByVal db As clsDB, ByVal patientNo As String, ByVal serialNo As Integer, ByVal lendSerialNo As Integer, ByVal backDt As Date?)
         db.setSQL("INSERT INTO LTI_LENDINFO (PATIENT_NO, MNGITEM_CD, SERIAL_NO, LENDSERIAL_NO, ISSUE_DT, BACK_DT) VALUES (@PATIENT_NO, 'T1', @SERIAL_NO, @LENDSERIAL_NO, @ISSUE_DT, @BACK_DT)")
@@ -113,10 +106,6 @@ Public Class LaxTests
         Dim child As LAX.LAX020F010 = Application.OpenForms.OfType(Of LAX.LAX020F010)().Single(Function(f) f.Owner Is parent)
         opened.Add(child)
         Return child
-    End Function
-
-    Private Shared Function ctl(Of T As Control)(ByVal frm As Form, ByVal name As String) As T
-        Return CType(frm.Controls.Find(name, True)(0), T)
     End Function
 
     ''' <summary>返却日指定の条件を入力する。</summary>

@@ -56,17 +56,6 @@ Public Class LmsTests
         exec("DELETE FROM LTW_MNGITEM_DEFINITION_WORK WHERE HOST_NM=@P0 AND MNGITEM_NM=@P1", clsConst.CST_HOST_NM, "試験" & ITEM)
     End Sub
 
-    Private Shared Sub exec(ByVal sql As String, ByVal ParamArray prms() As String)
-        Using db As New clsDB(clsSysMst.ctlConfigData, False)
-            db.setSQL(sql)
-            For i As Integer = 0 To prms.Length - 1
-                db.setParam("@P" & i.ToString, clsDB.Enum_dbType.STRING)
-                db.setVal("@P" & i.ToString, prms(i))
-            Next
-            db.execNonQuery()
-        End Using
-    End Sub
-
     ''' <summary>SELECT の結果を「列値|列値…」の行にする（NULL は空）。</summary>
     Private Shared Function rows(ByVal sql As String, ByVal ParamArray prms() As String) As String()
         Dim tbl As New DataTable

@@ -82,13 +82,6 @@ Public Class LsrTests
         exec("DELETE FROM XTM_STAFF WHERE STAFF_CD = 'TLSRD'")
     End Sub
 
-    Private Shared Sub exec(ByVal sql As String)
-        Using db As New clsDB(clsSysMst.ctlConfigData, False)
-            db.setSQL(sql)
-            db.execNonQuery()
-        End Using
-    End Sub
-
     Private Shared Sub insItem(ByVal patientNo As String, ByVal mngItemCd As String, ByVal serialNo As Integer, ByVal div1Cd As String)
         exec("INSERT INTO LTI_MNGITEMINFO (PATIENT_NO, MNGITEM_CD, SERIAL_NO, DIV1_CD, FIRSTRECEIVING_DT, DOCTOR_CD) VALUES ('" &
              patientNo & "', '" & mngItemCd & "', " & serialNo & ", '" & div1Cd & "', '2001-02-0" & serialNo & "', 'TLSRD')")
@@ -142,10 +135,6 @@ Public Class LsrTests
         frm.Show()
         Application.DoEvents()
         Return frm
-    End Function
-
-    Private Shared Function ctl(Of T As Control)(ByVal frm As Control, ByVal name As String) As T
-        Return CType(frm.Controls.Find(name, True)(0), T)
     End Function
 
     Private Shared Sub click(ByVal frm As Control, ByVal name As String)

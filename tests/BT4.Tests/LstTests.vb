@@ -72,13 +72,6 @@ Public Class LstTests
         exec("DELETE FROM MTM_STATISTICS_DEFINITION WHERE LASTUPDUSER_CD = 'TLSTU'")
     End Sub
 
-    Private Shared Sub exec(ByVal sql As String)
-        Using db As New clsDB(clsSysMst.ctlConfigData, False)
-            db.setSQL(sql)
-            db.execNonQuery()
-        End Using
-    End Sub
-
     Private Shared Sub insLend(ByVal patientNo As String, ByVal lendSerialNo As Integer, ByVal slipCd As String, ByVal lendAimCd As String,
                                ByVal issueDt As String, ByVal backDt As String, ByVal borrowerCd As String, ByVal lendClerkCd As String, ByVal backClerkCd As String)
         Using db As New clsDB(clsSysMst.ctlConfigData, False)
@@ -174,10 +167,6 @@ Public Class LstTests
         frm.Show()
         Application.DoEvents()
         Return frm
-    End Function
-
-    Private Shared Function ctl(Of T As Control)(ByVal frm As Form, ByVal name As String) As T
-        Return CType(frm.Controls.Find(name, True)(0), T)
     End Function
 
     Private Shared Sub click(ByVal frm As Form, ByVal name As String)

@@ -70,13 +70,6 @@ Public Class MaxTests
             "DELETE FROM XTM_STAFF WHERE STAFF_CD IN ('MXT1', 'MXT2')")
     End Sub
 
-    Private Shared Sub exec(ByVal sql As String)
-        Using db As New clsDB(clsSysMst.ctlConfigData, False)
-            db.setSQL(sql)
-            db.execNonQuery()
-        End Using
-    End Sub
-
     Private Shared Sub execAll(ParamArray sqls() As String)
         For Each sql As String In sqls
             exec(sql)
@@ -143,10 +136,6 @@ Public Class MaxTests
         frm.Show()
         Application.DoEvents()
         Return frm
-    End Function
-
-    Private Shared Function ctl(Of T As Control)(ByVal frm As Form, ByVal name As String) As T
-        Return CType(frm.Controls.Find(name, True)(0), T)
     End Function
 
     Private Shared Function txt(ByVal frm As Form, ByVal name As String) As String

@@ -74,13 +74,6 @@ Partial Public Class PrinelinTests
         Next
     End Sub
 
-    Private Shared Sub exec(ByVal sql As String)
-        Using db As New clsDB(clsSysMst.ctlConfigData, False)
-            db.setSQL(sql)
-            db.execNonQuery()
-        End Using
-    End Sub
-
     Private Shared Function query(ByVal sql As String) As DataRow()
         Dim dt As New DataTable
         Using db As New clsDB(clsSysMst.ctlConfigData, False)
@@ -134,10 +127,6 @@ Partial Public Class PrinelinTests
         Dim frm As T = Application.OpenForms.OfType(Of T)().Single(Function(f) f.Owner Is parent)
         opened.Add(frm)
         Return frm
-    End Function
-
-    Private Shared Function ctl(Of T As Control)(ByVal frm As Form, ByVal name As String) As T
-        Return CType(frm.Controls.Find(name, True)(0), T)
     End Function
 
     ''' <summary>番号を入れて Enter（画面の EnterProc）</summary>

@@ -47,13 +47,6 @@ Public Class ReportTests
         End Using
     End Sub
 
-    Private Shared Sub exec(ByVal sql As String)
-        Using db As New clsDB(clsSysMst.ctlConfigData, False)
-            db.setSQL(sql)
-            db.execNonQuery()
-        End Using
-    End Sub
-
     Private Shared Function query(ByVal sql As String, ByVal hostNm As String) As DataTable
         Dim tbl As New DataTable
         Using db As New clsDB(clsSysMst.ctlConfigData, False)

@@ -131,17 +131,6 @@ Public Class XmsTests
         Return rows
     End Function
 
-    Private Shared Sub exec(ByVal sql As String, ByVal ParamArray prms() As String)
-        Using db As New clsDB(clsSysMst.ctlConfigData, False)
-            db.setSQL(sql)
-            For i As Integer = 0 To prms.Length - 1
-                db.setParam("@P" & i.ToString, clsDB.Enum_dbType.STRING)
-                db.setVal("@P" & i.ToString, prms(i))
-            Next
-            db.execNonQuery()
-        End Using
-    End Sub
-
     ''' <summary>SELECT の結果を「列値|列値…」の行にする（NULL は空）。</summary>
     Private Shared Function rows(ByVal sql As String, ByVal ParamArray prms() As String) As String()
         Dim tbl As New DataTable

@@ -57,13 +57,6 @@ Public Class XspFormTests
         End Property
     End Class
 
-    Private Shared Sub exec(ByVal sql As String)
-        Using db As New clsDB(clsSysMst.ctlConfigData, False)
-            db.setSQL(sql)
-            db.execNonQuery()
-        End Using
-    End Sub
-
     Private Shared Function scalar(ByVal sql As String) As Object
         Dim tbl As New DataTable
         Using db As New clsDB(clsSysMst.ctlConfigData, False)
@@ -92,10 +85,6 @@ Public Class XspFormTests
             Threading.Thread.Sleep(10)
         Next
     End Sub
-
-    Private Shared Function ctl(Of T As Control)(ByVal frm As Form, ByVal name As String) As T
-        Return CType(frm.Controls.Find(name, True)(0), T)
-    End Function
 
     ''' <summary>一覧の、列 colName が value の行を現在の行にする。</summary>
     Private Shared Sub selectRow(ByVal dgv As DataGridView, ByVal colName As String, ByVal value As String)

@@ -21,13 +21,6 @@ Public Class XspTests
     End Sub
 
 #Region "補助"
-    Private Shared Sub exec(ByVal sql As String)
-        Using db As New clsDB(clsSysMst.ctlConfigData, False)
-            db.setSQL(sql)
-            db.execNonQuery()
-        End Using
-    End Sub
-
     Private Shared Sub cleanup()
         exec("DELETE FROM XTI_BASICINFO WHERE PATIENT_NO LIKE 'TXS%'")
         exec("DELETE FROM XTM_STAFF WHERE STAFF_CD LIKE 'TXS%'")
