@@ -3,7 +3,7 @@
 set -euo pipefail
 cd "$(dirname "$0")"
 
-pkgs="mono-complete xvfb xauth fonts-ipafont postgresql unixodbc odbc-postgresql"
+pkgs="mono-complete xvfb xauth fonts-ipafont locales postgresql unixodbc odbc-postgresql"
 missing=""
 for p in $pkgs; do
     dpkg -s "$p" >/dev/null 2>&1 || missing="$missing $p"
@@ -11,6 +11,11 @@ done
 if [ -n "$missing" ]; then
     apt-get update
     DEBIAN_FRONTEND=noninteractive apt-get install -y --no-install-recommends $missing
+fi
+
+# プログラムとテストを動かす日本語ロケール ja_JP.UTF-8（無いと C ロケールになり、コンソールの日本語が ? になる）
+if ! locale -a 2>/dev/null | grep -qix 'ja_JP\.utf-\?8'; then
+    localedef -i ja_JP -f UTF-8 ja_JP.UTF-8
 fi
 
 # 画面のフォント「ＭＳ ゴシック」を IPA ゴシックに割り当てる
