@@ -108,6 +108,12 @@ Public Class BT_DataGridView
                 ' 編集中のまま表の行が消えると確定できずに消えた行を現在のセルに残し、次のバインドで例外になります。
                 ' .NET Framework と同じく、フォーカスのある一覧だけ編集を始めます。
                 AddHandler grid.CellBeginEdit, Sub(sender, e) If grid.ContainsFocus Then prepareCheck(grid, e.ColumnIndex, e.RowIndex) Else e.Cancel = True
+                ' Mono は元の表の行が消えた後で一覧の行を消し、それが現在の行だと、現在のセルを外す前に選択を外して（SelectionChanged）消えた行を現在の行に見せ、
+                ' 外すときも古い行番号で動くので値の無い行に移ったり、編集中の値を別の行に確定したり、確定できずに消えた行を現在のセルに残したりします。
+                ' .NET Framework と同じく、表の行が消える前に、その行の編集をやめて現在のセルを外します。
+                AddHandler grid.DataSourceChanged, Sub(sender, e) If TypeOf grid.DataSource Is DataTable Then AddHandler CType(grid.DataSource, DataTable).RowDeleting,
+                    Sub(s, ev) If grid.CurrentRow IsNot Nothing AndAlso TypeOf grid.CurrentRow.DataBoundItem Is DataRowView AndAlso
+                        CType(grid.CurrentRow.DataBoundItem, DataRowView).Row Is ev.Row AndAlso grid.CancelEdit() Then grid.CurrentCell = Nothing
                 AddHandler grid.KeyDown, Sub(sender, e) If e.KeyCode = Keys.Space AndAlso grid.CurrentCell IsNot Nothing Then prepareCheck(grid, grid.CurrentCell.ColumnIndex, grid.CurrentCell.RowIndex)
                 AddHandler grid.CellValueChanged, AddressOf checkValueChanged
                 AddHandler grid.CellPainting, AddressOf checkPainting

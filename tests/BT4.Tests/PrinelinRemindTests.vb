@@ -70,7 +70,7 @@ Partial Public Class PrinelinTests
         End Try
     End Sub
 
-    ''' <summary>督促を記録した後の全クリア・選択外クリアと再検索（日付、番号）</summary>
+    ''' <summary>督促を記録した後の全クリア・選択外クリア（現在の行のチェックを外しても）と再検索（日付、番号）</summary>
     <Fact>
     Public Sub Remind_ClearAfterRecording_SearchesAgainByDateAndNumber()
         For i As Integer = 1 To 2
@@ -100,6 +100,11 @@ Partial Public Class PrinelinTests
                 Application.DoEvents()
                 Assert.Equal({1, 2}, serials())
             Next
+            ' 現在の行（最後の行）のチェックを手で外して選択外クリア（クリックでフォーカスはボタンに移る）
+            LsrTests.tickByHand(ctl(Of DataGridView)(frm, "dgv035PRINELIN020F010"), 1, "SELECTED")
+            ctl(Of Button)(frm, "btn029PRINELIN020F010").Focus()
+            ctl(Of Button)(frm, "btn029PRINELIN020F010").PerformClick()
+            Assert.Single(serials())
             ctl(Of Button)(frm, "btn030PRINELIN020F010").PerformClick()
             ctl(Of RadioButton)(frm, "rdo013PRINELIN020F010").Checked = True
             enter(frm, "msk015PRINELIN020F010", PT2)
