@@ -266,8 +266,11 @@ Public Class BT_MultiComboBox
 
 #Region "選択と連動ラベル"
     Protected Overrides Sub OnSelectedIndexChanged(ByVal e As EventArgs)
+        Dim idx As Integer = Me.SelectedIndex
         setLinkControl()
         MyBase.OnSelectedIndexChanged(e)
+        'Mono は選択なし（-1）をデータソースの位置に写すと位置が 0 になり、その位置から先頭行を選び直すので、選択なしに戻す
+        If idx < 0 Then Me.SelectedIndex = -1
     End Sub
 
     Protected Overrides Sub OnDataSourceChanged(ByVal e As EventArgs)

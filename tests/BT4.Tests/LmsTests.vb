@@ -497,6 +497,35 @@ Public Class LmsTests
         End Using
         Assert.Empty(rows("SELECT MNGITEM_CD FROM LTM_MNGITEM_DEFINITION WHERE MNGITEM_CD=@P0", ITEM))
     End Sub
+
+    ''' <summary>
+    ''' OpenFunction と同じく呼出し元なしで開き、一覧の先頭でない管理物を保存すると、管理物のコードも名称も空になる
+    ''' （先頭の管理物の名称にならない）。選び直すとその名称を表示する。
+    ''' </summary>
+    <Fact>
+    Public Sub DefinitionSavedClearsItemCodeAndName()
+        insItem(ITEM_COPY, Nothing)
+        exec("INSERT INTO LTM_MNGITEM (MNGITEM_CD, MNGITEM_NM, MNGITEM_RNM, DIV1TEXT_FLG, DIV2TEXT_FLG, DATE1NEED_FLG, DATE2NEED_FLG, BYOREKINONEED_FLG, DOCTORDSP_FLG, DSPORDER) " &
+             "VALUES (@P0, @P1, 'テ', '0', '0', '0', '0', '0', '-1', 1)", ITEM, "試験" & ITEM)
+        exec("INSERT INTO LTM_MNGITEMMNGSTATUS (MNGITEM_CD, MNGSTATUS_CD, MNGSTATUS_NM, MNGSTATUS_RNM, DSPORDER, FIXED_CD1, FIXED_CD2) VALUES (@P0, '01', '保管', '保', 1, '1', '1')", ITEM)
+        Dim frm As LMS.LMS110F010 = openFromMenu(New LMS.LMS110F010, "明細一括作成")
+
+        enter(frm, "cmb002LMS110F010", ITEM)
+        enter(frm, "cmb134LMS110F010", "01")
+        frm.F7KeyProc()
+        Dim cleared As String() = {ctl(Of Control)(frm, "cmb002LMS110F010").Text, ctl(Of Label)(frm, "lbl003LMS110F010").Text}
+        enter(frm, "cmb002LMS110F010", ITEM)
+        Dim chosen As String = ctl(Of Label)(frm, "lbl003LMS110F010").Text
+        '呼出し元なしの画面は閉じるときにエラーを表示する（呼出し元の backForm を呼ぶ）ので、応答して閉じてから確かめる
+        Using New MsgBoxWatcher()
+            frm.Close()
+            Application.DoEvents()
+        End Using
+
+        Assert.Equal({ITEM & "|01"}, rows("SELECT MNGITEM_CD, MNGSTATUS_CD FROM LTM_MNGITEM_DEFINITION WHERE MNGITEM_CD=@P0", ITEM))
+        Assert.Equal({"", ""}, cleared)
+        Assert.Equal("試験" & ITEM, chosen)
+    End Sub
 #End Region
 
 #Region "目的別保管場所（LMS120F010）・目的別所在場所（LMS130F010）"
