@@ -56,20 +56,6 @@ Public Class LmsTests
         exec("DELETE FROM LTW_MNGITEM_DEFINITION_WORK WHERE HOST_NM=@P0 AND MNGITEM_NM=@P1", clsConst.CST_HOST_NM, "試験" & ITEM)
     End Sub
 
-    ''' <summary>SELECT の結果を「列値|列値…」の行にする（NULL は空）。</summary>
-    Private Shared Function rows(ByVal sql As String, ByVal ParamArray prms() As String) As String()
-        Dim tbl As New DataTable
-        Using db As New clsDB(clsSysMst.ctlConfigData, False)
-            db.setSQLDa(sql)
-            For i As Integer = 0 To prms.Length - 1
-                db.setParamDa("@P" & i.ToString, clsDB.Enum_dbType.STRING)
-                db.setValDa("@P" & i.ToString, prms(i))
-            Next
-            db.execQueryDa(tbl)
-        End Using
-        Return tbl.Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray.Select(Function(v) Convert.ToString(v)))).ToArray()
-    End Function
-
     ''' <summary>テストの管理物（区分１・コンボ１の見出し付き、コピー管理物は copyOf の写し）</summary>
     Private Shared Sub insItem(ByVal cd As String, ByVal copyOf As String)
         exec("INSERT INTO LTM_MNGITEM (MNGITEM_CD, MNGITEM_NM, MNGITEM_RNM, MNGITEM_COPY_CD, DIV1TITLE, DIV1TITLE_RNM, DIV1TEXT_FLG, " &

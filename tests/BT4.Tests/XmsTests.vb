@@ -131,20 +131,6 @@ Public Class XmsTests
         Return rows
     End Function
 
-    ''' <summary>SELECT の結果を「列値|列値…」の行にする（NULL は空）。</summary>
-    Private Shared Function rows(ByVal sql As String, ByVal ParamArray prms() As String) As String()
-        Dim tbl As New DataTable
-        Using db As New clsDB(clsSysMst.ctlConfigData, False)
-            db.setSQLDa(sql)
-            For i As Integer = 0 To prms.Length - 1
-                db.setParamDa("@P" & i.ToString, clsDB.Enum_dbType.STRING)
-                db.setValDa("@P" & i.ToString, prms(i))
-            Next
-            db.execQueryDa(tbl)
-        End Using
-        Return tbl.Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray.Select(Function(v) Convert.ToString(v)))).ToArray()
-    End Function
-
     Private Shared Function sha1Hex(ByVal s As String) As String
         Using sha As SHA1 = SHA1.Create()
             Return BitConverter.ToString(sha.ComputeHash(Text.Encoding.UTF8.GetBytes(s))).Replace("-", "")
