@@ -202,10 +202,11 @@ Public Class clsODBC
     '	処理名： SQL設定処理・SQL名： setSQL
     '------------------------------------------------------------
     Public Sub setSQL(ByVal str As String, ByVal retryFlg As Boolean)
-        ' With retryFlg, the command and the connection are discarded first and a new connection
-        ' is opened. Discarding the command rolls back a pending FOR UPDATE transaction.
+        ' With retryFlg, the adapter, the command and the connection are discarded first and a new
+        ' connection is opened. Discarding the command rolls back a pending FOR UPDATE transaction.
         Try
             If retryFlg Then
+                initOdbcDa()
                 initOdbcCmd()
                 initCon()
             End If
@@ -248,6 +249,7 @@ Public Class clsODBC
         Try
             If retryFlg Then
                 initOdbcDa()
+                initOdbcCmd()
                 initCon()
             End If
             If con Is Nothing Then  ' odbcCmd=Nothingにもなる 
@@ -275,9 +277,13 @@ Public Class clsODBC
     '	DB Connotcol
     '------------------------------------------------------------
     Public Function chkConnection() As Boolean
-        ' Opens and closes a fresh connection only to test the settings. con is always Nothing
-        ' afterwards, so the next statement opens a new connection.
+        ' Discards the adapter, the command and the connection, then opens and closes a fresh
+        ' connection only to test the settings. con is always Nothing afterwards, so the next
+        ' statement opens a new connection.
         Try
+            initOdbcDa()
+            initOdbcCmd()
+            initCon()
             con = New OdbcConnection(Url)
             con.Open()
             con.Close()
@@ -870,7 +876,7 @@ Public Class clsODBC
             If sql.IndexOf(forupdate) > 0 Then
                 forUpd = True
             End If
-            If forUpd AndAlso autoTran Then
+            If forUpd AndAlso autoTran AndAlso odbcCmd.Transaction Is Nothing Then
                 ' This transaction holds the locks on the selected rows. It stays on odbcCmd
                 ' across setSQL, and the next execNonQuery commits it together with its own
                 ' statement instead of beginning another. With autoTran False, the caller must
@@ -954,7 +960,7 @@ Public Class clsODBC
         Catch ex As Exception
             rec_num = -1
 
-            If Not odbcCmd.Transaction Is Nothing Then
+            If Not odbcCmd Is Nothing AndAlso Not odbcCmd.Transaction Is Nothing Then
                 odbcCmd.Transaction.Rollback()
             End If
             putLog()
@@ -994,7 +1000,7 @@ Public Class clsODBC
 
         Catch ex As Exception
             rec_num = -1
-            If Not odbcCmd.Transaction Is Nothing AndAlso autoTran Then
+            If Not odbcCmd Is Nothing AndAlso Not odbcCmd.Transaction Is Nothing AndAlso autoTran Then
                 odbcCmd.Transaction.Rollback()
             End If
             putLog()
@@ -1054,6 +1060,7 @@ Public Class clsODBC
             ' With retryFlg, a pending FOR UPDATE transaction is rolled back and the connection
             ' reopened before mode is applied.
             If retryFlg Then
+                initOdbcDa()
                 initOdbcCmd()
                 initCon()
             End If
