@@ -325,6 +325,7 @@ Partial Public Class LST010F010
                 txt062LST010F010.Text = .FILE_NM                'Excelテンプレートファイル名
                 cmb065LST010F010.Text = .SHEET_NM               'シート名
             End With
+            Return True
         Catch ex As Exception
             Throw
         Finally
