@@ -699,6 +699,12 @@ Public NotInheritable Class clsLST010F010
                       cellRow2 As New XSP.clsExcelRow(xlOSheet, pBaseShtInfo.StartTitleTate.Row + 2),
                       cellRow3 As New XSP.clsExcelRow(xlOSheet, pBaseShtInfo.StartTitleTate.Row + 3)
                 Select Case intRowMax
+                    ' One data row: all three extra template rows are removed.
+                    Case 0
+                        cellRow3.Delete()
+                        cellRow2.Delete()
+                        cellRow1.Delete()
+
                     ' Two data rows: both extra template rows are removed.
                     Case 1 'cPutTate行:2 + cPutTate行:3 = 3行分値が存在する為２行削除
 
@@ -849,10 +855,10 @@ Public NotInheritable Class clsLST010F010
             'データシート設定
             xlOSheet.SetSheet(xlOSheets, "データ")
             '文字列書式指定
-            xlColMax = 1 + cPutTate(0).LstYokoData.Count - 1
+            xlColMax = 1 + cPutTate(0).LstYokoData.Count
             ' On the data sheet, row 1 holds the headings and column 1 the row names. Values start
             ' at column 2, row 2.
-            xlRowMax = 1 + cPutTate.Count - 1        '縦軸×1行
+            xlRowMax = 1 + cPutTate.Count        '縦軸×1行
             strStyle = xlApp.getMultiCellStyle(posHome,
                                                    New XSP.clsExcel.PosInfo(1, 1),
                                                    New XSP.clsExcel.PosInfo(xlColMax, xlRowMax))
