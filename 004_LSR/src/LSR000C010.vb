@@ -567,9 +567,8 @@ CHK_END:
                 If CType(Me.ActiveControl, XCM.BT_MultiComboBox).StaffCombo Then
                     '職員検索画面呼び出し
                     Call CType(Me.TopLevelControl, XCM.frmBase).nextForm(New XSP.XSP030F010(Me.ActiveControl.Name, CType(Me.ActiveControl, XCM.BT_MultiComboBox).LinkControl, XSP.XSP030F010.Enum_ExeMode.Dialog, CType(Me.ActiveControl, XCM.BT_MultiComboBox).DoctorFlg))
-                    ' Exit Function leaves the default False as the result, so this returns False
-                    ' even after the staff form is opened.
-                    Exit Function
+                    ' Returns True once the staff form is opened, so the key counts as handled.
+                    Return True
 
                 End If
             End If
