@@ -30,7 +30,7 @@ Partial Public Class LSR000F020
         Set(ByVal Value As String)
             ' An empty title falls back to the same default name as the DefaultValue attribute, so
             ' the banner never shows blank.
-            If Value.Length = 0 Then Value = "処理名称"
+            If String.IsNullOrEmpty(Value) Then Value = "処理名称"
 
             _Title = Value
             Me.lbl002LSR000F020.Text = _Title
@@ -81,10 +81,13 @@ Partial Public Class LSR000F020
         Catch ex As Exception
 
         Finally
-            ' After closing, Title returns Nothing.
-            _Title = Nothing
 
         End Try
+    End Sub
+
+    Private Sub LSR000F020_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        ' After closing, Title returns Nothing.
+        _Title = Nothing
     End Sub
 
 #End Region
