@@ -608,7 +608,7 @@ Partial Class LSR010C010
         'chk271LSR010C010
         '
         Me.chk271LSR010C010.Comment = "永久保存"
-        Me.chk271LSR010C010.LinkControls = New String() {"cmb093LSR010C010", "cmb095LSR010C010"}
+        Me.chk271LSR010C010.LinkControls = New String() {"cmb272LSR010C010"}
         Me.chk271LSR010C010.Location = New System.Drawing.Point(16, 244)
         Me.chk271LSR010C010.Name = "chk271LSR010C010"
         Me.chk271LSR010C010.Size = New System.Drawing.Size(106, 18)
