@@ -34,7 +34,7 @@ Partial Public NotInheritable Class LSR010E070 : Inherits System.Runtime.Constra
                                 "MNGCMB1_NM", "MNGCMB1_RNM", "MNGCMB1_DSPORDER", "MNGITEMCMB2", "MNGCMB2_NM", "MNGCMB2_RNM", _
                                 "MNGCMB2_DSPORDER", "MNGITEMTEXT1", "MNGITEMTEXT2", "MNGITEMCHK1", "MNGITEMCHK2", "MNGITEMCHK3", _
                                 "MNGITEMCHK4", "VOLUMEKEY_NM", "MNG_REMARKS", "SLIP_CD", "LENDAIM_CD", "LENDAIM_NM", _
-                                "LENDAIM_RNM", "LENDAIM_DSPORDER", "LCT_CD", "LCT_NM", "LCT_DSPORDER", "ISSUE_DT", _
+                                "LENDAIM_RNM", "LENDAIM_DSPORDER", "LCT_CD", "LCT_NM", "LCT_RNM", "LCT_DSPORDER", "ISSUE_DT", _
                                 "EXPECTBACK_DT", "URGEDBACK_DT", "BACK_DT", "BORROWER_DIV_CD", "BORROWER_DIV_NM", "BORROWER_DIV_RNM", _
                                 "BORROWER_DIV_DSPORDER", "BORROWER_CD", "BORROWER_NM", "BORROWER_DSPORDER", "TAKER_DIV_CD", "TAKER_DIV_NM", _
                                 "TAKER_DIV_RNM", "TAKER_DIV_DSPORDER", "TAKER_CD", "TAKER_NM", "TAKER_DSPORDER", "LENDCLERK_CD", _
