@@ -116,6 +116,7 @@ Partial Public NotInheritable Class LSR010E090
                                             "LENDAIM_DSPORDER", _
                                             "LCT_CD", _
                                             "LCT_NM", _
+                                            "LCT_RNM", _
                                             "LCT_DSPORDER", _
                                             "ISSUE_DT", _
                                             "EXPECTBACK_DT", _
