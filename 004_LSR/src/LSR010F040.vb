@@ -1347,7 +1347,7 @@ Public Class LSR010F040
                             dgv001LSR010F040.FirstDisplayedScrollingRowIndex = 0
                         End If
 
-                        lbl017LSR000F020.Text = Format(dgv001LSR010F040.Rows.Count, "#,###")
+                        lbl017LSR000F020.Text = Format(dgv001LSR010F040.Rows.Count, "#,##0")
 
                     End If
 
