@@ -432,7 +432,7 @@ Partial Public Class LSR010F060
                 ' serial of 0, including the Optional default, also matches anything, so 0 cannot
                 ' be targeted on its own.
                 If dr("PATIENT_NO").ToString = pPatientNo AndAlso (String.IsNullOrEmpty(pMngitem) OrElse dr("MNGITEM_CD").ToString = pMngitem) AndAlso _
-                    (pSerial.Equals(0) OrElse dr("SERIAL_NO").ToString = pSerial) AndAlso (pLednSerial.Equals(0) OrElse dr("LENDSERIAL_NO").ToString = pLednSerial) Then
+                    (pSerial.Equals(0) OrElse dr("SERIAL_NO").ToString = pSerial) AndAlso (pLednSerial.Equals(0) OrElse dr("LENDSERIAL_NO").ToString = pLednSerial.ToString) Then
                     ' Delete only marks the row, and the grid and later Select calls stop showing
                     ' it. chkFindRecord therefore no longer finds it.
                     dr.Delete()
