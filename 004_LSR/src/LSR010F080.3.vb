@@ -194,8 +194,8 @@ Partial Public Class LSR010F080
             cliGridSort.Add(dgv001LSR010F080.Columns(e.ColumnIndex).Name, alNm)
             cliGridSort.SortRow(dgv001LSR010F080, dgv001LSR010F080.Columns(e.ColumnIndex).Name, e.ColumnIndex)
             Call setGridColor()
-            ' This does not reselect the row stored by setSelRowValueSave. It always moves to the
-            ' first row and scrolls to the top. The pSelValue fields keep the pre-sort row.
+            ' This reselects the row stored by setSelRowValueSave, or the first row when it is
+            ' no longer found. The pSelValue fields keep the pre-sort row.
             Call setSelRowValueLoad()
 
         Catch ex As Exception
@@ -374,11 +374,22 @@ Partial Public Class LSR010F080
 
         Try
             If dgv001LSR010F080.Rows.Count > 0 Then
+                Dim idx As Integer = 0
+                For i As Integer = 0 To dgv001LSR010F080.Rows.Count - 1
+                    Dim drv As System.Data.DataRowView = TryCast(dgv001LSR010F080.Rows(i).DataBoundItem, System.Data.DataRowView)
+                    If drv Is Nothing Then Continue For
+                    drDR = drv.Row
+                    If drDR.Item("PATIENT_NO").ToString = pSelValuePatientNo AndAlso drDR.Item("MNGITEM_CD").ToString = pSelValueMngCd _
+                        AndAlso CInt(drDR.Item("SERIAL_NO")) = pSelValueSerialNo AndAlso CInt(drDR.Item("LENDSERIAL_NO")) = pSelValueLendSerialNo Then
+                        idx = i
+                        Exit For
+                    End If
+                Next
                 ' Setting CurrentCell raises CurrentCellChanged, so the headers are rebuilt from
-                ' row 0's captions. Column 0 must be visible, because a hidden cell cannot be made
-                ' current.
-                dgv001LSR010F080.CurrentCell = dgv001LSR010F080.Rows(0).Cells(0)
-                dgv001LSR010F080.FirstDisplayedScrollingRowIndex = 0
+                ' the selected row's captions. Column 0 must be visible, because a hidden cell
+                ' cannot be made current.
+                dgv001LSR010F080.CurrentCell = dgv001LSR010F080.Rows(idx).Cells(0)
+                dgv001LSR010F080.FirstDisplayedScrollingRowIndex = idx
             End If
         Catch ex As Exception
             Throw
