@@ -183,10 +183,10 @@ Partial Public Class LSR010F080
                     ' outside that range throws ArgumentException. IsNumeric also accepts
                     ' decimals, which CInt rounds to even ("127.5" becomes 128).
                     _Colorfore = Color.FromArgb(CInt(_Rowv("MNG_COLOR_CD_R").ToString), CInt(_Rowv("MNG_COLOR_CD_G").ToString), CInt(_Rowv("MNG_COLOR_CD_B").ToString))
-                    ' The item colour fills the row background. It also stays as the status text
-                    ' colour unless a status colour follows, so a row with an item colour and no
-                    ' status colour shows its status cells in the background colour.
+                    ' The item colour fills the row background only. The status text goes back
+                    ' to the default text colour unless a status colour follows.
                     _dgvcs.BackColor = _Colorfore
+                    _Colorfore = colorFore
                 End If
 
                 '管理状況の色設定
