@@ -162,7 +162,7 @@ Partial Public Class LSR010F080
                                     " AND A.SERIAL_NO=B.SERIAL_NO" & _
                                     " AND A.LENDSERIAL_NO=B.LENDSERIAL_NO")
                     End Select
-                    setSqlparam(errdb, pValueSearchMode)
+                    setSqlparam(errdb, CType(Enum_SqlParam.sqlSelMain_All_Cnt + CInt(pValueSearchMode), Enum_SqlParam))
                     .execQueryDa(dt)
                     ''チェック
                     If Not dt Is Nothing Then
