@@ -313,7 +313,7 @@ Public NotInheritable Class LSR010R090
 
                             End If
 
-                        Case "@BIRTH_DT", "@LASTHSPVST_DT", "@LASTLEFTHSP_DT", "@DATE1", "@DATE2", "@FIRSTRECEIVING_DT", "@LASTRECEIVING_DT", "@ISSUE_DT", "@EXPECTBACK_DT", "@URGEDBACK_DT", "@BACK_DT", "@LASTUPD_DT"
+                        Case "@BIRTH_DT", "@FIRSTHSPVST_DT", "@LASTHSPVST_DT", "@LASTLEFTHSP_DT", "@DATE1", "@DATE2", "@FIRSTRECEIVING_DT", "@LASTRECEIVING_DT", "@ISSUE_DT", "@EXPECTBACK_DT", "@URGEDBACK_DT", "@BACK_DT", "@LASTUPD_DT"
                             '日付型フィールドの場合
                             If "@LASTUPD_DT" = strParm(i) Then
                                 '登録･改日付の場合
