@@ -188,17 +188,17 @@ Partial Class BCP010F020
 
         '<<TAB事の初期化 その他3タブ>>
         TABCONTROLS_008 = New XSP.datSearchInput() {
-            New XSP.datSearchInput("chk133BCP010F020", CStr(CByte(4)), "MTI_LENDITM.OTHER2_RECEIPT_DT", XSP.clsSearch.ENUM_SEARCH_TYPE.SEARCH_RANGE,
+            New XSP.datSearchInput("chk133BCP010F020", CStr(CByte(4)), "MTI_LENDITM.OTHER3_RECEIPT_DT", XSP.clsSearch.ENUM_SEARCH_TYPE.SEARCH_RANGE,
                 New XSP.datSearchInput.clsLinkControls() {
                     New XSP.datSearchInput.clsLinkControls("dte134BCP010F020", XSP.clsSearch.ENUM_SQL_CTYPE.SQL_START, XCM.clsDB.Enum_dbType.DATE),
                     New XSP.datSearchInput.clsLinkControls("dte136BCP010F020", XSP.clsSearch.ENUM_SQL_CTYPE.SQL_END, XCM.clsDB.Enum_dbType.DATE)
                 }),
-            New XSP.datSearchInput("chk137BCP010F020", CStr(CByte(4)), "MTI_LENDITM.OTHER2_MNGSTATUS_CD", XSP.clsSearch.ENUM_SEARCH_TYPE.SEARCH_EQUAL,
+            New XSP.datSearchInput("chk137BCP010F020", CStr(CByte(4)), "MTI_LENDITM.OTHER3_MNGSTATUS_CD", XSP.clsSearch.ENUM_SEARCH_TYPE.SEARCH_EQUAL,
                 New XSP.datSearchInput.clsLinkControls() {
                     New XSP.datSearchInput.clsLinkControls("cmb138BCP010F020", XSP.clsSearch.ENUM_SQL_CTYPE.SQL_CONDITION, XCM.clsDB.Enum_dbType.STRING),
                     New XSP.datSearchInput.clsLinkControls("cmb140BCP010F020", XSP.clsSearch.ENUM_SQL_CTYPE.SQL_NOTUSE, XCM.clsDB.Enum_dbType.STRING)
                 }),
-            New XSP.datSearchInput("chk141BCP010F020", CStr(CByte(4)), "MTI_LENDITM.OTHER2_KEEPLCT_CD", XSP.clsSearch.ENUM_SEARCH_TYPE.SEARCH_EQUAL,
+            New XSP.datSearchInput("chk141BCP010F020", CStr(CByte(4)), "MTI_LENDITM.OTHER3_KEEPLCT_CD", XSP.clsSearch.ENUM_SEARCH_TYPE.SEARCH_EQUAL,
                 New XSP.datSearchInput.clsLinkControls() {
                     New XSP.datSearchInput.clsLinkControls("cmb142BCP010F020", XSP.clsSearch.ENUM_SQL_CTYPE.SQL_CONDITION, XCM.clsDB.Enum_dbType.STRING),
                     New XSP.datSearchInput.clsLinkControls("cmb144BCP010F020", XSP.clsSearch.ENUM_SQL_CTYPE.SQL_NOTUSE, XCM.clsDB.Enum_dbType.STRING)
