@@ -253,6 +253,7 @@ Partial Public Class BCP020F010
                 Using dt
                     If Not dt Is Nothing AndAlso dt.Rows.Count > 0 Then
                         '一覧描画
+                        pdtData = dt
                         dgv025BCP020F010.DataSource = dt
                         cmb011BCP020F010.Enabled = False
                         Call createCellStyles()
@@ -436,9 +437,8 @@ Partial Public Class BCP020F010
         log(clsSysMst.logLevel.logNML, "btn019BCP020F010_Click", "選択外クリアボタンクリックイベント START")
         Try
             Me.Cursor = Cursors.WaitCursor
-            ' This works on pdtData, which is filled only by setGridData and setInitGridData. When
-            ' the grid was loaded from launch items in Shown, pdtData is still Nothing and no rows
-            ' are removed.
+            ' This works on pdtData, which is filled by setGridData, setInitGridData and the
+            ' launch-item load in Shown.
             If (Not pdtData Is Nothing) Then
                 pdtData = Me.DelUnSelectRow(pdtData)
                 dgv025BCP020F010.DataSource = pdtData
