@@ -456,6 +456,7 @@ Public NotInheritable Class BT4Menu
                     fnt = New Font("ＭＳ ゴシック", 20, FontStyle.Regular, GraphicsUnit.Point, &H80, False)
                 End If
                 g.DrawString(tp.Text, fnt, sb, 0, 0, sf)
+                fnt.Dispose()
             End Using
         Catch ex As Exception
             MessageBox.Show(ctlMsg.getMessage(Me.Name, "S0001") + vbCrLf + vbCrLf + ex.Message)
@@ -1140,7 +1141,7 @@ Public NotInheritable Class BT4Menu
                     If loginOk Then
 
                         If Not String.IsNullOrEmpty(data.DETAIL_FLG) AndAlso (data.DETAIL_FLG.Substring(0, 1) = "1" OrElse data.DETAIL_FLG.Substring(1, 1) = "1") Then
-                            data.ENABLED_FLG = data.ENABLED_FLG.Remove(6, 1)
+                            data.ENABLED_FLG = getUseFlg(data.ENABLED_FLG).Remove(6, 1)
                             data.ENABLED_FLG = data.ENABLED_FLG.Insert(6, "1")
                         End If
 
@@ -1641,7 +1642,7 @@ Public NotInheritable Class BT4Menu
             If ex.Number = 2627 Then
                 Return
             Else
-                Exit Try
+                Throw
             End If
         Catch ex As Exception
             Throw
