@@ -498,18 +498,17 @@ Public Class MAX030R020
                     ' Only the first row is read. SUB2 sorts by CH_NO descending, so that row is
                     ' the nearest earlier stay.
                     For Each rowSub As DataRow In tblSub.Rows
-                        ' This overwrites the END_DT read from the outer row. A flagged stay is
-                        ' therefore written with the earlier stay's end date. When there is no
-                        ' earlier row, the stay keeps its own END_DT.
-                        sCH_ENDDT = rowSub("END_DT").ToString
+                        ' The earlier stay's end date is held apart, so a flagged stay is
+                        ' always written with its own END_DT.
+                        Dim sPrevCH_ENDDT As String = rowSub("END_DT").ToString
                         ' A strENV0005 value other than the two cases leaves cntFlg False, so only
                         ' stays with no earlier row are flagged.
                         Select Case Me.strENV0005
                             Case datEnv.Enum_ENV0005.ToEndDtIsCHEndDt
                                 '転科元終了日＝科歴終了日であること。
                                 If Not String.IsNullOrEmpty(sPastCH_ENDDT) AndAlso _
-                                   Not String.IsNullOrEmpty(sCH_ENDDT) Then
-                                    If Not DateTime.Parse(sPastCH_ENDDT) = DateTime.Parse(sCH_ENDDT) Then
+                                   Not String.IsNullOrEmpty(sPrevCH_ENDDT) Then
+                                    If Not DateTime.Parse(sPastCH_ENDDT) = DateTime.Parse(sPrevCH_ENDDT) Then
                                         cntFlg = True
                                     End If
                                 End If
@@ -517,14 +516,14 @@ Public Class MAX030R020
                             Case datEnv.Enum_ENV0005.ToEndDtIsCHEndLastDt
                                 '転科元終了日はX日～科歴終了日までの期間であること。
                                 If Not String.IsNullOrEmpty(sPastCH_ENDDT) AndAlso _
-                                   Not String.IsNullOrEmpty(sCH_ENDDT) Then
+                                   Not String.IsNullOrEmpty(sPrevCH_ENDDT) Then
                                     ' Worked numbers: a stay starting on day 10 accepts an earlier
                                     ' end on day 10 or day 9, and an end on day 8 or day 11 is
                                     ' flagged. The shifted date is held as text and parsed back
                                     ' for the comparison.
                                     Dim chkPastCHEndDtLast As String = DateTime.Parse(sPastCH_ENDDT).AddDays(-1)
-                                    If Not DateTime.Parse(sPastCH_ENDDT) = DateTime.Parse(sCH_ENDDT) AndAlso _
-                                       Not DateTime.Parse(chkPastCHEndDtLast) = DateTime.Parse(sCH_ENDDT) Then
+                                    If Not DateTime.Parse(sPastCH_ENDDT) = DateTime.Parse(sPrevCH_ENDDT) AndAlso _
+                                       Not DateTime.Parse(chkPastCHEndDtLast) = DateTime.Parse(sPrevCH_ENDDT) Then
                                         cntFlg = True
                                     End If
                                 End If
