@@ -648,7 +648,9 @@ Public Partial Class MAX070F010
             'DB版排他処理
             lstPatNo = SelChkData()
             'プロセス起動済み処理
-            chkArr = chkStartStatus(lstPatNo.ToArray, cmb024MAX070F010.Name, "処理中")
+            If Not lstPatNo Is Nothing Then
+                chkArr = chkStartStatus(lstPatNo.ToArray, cmb024MAX070F010.Name, "処理中")
+            End If
             '更新用DB
             Using uDb As New XCM.clsDB(XCM.clsSysMst.ctlConfigData, False)
                 Try
