@@ -20,7 +20,7 @@ Friend Class sqlMAX030R010
     Public Const prmDEPT_CD As String = "@DEPT_CD"
     Public Const prmDOCTOR_CD As String = "@DOCTOR_CD"
     Public Const prmCODE As String = "@CODE"
-    Public Const prmRECORD_MNGSTATUS_CD As String = "@RECORD_MNGSTATUS_CD "
+    Public Const prmRECORD_MNGSTATUS_CD As String = "@RECORD_MNGSTATUS_CD"
     Public Const prmREG_PERSON_CD As String = "@REG_PERSON_CD"
     Public Const prmLASTUPDUSER_CD As String = "@LASTUPDUSER_CD"
     Public Const prmLASTUPD_DT As String = "@LASTUPD_DT"
