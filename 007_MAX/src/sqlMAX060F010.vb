@@ -935,7 +935,7 @@ Friend NotInheritable Class sqlMAX060F010
     "		MTI_HSP.MED_COST_COUNT = " & _
     "			CASE " & _
     "				WHEN " & _
-    "					MTI_HSP.MED_COST_COUNT > 0 " & _
+    "					MTI_CH.MED_COST_COUNT > 0 " & _
     "						THEN 1 " & _
     "						ELSE 0 " & _
     "			END, " & _
