@@ -37,5 +37,6 @@ Public NotInheritable Class sqlI01010F010
     ''' </summary>
     Public Const sqlI01010F010_MngItemSerialGrp As String = "SELECT SERIAL_NO FROM LTI_MNGITEMINFO " &
                                          "WHERE PATIENT_NO =@PATIENTNO AND MNGITEM_CD =@MNGITEM_CD " &
-                                         "AND DIV1_CD IN(#JKNSERIAL_NO#) AND MNGITEMTEXT1 =@MNGITEMTEXT1 AND BYOREKI_NO =@BYOREKI_NO"
+                                         "AND DIV1_CD IN(#JKNSERIAL_NO#) AND MNGITEMTEXT1 =@MNGITEMTEXT1 AND BYOREKI_NO =@BYOREKI_NO " &
+                                         "ORDER BY SERIAL_NO"
 End Class
