@@ -146,7 +146,7 @@ Partial Public Class PRINELIN010F010
                                 ' The first receiving date is overwritten only when rdo489 is
                                 ' checked. Otherwise the stored date is written back unchanged.
                                 If Me.rdo489PRINELIN010F010.Checked Then
-                                    .setVal("@FIRSTRECEIVING_DT", IIf(Me.dte452PRINELIN010F010.Text Is Nothing, getRcvEmptyDate(Me.rdo475PRINELIN010F010, rcvData.FIRSTRECEIVING_DT), Me.dte452PRINELIN010F010.Text))
+                                    .setVal("@FIRSTRECEIVING_DT", IIf(String.IsNullOrEmpty(Me.dte452PRINELIN010F010.Text), getRcvEmptyDate(Me.rdo475PRINELIN010F010, rcvData.FIRSTRECEIVING_DT), Me.dte452PRINELIN010F010.Text))
                                 Else
                                     .setVal("@FIRSTRECEIVING_DT", rcvData.FIRSTRECEIVING_DT)
                                 End If
@@ -155,7 +155,7 @@ Partial Public Class PRINELIN010F010
                                 .setParam("@LASTRECEIVING_DT", clsDB.Enum_dbType.DATE)
                                 ' The last receiving date is taken from the same date control as
                                 ' the first one, dte452.
-                                .setVal("@LASTRECEIVING_DT", IIf(Me.dte452PRINELIN010F010.Text Is Nothing, getRcvEmptyDate(Me.rdo475PRINELIN010F010, rcvData.LASTRECEIVING_DT), Me.dte452PRINELIN010F010.Text))
+                                .setVal("@LASTRECEIVING_DT", IIf(String.IsNullOrEmpty(Me.dte452PRINELIN010F010.Text), getRcvEmptyDate(Me.rdo475PRINELIN010F010, rcvData.LASTRECEIVING_DT), Me.dte452PRINELIN010F010.Text))
                                 ' 確認職員
                                 .setParam("@RECIPIENT_CD", clsDB.Enum_dbType.STRING)
                                 ' Unlike the other fields, a blank recipient always keeps the
