@@ -538,7 +538,6 @@ Partial Public Class PRINELIN010F020
 
                     Else
                         Me.chk078PRINELIN010F020.Visible = True
-                        Me.dte038PRINELIN010F020.Visible = True
                         Me.msk079PRINELIN010F020.Visible = True
 
                     End If
