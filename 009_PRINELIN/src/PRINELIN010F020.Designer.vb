@@ -1111,7 +1111,7 @@ Partial Class PRINELIN010F020
         '
         'chk077PRINELIN010F020
         '
-        Me.chk077PRINELIN010F020.LinkControls = New String() {"num078PRINELIN010F020"}
+        Me.chk077PRINELIN010F020.LinkControls = New String() {"nud078PRINELIN010F020"}
         Me.chk077PRINELIN010F020.Location = New System.Drawing.Point(14, 70)
         Me.chk077PRINELIN010F020.Name = "chk077PRINELIN010F020"
         Me.chk077PRINELIN010F020.Size = New System.Drawing.Size(94, 20)
