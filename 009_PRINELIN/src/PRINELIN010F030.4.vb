@@ -580,13 +580,16 @@ Partial Public Class PRINELIN010F030
 
                         ' 2627 is SQL Server's unique key violation: the same serial number was
                         ' inserted by another terminal at the same moment, and the user can retry.
-                        ' Other SQL errors are rolled back and return False without a message
-                        ' here.
+                        ' Other SQL errors are rolled back and rethrown to the caller.
                         If ex.Number = 2627 Then
 
                             'エラーメッセージを出力する
                             ErrorProc(ex, False)
                             Call showMsg("E0037", New String() {"データ", "他端末で同一タイミングで処理されました。分冊を行いたい場合はもう一度登録をクリックしてください。"})
+
+                        Else
+
+                            Throw
 
                         End If
 
