@@ -866,10 +866,25 @@ Partial Public Class PRINELIN010F050
         Dim drwPRINELIN010F050 As DataRow = Nothing  'list用データロー
         Try
             If dgv013PRINELIN010F050.Rows.Count > 0 Then
-                ' After any sort, the current cell moves to the first row and the grid scrolls
-                ' to the top. The values kept by setSelRowValueSave are not read here.
-                dgv013PRINELIN010F050.CurrentCell = dgv013PRINELIN010F050.Rows(0).Cells(0)
-                dgv013PRINELIN010F050.FirstDisplayedScrollingRowIndex = 0
+                ' After any sort, the current cell moves to the row matching the values kept by
+                ' setSelRowValueSave. If no row matches, the first row is used.
+                Dim idxSel As Integer = 0
+                For Each dgvRow As DataGridViewRow In dgv013PRINELIN010F050.Rows
+                    If Not TypeOf dgvRow.DataBoundItem Is DataRowView Then
+                        Continue For
+                    End If
+                    drwPRINELIN010F050 = CType(dgvRow.DataBoundItem, DataRowView).Row
+                    With drwPRINELIN010F050
+                        If .Item("PATIENT_NO").ToString = pSelValuePatientNo AndAlso
+                            .Item("MNGITEM_CD").ToString = pSelValueMngitemCd AndAlso
+                            .Item("SERIAL_NO").ToString = pSelValueSerialNo.ToString Then
+                            idxSel = dgvRow.Index
+                            Exit For
+                        End If
+                    End With
+                Next
+                dgv013PRINELIN010F050.CurrentCell = dgv013PRINELIN010F050.Rows(idxSel).Cells(0)
+                dgv013PRINELIN010F050.FirstDisplayedScrollingRowIndex = idxSel
             End If
         Catch ex As Exception
             Throw
