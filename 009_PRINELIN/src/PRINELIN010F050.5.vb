@@ -358,10 +358,10 @@ Partial Public Class PRINELIN010F050
     ''' <remarks></remarks>
     Private Function getCurrentRow(ByVal dgv As DataGridView) As Integer
         Try
-            If dgv.Rows.Count = 0 Then
+            If dgv.Rows.Count = 0 OrElse dgv.CurrentRow Is Nothing Then
                 Return -1
             Else
-                ' -1 means the grid has no rows. Callers must check for it before using the result
+                ' -1 means the grid has no rows or no current row. Callers must check for it before using the result
                 ' as an index.
                 Return dgv.CurrentRow.Index
             End If
