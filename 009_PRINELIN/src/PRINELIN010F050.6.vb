@@ -378,8 +378,8 @@ Partial Public Class PRINELIN010F050
                             Return False
                         Case Else
 
-                            ' Other controls move focus with the same call as Shift+Enter.
-                            Me.SelectNextControl(ActiveControl, False, True, True, True)
+                            ' Other controls move focus to the next control in tab order.
+                            Me.SelectNextControl(ActiveControl, True, True, True, True)
                             Return True
                     End Select
 
