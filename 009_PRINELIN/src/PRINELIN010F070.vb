@@ -692,6 +692,8 @@ Partial Public Class PRINELIN010F070
                         ' already gathered. A flag seen for the first time is appended as a copy,
                         ' and a known flag has its managed items merged into the existing entry.
                         For Each item As clsPRINELIN010_FLG In CType(de.Value, ArrayList)
+                            patientflg = False
+                            kasiflg = False
                             For cntSearch As Integer = 0 To Me.retArData.Count - 1
                                 If item.pExeFlg = CType(Me.retArData(cntSearch), clsPRINELIN010_FLG).pExeFlg Then
                                     cntidx = cntSearch
