@@ -495,10 +495,9 @@ Public Class PRINELIN010F110
             If rdo005PRINELIN010F110.Checked Then
                 pValueStartObject_Nm = String.Empty
             Else
-                ' Here the name is the combo's display text, OBJECT_NM_TITLE, and it is compared
-                ' with the title column below, while the Shown handler stores OBJECT_NM instead.
-                ' Items that share a title all get START_FLG 1.
-                pValueStartObject_Nm = cmb006PRINELIN010F110.Text
+                ' Here the name is the combo's selected value, OBJECT_NM, and it is compared
+                ' with the key column below, as the Shown handler stores OBJECT_NM too.
+                pValueStartObject_Nm = Convert.ToString(cmb006PRINELIN010F110.SelectedValue)
             End If
             For Each dgvDetailRow As DataGridViewRow In dgv010PRINELIN010F110.Rows
                 ' Keys of pValueOrd must equal each item's OBJECT_NM, because rows are matched by
@@ -514,7 +513,7 @@ Public Class PRINELIN010F110
                         ' Only a cell value of "-1", the checkbox column's TrueValue, counts as
                         ' kept; anything else is saved as "0".
                         .SAVE_FLG = IIf(dgvDetailRow.Cells(CST_CLM_SELECT).Value.ToString = (-1).ToString, (-1).ToString, 0.ToString)
-                        .START_FLG = IIf(dgvDetailRow.Cells(CST_CLM_CLMNM).Value.ToString = pValueStartObject_Nm, CStr(1), CStr(0))
+                        .START_FLG = IIf(dgvDetailRow.Cells(CST_CLM_CLMCD).Value.ToString = pValueStartObject_Nm, CStr(1), CStr(0))
                     End With
                     ' Writing the item back keeps the dictionary right whether
                     ' datLTI_MNGITEM_RETVALUE is a class or a structure.
