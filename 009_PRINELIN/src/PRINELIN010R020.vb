@@ -103,7 +103,7 @@ Public NotInheritable Class PRINELIN010R020
                                    "MNGITEMCMB2TITLE",
                                    "MNGITEMCMB2TITLE_RNM",
                                    "MNGITEMCMB2",
-                                   "LENDCMB1_NM",
+                                   "LENDCMB2_NM",
                                    "LENDCMB2_RNM",
                                    "LENDCMB2_DSPORDER",
                                    "MNGITEMTEXT1",
