@@ -249,7 +249,7 @@ Public NotInheritable Class sqlPRINELIN010R020
     Public Const itmMNGITEMCMB2TITLE As String = "MNGITEMCMB2TITLE"
     Public Const itmMNGITEMCMB2TITLE_RNM As String = "MNGITEMCMB2TITLE_RNM"
     Public Const itmMNGITEMCMB2 As String = "MNGITEMCMB2"
-    Public Const itmLENDCMB2_NM As String = "LENDCMB1_NM"
+    Public Const itmLENDCMB2_NM As String = "LENDCMB2_NM"
     Public Const itmLENDCMB2_RNM As String = "LENDCMB2_RNM"
     Public Const itmLENDCMB2_DSPORDER As String = "LENDCMB2_DSPORDER"
 
