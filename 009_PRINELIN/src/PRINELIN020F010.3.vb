@@ -154,7 +154,7 @@ Partial Public Class PRINELIN020F010
         Catch ex As Exception
             Throw
         Finally
-            If dtCopy IsNot Nothing Then dtCopy.Dispose()
+            If dtCopy IsNot Nothing AndAlso dtCopy IsNot dt Then dtCopy.Dispose()
         End Try
     End Function
 
