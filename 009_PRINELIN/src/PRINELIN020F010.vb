@@ -268,6 +268,7 @@ Partial Public Class PRINELIN020F010
                 Dim strParam() As String = {"管理物マスタ", "管理物マスタの登録", Nothing}
                 showMsg("E0009", strParam)
                 closeForm()
+                Exit Sub
             End If
 
             ' Restoring must come before the visibility, column and style calls below.
