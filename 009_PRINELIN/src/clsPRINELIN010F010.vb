@@ -730,7 +730,7 @@ Public NotInheritable Class clsPRINELIN010F010
                                     End If
 
                                     '更新モード
-                                    If hsDgColumnName.Contains("PROCDIV") And Not IsDBNull(drSel.Item("PROCDIV")) Then
+                                    If hsDgColumnName.Contains("PROCDIV") AndAlso Not IsDBNull(drSel.Item("PROCDIV")) Then
                                         ' The short process code shown in the grid is mapped to
                                         ' the full mode name. Any other code leaves UPDMODE as
                                         ' DBNull.
