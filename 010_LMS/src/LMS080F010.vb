@@ -744,10 +744,10 @@ Public Class LMS080F010
                     DelLTM_DIV1()
                     '一覧表示
                     dgv016LMS080F010.DataSource = getAllDiv1()
-                    '選択行制御
-                    selGridRecord(selectNo, 1)
                     '行制御
                     setDgvRowVisible(cmb002LMS080F010.Text, cmb019LMS080F010.Text)
+                    '選択行制御
+                    selGridRecord(selectNo, 1)
                     '各入力欄クリア
                     delInput()
                 End If
