@@ -66,11 +66,12 @@ Partial Public Class LMS110F010
                 '管理項目定義マスタからデータを抽出
                 Dim tDt As DataTable = getAllMngItemDefinition(con)
 
-                ' Showing I0001 does not stop processing: the work table is still cleared and the
-                ' base print still runs, with no rows for this host.
+                ' Showing I0001 ends processing: the work table is not cleared and the
+                ' base print does not run.
                 If tDt.Rows.Count = 0 Then
                     '対象データが無い場合、【I0001】を表示
                     Call showMsg("I0001")
+                    Return False
                 End If
 
                 With con
