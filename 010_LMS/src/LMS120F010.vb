@@ -89,6 +89,7 @@ Public Class LMS120F010
 
                 ''＜貸出目的＞コンボボックス初期化
                 clsCom.setComboValue(cmb006LMS120F010, String.Empty)
+                pstrLendAim_Cd = String.Empty
 
                 ''＜保管場所＞コンボボックス初期化
                 clsCom.setComboValue(cmb009LMS120F010, String.Empty)
