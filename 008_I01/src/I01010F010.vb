@@ -282,7 +282,7 @@ Public Class I01010F010
                         With objDBClass
                             ' Related items must also match MNGITEMTEXT1 and BYOREKI_NO of the
                             ' current item, not only the DIV1 group.
-                            .setSQLDa("SELECT SERIAL_NO FROM LTI_MNGITEMINFO WHERE PATIENT_NO =@PATIENTNO AND MNGITEM_CD =@MNGITEM_CD AND DIV1_CD IN(#JKNSERIAL_NO#) AND MNGITEMTEXT1 =@MNGITEMTEXT1 AND BYOREKI_NO =@BYOREKI_NO".Replace("#JKNSERIAL_NO#", strdivcd1text), False)
+                            .setSQLDa("SELECT SERIAL_NO FROM LTI_MNGITEMINFO WHERE PATIENT_NO =@PATIENTNO AND MNGITEM_CD =@MNGITEM_CD AND DIV1_CD IN(#JKNSERIAL_NO#) AND MNGITEMTEXT1 =@MNGITEMTEXT1 AND BYOREKI_NO =@BYOREKI_NO ORDER BY SERIAL_NO".Replace("#JKNSERIAL_NO#", strdivcd1text), False)
                             .setParamDa("@PATIENTNO", 5)
                             .setParamDa("@MNGITEM_CD", 5)
                             .setParamDa("@MNGITEMTEXT1", 5)
