@@ -448,6 +448,21 @@ Public Class LstTests
         End Using
     End Sub
 
+    ''' <summary>EXCEL 出力のデータシート：縦軸名は最後の行まで文字列の書式で書く（数字だけの名前も先頭の 0 が残る）。</summary>
+    <Fact>
+    Public Sub Lst010_ExcelOutput_WritesRowNamesAsTextDownToTheLastRow()
+        exec("UPDATE XTM_STAFFDIV SET STAFFDIV_NM = N'0123' WHERE STAFFDIV_CD = 'TL2'")
+        Dim frm As LST.LST010F010 = showLst()
+        setCondition(frm, "rdo021LST010F010")
+        Dim before As String() = printFiles()
+        Assert.Contains(press(frm, "btn006LST000F010"), Function(t) t.StartsWith("Excel出力処理が終了しました。"))
+        Using wb As XLWorkbook = openBook(newPrintFile(before, "_プレビュー.xlsx"))
+            Dim last As IXLCell = wb.Worksheet("データ").LastRowUsed().Cell(1)
+            Assert.Equal(XLDataType.Text, last.DataType)
+            Assert.Equal("0123", last.GetString())
+        End Using
+    End Sub
+
     ''' <summary>CSV 出力：選んだフォルダーに「題名[管理物]_日時.CSV」で、見出しと対象の貸出を書き、終了メッセージ。</summary>
     <Fact>
     Public Sub Lst010_CsvOutput_WritesTheLendingsToTheChosenFolder()

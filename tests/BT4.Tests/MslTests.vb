@@ -36,6 +36,25 @@ Public Class MslTests
         exec("INSERT INTO TK01_KANJYA VALUES (?, ?, ?, ?, ?, ?, ?)", no, kana, name, sex, birth, oldKana, oldName)
     End Sub
 
+    ''' <summary>MedicalSystemLink と同じ設定の接続クラス</summary>
+    Private Shared Function newOdbc() As clsODBC
+        Dim cfg As KeyValueConfigurationCollection = ConfigurationManager.OpenExeConfiguration(GetType(PatientInfoClient).Assembly.Location).AppSettings.Settings
+        Return New clsODBC(New datODBCConfig With {.Vendor = datODBCConfig.Enum_Vendor.Microsoft, .ODBCDriver = cfg("ODBCDriver").Value,
+                                                   .Server = cfg("Server").Value, .UID = cfg("UID").Value, .Password = ""})
+    End Function
+
+    Public Class datKanjyaNo
+        Public TK01_KANJYA_NO As String = Nothing
+    End Class
+
+    Private Shared Function gender(ByVal no As String) As String
+        Dim rec As datXTI_BASICINFO_InsRec = Nothing
+        Using client As New PatientInfoClient
+            Assert.True(client.getPatientInfo(no, rec))
+        End Using
+        Return rec.GENDER_CD
+    End Function
+
     <Fact>
     Public Sub GetPatientInfo_KnownNumber_FillsRecordWithNamesCutToLength()
         insKanjya("TMSL0001", "ｱｲｳｴｵ ｶｷｸｹｺ ｻｼｽｾｿ ﾀﾁﾂﾃﾄ ﾅﾆﾇﾈﾉ ﾊﾋﾌﾍﾎ", "一二三四五六七八九十一二三四五六七八九十超過",
@@ -77,6 +96,56 @@ Public Class MslTests
 
         Assert.Equal("氏名", rec.PATIENT_NM)
         Assert.Equal(New Date, rec.BIRTH_DT)
+    End Sub
+
+    ''' <summary>clsODBC：FOR UPDATE の SELECT を続けて 2 回しても 1 つのトランザクションでロックし、次の更新が一緒にコミットする。</summary>
+    <Fact>
+    Public Sub Odbc_TwoLockingSelectsInARow_ShareOneTransactionThatTheUpdateCommits()
+        insKanjya("TMSL0003", "ｶﾅ", "氏名", "1", "19800102", Nothing, Nothing)
+        insKanjya("TMSL0004", "ｶﾅ", "氏名", "1", "19800102", Nothing, Nothing)
+        Using odbc As clsODBC = newOdbc()
+            Dim ar As New ArrayList
+            For Each no As String In {"TMSL0003", "TMSL0004"}
+                odbc.setSQL("SELECT TK01_KANJYA_NO FROM TK01_KANJYA WHERE TK01_KANJYA_NO = ?" & clsODBC.forupdate)
+                odbc.setParam("@NO", OdbcType.VarChar)
+                odbc.setVal("@NO", no)
+                odbc.execQuery(GetType(datKanjyaNo), ar)
+            Next
+            Assert.Equal(2, ar.Count)
+            odbc.setSQL("UPDATE TK01_KANJYA SET TK01_SEIBETSU = '2' WHERE TK01_KANJYA_NO IN ('TMSL0003', 'TMSL0004')")
+            Assert.Equal(2, odbc.execNonQuery())
+        End Using
+        Assert.Equal("2", gender("TMSL0003"))
+        Assert.Equal("2", gender("TMSL0004"))
+    End Sub
+
+    ''' <summary>clsODBC：一方の SQL を再試行（retryFlg）で接続し直した後も、もう一方（アダプタ・コマンド）は新しい接続で動く。</summary>
+    <Fact>
+    Public Sub Odbc_AfterARetryOfOneStatement_TheOtherRunsOnTheNewConnection()
+        insKanjya("TMSL0005", "ｶﾅ", "氏名", "1", "19800102", Nothing, Nothing)
+        Using odbc As clsODBC = newOdbc()
+            Dim read = Function(retry As Boolean) As String
+                           odbc.setSQLDa(PatientSqlQueries.sqlSelKanjya, retry)
+                           odbc.setParamDa(PatientSqlQueries.prmTK01_KANJYA_NO, OdbcType.VarChar)
+                           odbc.setValDa(PatientSqlQueries.prmTK01_KANJYA_NO, "TMSL0005")
+                           Using dtb As New DataTable
+                               odbc.execQueryDa(dtb)
+                               Return dtb.Rows(0).Item(PatientSqlQueries.itmTK01_SEIBETSU).ToString
+                           End Using
+                       End Function
+            Dim update = Function(sex As String, retry As Boolean) As Integer
+                             odbc.setSQL("UPDATE TK01_KANJYA SET TK01_SEIBETSU = ? WHERE TK01_KANJYA_NO = 'TMSL0005'", retry)
+                             odbc.setParam("@SEX", OdbcType.VarChar)
+                             odbc.setVal("@SEX", sex)
+                             Return odbc.execNonQuery()
+                         End Function
+            Assert.Equal("1", read(False))
+            Assert.Equal(1, update("2", True))
+            Assert.Equal("2", read(False))
+            Assert.Equal("2", read(True))
+            Assert.Equal(1, update("1", False))
+        End Using
+        Assert.Equal("1", gender("TMSL0005"))
     End Sub
 
 End Class
