@@ -105,6 +105,7 @@ Partial Public Class LSR010F060
                             & "K.DSPORDER AS LENDAIM_DSPORDER, " _
                             & "C.LCT_CD," _
                             & "C.LCT_NM," _
+                            & "L.LCT_RNM," _
                             & "L.DSPORDER AS LCT_DSPORDER, " _
                             & "CONVERT(VARCHAR,C.ISSUE_DT,111) AS ISSUE_DT, " _
                             & "CONVERT(VARCHAR,C.EXPECTBACK_DT,111) AS EXPECTBACK_DT, " _
