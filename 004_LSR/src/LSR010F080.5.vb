@@ -90,7 +90,7 @@ Private Function GridSet() As Boolean
                      "      D.MNGITEMTEXT1,D.MNGITEMTEXT2," & _
                      "      D.MNGITEMCHK1,D.MNGITEMCHK2,D.MNGITEMCHK3,D.MNGITEMCHK4,D.REMARKS AS MNG_REMARKS," & _
                      "      B.SLIP_CD,B.LENDAIM_CD,K.LENDAIM_NM,K.LENDAIM_RNM,K.DSPORDER AS LENDAIM_DSPORDER," & _
-                     "      B.LCT_CD,B.LCT_NM,L.DSPORDER AS LCT_DSPORDER," & _
+                     "      B.LCT_CD,B.LCT_NM,L.LCT_RNM,L.DSPORDER AS LCT_DSPORDER," & _
                      "      CONVERT(VARCHAR,B.ISSUE_DT,111) AS ISSUE_DT," & _
                      "      CONVERT(VARCHAR,B.EXPECTBACK_DT,111) AS EXPECTBACK_DT," & _
                      "      CONVERT(VARCHAR,B.URGEDBACK_DT,111) AS URGEDBACK_DT," & _
@@ -242,7 +242,7 @@ Private Function GridSet() As Boolean
                      "      D.MNGITEMTEXT1,D.MNGITEMTEXT2," & _
                      "      D.MNGITEMCHK1,D.MNGITEMCHK2,D.MNGITEMCHK3,D.MNGITEMCHK4,D.REMARKS AS MNG_REMARKS," & _
                      "      B.SLIP_CD,B.LENDAIM_CD,K.LENDAIM_NM,K.LENDAIM_RNM,K.DSPORDER AS LENDAIM_DSPORDER," & _
-                     "      B.LCT_CD,B.LCT_NM,L.DSPORDER AS LCT_DSPORDER," & _
+                     "      B.LCT_CD,B.LCT_NM,L.LCT_RNM,L.DSPORDER AS LCT_DSPORDER," & _
                      "      CONVERT(VARCHAR,B.ISSUE_DT,111) AS ISSUE_DT," & _
                      "      CONVERT(VARCHAR,B.EXPECTBACK_DT,111) AS EXPECTBACK_DT," & _
                      "      CONVERT(VARCHAR,B.URGEDBACK_DT,111) AS URGEDBACK_DT," & _
@@ -400,7 +400,7 @@ Private Function GridSet() As Boolean
                      "      D.MNGITEMTEXT1,D.MNGITEMTEXT2," & _
                      "      D.MNGITEMCHK1,D.MNGITEMCHK2,D.MNGITEMCHK3,D.MNGITEMCHK4,D.REMARKS AS MNG_REMARKS," & _
                      "      B.SLIP_CD,B.LENDAIM_CD,K.LENDAIM_NM,K.LENDAIM_RNM,K.DSPORDER AS LENDAIM_DSPORDER," & _
-                     "      B.LCT_CD,B.LCT_NM,L.DSPORDER AS LCT_DSPORDER," & _
+                     "      B.LCT_CD,B.LCT_NM,L.LCT_RNM,L.DSPORDER AS LCT_DSPORDER," & _
                      "      CONVERT(VARCHAR,B.ISSUE_DT,111) AS ISSUE_DT," & _
                      "      CONVERT(VARCHAR,B.EXPECTBACK_DT,111) AS EXPECTBACK_DT," & _
                      "      CONVERT(VARCHAR,B.URGEDBACK_DT,111) AS URGEDBACK_DT," & _
