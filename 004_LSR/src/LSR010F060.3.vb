@@ -380,10 +380,20 @@ Partial Public Class LSR010F060
         Try
 
             If dgv001LSR010F060.Rows.Count > 0 Then
-                ' After sorting, the current cell moves to the first row's first cell and the list
-                ' scrolls to the top. With no rows, nothing moves.
-                dgv001LSR010F060.CurrentCell = dgv001LSR010F060.Rows(0).Cells(0)
-                dgv001LSR010F060.FirstDisplayedScrollingRowIndex = 0
+                ' After sorting, the current cell moves to the row stored by setSelRowValueSave,
+                ' or to the first row when it is no longer found, and the list scrolls to it. With
+                ' no rows, nothing moves.
+                Dim idx As Integer = 0
+                For i As Integer = 0 To dgv001LSR010F060.Rows.Count - 1
+                    datRow = CType(dgv001LSR010F060.Rows(i).DataBoundItem, DataRowView).Row
+                    If datRow.Item("PATIENT_NO").ToString() = pSelValuePatientNo AndAlso datRow.Item("MNGITEM_CD").ToString() = pSelValueMngCd _
+                        AndAlso CInt(datRow.Item("SERIAL_NO")) = pSelValueSerialNo Then
+                        idx = i
+                        Exit For
+                    End If
+                Next
+                dgv001LSR010F060.CurrentCell = dgv001LSR010F060.Rows(idx).Cells(0)
+                dgv001LSR010F060.FirstDisplayedScrollingRowIndex = idx
             End If
 
         Catch ex As Exception
