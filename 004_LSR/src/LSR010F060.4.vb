@@ -169,11 +169,11 @@ Partial Public Class LSR010F060
                                                                CInt(dRow("MNG_COLOR_CD_B").ToString))
 
                         .BackColor = pColor
+                        pColor = colorFore
                     End If
 
                     ' The status cells take the status colour when all three parts are numeric.
-                    ' Otherwise they keep pColor, which is the item colour if one was set above,
-                    ' else colorFore.
+                    ' Otherwise they keep colorFore.
                     If IsNumeric(dRow("MNGSTATUS_COLOR_CD_R").ToString) = True _
                     AndAlso IsNumeric(dRow("MNGSTATUS_COLOR_CD_G").ToString) = True _
                     AndAlso IsNumeric(dRow("MNGSTATUS_COLOR_CD_B").ToString) = True Then
