@@ -20,7 +20,7 @@ Public Class LSR000F010
 
             ' An empty title falls back to the default text, so the header box never shrinks to
             ' nothing.
-            If value.Length = 0 Then value = "処理名称"
+            If String.IsNullOrEmpty(value) Then value = "処理名称"
             _Title = value
 
             Me.lbl002LSR000F010.Text = _Title
