@@ -14,9 +14,9 @@ Public Class LSR000F030
             Return _Title
         End Get
         Set(ByVal Value As String)
-            ' An empty title falls back to the same default named in the DefaultValue attribute; a
-            ' Nothing value throws on Length.
-            If Value.Length = 0 Then Value = "処理名称"
+            ' An empty or Nothing title falls back to the same default named in the DefaultValue
+            ' attribute.
+            If String.IsNullOrEmpty(Value) Then Value = "処理名称"
             Me._Title = Value
             ' ヘッダー部タイトルの設置
             lbl002LSR000F030.Text = Me._Title
