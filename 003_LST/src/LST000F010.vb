@@ -31,8 +31,8 @@ Public Class LST000F010
             Return _title
         End Get
         Set(ByVal value As String)
-            ' An empty title falls back to the default name; a Nothing value fails on Length.
-            If value.Length = 0 Then
+            ' An empty or Nothing title falls back to the default name.
+            If String.IsNullOrEmpty(value) Then
                 value = CST_DEF_TITLE
             End If
             _title = value
