@@ -28,9 +28,8 @@ Public Class MAX000F010
             Return _Title
         End Get
         Set(ByVal value As String)
-            ' An empty title falls back to "処理名称". The value must not be Nothing, because Length
-            ' is read before any check.
-            If value.Length = 0 Then
+            ' An empty or Nothing title falls back to "処理名称".
+            If String.IsNullOrEmpty(value) Then
                 value = "処理名称"
             End If
             _Title = value
