@@ -56,7 +56,7 @@ Public Class MAX000F020
         Set(ByVal value As String)
             ' An empty title falls back to the unspaced "処理名称". The field's own initial value
             ' matches the designer label text.
-            If (value.Length = 0) Then
+            If String.IsNullOrEmpty(value) Then
                 value = "処理名称"
             End If
 
