@@ -38,9 +38,8 @@ Partial Public Class LMS000F010
             Return _title
         End Get
         Set(ByVal Value As String)
-            ' Only an empty string falls back to the default title. Length is read before any
-            ' check, so Nothing must not be passed.
-            If Value.Length = 0 Then Value = "処理名称"
+            ' An empty string or Nothing falls back to the default title.
+            If String.IsNullOrEmpty(Value) Then Value = "処理名称"
             _title = Value
             Me.lbl002LMS000F010.Text = _title
             'Labelに対してInvalidateを呼び出す。
