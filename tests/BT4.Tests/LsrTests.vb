@@ -630,6 +630,33 @@ Public Class LsrTests
         Assert.Empty(Application.OpenForms.OfType(Of LSR.LSR010F030)())
         Assert.True(frm.Enabled)
     End Sub
+
+    ''' <summary>管理物一覧（E070）・貸出一覧（E090）の Excel：貸出場所の略称の列の後、貸出日は日付の書式の列（67・66 列目）に入る。</summary>
+    <Fact>
+    Public Sub Lsr_ExcelLoanColumns_LandUnderTheirFormats()
+        Dim frm As LSR.LSR010F010 = showLsr()
+        Dim sum As LSR.LSR010F030 = showSummary(frm)
+        For Each c In {New With {.btn = "btn012LSR010F030", .col = 67, .issue = New Date(1972, 3, 1)},
+                       New With {.btn = "btn016LSR010F030", .col = 66, .issue = New Date(1971, 1, 10)}}
+            click(sum, c.btn)
+            Dim lst As Form = Application.OpenForms.Cast(Of Form).Last(Function(f) TypeOf f Is LSR.LSR010F060 OrElse TypeOf f Is LSR.LSR010F080)
+            opened.Add(lst)
+            click(lst, "btn014LSR000F020")
+            Dim outFrm As Form = Application.OpenForms.Cast(Of Form).Last(Function(f) TypeOf f Is LSR.LSR010F070 OrElse TypeOf f Is LSR.LSR010F090)
+            opened.Add(outFrm)
+            Dim before As String() = printFiles()
+            Dim xls As String = New XSP.clsCom().setExcelPutPath(ctl(Of TextBox)(outFrm, "txt019LSR000F030").Text & ".xls")
+            madeFiles.Add(xls)
+            Assert.Contains(press(outFrm, "btn023LSR000F030"), Function(t) t.StartsWith("Excel出力処理が終了しました。"))
+            madeFiles.AddRange(printFiles().Except(before))
+            Using wb As XLWorkbook = openBook(xls)
+                Assert.Equal(c.issue, wb.Worksheet("データ").Cell(2, c.col).GetDateTime())
+            End Using
+            outFrm.Close()
+            lst.Close()
+            Application.DoEvents()
+        Next
+    End Sub
 #End Region
 
 #Region "検索の規則"
