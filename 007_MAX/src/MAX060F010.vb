@@ -1510,8 +1510,8 @@ Public Class MAX060F010
                     ' In settings 0, 3 and 4 the admission total becomes the sum of the
                     ' leave-period totals just written above, so this must follow the loop.
                     ' Example: leave periods totalling 12,000 and 3,500 give the admission 15,500.
-                    ' The admission count is set to 1 if its current count is above zero,
-                    ' otherwise 0.
+                    ' The admission count is set to 1 if its leave periods' summed count is
+                    ' above zero, otherwise 0.
                     GetSQL(sql, Enum_PRCID.PRCID_DEL, Enum_SQLSUBID.SQLSUBID_UPD_MIT_HSP_COST_FR_CH)
                     db.setSQL(sql, False)
 
@@ -2491,7 +2491,7 @@ Public Class MAX060F010
                                   "		MTI_HSP.MED_COST_COUNT = " & _
                                   "			CASE " & _
                                   "				WHEN " & _
-                                  "					MTI_HSP.MED_COST_COUNT > 0 " & _
+                                  "					MTI_CH.MED_COST_COUNT > 0 " & _
                                   "						THEN 1 " & _
                                   "						ELSE 0 " & _
                                   "			END, " & _
