@@ -77,6 +77,7 @@ Public Class BcpTests
             "DELETE FROM MTI_CH WHERE PATIENT_NO IN ('7790000001', '7790000002', '77903')",
             "DELETE FROM MTI_HSP WHERE PATIENT_NO IN ('7790000001', '7790000002', '77903')",
             "DELETE FROM MTM_LENDITEM_MNGSTATUS WHERE MNGSTATUS_CD = 'TB1'",
+            "DELETE FROM MTM_LENDITEM WHERE LENDITEM_CD = '5' AND LENDITEM_NM = N'試験貸出物'",
             "DELETE FROM MTM_WARD WHERE WARD_CD = 'TBW'",
             "DELETE FROM MTM_DEPT WHERE DEPT_CD = 'TBD'",
             "DELETE FROM XTI_BASICINFO WHERE PATIENT_NO IN ('7790000001', '7790000002', '77903')",
@@ -362,6 +363,48 @@ Public Class BcpTests
             Application.DoEvents()
 
             Assert.Equal({PT1}, listRows(frm, "dgv024BCP010F010").Select(Function(r) r("PATIENT_NO").ToString).ToArray())
+            Assert.Empty(w.Texts)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Bcp010F020_Other3TabSearch_FiltersOnTheOther3Columns()
+        ' メッセージが出ればジョブの失敗（閉じて、最後に確かめる）
+        Using w As New MsgBoxWatcher()
+            ' 管理物情報３タブの受付日は MTI_LENDITM.OTHER3_RECEIPT_DT で絞る
+            exec("INSERT INTO MTM_LENDITEM (LENDITEM_CD, LENDITEM_NM, LENDITEM_RNM, UNIT_CD) VALUES ('5', N'試験貸出物', N'試貸', '1')")
+            exec("UPDATE MTI_LENDITM SET OTHER3_RECEIPT_DT = '2024-05-05' WHERE PATIENT_NO = @P0 AND HSP_HISTORY_NO = 0", PT1)
+            Dim frm As BCP.BCP010F010 = show(New BCP.BCP010F010)
+            ctl(Of RadioButton)(frm, "rdo011BCP010F010").PerformClick()
+            Dim search As BCP.BCP010F020 = child(Of BCP.BCP010F020)(frm, "btn010BCP010F010")
+            ctl(Of CheckBox)(search, "chk004BCP010F020").Checked = True
+            ctl(Of MaskedTextBox)(search, "msk005BCP010F020").Text = PT1
+            ctl(Of MaskedTextBox)(search, "msk007BCP010F020").Text = PT2
+            ctl(Of CheckBox)(search, "chk133BCP010F020").Checked = True
+            ctl(Of BT_Date)(search, "dte134BCP010F020").DateValue = New Date(2024, 5, 1)
+            ctl(Of BT_Date)(search, "dte136BCP010F020").DateValue = New Date(2024, 5, 31)
+            ctl(Of Button)(search, "btn001BCP010F020").PerformClick()
+            Application.DoEvents()
+
+            Assert.Equal({PT1}, listRows(frm, "dgv024BCP010F010").Select(Function(r) r("PATIENT_NO").ToString).ToArray())
+            Assert.Empty(w.Texts)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Bcp020_OpenedWithItems_ClearUnselectedRemovesTheUntickedRows()
+        ' メッセージが出ればジョブの失敗（閉じて、最後に確かめる）
+        Using w As New MsgBoxWatcher()
+            ' 呼出し元が渡した管理物で開いた一覧（連番の大きい順）から、外した行を選択外クリアで除く
+            Dim items As New ArrayList
+            For Each serial As Integer In {1, 2}
+                items.Add(New BCP.clsBCP020F010 With {.PATIENT_NO = PT1, .MNGITEM_CD = "TB1", .SERIAL_NO = serial})
+            Next
+            Dim frm As BCP.BCP020F010 = show(New BCP.BCP020F010(items))
+            ctl(Of DataGridView)(frm, "dgv025BCP020F010").Rows(0).Cells("c01025BCP020F010").Value = clsConst.Enum_CheckBox_Flg.Non_Checked
+            ctl(Of Button)(frm, "btn019BCP020F010").PerformClick()
+
+            Assert.Equal({PT1 & "-1"}, listRows(frm, "dgv025BCP020F010").Select(Function(r) r("PATIENT_NO").ToString & "-" & r("SERIAL_NO").ToString).ToArray())
             Assert.Empty(w.Texts)
         End Using
     End Sub
