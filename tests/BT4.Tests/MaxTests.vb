@@ -66,6 +66,8 @@ Public Class MaxTests
             "DELETE FROM MTM_DISEASE_DIV WHERE DISEASE_DIV_CD = 'MXT'",
             "DELETE FROM MTM_OUT_HSP_OUTCOME WHERE OUT_HSP_OUTCOME_CD IN ('MXT', 'MXD')",
             "DELETE FROM MTM_DEATH_LCT WHERE DEATH_LCT_CD = 'MXT'",
+            "DELETE FROM MTM_HSP_CNL WHERE HSP_CNL_CD = 'MXT'",
+            "DELETE FROM MTM_OUT_HSP_CNL WHERE OUT_HSP_CNL_CD = 'MXT'",
             "DELETE FROM MTM_AREA WHERE AREA_CD IN ('MXT1', 'MXT2')",
             "DELETE FROM XTM_STAFF WHERE STAFF_CD IN ('MXT1', 'MXT2')")
     End Sub
@@ -295,6 +297,28 @@ Public Class MaxTests
     End Sub
 
     <Fact>
+    Public Sub Max030_TransferListWritesTheStaysOwnEndDate()
+        ' 転科元終了日（2097/05/10）と開始日（05/12）が合わない科歴 2 は、科歴 2 自身の終了日で一覧に載る
+        insPatient("13", "試験　十三郎")
+        insStay("13", 1, "2097-05-01", "2097-05-30", "9733")
+        execAll(
+            "INSERT INTO MTM_HSP_CNL (HSP_CNL_CD, FIXED_CD) VALUES ('MXT', '1')",
+            "INSERT INTO MTM_OUT_HSP_CNL (OUT_HSP_CNL_CD, FIXED_CD) VALUES ('MXT', '1')",
+            "UPDATE MTI_CH SET END_DT = '2097-05-10', END_CNL_CD = 'MXT' WHERE PATIENT_NO = '" & PT & "13'",
+            "INSERT INTO MTI_CH (PATIENT_NO, HSP_HISTORY_NO, CH_NO, DEPT_CD, START_DT, END_DT, START_CNL_CD) VALUES ('" & PT & "13', 1, 2, 'MXT', '2097-05-12', '2097-05-30', 'MXT')")
+        Dim frm As MAX.MAX030F010 = show(New MAX.MAX030F010)
+        check(frm, "chk025MAX000F020")
+        ctl(Of BT_Date)(frm, "dte026MAX000F020").DateValue = New Date(2097, 5, 1)
+        ctl(Of BT_Date)(frm, "dte028MAX000F020").DateValue = New Date(2097, 5, 31)
+        check(frm, "chk033MAX030F010")
+        click(frm, "btn035MAX000F020")
+        Assert.Equal("1", txt(frm, "lbl034MAX030F010"))
+
+        click(frm, "btn035MAX030F010")
+        Assert.Equal({"2|2097/05/30"}, rows("SELECT CH_NO, END_DT FROM MTW_CHK_OBJECT WHERE HOST_NM = @P0", clsConst.CST_HOST_NM).Select(Function(r) r.Substring(0, 12)).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub Max040_DeletesReturnedLoansBeforeTheDayBeyondTheNewestN()
         insPatient("04", "試験　四郎")
         For i As Integer = 1 To 4
@@ -434,6 +458,21 @@ Public Class MaxTests
         Dim texts As List(Of String) = click(frm, "btn026MAX070F010", DialogResult.Yes)
         Assert.Contains("更新しますか？", texts)
         Assert.Equal({"MXT2"}, values("SELECT AREA_CD FROM MTI_CH WHERE PATIENT_NO = '" & PT & "07'"))
+    End Sub
+
+    <Fact>
+    Public Sub Max070_ChangingAgainWhenNoChapterIsLeft_EndsWithoutError()
+        insPatient("17", "試験　十七郎")
+        insStay("17", 1, "2097-04-01", "2097-04-10", "9777")
+        Dim frm As MAX.MAX070F010 = show(New MAX.MAX070F010)
+        txtSet(frm, "cmb005MAX070F010", "MXT1")
+        click(frm, "btn016MAX070F010")
+        txtSet(frm, "cmb024MAX070F010", "MXT2")
+        click(frm, "btn026MAX070F010", DialogResult.Yes)
+        ' 変更の後は検索の条件に合う科歴が無い。もう一度の変更も終了のメッセージで終わる
+        Dim texts As List(Of String) = click(frm, "btn026MAX070F010", DialogResult.Yes)
+        Assert.Equal({"更新しますか？", "更新処理が終了しました。"}, texts.Select(Function(t) t.Trim()).ToArray())
+        Assert.Equal({"MXT2"}, values("SELECT AREA_CD FROM MTI_CH WHERE PATIENT_NO = '" & PT & "17'"))
     End Sub
 
     <Fact>
