@@ -60,6 +60,7 @@ Partial Public Class PrinelinTests
             "DELETE FROM MTI_HSP WHERE PATIENT_NO IN ('9092000001', '9092000002')",
             "DELETE FROM LTI_LENDPREPARE_DETAIL WHERE SLIP_CD = 'R0101-9101'",
             "DELETE FROM LTI_LENDPREPARE WHERE SLIP_CD = 'R0101-9101'",
+            "DELETE FROM LTM_LENDCMB WHERE MNGITEM_CD = 'Q91'",
             "DELETE FROM LTM_MNGITEMKEEPLCT WHERE MNGITEM_CD = 'Q91'",
             "DELETE FROM LTM_MNGITEMMNGSTATUS WHERE MNGITEM_CD = 'Q91'",
             "DELETE FROM LTM_DIV1 WHERE MNGITEM_CD = 'Q91'",
@@ -243,6 +244,40 @@ Partial Public Class PrinelinTests
         End Using
         Assert.Empty(query("SELECT * FROM LTI_LENDINFO WHERE PATIENT_NO = '" & PT1 & "'"))
         Assert.Equal("01", query("SELECT MNGSTATUS_CD FROM LTI_MNGITEMINFO WHERE PATIENT_NO = '" & PT1 & "'")(0)(0))
+    End Sub
+
+    <Fact>
+    Public Sub Lend_ListReportHasSecondComboName_ListShowsChartWithTwoOpenLendingsOnce()
+        addItem(PT2, 1)
+        exec("INSERT INTO LTM_LENDCMB (MNGITEM_CD, DIV_CD, CMB_CD, CMBCNT_NM, CMBCNT_RNM, DSPORDER) VALUES ('Q91', '1', '01', N'通常', N'通', 1)")
+        exec("INSERT INTO LTM_LENDCMB (MNGITEM_CD, DIV_CD, CMB_CD, CMBCNT_NM, CMBCNT_RNM, DSPORDER) VALUES ('Q91', '2', '01', N'至急', N'急', 1)")
+        exec("UPDATE LTI_MNGITEMINFO SET MNGITEMCMB1 = '01', MNGITEMCMB2 = '01' WHERE PATIENT_NO = '" & PT2 & "'")
+        addItem(PT1, 1)
+        addLend(PT1, 1, 1, "EQ0000031", Today.AddDays(-5), Today.AddDays(2))
+        addLend(PT1, 1, 2, "EQ0000032", Today.AddDays(-1), Today.AddDays(6))
+        Dim frm As PRINELIN.PRINELIN010F010 = show(New PRINELIN.PRINELIN010F010)
+        tab(frm, "tpg077PRINELIN010F010")
+        ctl(Of RadioButton)(frm, "rdo089PRINELIN010F010").Checked = True
+        enter(frm, "msk090PRINELIN010F010", PT2)
+        ctl(Of Button)(frm, "btn095PRINELIN010F010").PerformClick()
+        setCombo(frm, "cmb106PRINELIN010F010", "Q1")
+        setCombo(frm, "cmb126PRINELIN010F010", "PRNQ1")
+        Using w As New MsgBoxWatcher(DialogResult.Yes)
+            ctl(Of Button)(frm, "btn139PRINELIN010F010").PerformClick()
+            Application.DoEvents()
+        End Using
+        Assert.Single(query("SELECT * FROM LTI_LENDINFO WHERE PATIENT_NO = '" & PT2 & "'"))
+        ' 貸出一覧（レポート）のワークに選択項目２の名称
+        ctl(Of RadioButton)(frm, "rdo146PRINELIN010F010").Checked = True
+        ctl(Of Button)(frm, "btn150PRINELIN010F010").PerformClick()
+        Dim work As DataRow() = query("SELECT MNGITEMCMB1_NM, MNGITEMCMB2_NM FROM LTW_LENDING_LIST_WORK WHERE PATIENT_NO = '" & PT2 & "'")
+        exec("DELETE FROM LTW_LENDING_LIST_WORK WHERE PATIENT_NO = '" & PT2 & "'")
+        Assert.Equal({"通常|至急"}, work.Select(Function(r) r(0).ToString & "|" & r(1).ToString).ToArray())
+
+        ' 未返却の貸出が２件ある管理物も一覧には１行
+        ctl(Of CheckBox)(frm, "chk093PRINELIN010F010").Checked = False
+        enter(frm, "msk090PRINELIN010F010", PT1)
+        Assert.Single(listRows(frm, "dgv104PRINELIN010F010").Where(Function(r) r("PATIENT_NO").ToString = PT1))
     End Sub
 
     <Fact>
