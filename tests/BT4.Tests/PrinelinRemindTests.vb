@@ -70,6 +70,31 @@ Partial Public Class PrinelinTests
         End Try
     End Sub
 
+    ''' <summary>督促一覧の Excel：データ シートの貸出の項目は所在場所名・略名（CJ・CK）の後、貸出日は CM</summary>
+    <Fact>
+    Public Sub Remind_ExcelDataSheet_LendingFieldsAfterLocationShortName()
+        addItem(PT2, 1)
+        addLend(PT2, 1, 1, "EQ0000061", #3/1/2001#, #3/8/2001#)
+        Dim frm As PRINELIN.PRINELIN020F010 = show(New PRINELIN.PRINELIN020F010)
+        ctl(Of RadioButton)(frm, "rdo013PRINELIN020F010").Checked = True
+        enter(frm, "msk015PRINELIN020F010", PT2)
+        ctl(Of BT_Date)(frm, "dte037PRINELIN020F010").DateValue = Today
+        Dim before As HashSet(Of String) = printFiles()
+        Using w As New MsgBoxWatcher(DialogResult.Yes)
+            ctl(Of Button)(frm, "btn038PRINELIN020F010").PerformClick()
+            ctl(Of RadioButton)(frm, "rdo043PRINELIN020F010").Checked = True
+            ctl(Of Button)(frm, "btn046PRINELIN020F010").PerformClick()
+            Application.DoEvents()
+            Assert.True(w.Saw("印刷処理が終了"), String.Join("|", w.Texts))
+        End Using
+        Dim book As String = printFiles().Except(before).Single(Function(f) f.EndsWith(".xlsx"))
+        Using wb As New ClosedXML.Excel.XLWorkbook(New MemoryStream(File.ReadAllBytes(book)))
+            Dim dat As ClosedXML.Excel.IXLWorksheet = wb.Worksheet("データ")
+            Assert.Equal({"試験外来室", "試外", "1"}, {"CJ2", "CK2", "CL2"}.Select(Function(c) dat.Cell(c).GetFormattedString()).ToArray())
+            Assert.Equal(#3/1/2001#, dat.Cell("CM2").GetDateTime())
+        End Using
+    End Sub
+
     ''' <summary>督促を記録した後の全クリア・選択外クリア（現在の行のチェックを外しても）と再検索（日付、番号）</summary>
     <Fact>
     Public Sub Remind_ClearAfterRecording_SearchesAgainByDateAndNumber()
