@@ -153,6 +153,24 @@ Partial Public Class PrinelinTests
         Assert.Equal(PT1, ctl(Of Button)(f060, "btn003PRINELIN010F060").Text)
     End Sub
 
+    ''' <summary>明細一覧（F050）：管理項目の見出しで並べ替えても、選んでいた管理物が現在の行のまま（分冊などはこの行に対して動く）</summary>
+    <Fact>
+    Public Sub ItemList_F050_SortKeepsTheSelectedRowCurrent()
+        For i As Integer = 1 To 3
+            addItem(PT1, i)
+        Next
+        Dim f050 As PRINELIN.PRINELIN010F050 = show(New PRINELIN.PRINELIN010F050)
+        Dim pick As XSP.XSP170F010 = opening(Of XSP.XSP170F010)(f050)
+        ctl(Of TextBox)(pick, "txt006XSP170F010").Text = PT1
+        pick.F7KeyProc()
+        Application.DoEvents()
+        Dim items As DataGridView = ctl(Of DataGridView)(f050, "dgv013PRINELIN010F050")
+        items.CurrentCell = items.Rows(rowOf(items, "SERIAL_NO", "2")).Cells(0)
+        GetType(DataGridView).GetMethod("OnColumnHeaderMouseClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) _
+            .Invoke(items, New Object() {New DataGridViewCellMouseEventArgs(items.Columns("c01013PRINELIN010F050").Index, -1, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))})
+        Assert.Equal(rowOf(items, "SERIAL_NO", "2"), items.CurrentRow.Index)
+    End Sub
+
     <Fact>
     Public Sub Register_Bunsatu_F050PicksSourceAndF030AddsVolume()
         addItem(PT1, 1)
