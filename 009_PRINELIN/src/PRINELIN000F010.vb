@@ -100,8 +100,7 @@ Public Class PRINELIN000F010
             Return _Title
         End Get
         Set(ByVal Value As String)
-            ' Only an empty string is replaced by the default title; Nothing throws on Length.
-            If (Value.Length = 0) Then
+            If String.IsNullOrEmpty(Value) Then
                 Value = "処理名称"
             End If
             _Title = Value
