@@ -788,7 +788,7 @@ Public Class LSR010F040
     Private Function getCurrentRow(ByVal dgv As DataGridView) As Integer
 
         Try
-            If dgv.Rows.Count = 0 Then
+            If dgv.Rows.Count = 0 OrElse dgv.CurrentRow Is Nothing Then
                 Return -1
             Else
                 Return dgv.CurrentRow.Index
