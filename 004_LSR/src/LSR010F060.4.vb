@@ -95,11 +95,10 @@ Partial Public Class LSR010F060
     ''' <returns>カレント行</returns>
     Private Function getCurrentRow(ByVal dgv As DataGridView) As Integer
         Try
-            If dgv.Rows.Count = 0 Then
+            If dgv.Rows.Count = 0 OrElse dgv.CurrentRow Is Nothing Then
                 'レコードが無ければ-1を返す
                 Return -1
             Else
-                ' This throws if the grid has rows but no current row.
                 Return dgv.CurrentRow.Index
             End If
         Catch ex As Exception
