@@ -112,7 +112,7 @@ Partial Public Class LSR010F080
     Private Function getCurrentRow(ByVal dgv As DataGridView) As Integer
 
         Try
-            If dgv.Rows.Count = 0 Then
+            If dgv.Rows.Count = 0 OrElse dgv.CurrentRow Is Nothing Then
                 Return -1
             Else
                 getCurrentRow = dgv.CurrentRow.Index
