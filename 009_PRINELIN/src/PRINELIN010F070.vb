@@ -476,7 +476,7 @@ Partial Public Class PRINELIN010F070
     Private Function getCurrentRow(ByVal dgv As DataGridView) As Integer
         Try
             ' An empty grid gives -1, which callers treat as no selection.
-            If dgv.Rows.Count = 0 Then
+            If dgv.Rows.Count = 0 OrElse dgv.CurrentRow Is Nothing Then
                 Return -1
             Else
                 Return dgv.CurrentRow.Index
