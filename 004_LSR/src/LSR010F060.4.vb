@@ -95,11 +95,10 @@ Partial Public Class LSR010F060
     ''' <returns>カレント行</returns>
     Private Function getCurrentRow(ByVal dgv As DataGridView) As Integer
         Try
-            If dgv.Rows.Count = 0 Then
+            If dgv.Rows.Count = 0 OrElse dgv.CurrentRow Is Nothing Then
                 'レコードが無ければ-1を返す
                 Return -1
             Else
-                ' This throws if the grid has rows but no current row.
                 Return dgv.CurrentRow.Index
             End If
         Catch ex As Exception
@@ -169,11 +168,11 @@ Partial Public Class LSR010F060
                                                                CInt(dRow("MNG_COLOR_CD_B").ToString))
 
                         .BackColor = pColor
+                        pColor = colorFore
                     End If
 
                     ' The status cells take the status colour when all three parts are numeric.
-                    ' Otherwise they keep pColor, which is the item colour if one was set above,
-                    ' else colorFore.
+                    ' Otherwise they keep colorFore.
                     If IsNumeric(dRow("MNGSTATUS_COLOR_CD_R").ToString) = True _
                     AndAlso IsNumeric(dRow("MNGSTATUS_COLOR_CD_G").ToString) = True _
                     AndAlso IsNumeric(dRow("MNGSTATUS_COLOR_CD_B").ToString) = True Then
