@@ -1000,10 +1000,10 @@ Public Class LSR010F040
 
                         env = XCM.clsSysMst.ctlEnvData.getEnv(XCM.datEnv.Enum_ENV.DISPLAY_FORMAT_FLG)
 
-                        ' The birth date is rewritten only when the LOCALDATE setting equals the
-                        ' WesternYear flag value. Otherwise it stays as the yyyy/mm/dd text from
+                        ' The birth date is rewritten only when the DISPLAY_FORMAT_FLG setting equals the
+                        ' JapaneseEra flag value. Otherwise it stays as the yyyy/mm/dd text from
                         ' the query.
-                        If env = CStr(XCM.clsConst.Enum_LocalDate_Flg.WesternYear) Then
+                        If env = CStr(XCM.clsConst.Enum_LocalDate_Flg.JapaneseEra) Then
 
                             '和暦の場合
                             dr("BIRTH_DT") = bldCalender.getGengoHalf(CDate(dr("BIRTH_DT").ToString)) & juliantime.GetYear(CDate(dr("BIRTH_DT").ToString)).ToString("00") & "/" _

@@ -172,7 +172,7 @@ Public NotInheritable Class clsConst
     ''' 生年月日の和暦表示（環境マスタ DISPLAY_FORMAT_FLG の値）
     ''' </summary>
     Public Enum Enum_LocalDate_Flg
-        WesternYear = 1
+        JapaneseEra = 1
     End Enum
 #End Region
 
