@@ -986,12 +986,12 @@ Public Class LSR010F040
 
         Dim env As String = Nothing
         Dim bldCalender As XSP.clsCalender = Nothing
-        Dim juliantime As System.Globalization.JapaneseCalendar = Nothing
+        Dim jpCalendar As System.Globalization.JapaneseCalendar = Nothing
         Dim dtNow As Date = Now
 
         Try
             bldCalender = New XSP.clsCalender()
-            juliantime = New System.Globalization.JapaneseCalendar()
+            jpCalendar = New System.Globalization.JapaneseCalendar()
 
             For Each dr As DataRow In datData.Rows
                 If Not String.IsNullOrEmpty(dr("BIRTH_DT").ToString) Then
@@ -1006,7 +1006,7 @@ Public Class LSR010F040
                         If env = CStr(XCM.clsConst.Enum_LocalDate_Flg.JapaneseEra) Then
 
                             '和暦の場合
-                            dr("BIRTH_DT") = bldCalender.getGengoHalf(CDate(dr("BIRTH_DT").ToString)) & juliantime.GetYear(CDate(dr("BIRTH_DT").ToString)).ToString("00") & "/" _
+                            dr("BIRTH_DT") = bldCalender.getGengoHalf(CDate(dr("BIRTH_DT").ToString)) & jpCalendar.GetYear(CDate(dr("BIRTH_DT").ToString)).ToString("00") & "/" _
                                              & Format(CDate(dr("BIRTH_DT").ToString), "MM/dd")
 
 
@@ -1024,7 +1024,7 @@ Public Class LSR010F040
         Finally
             If Not bldCalender Is Nothing Then bldCalender.Dispose()
             bldCalender = Nothing
-            juliantime = Nothing
+            jpCalendar = Nothing
             dtNow = Nothing
         End Try
 
@@ -1144,12 +1144,12 @@ Public Class LSR010F040
         log(2, "setDateObject", "日付を設定 START")
 
         Dim bldCalender As XSP.clsCalender = Nothing
-        Dim juliantime As System.Globalization.JapaneseCalendar = Nothing
+        Dim jpCalendar As System.Globalization.JapaneseCalendar = Nothing
 
         Try
 
             bldCalender = New XSP.clsCalender()
-            juliantime = New System.Globalization.JapaneseCalendar()
+            jpCalendar = New System.Globalization.JapaneseCalendar()
 
             If pSetValue.Equals(Nothing) = False AndAlso _
                IsDate(pSetValue) = True AndAlso _
@@ -1159,7 +1159,7 @@ Public Class LSR010F040
                 ' then MM/dd. 1990/01/15 gives year 2 from JapaneseCalendar, so "02/01/15" follows
                 ' the prefix. Dates given a format stay yyyy/MM/dd, like SQL style 111.
                 If String.IsNullOrEmpty(pFormat) = True Then
-                    pFrom = bldCalender.getGengoHalf(CDate(pSetValue)) & juliantime.GetYear(CDate(pSetValue)).ToString("00") & "/" _
+                    pFrom = bldCalender.getGengoHalf(CDate(pSetValue)) & jpCalendar.GetYear(CDate(pSetValue)).ToString("00") & "/" _
                                            & Format(CDate(pSetValue), "MM/dd")
                 Else
                     pFrom = CDate(pSetValue).ToString(pFormat)
@@ -1177,7 +1177,7 @@ Public Class LSR010F040
             If Not bldCalender Is Nothing Then bldCalender.Dispose()
 
             bldCalender = Nothing
-            juliantime = Nothing
+            jpCalendar = Nothing
         End Try
 
     End Sub
