@@ -210,7 +210,7 @@ Partial Public NotInheritable Class LSR010E050
 
                 ' Only rows whose SELECTED value reads as "-1" are exported; iRow1 counts only
                 ' these, so the exported rows sit together at the top of strAryDat.
-                If dmRowSingle.Item("SELECTED").ToString = CStr(-1) Then
+                If dmRowSingle.Item("SELECTED").ToString = CStr(XCM.clsConst.Enum_CheckBox_Flg.Checked) Then
                     For intColIdx As Integer = 0 To strAryExcelHead.Length - 1
                         Select Case strAryExcelHead(intColIdx)
                             Case "PATIENT_NM", "PREVIOUS1_NM", "PREVIOUS2_NM"

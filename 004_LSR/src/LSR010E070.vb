@@ -261,7 +261,7 @@ Partial Public NotInheritable Class LSR010E070 : Inherits System.Runtime.Constra
                 End If
                 'DSスキーマ　Integer型　VB＝Boolean型
                 ' 「選択」にチェックされている行に絞る
-                If usrDrAt("SELECTED").ToString() <> CStr(CInt(True)) Then
+                If usrDrAt("SELECTED").ToString() <> CStr(XCM.clsConst.Enum_CheckBox_Flg.Checked) Then
                     Continue For
                 End If
 

@@ -534,7 +534,7 @@ Public Class LSR010F050
                     row = CType(Item.DataBoundItem(), DataRowView).Row
                     ' Only rows whose SELECTED value equals -1 are written. Each grid row is
                     ' expected to be bound to a DataRowView whose table has a SELECTED column.
-                    If row("SELECTED") = CStr(-1) Then
+                    If row("SELECTED") = CStr(XCM.clsConst.Enum_CheckBox_Flg.Checked) Then
                         alCsvMeiData = New ArrayList
                         'CSVデータ明細設定処理
                         setPutCSVMei(row, alCsvMeiData)

@@ -399,7 +399,7 @@ Public Class LSR010F070
                     ' too.
                     objDataRow = CType(objRow.DataBoundItem, System.Data.DataRowView).Row
                     'パラメータ設定
-                    If objDataRow.Item("SELECTED").ToString() = CStr(0) Then
+                    If objDataRow.Item("SELECTED").ToString() = CStr(XCM.clsConst.Enum_CheckBox_Flg.Non_Checked) Then
                         Continue For
                     End If
                     arMei = New ArrayList

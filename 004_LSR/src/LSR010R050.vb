@@ -146,7 +146,7 @@ Public NotInheritable Class LSR010R050
                             ' DataBoundItem is not a DataRowView stops the run with an exception.
                             pRow = CType(CType(pDgvRows.DataBoundItem, DataRowView).Row, DataRow)
                             'レコードの選択有無※chk.Checked と rc("SELECTED")に設定
-                            If pRow("SELECTED") = CStr(-1) Then
+                            If pRow("SELECTED") = CStr(XCM.clsConst.Enum_CheckBox_Flg.Checked) Then
                                 '５）　状態確認欄の確認済の場合、リスト行のデータをワーク（LTW_BASICLIST_WORK）に転記する
                                 .setSQL("INSERT INTO LTW_BASICLIST_WORK(HOST_NM,PRT_ID,SORTKEY1,PATIENT_NO,PATIENT_NM,PATIENT_KNM,PREVIOUS1_NM,PREVIOUS1_KNM,PREVIOUS2_NM,PREVIOUS2_KNM,GENDER_CD,GENDER_NM,BIRTH_DT,FIRSTHSPVST_DT,LASTHSPVST_DT,LASTLEFTHSP_DT,PATIENT_REMARKS,LASTUPDUSER_CD,LASTUPD_DT)VALUES(@HOST_NM,@PRT_ID,@SORTKEY1,@PATIENT_NO,@PATIENT_NM,@PATIENT_KNM,@PREVIOUS1_NM,@PREVIOUS1_KNM,@PREVIOUS2_NM,@PREVIOUS2_KNM,@GENDER_CD,@GENDER_NM,@BIRTH_DT,@FIRSTHSPVST_DT,@LASTHSPVST_DT,@LASTLEFTHSP_DT,@PATIENT_REMARKS,@LASTUPDUSER_CD,@LASTUPD_DT)", False)
 

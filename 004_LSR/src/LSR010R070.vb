@@ -139,7 +139,7 @@ Public NotInheritable Class LSR010R070
                             ' number, so the sort keys of the written rows run 1, 2, 3 with no
                             ' gaps. For example, choosing grid rows 2 and 5 gives them keys 1 and
                             ' 2.
-                            If pRow("SELECTED").ToString = CStr(0) Then
+                            If pRow("SELECTED").ToString = CStr(XCM.clsConst.Enum_CheckBox_Flg.Non_Checked) Then
                                 Continue For
                             End If
 

@@ -164,7 +164,7 @@ Public NotInheritable Class LSR010R090
                             ' including an empty or null cell, is printed. The grid must be bound
                             ' to a DataView or DataTable, because the cast to DataRowView fails
                             ' for any other bound item.
-                            If waRow("SELECTED").ToString = CStr(0) Then
+                            If waRow("SELECTED").ToString = CStr(XCM.clsConst.Enum_CheckBox_Flg.Non_Checked) Then
                                 Continue For
                             End If
 

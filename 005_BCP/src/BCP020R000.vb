@@ -192,7 +192,7 @@ Public MustInherit Class BCP020R000
 
                     ' Only rows whose SELECTED value converts to the text "-1" are printed. A
                     ' Boolean True converts to "True" and does not match.
-                    If dtRow.Item("SELECTED").ToString = CStr(-1) Then
+                    If dtRow.Item("SELECTED").ToString = CStr(XCM.clsConst.Enum_CheckBox_Flg.Checked) Then
                         For count As Integer = 1 To _pValueBusu
                             setParm(db, dtRow, i)
                             .execNonQuery(True)
