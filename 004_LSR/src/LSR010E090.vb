@@ -248,7 +248,7 @@ Partial Public NotInheritable Class LSR010E090
 #Enable Warning IDE1006 ' 命名スタイル
         Dim strtitle As String = Nothing
         Dim itemCnt As Integer = 0
-        Dim blankStr As String = Nothing
+        Dim strPutFileName As String = Nothing
         Dim intSheetNo As Integer = 1
         Dim clsCln As clsCalender = Nothing
         Dim clsjpCal As System.Globalization.JapaneseCalendar = Nothing
@@ -268,7 +268,7 @@ Partial Public NotInheritable Class LSR010E090
 
             ' The saved file is named from this value with ".xls" appended, in the folder
             ' returned by setExcelPutPath.
-            blankStr = cliCom.getFileName(pValuePut)
+            strPutFileName = cliCom.getFileName(pValuePut)
 
             clsCln = New clsCalender
             clsjpCal = New System.Globalization.JapaneseCalendar
@@ -583,7 +583,7 @@ Partial Public NotInheritable Class LSR010E090
                                     Try
                                         ' Saving happens before Excel is made visible, which
                                         ' the comment below depends on.
-                                        clsMgrTmpBook.SaveAs(cliCom.setExcelPutPath(blankStr & ".xls"))
+                                        clsMgrTmpBook.SaveAs(cliCom.setExcelPutPath(strPutFileName & ".xls"))
 
                                         '別アプリケーションでのダイアログを表示する為、
                                         'Application.VBEnable = Falseを入れてコントロールの制限を掛けている時に
