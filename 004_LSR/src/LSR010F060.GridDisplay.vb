@@ -543,7 +543,7 @@ Partial Public Class LSR010F060
                     AndAlso IsDate(dr("BIRTH_DT").ToString) = True Then
 
                     strSeirekiWareki = clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.DISPLAY_FORMAT_FLG)
-                    ' The table itself is rewritten only when the WarekiFlg setting is "1";
+                    ' The table itself is rewritten only when the DISPLAY_FORMAT_FLG setting is "1";
                     ' otherwise BIRTH_DT keeps its original value. BIRTH_DT must be a string
                     ' column so it can hold the era text.
                     If strSeirekiWareki = CStr(1) Then
