@@ -1756,15 +1756,13 @@ Public Class BCP010F010
         log(XCM.clsSysMst.logLevel.logDBG, "rcvData", "子画面処理後の処理 START")
         Try
             Dim sForm As String = de.Key.ToString
-            Dim rxsp001 As String
 
             Select Case sForm
                 Case CST_SHOW_XSP010F010_ID
                     ' Only Proceed results are used. The number returned by the patient search is
                     ' put in the box and looked up as if typed.
                     If ret = Enum_FormReturn.OK Then
-                        rxsp001 = de.Value.PATIENT_NO
-                        Me.msk008BCP010F010.Text = rxsp001
+                        Me.msk008BCP010F010.Text = de.Value.PATIENT_NO
                         Call setGridData()
                     End If
                 Case CST_SHOW_BCP010F020_ID
