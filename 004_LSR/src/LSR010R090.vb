@@ -280,7 +280,7 @@ Public NotInheritable Class LSR010R090
         XCM.clsSysMst.logEx(logLevel.logNML, "LSR", Me.GetType.Name, "setParm",
                             "貸出管理", "貸出一覧（Report）", "MDB登録パラメータセット START")
 
-        Dim syyval As String = Nothing
+        Dim strNull As String = Nothing
         Dim ddtval As Date = DateAndTime.Now
 
         Try
@@ -303,7 +303,7 @@ Public NotInheritable Class LSR010R090
                                 ' A DBNull cell gives an empty string from ToString, so it is
                                 ' treated as no data and passed as Nothing.
                                 If String.IsNullOrEmpty(pRow(strItem(i)).ToString) = True Then
-                                    .setVal(strParm(i), syyval)  'データ無し
+                                    .setVal(strParm(i), strNull)  'データ無し
                                 Else
                                     ' The value goes through CInt of its text. A non-numeric text
                                     ' such as "A" throws and aborts the whole print, while "3" is
@@ -325,7 +325,7 @@ Public NotInheritable Class LSR010R090
                             Else
                                 .setParam(strParm(i), 2)
                                 If String.IsNullOrEmpty(pRow(strItem(i)).ToString) = True Then
-                                    .setVal(strParm(i), syyval)  'データ無し
+                                    .setVal(strParm(i), strNull)  'データ無し
                                 Else
                                     ' The cast throws if the column holds text that cannot convert
                                     ' to Date.
