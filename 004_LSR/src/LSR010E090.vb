@@ -374,9 +374,9 @@ Partial Public NotInheritable Class LSR010E090
                                 ' The environment value is read only for rows with a valid
                                 ' birth date. "1" selects the era form; any other value
                                 ' exports the stored text unchanged.
-                                Dim stkHissuTmp As String = XCM.clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.PUT_BIRTHDAY) '日にちの出力先
+                                Dim strPutBirthday As String = XCM.clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.PUT_BIRTHDAY) '日にちの出力先
 
-                                If stkHissuTmp = CStr(1) Then
+                                If strPutBirthday = CStr(1) Then
                                     ' The era prefix comes from getGengoHalf. The
                                     ' Japanese-calendar year is padded to two digits, then
                                     ' "/MM/dd" follows. For example, era year 5 gives "05/"
