@@ -334,12 +334,12 @@ Public MustInherit Class BCP020R000
                 .setVal("@VOLUMEKEY_NM", pRow.Item("VOLUMEKEY_NM").ToString)
                 .setVal("@MNGITEM_REMARKS", pRow.Item("MNGITEM_REMARKS").ToString)
 
-                Dim wrkEnv105 As String = XCM.clsSysMst.ctlEnvData.getEnv(XCM.datEnv.Enum_ENV.THUMB_BARCODE_KBN)
+                Dim wrkThumbBarcodeKbn As String = XCM.clsSysMst.ctlEnvData.getEnv(XCM.datEnv.Enum_ENV.THUMB_BARCODE_KBN)
                 ' An empty or unknown THUMB_BARCODE_KBN setting falls back to MI.
-                Select Case wrkEnv105
+                Select Case wrkThumbBarcodeKbn
                     Case CST_ENV_MI, CST_ENV_IM, CST_ENV_I
                     Case Else
-                        wrkEnv105 = CST_ENV_MI
+                        wrkThumbBarcodeKbn = CST_ENV_MI
 
                 End Select
                 ' The FROM/TO settings are used only when both are numeric and 1 <= FROM <= TO
@@ -358,7 +358,7 @@ Public MustInherit Class BCP020R000
                 ' FROM and TO are 1-based and inclusive. FROM 3 and TO 8 give the 3rd to 8th
                 ' characters; a patient number shorter than TO gives the characters it has.
                 wrkPatientNo = Mid(wrkWkPatientNo, wrkPatientNoFrom, wrkPatientNoTo - wrkPatientNoFrom + 1)
-                Select Case wrkEnv105
+                Select Case wrkThumbBarcodeKbn
                     Case CST_ENV_MI
                         wrkPatientNo = pRow.Item("MNGITEM_CD").ToString & wrkPatientNo
                     Case CST_ENV_IM
