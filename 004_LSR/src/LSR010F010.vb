@@ -784,7 +784,7 @@ Public Class LSR010F010
                             .setParam("@USER_CD", clsDB.Enum_dbType.STRING)
                             .setVal("@USER_CD", _userID)
                             .setParam("@TABLE_CD", clsDB.Enum_dbType.INTEGER)
-                            ' @TABLE_CD receives the tab index i, not get_Table_Cd(i).
+                            ' @TABLE_CD receives the tab index i, not Table_Cd(i).
                             ' setResultInfo only counts work rows per key and does not compare
                             ' this value.
                             .setVal("@TABLE_CD", i.ToString)
