@@ -388,9 +388,9 @@ Partial Public Class LSR010F060
                     .setParamDa("@VolumeParent", 5)
                     .setParamDa("@VolumeChildren", 5)
 
-                    ' The value -1 equals CInt(True) in VB, and every row gets it as its SELECTED
+                    ' Checked is -1, CInt(True) in VB, and every row gets it as its SELECTED
                     ' value.
-                    .setValDa("@CHK", -1, False)
+                    .setValDa("@CHK", CInt(XCM.clsConst.Enum_CheckBox_Flg.Checked), False)
                     ' The values "1" to "4" are the DIV_CD filters for the V, W, X and Y combo
                     ' lookups in the list query, in that order.
                     .setValDa("@LENDCMB1", CStr(1))

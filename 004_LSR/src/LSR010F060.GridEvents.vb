@@ -789,7 +789,7 @@ Partial Public Class LSR010F060
         Dim rowsList() As DataRow = Nothing
         Try
             rowsList = _
-                DirectCast(dgv001LSR010F060.DataSource, DataTable).Select("SELECTED=" & CStr(-1))
+                DirectCast(dgv001LSR010F060.DataSource, DataTable).Select("SELECTED=" & CInt(XCM.clsConst.Enum_CheckBox_Flg.Checked))
             If rowsList.Length > 0 Then
                 Return True
             Else

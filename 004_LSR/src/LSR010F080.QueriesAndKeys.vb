@@ -222,7 +222,7 @@ Partial Public Class LSR010F080
                     .setParamDa("@DivText", XCM.clsDB.Enum_dbType.STRING) ''表示区分
                     .setParamDa("@DivTextDate", XCM.clsDB.Enum_dbType.STRING) ''表示区分(日付)
 
-                    .setValDa("@CHK", -1)
+                    .setValDa("@CHK", CInt(XCM.clsConst.Enum_CheckBox_Flg.Checked))
 
                     .setValDa("@LENDCMB1", "1")
                     .setValDa("@LENDCMB2", "2")

@@ -566,7 +566,7 @@ Public Class BCP020F020
                         '***共通パラメータセット
                         .setParamDa("@SELECTED", 0)
                         ' The SELECTED column carries -1 on every returned row.
-                        .setValDa("@SELECTED", CStr(-1))
+                        .setValDa("@SELECTED", CStr(clsConst.Enum_CheckBox_Flg.Checked))
 
 
 
