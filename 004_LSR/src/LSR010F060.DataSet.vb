@@ -393,14 +393,14 @@ Partial Public Class LSR010F060
                     .setValDa("@CHK", CInt(XCM.clsConst.Enum_CheckBox_Flg.Checked), False)
                     ' The values "1" to "4" are the DIV_CD filters for the V, W, X and Y combo
                     ' lookups in the list query, in that order.
-                    .setValDa("@LENDCMB1", CStr(1))
-                    .setValDa("@LENDCMB2", CStr(2))
-                    .setValDa("@LENDCMB3", CStr(3))
-                    .setValDa("@LENDCMB4", CStr(4))
+                    .setValDa("@LENDCMB1", "1")
+                    .setValDa("@LENDCMB2", "2")
+                    .setValDa("@LENDCMB3", "3")
+                    .setValDa("@LENDCMB4", "4")
                     ' Division text flags "1" and "2" make the query show the stored division code
                     ' itself as the name, with no display order.
-                    .setValDa("@DivText", CStr(1))
-                    .setValDa("@DivTextDate", CStr(2))
+                    .setValDa("@DivText", "1")
+                    .setValDa("@DivTextDate", "2")
                     ' These labels fill VOLUMEKEY_NM. A row with a VOLUMEKEY gets the children
                     ' label. A row without one gets the parent label only when other rows point to
                     ' its serial as their VOLUMEKEY.
