@@ -186,7 +186,7 @@ Partial Public Class BCP020F010
                     Fixed_MngIndex = 0
                     For i As Integer = 0 To TempTable.Rows.Count - 1
                         ' Later matches overwrite earlier ones, so the last "1" wins.
-                        If TempTable.Rows(i)(CST_FIXED_CD1).ToString = CStr(1) Then
+                        If TempTable.Rows(i)(CST_FIXED_CD1).ToString = "1" Then
                             Fixed_MngIndex = i
                         End If
                     Next
