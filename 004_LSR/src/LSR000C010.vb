@@ -445,10 +445,10 @@ CHK_END:
                                   " WHERE USER_CD = @USER_CD  " & _
                                     " AND SEARCH_NO = @SEARCH_NO" & _
                                " ORDER BY SERIAL_NO", False)
-                        .setParamDa("@USER_CD", 5) 'Ｃ＃への移行時USER_CD検索必須項目に変更
+                        .setParamDa("@USER_CD", XCM.clsDB.Enum_dbType.STRING) 'Ｃ＃への移行時USER_CD検索必須項目に変更
                         ' Saved criteria are read for the logged-in user only.
                         .setValDa("@USER_CD", CType(Me.TopLevelControl, XCM.frmBase)._userID)
-                        .setParamDa("@SEARCH_NO", 0)
+                        .setParamDa("@SEARCH_NO", XCM.clsDB.Enum_dbType.INTEGER)
                         .setValDa("@SEARCH_NO", iSearch_No)
                         .execQueryDa(dt)
 

@@ -262,10 +262,10 @@ Public Class LSR010F020
                             & " AND SEARCH_NO = @SEARCH_NO " _
                             & "ORDER BY SERIAL_NO", False)
 
-                        .setParamDa("@USER_CD", 5)
+                        .setParamDa("@USER_CD", XCM.clsDB.Enum_dbType.STRING)
                         .setValDa("@USER_CD", _userID)
 
-                        .setParamDa("@SEARCH_NO", 0)
+                        .setParamDa("@SEARCH_NO", XCM.clsDB.Enum_dbType.INTEGER)
                         ' The search number is sent as text.
                         .setValDa("@SEARCH_NO", CStr(iSearch_No))
 

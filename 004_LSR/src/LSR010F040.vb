@@ -926,10 +926,10 @@ Public Class LSR010F040
                                       " ORDER BY A.PATIENT_NO", False)
 
                         'DB接続情報設定
-                        Call .setParamDa("@USER_CD", 5)
-                        Call .setParamDa("@SEARCH_NO", 0)
+                        Call .setParamDa("@USER_CD", XCM.clsDB.Enum_dbType.STRING)
+                        Call .setParamDa("@SEARCH_NO", XCM.clsDB.Enum_dbType.INTEGER)
                         'チェックステータス（チェック済）
-                        Call .setParamDa("@CHK", 0)
+                        Call .setParamDa("@CHK", XCM.clsDB.Enum_dbType.INTEGER)
                         Call .setValDa("@USER_CD", _userID)
                         Call .setValDa("@SEARCH_NO", pValueSearchNo)
                         ' @CHK fills SELECTED with the ticked value, so every patient starts

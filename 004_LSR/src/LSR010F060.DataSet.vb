@@ -369,8 +369,8 @@ Partial Public Class LSR010F060
         log(clsSysMst.logLevel.logDBG, THIS_METHOD_NAME, "SQLパラメータセット START")
         Try
             With db
-                .setParamDa("@USER_CD", 5)
-                .setParamDa("@SEARCH_NO", 0)
+                .setParamDa("@USER_CD", XCM.clsDB.Enum_dbType.STRING)
+                .setParamDa("@SEARCH_NO", XCM.clsDB.Enum_dbType.INTEGER)
 
                 .setValDa("@USER_CD", _userID)
                 ' The search number comes from pValueSearchNo, so it must be set before GridSet or
@@ -378,15 +378,15 @@ Partial Public Class LSR010F060
                 .setValDa("@SEARCH_NO", pValueSearchNo, False)
 
                 If pType = Enum_SqlParam.sqlSelMain_All Then
-                    .setParamDa("@CHK", 0)
-                    .setParamDa("@LENDCMB1", 5)
-                    .setParamDa("@LENDCMB2", 5)
-                    .setParamDa("@LENDCMB3", 5)
-                    .setParamDa("@LENDCMB4", 5)
-                    .setParamDa("@DivText", 5)
-                    .setParamDa("@DivTextDate", 5)
-                    .setParamDa("@VolumeParent", 5)
-                    .setParamDa("@VolumeChildren", 5)
+                    .setParamDa("@CHK", XCM.clsDB.Enum_dbType.INTEGER)
+                    .setParamDa("@LENDCMB1", XCM.clsDB.Enum_dbType.STRING)
+                    .setParamDa("@LENDCMB2", XCM.clsDB.Enum_dbType.STRING)
+                    .setParamDa("@LENDCMB3", XCM.clsDB.Enum_dbType.STRING)
+                    .setParamDa("@LENDCMB4", XCM.clsDB.Enum_dbType.STRING)
+                    .setParamDa("@DivText", XCM.clsDB.Enum_dbType.STRING)
+                    .setParamDa("@DivTextDate", XCM.clsDB.Enum_dbType.STRING)
+                    .setParamDa("@VolumeParent", XCM.clsDB.Enum_dbType.STRING)
+                    .setParamDa("@VolumeChildren", XCM.clsDB.Enum_dbType.STRING)
 
                     ' Checked is -1, CInt(True) in VB, and every row gets it as its SELECTED
                     ' value.

@@ -240,27 +240,27 @@ Public NotInheritable Class LSR010R050
             With db '転記
 
                 '時分秒なしにスラッシュ区切りの日付型に変更
-                .setParam("@HOST_NM", 5) 'ホスト名
-                .setParam("@PRT_ID", 5) 'プログラムID
-                .setParam("@SORTKEY1", 0) 'ソート
-                .setParam("@PATIENT_NO", 5) '患者ID
-                .setParam("@PATIENT_NM", 5) '患者氏名
-                .setParam("@PATIENT_KNM", 5) '患者氏名（カナ）
-                .setParam("@PREVIOUS1_NM", 5) '旧姓/別姓/通称
-                .setParam("@PREVIOUS1_KNM", 5) '旧姓/別姓/通称（カナ）
-                .setParam("@PREVIOUS2_NM", 5) '旧姓/別姓/通称
-                .setParam("@PREVIOUS2_KNM", 5) '旧姓/別姓/通称（カナ）
+                .setParam("@HOST_NM", XCM.clsDB.Enum_dbType.STRING) 'ホスト名
+                .setParam("@PRT_ID", XCM.clsDB.Enum_dbType.STRING) 'プログラムID
+                .setParam("@SORTKEY1", XCM.clsDB.Enum_dbType.INTEGER) 'ソート
+                .setParam("@PATIENT_NO", XCM.clsDB.Enum_dbType.STRING) '患者ID
+                .setParam("@PATIENT_NM", XCM.clsDB.Enum_dbType.STRING) '患者氏名
+                .setParam("@PATIENT_KNM", XCM.clsDB.Enum_dbType.STRING) '患者氏名（カナ）
+                .setParam("@PREVIOUS1_NM", XCM.clsDB.Enum_dbType.STRING) '旧姓/別姓/通称
+                .setParam("@PREVIOUS1_KNM", XCM.clsDB.Enum_dbType.STRING) '旧姓/別姓/通称（カナ）
+                .setParam("@PREVIOUS2_NM", XCM.clsDB.Enum_dbType.STRING) '旧姓/別姓/通称
+                .setParam("@PREVIOUS2_KNM", XCM.clsDB.Enum_dbType.STRING) '旧姓/別姓/通称（カナ）
 
-                .setParam("@GENDER_CD", 5) '性別コード
-                .setParam("@GENDER_NM", 5) '性別
-                .setParam("@BIRTH_DT", 2) '生年月日
-                .setParam("@FIRSTHSPVST_DT", 2) '初診日
-                .setParam("@LASTHSPVST_DT", 2) '最終受診日
-                .setParam("@LASTLEFTHSP_DT", 2) '最終退院日
-                .setParam("@PATIENT_REMARKS", 5) '備考
+                .setParam("@GENDER_CD", XCM.clsDB.Enum_dbType.STRING) '性別コード
+                .setParam("@GENDER_NM", XCM.clsDB.Enum_dbType.STRING) '性別
+                .setParam("@BIRTH_DT", XCM.clsDB.Enum_dbType.DATE) '生年月日
+                .setParam("@FIRSTHSPVST_DT", XCM.clsDB.Enum_dbType.DATE) '初診日
+                .setParam("@LASTHSPVST_DT", XCM.clsDB.Enum_dbType.DATE) '最終受診日
+                .setParam("@LASTLEFTHSP_DT", XCM.clsDB.Enum_dbType.DATE) '最終退院日
+                .setParam("@PATIENT_REMARKS", XCM.clsDB.Enum_dbType.STRING) '備考
 
-                .setParam("@LASTUPDUSER_CD", 5) 'ログインユーザーID
-                .setParam("@LASTUPD_DT", 2) '更新日時
+                .setParam("@LASTUPDUSER_CD", XCM.clsDB.Enum_dbType.STRING) 'ログインユーザーID
+                .setParam("@LASTUPD_DT", XCM.clsDB.Enum_dbType.DATE) '更新日時
 
                 ' Host name and PRT_ID are the same two keys the delete at the start of the run
                 ' uses, so each run clears only this host's rows for this report.

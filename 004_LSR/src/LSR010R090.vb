@@ -184,8 +184,8 @@ Public NotInheritable Class LSR010R090
                                          "@LENDAIM_CD,@LENDAIM_NM,@LENDAIM_RNM,@LENDAIM_DSPORDER,@LCT_CD,@LCT_NM,@LCT_DSPORDER,@ISSUE_DT,@EXPECTBACK_DT,@URGEDBACK_DT,@BACK_DT,@BORROWER_DIV_CD,@BORROWER_DIV_NM,@BORROWER_DIV_RNM,@BORROWER_DIV_DSPORDER,@BORROWER_CD,@BORROWER_NM,@BORROWER_DSPORDER," &
                                          "@TAKER_DIV_CD,@TAKER_DIV_NM,@TAKER_DIV_RNM,@TAKER_DIV_DSPORDER,@TAKER_CD,@TAKER_NM,@TAKER_DSPORDER,@LENDCLERK_CD,@LENDCLERK_NM,@LENDCLERK_DSPORDER,@PERSONOFBACK_CD,@PERSONOFBACK_NM,@PERSONOFBACK_DSPORDER,@BACKCLERK_CD,@BACKCLERK_NM,@BACKCLERK_DSPORDER," &
                                          "@LENDCMB1_CD,@LENDCMB1_NM,@LENDCMB1_RNM,@LENDCMB1_DSPORDER,@LENDCMB2_CD,@LENDCMB2_NM,@LENDCMB2_RNM,@LENDCMB2_DSPORDER,@LENDTEXT1,@LENDTEXT2,@LENDCHK1,@LENDCHK2,@LEND_REMARKS,@LASTUPDUSER_CD,@LASTUPD_DT)", False)
-                            .setParam("@HOST_NM", 5)
-                            .setParam("@PRT_ID", 5)
+                            .setParam("@HOST_NM", XCM.clsDB.Enum_dbType.STRING)
+                            .setParam("@PRT_ID", XCM.clsDB.Enum_dbType.STRING)
                             ' The host name keeps rows from different machines apart in the shared
                             ' work table.
                             .setVal("@HOST_NM", XCM.clsConst.CST_HOST_NM)
@@ -296,7 +296,7 @@ Public NotInheritable Class LSR010R090
                              "@BACKCLERK_DSPORDER", "@LENDCMB1_DSPORDER", "@LENDCMB2_DSPORDER", "@LENDCHK1", "@LENDCHK2"
                             ' Code 0 is used for every parameter in this group, including the
                             ' check flags and the row number.
-                            .setParam(strParm(i), 0)
+                            .setParam(strParm(i), XCM.clsDB.Enum_dbType.INTEGER)
                             If "@SORTKEY1" = strParm(i) Then
                                 .setVal(strParm(i), MeiNo)
                             Else
@@ -317,13 +317,13 @@ Public NotInheritable Class LSR010R090
                             '日付型フィールドの場合
                             If "@LASTUPD_DT" = strParm(i) Then
                                 '登録･改日付の場合
-                                .setParam(strParm(i), 2)
+                                .setParam(strParm(i), XCM.clsDB.Enum_dbType.DATE)
                                 ' Unlike the other date fields, the last-update time keeps the
                                 ' time of day.
                                 ddtval = Now
                                 .setVal(strParm(i), ddtval)
                             Else
-                                .setParam(strParm(i), 2)
+                                .setParam(strParm(i), XCM.clsDB.Enum_dbType.DATE)
                                 If String.IsNullOrEmpty(pRow(strItem(i)).ToString) = True Then
                                     .setVal(strParm(i), strNull)  'データ無し
                                 Else
@@ -338,7 +338,7 @@ Public NotInheritable Class LSR010R090
                                 End If
                             End If
                         Case Else '文字列フィールドの場合
-                            .setParam(strParm(i), 5)
+                            .setParam(strParm(i), XCM.clsDB.Enum_dbType.STRING)
                             Select Case strParm(i)
                                 Case "@LASTUPDUSER_CD"
                                     '登録･変更者

@@ -234,8 +234,8 @@ Partial Public Class BCP010F020
                                   "WHERE LENDITEM_CD = @LENDITEM_CD " & _
                                   "  AND UNIT_CD     = @UNIT_CD " & _
                                   "  AND LENDITEM_NM IS NOT NULL", False)
-                        .setParamDa("@LENDITEM_CD", 5)
-                        .setParamDa("@UNIT_CD", 5)
+                        .setParamDa("@LENDITEM_CD", XCM.clsDB.Enum_dbType.STRING)
+                        .setParamDa("@UNIT_CD", XCM.clsDB.Enum_dbType.STRING)
                         .setValDa("@LENDITEM_CD", CInt(LendItemCd))
                         .setValDa("@UNIT_CD", CInt(pValueUnit), False)
                         .execQueryDa(tbl)
@@ -676,8 +676,8 @@ Partial Public Class BCP010F020
                         ' Criteria values come from the search helper, and @LENDITEM_CD and
                         ' @SELECTED are added for every level.
                         clsSch.setDbParamDa(clsDB, Nothing)
-                        .setParamDa("@LENDITEM_CD", 5)
-                        .setParamDa("@SELECTED", 0)
+                        .setParamDa("@LENDITEM_CD", XCM.clsDB.Enum_dbType.STRING)
+                        .setParamDa("@SELECTED", XCM.clsDB.Enum_dbType.INTEGER)
 
                         ' The status name in every level's result is looked up under the KS
                         ' lending-item code. Status names for other items are not joined here.

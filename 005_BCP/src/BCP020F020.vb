@@ -564,7 +564,7 @@ Public Class BCP020F020
                         End If
 
                         '***共通パラメータセット
-                        .setParamDa("@SELECTED", 0)
+                        .setParamDa("@SELECTED", XCM.clsDB.Enum_dbType.INTEGER)
                         ' The SELECTED column carries -1 on every returned row.
                         .setValDa("@SELECTED", CStr(clsConst.Enum_CheckBox_Flg.Checked))
 
