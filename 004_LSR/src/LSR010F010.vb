@@ -795,7 +795,7 @@ Public Class LSR010F010
                             For Each param As clsLSR000COut.clsDBPARAM In dbParam
                                 If param.Table_Cd = fLSR000C010.Table_Cd(i) Then
                                     If Not String.IsNullOrEmpty(param.Param_Name) Then
-                                        .setParam(param.Param_Name, CType(param.dbType, Integer))
+                                        .setParam(param.Param_Name, param.dbType)
                                         .setVal(param.Param_Name, param.Value)
                                     End If
                                 End If
