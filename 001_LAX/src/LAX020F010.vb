@@ -245,7 +245,7 @@ Public Class LAX020F010
 
                 ' The transaction starts after the unlocked read. Each row is locked again inside
                 ' it before deletion, and all deletes commit or roll back together.
-                db.ctlTran(0, True) ' トランザクション開始
+                db.ctlTran(clsDB.Enum_TranCtl.tranStart, True) ' トランザクション開始
 
                 Try
                     For Each dr As System.Data.DataRow In dtLendInfoLock.Rows
@@ -320,12 +320,12 @@ Public Class LAX020F010
 
                     Next
 
-                    db.ctlTran(1, False) ' トランザクション終了（コミット）
+                    db.ctlTran(clsDB.Enum_TranCtl.tranCom, False) ' トランザクション終了（コミット）
 
                 Catch ex As Exception
                     If db.statTran() Then
                         ' Any other exception undoes every delete made so far in this run.
-                        db.ctlTran(2, False) ' トランザクション終了（ロールバック）
+                        db.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False) ' トランザクション終了（ロールバック）
                     End If
 
                     Throw
