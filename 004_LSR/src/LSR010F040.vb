@@ -175,7 +175,7 @@ Public Class LSR010F040
     Private Sub LSR010F040_Load(ByVal sender As System.Object, _
                   ByVal e As System.EventArgs) Handles Me.Load
 
-        log(1, "LSR010F040_Load", "画面ロード START")
+        log(clsSysMst.logLevel.logNML, "LSR010F040_Load", "画面ロード START")
 
         Dim grdStyle As XSP.clsGridStyle = Nothing
 
@@ -242,7 +242,7 @@ Public Class LSR010F040
     Private Sub LSR010F040_Shown(ByVal sender As Object, _
                         ByVal e As System.EventArgs) Handles Me.Shown
 
-        log(1, "LSR010F040_Shown", "画面表示 START")
+        log(clsSysMst.logLevel.logNML, "LSR010F040_Shown", "画面表示 START")
 
         Try
             If GridSet() = False Then
@@ -262,7 +262,7 @@ Public Class LSR010F040
     Private Sub LSR010F040_FormClosing(ByVal sender As System.Object, _
                                        ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        log(1, "LSR010F040_FormClosing", "フォームクローズ START")
+        log(clsSysMst.logLevel.logNML, "LSR010F040_FormClosing", "フォームクローズ START")
 
         Dim deBack As New DictionaryEntry()
 
@@ -322,7 +322,7 @@ Public Class LSR010F040
     Private Sub btn006LSR000F020_Click(ByVal sender As System.Object _
                                         , ByVal e As System.EventArgs) Handles btn006LSR000F020.Click
 
-        log(1, "btn006LSR000F020_Click", "ソートボタンクリック START")
+        log(clsSysMst.logLevel.logNML, "btn006LSR000F020_Click", "ソートボタンクリック START")
 
         Try
 
@@ -360,7 +360,7 @@ Public Class LSR010F040
     Private Sub btn007LSR000F020_Click(ByVal sender As System.Object _
                                         , ByVal e As System.EventArgs) Handles btn007LSR000F020.Click
 
-        log(1, "btn007LSR000F020_Click", "表示項目ボタンクリック START")
+        log(clsSysMst.logLevel.logNML, "btn007LSR000F020_Click", "表示項目ボタンクリック START")
 
         Try
 
@@ -396,7 +396,7 @@ Public Class LSR010F040
     Private Sub btn004LSR000F020_Click(ByVal sender As System.Object _
                                         , ByVal e As System.EventArgs) Handles btn004LSR000F020.Click
 
-        log(1, "btn004LSR000F020_Click", "全選択ボタンクリック START")
+        log(clsSysMst.logLevel.logNML, "btn004LSR000F020_Click", "全選択ボタンクリック START")
 
         Try
             Call setGridCheck(XCM.clsConst.Enum_CheckBox_Flg.Checked)
@@ -415,7 +415,7 @@ Public Class LSR010F040
     Private Sub btn005LSR000F020_Click(ByVal sender As System.Object _
                                         , ByVal e As System.EventArgs) Handles btn005LSR000F020.Click
 
-        log(1, "btn005LSR000F020_Click", "全解除ボタンクリック START")
+        log(clsSysMst.logLevel.logNML, "btn005LSR000F020_Click", "全解除ボタンクリック START")
 
         Try
             Call setGridCheck(XCM.clsConst.Enum_CheckBox_Flg.Non_Checked)
@@ -434,7 +434,7 @@ Public Class LSR010F040
     Private Sub btn016LSR000F020_Click(ByVal sender As System.Object _
                                         , ByVal e As System.EventArgs) Handles btn016LSR000F020.Click
 
-        log(1, "btn016LSR000F020_Click", "検索へボタンクリック START")
+        log(clsSysMst.logLevel.logNML, "btn016LSR000F020_Click", "検索へボタンクリック START")
 
         Try
             Call EndProc(XCM.frmBase.Enum_FormReturn.OK)
@@ -453,7 +453,7 @@ Public Class LSR010F040
     Private Sub btn015LSR000F020_Click(ByVal sender As System.Object _
                                         , ByVal e As System.EventArgs) Handles btn015LSR000F020.Click
 
-        log(1, "btn015LSR000F020_Click", "閉じるボタンクリック START")
+        log(clsSysMst.logLevel.logNML, "btn015LSR000F020_Click", "閉じるボタンクリック START")
 
         Try
             Call EndProc(XCM.frmBase.Enum_FormReturn.CANCEL)
@@ -472,7 +472,7 @@ Public Class LSR010F040
     Private Sub btn014LSR000F020_Click(ByVal sender As System.Object _
                                         , ByVal e As System.EventArgs) Handles btn014LSR000F020.Click
 
-        log(1, "btn014LSR000F020_Click", "出力ボタンクリック START")
+        log(clsSysMst.logLevel.logNML, "btn014LSR000F020_Click", "出力ボタンクリック START")
 
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -519,7 +519,7 @@ Public Class LSR010F040
         ' clicks stay ignored.
         If pLoadFlg = True Then Exit Sub
 
-        log(1, "dgv001LSR010F040_CellClick", "患者基本情報一覧クリック START")
+        log(clsSysMst.logLevel.logNML, "dgv001LSR010F040_CellClick", "患者基本情報一覧クリック START")
 
         ' Index -1 means a header cell, so header clicks never open a patient.
         If Not e.RowIndex > -1 OrElse Not e.ColumnIndex > -1 Then
@@ -552,7 +552,7 @@ Public Class LSR010F040
     Private Sub dgv001LSR010F040_CellContentClick(ByVal sender As System.Object _
                                                   , ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv001LSR010F040.CellContentClick
 
-        log(1, "dgv001LSR010F040_CellContentClick", "チェックボックス編集 START")
+        log(clsSysMst.logLevel.logNML, "dgv001LSR010F040_CellContentClick", "チェックボックス編集 START")
 
         Try
             'データグリッドのラジオボタンとチェックボックスをクリックした時にすぐに変更を確定する
@@ -574,7 +574,7 @@ Public Class LSR010F040
 
         If pLoadFlg = True Then Exit Sub
 
-        log(1, "dgv001LSR010F040_CellDoubleClick", "患者基本情報一覧ダブルクリック START")
+        log(clsSysMst.logLevel.logNML, "dgv001LSR010F040_CellDoubleClick", "患者基本情報一覧ダブルクリック START")
 
         If Not e.RowIndex > -1 OrElse Not e.ColumnIndex > -1 Then
             Exit Sub
@@ -605,7 +605,7 @@ Public Class LSR010F040
     ''' <remarks></remarks>
     Private Sub dgv001LSR010F040_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgv001LSR010F040.ColumnHeaderMouseClick
 
-        log(1, "dgv001LSR010F040_ColumnHeaderMouseClick", "ヘッダークリック START")
+        log(clsSysMst.logLevel.logNML, "dgv001LSR010F040_ColumnHeaderMouseClick", "ヘッダークリック START")
         Me.Cursor = Cursors.WaitCursor
         Dim arSortCol As ArrayList = Nothing
 
@@ -654,11 +654,11 @@ Public Class LSR010F040
     ''' <remarks></remarks>
     Private Sub dgv001LSR010F040_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv001LSR010F040.CurrentCellChanged
 
-        ' This only chooses the log level: 1 when the grid can take focus, 2 otherwise.
+        ' This only chooses the log level: logNML when the grid can take focus, logDBG otherwise.
         If Not sender Is Nothing AndAlso TypeOf sender Is Control AndAlso CType(sender, Control).CanFocus Then
-            log(1, "dgv001LSR010F040_CurrentCellChanged", "カレントセルが変更されるタイミング START")
+            log(clsSysMst.logLevel.logNML, "dgv001LSR010F040_CurrentCellChanged", "カレントセルが変更されるタイミング START")
         Else
-            log(2, "dgv001LSR010F040_CurrentCellChanged", "カレントセルが変更されるタイミング START")
+            log(clsSysMst.logLevel.logDBG, "dgv001LSR010F040_CurrentCellChanged", "カレントセルが変更されるタイミング START")
         End If
 
 
@@ -689,7 +689,7 @@ Public Class LSR010F040
     ''' <remarks></remarks>
     Private Function chkListCheck() As Boolean
 
-        log(2, "chkListCheck", "一覧にチェックがあるか確認 START")
+        log(clsSysMst.logLevel.logDBG, "chkListCheck", "一覧にチェックがあるか確認 START")
 
         'データ取得用
         Dim data() As DataRow = Nothing
@@ -723,7 +723,7 @@ Public Class LSR010F040
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub setHedderLabel()
-        log(2, "setHedderLabel", "明細一覧 START")
+        log(clsSysMst.logLevel.logDBG, "setHedderLabel", "明細一覧 START")
 
         Dim strPatientNo As String = Nothing
         Dim pbstr As String = Nothing
@@ -806,7 +806,7 @@ Public Class LSR010F040
     ''' <remarks></remarks>
     Private Sub exeShownXSP070F010()
 
-        log(2, "exeShownXSP070F010", "患者登録画面起動 START")
+        log(clsSysMst.logLevel.logDBG, "exeShownXSP070F010", "患者登録画面起動 START")
         Try
             Call setHedderLabel()
 
@@ -831,7 +831,7 @@ Public Class LSR010F040
     ''' <remarks></remarks>
     Private Sub setGridCheck(ByVal pCheck As XCM.clsConst.Enum_CheckBox_Flg)
 
-        log(2, "setGridCheck", "選択状態セット START")
+        log(clsSysMst.logLevel.logDBG, "setGridCheck", "選択状態セット START")
 
         Dim i As Integer
 
@@ -859,7 +859,7 @@ Public Class LSR010F040
     ''' <param name="pRetValue"></param>
     ''' <remarks>Enum_FormReturn.CONTINUE 検索へ、Enum_FormReturn.CANCEL  閉じる</remarks>
     Private Sub EndProc(ByVal pRetValue As XCM.frmBase.Enum_FormReturn)
-        log(2, "EndProc", "画面クローズ START")
+        log(clsSysMst.logLevel.logDBG, "EndProc", "画面クローズ START")
 
         Try
             Try
@@ -888,7 +888,7 @@ Public Class LSR010F040
     ''' 
     Private Function GridSet() As Boolean
 
-        log(2, "GridSet", "一覧セット START")
+        log(clsSysMst.logLevel.logDBG, "GridSet", "一覧セット START")
         Me.SuspendLayout()
         Try
 
@@ -982,7 +982,7 @@ Public Class LSR010F040
     ''' <remarks></remarks>
     Private Sub setBirthDayFormat(ByVal datData As DataTable)
 
-        log(2, "setBirthDayFormat", "生年月日の再設定 START")
+        log(clsSysMst.logLevel.logDBG, "setBirthDayFormat", "生年月日の再設定 START")
 
         Dim env As String = Nothing
         Dim bldCalender As XSP.clsCalender = Nothing
@@ -1043,7 +1043,7 @@ Public Class LSR010F040
                               Optional ByVal pSerial As Integer = 0, _
                               Optional ByVal pLednSerial As Integer = 0)
 
-        log(2, "setRecordDel", "一覧を削除 START")
+        log(clsSysMst.logLevel.logDBG, "setRecordDel", "一覧を削除 START")
 
         Try
             For Each dgr As DataRow In CType(dgv001LSR010F040.DataSource, DataTable).Rows
@@ -1070,7 +1070,7 @@ Public Class LSR010F040
     Private Sub setPatientUpd(ByVal pPatientNo As String,
                               ByVal dDatPatient As XCM.datXTI_BASICINFO_OneRec)
 
-        log(2, "setPatientUpd", "一覧の患者を更新 START")
+        log(clsSysMst.logLevel.logDBG, "setPatientUpd", "一覧の患者を更新 START")
 
         Dim XTM_GENDER_ONE As XSP.datXTM_GENDER_OneRec = Nothing
         Try
@@ -1141,7 +1141,7 @@ Public Class LSR010F040
         ' pFrom is ByRef. When the caller passes a DataRow item such as .Item("BIRTH_DT"), VB
         ' copies the value back into the row after the call. That write-back is how setPatientUpd
         ' updates the date columns.
-        log(2, "setDateObject", "日付を設定 START")
+        log(clsSysMst.logLevel.logDBG, "setDateObject", "日付を設定 START")
 
         Dim bldCalender As XSP.clsCalender = Nothing
         Dim jpCalendar As System.Globalization.JapaneseCalendar = Nothing
@@ -1191,7 +1191,7 @@ Public Class LSR010F040
     Private Function chkFindRecord(ByVal pPatientNo As String) As Boolean
         Dim strSQL As String = Nothing
 
-        log(2, "chkFindRecord", "件数チェック START")
+        log(clsSysMst.logLevel.logDBG, "chkFindRecord", "件数チェック START")
 
         'データ取得用
         Dim data() As DataRow = Nothing
@@ -1222,7 +1222,7 @@ Public Class LSR010F040
     ''' <remarks></remarks>
     Private Sub setSelectList()
 
-        log(2, "setSelectList", "一覧の患者を更新 START")
+        log(clsSysMst.logLevel.logDBG, "setSelectList", "一覧の患者を更新 START")
 
         Try
             'カラムを一覧にセット
@@ -1245,7 +1245,7 @@ Public Class LSR010F040
     ''' <returns>True:処理継続,False:処理終了</returns>
     ''' <remarks></remarks>
     Public Overrides Function F12KeyProc() As Boolean
-        log(1, "F12KeyProc", "F12キークリック START")
+        log(clsSysMst.logLevel.logNML, "F12KeyProc", "F12キークリック START")
         Try
             ' F12 behaves like the close button and returns CANCEL.
             EndProc(XCM.frmBase.Enum_FormReturn.CANCEL)
@@ -1263,7 +1263,7 @@ Public Class LSR010F040
     ''' <returns>True:処理継続,False:処理終了</returns>
     ''' <remarks></remarks>
     Public Overrides Function ShiftF12KeyProc() As Boolean
-        log(1, "ShiftF12keyProc", "ShiftF12キークリック START")
+        log(clsSysMst.logLevel.logNML, "ShiftF12keyProc", "ShiftF12キークリック START")
         Try
             ' Shift+F12 behaves like the back-to-search button and returns CONTINUE.
             EndProc(XCM.frmBase.Enum_FormReturn.OK)
