@@ -1060,17 +1060,17 @@ Public NotInheritable Class clsLST010F010
         Dim xlChkRes As Boolean = True
         Dim intColLimit As Integer
         Dim intRowLimit As Integer
-        Dim strAryHD As String
+        Dim strExtension As String
         Dim intColMax As Integer
         Dim intRowMax As Integer
         ' This local hides the pBaseShtInfo field; the field is not changed by this check.
         Dim pBaseShtInfo As New BaseShtCellInfo
 
         ' With no dot, LastIndexOf returns -1, so the whole name is taken as the extension.
-        strAryHD = pFileNm.Substring(pFileNm.LastIndexOf(CST_STR_DOT) + 1)
+        strExtension = pFileNm.Substring(pFileNm.LastIndexOf(CST_STR_DOT) + 1)
 
         ''2007以降と2003以前
-        If strAryHD.Length = CST_BOOK_EXT_LEN_2007 Then
+        If strExtension.Length = CST_BOOK_EXT_LEN_2007 Then
             intColLimit = CST_SHT_MAX_COL_2007
             intRowLimit = CST_SHT_MAX_ROW_2007
         Else
