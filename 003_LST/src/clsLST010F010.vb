@@ -1057,7 +1057,6 @@ Public NotInheritable Class clsLST010F010
 
         pFrm.log(logNML, "ChkMaxRowColForExcel", "Excel用最大行列数チェック Start")
 
-        Dim xlChkRes As Boolean = True
         Dim intColLimit As Integer
         Dim intRowLimit As Integer
         Dim strExtension As String
@@ -1118,7 +1117,7 @@ Public NotInheritable Class clsLST010F010
             Return False
         End If
 
-        Return xlChkRes
+        Return True
     End Function
 
 
