@@ -22,7 +22,7 @@ Partial Public Class LST010F010
             btn006LST000F010.Enabled = True     '並び替えボタン
             btn007LST000F010.Enabled = True     'CSV出力ボタン
             btn008LST000F010.Enabled = True     '閉じるボタン
-            cmb003LST010F010.Enabled = True     '営業所List
+            cmb003LST010F010.Enabled = True     '対象物List
             dte007LST010F010.Enabled = True     '貸出日From
             dte009LST010F010.Enabled = True     '貸出日To
             chk011LST010F010.Enabled = True     'ゼロ行出力
@@ -160,7 +160,7 @@ Partial Public Class LST010F010
                     btn006LST000F010.Enabled = False    '並び替えボタン
                     btn007LST000F010.Enabled = False    'CSV出力ボタン
                     btn008LST000F010.Enabled = False    '閉じるボタン
-                    cmb003LST010F010.Enabled = False    '営業所List
+                    cmb003LST010F010.Enabled = False    '対象物List
                     dte007LST010F010.Enabled = False    '貸出日From
                     dte009LST010F010.Enabled = False    '貸出日To
                     chk011LST010F010.Enabled = False    'ゼロ行出力
@@ -475,7 +475,7 @@ Partial Public Class LST010F010
                     ChkPrintConditionDate(lbl038LST010F010.Text, lbl037LST010F010.Text,
                         dte039LST010F010, dte041LST010F010)
                 Case Else
-                    ' The sales-office requirement and the lending-date range apply to every mode
+                    ' The target-item requirement and the lending-date range apply to every mode
                     ' except Stat_OnBusiness, which checks only the usage-day range.
                     If String.IsNullOrEmpty(cmb003LST010F010.Text) Then
                         addErrList("E0001", Me.cmb003LST010F010.Name, lbl002LST010F010.Text, Nothing)
