@@ -464,8 +464,6 @@ Partial Public Class LST010F010
 #Region "出力条件のチェック"
     Private Function ChkPrintCondition() As Boolean
         log(clsSysMst.logLevel.logDBG, "ChkPrintCondition", "出力条件のチェック Start")
-        '変数宣言
-        Dim blnDllAbst As Boolean = False
 
         Try
             Select Case pPrintMode
