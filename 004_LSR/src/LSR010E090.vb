@@ -313,7 +313,7 @@ Partial Public NotInheritable Class LSR010E090
                     Continue For
                 End If
                 '選択カラムが"-1"であるもの、つまりチェックの入ったもの(装着の入っているもの）に対して処理。
-                If CStr(rowData("SELECTED").ToString) = CStr(XCM.clsConst.Enum_CheckBox_Flg.Checked) Then
+                If rowData("SELECTED").ToString = CStr(XCM.clsConst.Enum_CheckBox_Flg.Checked) Then
                     '出力項目分の処理
                     For itemCount As Integer = 0 To (strPutExcelItem.Length - 1)
                         strWkStr = strPutExcelItem.GetValue(itemCount).ToString

@@ -144,7 +144,7 @@ Public NotInheritable Class LSR010R050
                         For Each pDgvRows As DataGridViewRow In pValueDgv.Rows
                             ' The grid must be bound to a DataTable or DataView; a row whose
                             ' DataBoundItem is not a DataRowView stops the run with an exception.
-                            pRow = CType(CType(pDgvRows.DataBoundItem, DataRowView).Row, DataRow)
+                            pRow = CType(pDgvRows.DataBoundItem, DataRowView).Row
                             'レコードの選択有無※chk.Checked と rc("SELECTED")に設定
                             If pRow("SELECTED") = CStr(XCM.clsConst.Enum_CheckBox_Flg.Checked) Then
                                 '５）　状態確認欄の確認済の場合、リスト行のデータをワーク（LTW_BASICLIST_WORK）に転記する
