@@ -726,7 +726,7 @@ Public Class LSR010F040
         log(clsSysMst.logLevel.logDBG, "setHedderLabel", "明細一覧 START")
 
         Dim strPatientNo As String = Nothing
-        Dim pbstr As String = Nothing
+        Dim strCurrentRow As String = Nothing
         Dim bm As BindingManagerBase = Nothing '明細一覧操作クラス
         Dim drv As DataRowView = Nothing
         Dim dr As DataRow = Nothing
@@ -735,10 +735,10 @@ Public Class LSR010F040
             If Not dgv001LSR010F040 Is Nothing Then
 
 
-                pbstr = getCurrentRow(dgv001LSR010F040)
+                strCurrentRow = getCurrentRow(dgv001LSR010F040)
                 ' getCurrentRow returns -1 only for an empty grid. In that case the stored patient
                 ' number and show mode keep their previous values.
-                If CDbl(pbstr) = -1 Then
+                If CDbl(strCurrentRow) = -1 Then
                     Exit Sub
                 End If
                 '明細一覧操作用クラスインスタンス化
@@ -774,7 +774,7 @@ Public Class LSR010F040
             drv = Nothing
             dr = Nothing
             strPatientNo = Nothing
-            pbstr = Nothing
+            strCurrentRow = Nothing
         End Try
 
     End Sub
