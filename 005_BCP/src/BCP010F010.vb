@@ -831,13 +831,13 @@ Public Class BCP010F010
                             Optional ByVal srcFlg As Boolean = True)
         log(XCM.clsSysMst.logLevel.logDBG, "setGridData", "データ表示処理 START")
         Dim dt As New DataTable
-        Dim dtmr As XCM.clsConst.Enum_LendUnit
+        Dim ShowType As XCM.clsConst.Enum_LendUnit
 
         Try
             Me.Cursor = Cursors.WaitCursor
             ' The unit is read once here. Because grp014 is disabled as soon as rows are loaded,
             ' the unit cannot change between lookups until 全クリア.
-            dtmr = Me.getShowType()
+            ShowType = Me.getShowType()
             ' With srcFlg True, the lookup uses the typed patient number after validating input.
             ' With False, the rows come from srcDT (Schdt from the detail search) and no input
             ' check is made.
@@ -848,7 +848,7 @@ Public Class BCP010F010
                 If Me.ChkInput() = False Then
                     Exit Sub
                 Else
-                    dt = Me.GetData(dtmr)
+                    dt = Me.GetData(ShowType)
                 End If
             Else
                 ' A copy is taken because mergeDataTable returns its source table itself when
@@ -862,15 +862,15 @@ Public Class BCP010F010
                     fdt.Rows.Count > 0 Then
                     ' Results are merged into the table held for that unit, not into whatever the
                     ' grid shows, and then rebound.
-                    Select Case dtmr
+                    Select Case ShowType
                         Case XCM.clsConst.Enum_LendUnit.pat
-                            Me.pdtPATData = Me.mergeDataTable(Me.pdtPATData, fdt, dtmr)
+                            Me.pdtPATData = Me.mergeDataTable(Me.pdtPATData, fdt, ShowType)
                             Me.dgv024BCP010F010.DataSource = Me.pdtPATData
                         Case XCM.clsConst.Enum_LendUnit.hsp
-                            Me.pdtHSPData = Me.mergeDataTable(Me.pdtHSPData, fdt, dtmr)
+                            Me.pdtHSPData = Me.mergeDataTable(Me.pdtHSPData, fdt, ShowType)
                             Me.dgv024BCP010F010.DataSource = Me.pdtHSPData
                         Case XCM.clsConst.Enum_LendUnit.cli
-                            Me.pdtCLIData = Me.mergeDataTable(Me.pdtCLIData, fdt, dtmr)
+                            Me.pdtCLIData = Me.mergeDataTable(Me.pdtCLIData, fdt, ShowType)
                             Me.dgv024BCP010F010.DataSource = Me.pdtCLIData
                     End Select
 
