@@ -11,7 +11,7 @@ Partial Public Class LSR010C010
     ''' <summary>
     ''' 患者基本エリアの検索項目
     ''' </summary>
-    ''' <remarks>汎用クラス:clsLSR000CConst
+    ''' <remarks>汎用クラス:clsLSR000CFnc
     ''' に記載された定数名で宣言する<remarks>
     Protected CONTROLS_BI() As clsLSR000CInp =
          {
@@ -46,7 +46,7 @@ Partial Public Class LSR010C010
     ''' <summary>
     ''' 患者管理情報エリアの検索項目
     ''' </summary>
-    ''' <remarks>汎用クラス:clsLSR000CConst
+    ''' <remarks>汎用クラス:clsLSR000CFnc
     ''' に記載された定数名で宣言する<remarks>
     Protected CONTROLS_MI() As clsLSR000CInp =
       {
@@ -119,7 +119,7 @@ Partial Public Class LSR010C010
     ''' <summary>
     '''貸出情報エリアの検索項目
     ''' </summary>
-    ''' <remarks>汎用クラス:clsLSR000CConst
+    ''' <remarks>汎用クラス:clsLSR000CFnc
     ''' に記載された定数名で宣言する<remarks>
     Protected CONTROLS_LI() As clsLSR000CInp =
     {
