@@ -295,7 +295,7 @@ Public Class MAX030R010
         Dim sDEPT_CD As String
         Dim sDOCTOR_CD As String
         Dim sOUT_HSP_DT As String
-        Dim sIoupe_HSP_DT As String
+        Dim sHSP_DT As String
 
         Try
             dt1 = New DataTable
@@ -308,7 +308,7 @@ Public Class MAX030R010
             For Each row1 As DataRow In dt1.Rows
                 sPATIENT_NO = row1.Item("PATIENT_NO").ToString
                 iHSP_HISTORY_NO = row1.Item("HSP_HISTORY_NO")
-                sIoupe_HSP_DT = row1.Item("HSP_DT").ToString
+                sHSP_DT = row1.Item("HSP_DT").ToString
 
                 ' These are reset for each stay so values from the previous stay are never
                 ' written with this one.
@@ -334,7 +334,7 @@ Public Class MAX030R010
                     sOUT_HSP_DT = row2.Item("OUT_HSP_DT").ToString
 
                     '2015/12/16 仮　免責
-                    If Not String.IsNullOrEmpty(sIoupe_HSP_DT) AndAlso Not String.IsNullOrEmpty(sOUT_HSP_DT) AndAlso DateTime.Parse(sIoupe_HSP_DT) < DateTime.Parse(sOUT_HSP_DT) Then
+                    If Not String.IsNullOrEmpty(sHSP_DT) AndAlso Not String.IsNullOrEmpty(sOUT_HSP_DT) AndAlso DateTime.Parse(sHSP_DT) < DateTime.Parse(sOUT_HSP_DT) Then
                         sBYOREKI_NO = row1.Item("BYOREKI_NO").ToString
                         sPATIENT_NM = row1.Item("PATIENT_NM").ToString
                         sDEPT_CD = row1.Item("DEPT_CD").ToString
@@ -377,7 +377,7 @@ Public Class MAX030R010
         Dim sPATIENT_NM As String
         Dim sDEPT_CD As String
         Dim sDOCTOR_CD As String
-        Dim sIoupe_HSP_DT As String
+        Dim sHSP_DT As String
         Dim sOUT_HSP_DT As String
 
         Try
@@ -392,7 +392,7 @@ Public Class MAX030R010
                 sPATIENT_NO = row1.Item("PATIENT_NO").ToString
                 iHSP_HISTORY_NO = row1.Item("HSP_HISTORY_NO")
 
-                sIoupe_HSP_DT = Nothing
+                sHSP_DT = Nothing
                 sOUT_HSP_DT = row1.Item("OUT_HSP_DT").ToString
                 sBYOREKI_NO = Nothing
                 sPATIENT_NM = Nothing
@@ -411,12 +411,12 @@ Public Class MAX030R010
                 db.setValDa("@HSP_HISTORY_NO", iHSP_HISTORY_NO, False)
                 db.execQueryDa(dt2)
                 For Each row2 As DataRow In dt2.Rows
-                    sIoupe_HSP_DT = row2.Item("HSP_DT").ToString
+                    sHSP_DT = row2.Item("HSP_DT").ToString
 
                     ' Example: this discharge on day 12 and the next admission on day 10 gives
                     ' a flag. A discharge on the same day as the next admission does not. The
                     ' stored discharge date is this stay's own.
-                    If Not String.IsNullOrEmpty(sOUT_HSP_DT) AndAlso Not String.IsNullOrEmpty(sIoupe_HSP_DT) AndAlso DateTime.Parse(sOUT_HSP_DT) > DateTime.Parse(sIoupe_HSP_DT) Then
+                    If Not String.IsNullOrEmpty(sOUT_HSP_DT) AndAlso Not String.IsNullOrEmpty(sHSP_DT) AndAlso DateTime.Parse(sOUT_HSP_DT) > DateTime.Parse(sHSP_DT) Then
                         sBYOREKI_NO = row1.Item("BYOREKI_NO").ToString
                         sPATIENT_NM = row1.Item("PATIENT_NM").ToString
                         sDEPT_CD = row1.Item("DEPT_CD").ToString
