@@ -458,8 +458,8 @@ Public Class MAX030R010
         Dim sPATIENT_NM As String
         Dim sDEPT_CD As String
         Dim sDOCTOR_CD As String
-        Dim sENDDT As String
-        Dim sSTATDT As String
+        Dim sCH_STARTDT As String
+        Dim sPrevCH_ENDDT As String
         Dim sWork As String
         Dim sOUT_HSP_DT As String
 
@@ -481,8 +481,8 @@ Public Class MAX030R010
                 sPATIENT_NM = Nothing
                 sDEPT_CD = Nothing
                 sDOCTOR_CD = Nothing
-                sENDDT = Nothing
-                sSTATDT = Nothing
+                sCH_STARTDT = Nothing
+                sPrevCH_ENDDT = Nothing
 
                 dt2.Clear()
                 ' Ward rows come back in CH_NO order, and the walk compares neighbours in that
@@ -499,28 +499,28 @@ Public Class MAX030R010
 
                 For Each row2 As DataRow In dt2.Rows
                     Dim bSet As Boolean = False
-                    ' The names are crossed: sENDDT holds the current row's START_DT and
-                    ' sSTATDT holds the previous row's END_DT. On the first row sSTATDT is
-                    ' still Nothing, so the first ward row is never flagged.
-                    sENDDT = row2("START_DT").ToString
+                    ' sCH_STARTDT holds the current row's START_DT and sPrevCH_ENDDT the
+                    ' previous row's END_DT. On the first row sPrevCH_ENDDT is still Nothing,
+                    ' so the first ward row is never flagged.
+                    sCH_STARTDT = row2("START_DT").ToString
                     ' strENV0005 is read only in exeReport, so this check depends on exeReport
                     ' having run first on this instance. With "0", each ward row must start on
                     ' the day the previous row ended. With "1", it may start that day or the
                     ' day after. Any other value flags nothing.
                     Select Case strENV0005
                         Case "0"
-                            If Not String.IsNullOrEmpty(sENDDT) AndAlso Not String.IsNullOrEmpty(sSTATDT) AndAlso DateTime.Parse(sENDDT) <> DateTime.Parse(sSTATDT) Then
+                            If Not String.IsNullOrEmpty(sCH_STARTDT) AndAlso Not String.IsNullOrEmpty(sPrevCH_ENDDT) AndAlso DateTime.Parse(sCH_STARTDT) <> DateTime.Parse(sPrevCH_ENDDT) Then
                                 '開始≠終了(順なので・・・)
                                 bSet = True
                             End If
                         Case "1"
-                            If Not String.IsNullOrEmpty(sENDDT) AndAlso Not String.IsNullOrEmpty(sSTATDT) Then
-                                Dim tmpDt As DateTime = DateTime.Parse(sENDDT)
+                            If Not String.IsNullOrEmpty(sCH_STARTDT) AndAlso Not String.IsNullOrEmpty(sPrevCH_ENDDT) Then
+                                Dim tmpDt As DateTime = DateTime.Parse(sCH_STARTDT)
                                 ' Worked example for "1": the previous row ends on day 5. A
                                 ' start on day 5 or 6 passes. A start on day 4 or day 7 is
                                 ' flagged.
                                 sWork = tmpDt.AddDays(-1)
-                                If DateTime.Parse(sENDDT) = DateTime.Parse(sSTATDT) OrElse DateTime.Parse(sWork) = DateTime.Parse(sSTATDT) Then
+                                If DateTime.Parse(sCH_STARTDT) = DateTime.Parse(sPrevCH_ENDDT) OrElse DateTime.Parse(sWork) = DateTime.Parse(sPrevCH_ENDDT) Then
                                     '直前・直後・待機入院は対象外★
                                 Else
                                     bSet = True
@@ -546,7 +546,7 @@ Public Class MAX030R010
                     ' flagged, Exit For leaves the loop first, so each stay adds at most one
                     ' work row. A row with an empty END_DT stops the next row from being
                     ' compared.
-                    sSTATDT = row2("END_DT").ToString
+                    sPrevCH_ENDDT = row2("END_DT").ToString
                 Next
 
             Next
