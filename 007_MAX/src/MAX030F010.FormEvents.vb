@@ -440,7 +440,7 @@ Partial Public Class MAX030F010
                     iCounter += 1
 
                     '件数表示
-                    showMsgBar("I0015", 999, New String() {"1.1" + Space(2) + iCounter.ToString("#,##0") + "件目", Nothing})
+                    showMsgBar("I0015", frmBase.Enum_MsgIcon.ProgressBar, New String() {"1.1" + Space(2) + iCounter.ToString("#,##0") + "件目", Nothing})
                     '再描画
                     sst001frmBase.Refresh()
 

@@ -43,7 +43,7 @@ Partial Public Class MAX030F010
                     WK_ROW_CNT += 1
                     ' The progress text is the check number plus the running row count, for
                     ' example "1.2  1,234件目".
-                    Call showMsgBar("I0015", 999, "1.2" & Space(2) & WK_ROW_CNT.ToString("#,##0") & "件目", Nothing)
+                    Call showMsgBar("I0015", frmBase.Enum_MsgIcon.ProgressBar, "1.2" & Space(2) & WK_ROW_CNT.ToString("#,##0") & "件目", Nothing)
                     '再表示
                     sst001frmBase.Refresh()
                     'データ取得
@@ -130,7 +130,7 @@ Partial Public Class MAX030F010
                     OLD_END_DT = Nothing
                     '処理件数書込
                     WK_ROW_CNT += 1
-                    Call showMsgBar("I0015", 999, "1.7" & Space(2) & WK_ROW_CNT.ToString("#,##0") & "件目", Nothing)
+                    Call showMsgBar("I0015", frmBase.Enum_MsgIcon.ProgressBar, "1.7" & Space(2) & WK_ROW_CNT.ToString("#,##0") & "件目", Nothing)
                     '再表示
                     sst001frmBase.Refresh()
                     'データ取得
@@ -250,7 +250,7 @@ Partial Public Class MAX030F010
                     OLD_END_DT = Nothing
                     '処理件数書込
                     WK_ROW_CNT += 1
-                    Call showMsgBar("I0015", 999, "3.1" & Space(2) & WK_ROW_CNT.ToString("#,##0") & "件目", Nothing)
+                    Call showMsgBar("I0015", frmBase.Enum_MsgIcon.ProgressBar, "3.1" & Space(2) & WK_ROW_CNT.ToString("#,##0") & "件目", Nothing)
                     '再表示
                     sst001frmBase.Refresh()
                     'データ取得
@@ -359,7 +359,7 @@ Partial Public Class MAX030F010
                     END_DT = r_MAIN("END_DT").ToString
                     '処理件数書込
                     WK_ROW_CNT += 1
-                    Call showMsgBar("I0015", 999, "3.2" & Space(2) & WK_ROW_CNT.ToString("#,##0") & "件目", Nothing)
+                    Call showMsgBar("I0015", frmBase.Enum_MsgIcon.ProgressBar, "3.2" & Space(2) & WK_ROW_CNT.ToString("#,##0") & "件目", Nothing)
                     '再表示
                     sst001frmBase.Refresh()
                     'データ取得
@@ -468,7 +468,7 @@ Partial Public Class MAX030F010
                     HSP_DT = r_MAIN("HSP_DT").ToString
                     '処理件数書込
                     WK_ROW_CNT += 1
-                    Call showMsgBar("I0015", 999, "4.3" & Space(2) & WK_ROW_CNT.ToString("#,##0") & "件目", Nothing)
+                    Call showMsgBar("I0015", frmBase.Enum_MsgIcon.ProgressBar, "4.3" & Space(2) & WK_ROW_CNT.ToString("#,##0") & "件目", Nothing)
                     '再表示
                     sst001frmBase.Refresh()
                     '科歴跨りは対象外
@@ -582,7 +582,7 @@ Partial Public Class MAX030F010
                     OUT_HSP_DT = r_MAIN("OUT_HSP_DT").ToString
                     '処理件数書込
                     WK_ROW_CNT += 1
-                    Call showMsgBar("I0015", 999, "4.4" & Space(2) & WK_ROW_CNT.ToString("#,##0") & "件目", Nothing)
+                    Call showMsgBar("I0015", frmBase.Enum_MsgIcon.ProgressBar, "4.4" & Space(2) & WK_ROW_CNT.ToString("#,##0") & "件目", Nothing)
                     '再表示
                     sst001frmBase.Refresh()
                     '科歴跨りは対象外
