@@ -653,7 +653,7 @@ Partial Public Class MAX030F010
                         ' a start on the 10th, an operation on the 9th passes and one on the 8th
                         ' is counted. DISTINCT on the course key makes a course with several early
                         ' operations count once.
-                        Case CStr(0)
+                        Case CStr(datEnv.Enum_ENV0067.PostOpeCheckAfterOperationEndDt)
 
                             'SQL文字列
                             sql = " SELECT " & _
@@ -687,7 +687,7 @@ Partial Public Class MAX030F010
             "			DATEADD(dd, -1, MTI_CH.START_DT) > MTI_OPE.OPE_DT " & _
             "			{0}"
 
-                        Case CStr(1)
+                        Case CStr(datEnv.Enum_ENV0067.PostOpeCheckInHospitalDt)
 
                             'SQL文字列
                             sql = " SELECT " & _
@@ -733,7 +733,7 @@ Partial Public Class MAX030F010
                     ' against the discharge date. There is no day of slack here, unlike case 21.
                     Select Case strENV0067
 
-                        Case CStr(0)
+                        Case CStr(datEnv.Enum_ENV0067.PostOpeCheckAfterOperationEndDt)
 
                             'SQL文字列
                             sql = " SELECT " & _
@@ -767,7 +767,7 @@ Partial Public Class MAX030F010
             "			MTI_CH.END_DT < MTI_OPE.END_DT " & _
             "			{0}"
 
-                        Case CStr(1)
+                        Case CStr(datEnv.Enum_ENV0067.PostOpeCheckInHospitalDt)
 
                             'SQL文字列
                             sql = " SELECT " & _
@@ -1124,7 +1124,7 @@ Partial Public Class MAX030F010
                         ' This counts MTI_CB rows, not distinct courses, so a course with two
                         ' early records adds 2. The ward and emergency checks, by contrast, count
                         ' each course once.
-                        Case CStr(0)
+                        Case CStr(datEnv.Enum_ENV0071.CheckCBDtIsNotStartCH)
 
                             setSubSql(db, " SELECT " & _
     "		COUNT(MTI_CB.CH_NO) AS COUNTER " & _
@@ -1154,7 +1154,7 @@ Partial Public Class MAX030F010
 
                         ' "1" checks the record date against the admission date instead of the
                         ' course start.
-                        Case CStr(1)
+                        Case CStr(datEnv.Enum_ENV0071.CheckCBDtIsNotStartHsp)
 
                             setSubSql(db, " SELECT " & _
     "		COUNT(MTI_CB.CH_NO) AS COUNTER " & _
@@ -1190,7 +1190,7 @@ Partial Public Class MAX030F010
 
                         ' "0" flags records dated after the course end, and "1" flags records
                         ' after the discharge date. The count is per record, as in case 33.
-                        Case CStr(0)
+                        Case CStr(datEnv.Enum_ENV0071.CheckCBDtIsNotStartCH)
 
                             setSubSql(db, " SELECT " & _
     "		COUNT(MTI_CB.CH_NO) AS COUNTER " & _
@@ -1218,7 +1218,7 @@ Partial Public Class MAX030F010
     "		MTI_CB.CB_DT > MTI_CH.END_DT " & _
     "		{0}", False)
 
-                        Case CStr(1)
+                        Case CStr(datEnv.Enum_ENV0071.CheckCBDtIsNotStartHsp)
 
                             setSubSql(db, " SELECT " & _
     "		COUNT(MTI_CB.CH_NO) AS COUNTER " & _

@@ -252,12 +252,12 @@ Partial Public Class MAX030F010
 
 
             ' This runs after the base clear, so the surgery wording set here is not overwritten
-            ' by it. CStr(0) is "0" and CStr(1) is "1".
+            ' by it.
             Select Case strENV0067
-                Case CStr(0)
+                Case CStr(datEnv.Enum_ENV0067.PostOpeCheckAfterOperationEndDt)
                     Me.chk047MAX030F010.Text = strOPE_WORD_STARTEND1
                     Me.chk050MAX030F010.Text = strOPE_WORD_STARTEND2
-                Case CStr(1)
+                Case CStr(datEnv.Enum_ENV0067.PostOpeCheckInHospitalDt)
                     Me.chk047MAX030F010.Text = strOPE_WORD_HSPOUT1
                     Me.chk050MAX030F010.Text = strOPE_WORD_HSPOUT2
                 Case Else
@@ -266,10 +266,10 @@ Partial Public Class MAX030F010
             ' Delivery wording follows the same rule as surgery but uses its own setting, so the
             ' two groups can show different comparisons.
             Select Case strENV0071
-                Case CStr(0)
+                Case CStr(datEnv.Enum_ENV0071.CheckCBDtIsNotStartCH)
                     Me.chk086MAX030F010.Text = strCB_WORD_STARTEND1
                     Me.chk089MAX030F010.Text = strCB_WORD_STARTEND2
-                Case CStr(1)
+                Case CStr(datEnv.Enum_ENV0071.CheckCBDtIsNotStartHsp)
                     Me.chk086MAX030F010.Text = strCB_WORD_HSPOUT1
                     Me.chk089MAX030F010.Text = strCB_WORD_HSPOUT2
             End Select
