@@ -211,7 +211,7 @@ Public Class clsMenuButton
             ' Buttons wrap within the row. With btnMaxCX 3, the fifth button (seq 4) goes to X 298
             ' and Y 5 + 77 = 82. The 77 is the button height plus a 5-pixel gap.
             Dim btnX As Integer = btnPosCXs(btnSeqNo Mod btnMaxCX)
-            Dim btnY As Integer = btnPosCY + (72 + 5) * (btnSeqNo \ btnMaxCX)
+            Dim btnY As Integer = btnPosCY + (btnSizeCY + btnNxtCY) * (btnSeqNo \ btnMaxCX)
             Dim btnAL As ContentAlignment = ContentAlignment.MiddleCenter
             Dim imgAL As ContentAlignment = ContentAlignment.TopCenter
             Dim text2 As String = text
