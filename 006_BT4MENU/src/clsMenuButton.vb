@@ -214,8 +214,6 @@ Public Class clsMenuButton
             Dim btnY As Integer = btnPosCY + (btnSizeCY + btnNxtCY) * (btnSeqNo \ btnMaxCX)
             Dim btnAL As ContentAlignment = ContentAlignment.MiddleCenter
             Dim imgAL As ContentAlignment = ContentAlignment.TopCenter
-            Dim text2 As String = text
-            Dim text1 As String = text
 
             Dim button As New Button
             If waitBackColor = Nothing Then
@@ -227,7 +225,7 @@ Public Class clsMenuButton
             ' Row 2, button 3 gets 203. Tab order stays grouped by row while a row holds fewer
             ' than 100 buttons.
             button.TabIndex = (r * grpStartNo) + btnSeqNo
-            button.Text = text2
+            button.Text = text
             button.Tag = text
             button.TextAlign = btnAL
 
