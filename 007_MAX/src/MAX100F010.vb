@@ -272,7 +272,7 @@ Public Class MAX100F010
                 Try
                     ' Every SELECT and UPDATE below goes through this one connection. The commit
                     ' or rollback further down applies to all tables together.
-                    db.ctlTran(0, False)
+                    db.ctlTran(XCM.clsDB.Enum_TranCtl.tranStart, False)
 
 
                     ' The statements are built and run twice over one connection. Pass 0 builds

@@ -512,9 +512,9 @@ Public Class LMS040F010
                     End If
 
                 Catch ex As Exception
-                    ' ctlTran(2) is called only while statTran reports an open transaction.
+                    ' tranRollBack is issued only while statTran reports an open transaction.
                     If cliDB.statTran = True Then
-                        cliDB.ctlTran(2)
+                        cliDB.ctlTran(clsDB.Enum_TranCtl.tranRollBack)
                     End If
                     Throw
 
@@ -594,7 +594,7 @@ Public Class LMS040F010
 
                 Try
                     'トランザクション開始
-                    cliDB.ctlTran(0)
+                    cliDB.ctlTran(clsDB.Enum_TranCtl.tranStart)
 
                     ' DELETE　実行
                     cliDB.setSQL("DELETE FROM LTM_MNGITEMKEEPLCT WHERE MNGITEM_CD=@MNGITEM_CD AND KEEPLCT_CD=@KEEPLCT_CD")
@@ -608,7 +608,7 @@ Public Class LMS040F010
                     ret = cliDB.execNonQuery(False)
 
                     'コミット
-                    cliDB.ctlTran(1)
+                    cliDB.ctlTran(clsDB.Enum_TranCtl.tranCom)
 
                     ' The commit has already run, so a delete that matched no row still ends its
                     ' transaction normally.
@@ -618,7 +618,7 @@ Public Class LMS040F010
 
                 Catch ex As Exception
                     If cliDB.statTran = True Then
-                        cliDB.ctlTran(2)
+                        cliDB.ctlTran(clsDB.Enum_TranCtl.tranRollBack)
                     End If
                     Throw
 

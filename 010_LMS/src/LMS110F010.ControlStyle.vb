@@ -483,10 +483,10 @@ Partial Public Class LMS110F010
 
                             With _db
                                 Try
-                                    ' The delete runs between this call and the ctlTran(1) call
-                                    ' below. The catch calls ctlTran(2) only while statTran is
+                                    ' The delete runs between this call and the tranCom call
+                                    ' below. The catch issues tranRollBack only while statTran is
                                     ' set.
-                                    .ctlTran(0, False)
+                                    .ctlTran(XCM.clsDB.Enum_TranCtl.tranStart, False)
 
                                     '物理削除
                                     .setSQL(" DELETE FROM LTM_MNGITEM_DEFINITION WHERE MNGITEM_CD=@MNGITEM_CD", False)
@@ -497,16 +497,16 @@ Partial Public Class LMS110F010
                                     .setVal("@MNGITEM_CD", cmb002LMS110F010.Text)
                                     .execNonQuery(False)
 
-                                    .ctlTran(1, False)
+                                    .ctlTran(XCM.clsDB.Enum_TranCtl.tranCom, False)
 
-                                    ' The reload uses the same connection after ctlTran(1). If it
-                                    ' throws, the catch runs, statTran decides whether ctlTran(2)
+                                    ' The reload uses the same connection after tranCom. If it
+                                    ' throws, the catch runs, statTran decides whether tranRollBack
                                     ' is called, and the exception propagates, so the selection
                                     ' and clearing below are skipped.
                                     dgv140LMS110F010.DataSource = getAllMngItemDefinition(_db)
                                 Catch ex As Exception
                                     If .statTran Then
-                                        .ctlTran(2, False)
+                                        .ctlTran(XCM.clsDB.Enum_TranCtl.tranRollBack, False)
                                     End If
                                     Throw
                                 End Try

@@ -77,7 +77,7 @@ Partial Public Class LMS110F010
                 With con
                     Try
                         'トランザクション開始
-                        .ctlTran(0, False)
+                        .ctlTran(clsDB.Enum_TranCtl.tranStart, False)
 
                         '============================
                         ' ワークテーブルの全データを削除
@@ -180,7 +180,7 @@ Partial Public Class LMS110F010
 
                         'コミット
                         If .statTran() Then
-                            .ctlTran(1, False)
+                            .ctlTran(clsDB.Enum_TranCtl.tranCom, False)
                         End If
 
                     Catch ex As Exception
@@ -189,7 +189,7 @@ Partial Public Class LMS110F010
                             ' Rollback happens only while a transaction is open, and the rethrow
                             ' sends the error to the outer handler. The base print is then
                             ' skipped, and the function returns its default False.
-                            .ctlTran(2, False)
+                            .ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
                         End If
                         Throw
                     End Try

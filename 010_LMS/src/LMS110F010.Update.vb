@@ -169,7 +169,7 @@ Partial Public Class LMS110F010
                     }
                         Try
                             ''③ トランザクション開始
-                            .ctlTran(0, False)
+                            .ctlTran(XCM.clsDB.Enum_TranCtl.tranStart, False)
 
                             ''④ SQL実行
                             For nCnt As Integer = 0 To CST_SQL.Length - 1
@@ -294,13 +294,13 @@ Partial Public Class LMS110F010
 
                             Next
                             ''⑤ トランザクション終了
-                            .ctlTran(1, False)
+                            .ctlTran(XCM.clsDB.Enum_TranCtl.tranCom, False)
 
                         Catch ex As Exception
-                            ' Mode 2 is issued only while statTran reports an open transaction, so
-                            ' a failure before ctlTran(0) or after the commit does not try to end
+                            ' tranRollBack is issued only while statTran reports an open transaction, so
+                            ' a failure before tranStart or after the commit does not try to end
                             ' it again. The original exception is rethrown unchanged.
-                            If cDb.statTran() Then cDb.ctlTran(2, False)
+                            If cDb.statTran() Then cDb.ctlTran(XCM.clsDB.Enum_TranCtl.tranRollBack, False)
                             Throw
                         End Try
 
