@@ -108,7 +108,7 @@ Public Class I01010F010
         Dim de As New DictionaryEntry
         Try
             ' The owner receives this form's name as the key and the collected lookup results as
-            ' the value. backForm gets True only when the result is SUCCESS.
+            ' the value. backForm gets True only when the result is OK.
             de = New DictionaryEntry(Me.Name, retArData)
             Me.setCloseFlg()
             mFrm.Select()
@@ -333,8 +333,8 @@ Public Class I01010F010
     Private Sub EndProc(ByVal pReturnValue As XCM.frmBase.Enum_FormReturn)
         log(XCM.clsSysMst.logLevel.logDBG, "EndProc", "終了処理 START")
         Try
-            ' SUCCESS_NO_RET never overwrites an earlier SUCCESS. Any other value always
-            ' overwrites. Example: rcvData records SUCCESS, then F12 passes SUCCESS_NO_RET, and
+            ' SUCCESS_NO_RET never overwrites an earlier OK. Any other value always
+            ' overwrites. Example: rcvData records OK, then F12 passes SUCCESS_NO_RET, and
             ' the owner still gets backForm(True, ...).
             If pReturnValue = XCM.frmBase.Enum_FormReturn.SUCCESS_NO_RET AndAlso Not retStrExeFlg = XCM.frmBase.Enum_FormReturn.OK Then
                 retStrExeFlg = pReturnValue
@@ -478,7 +478,7 @@ Public Class I01010F010
             With de
                 Select Case .Key
                     Case GetType(XSP.XSP070F010).Name
-                        ' A SUCCESS already recorded is kept, and a later lookup result does not
+                        ' An OK already recorded is kept, and a later lookup result does not
                         ' replace it.
                         If Not retStrExeFlg = XCM.frmBase.Enum_FormReturn.OK Then
                             retStrExeFlg = ret
@@ -493,7 +493,7 @@ Public Class I01010F010
 
                             Select Case CType(.Value, XSP.clsXSP000F030).pExeMode
                                 ' Delete mode in the lookup is recorded with flag _0_DEFAULT, and
-                                ' this screen then closes with SUCCESS.
+                                ' this screen then closes with OK.
                                 Case XSP.XSP000F030.Enum_XSP000F030_ExeMode._3_DELETE
                                     clsPRINELIN010_FLG.pExeFlg = XSP.XSP000F030.Enum_XSP000F030_ExeMode._0_DEFAULT
                                     blnExe = True

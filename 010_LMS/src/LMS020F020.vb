@@ -66,7 +66,7 @@ Public Class LMS020F020
             obj.Value = Nothing
 
 
-            ' Only EndProc sets fret to refreshData. Otherwise the parent receives the enum's
+            ' Only EndProc sets fret to UPDATE. Otherwise the parent receives the enum's
             ' default value.
             If pFrm IsNot Nothing Then pFrm.backForm(False, fret, obj) 'メニューから開いた場合は呼出し元なし
 

@@ -284,7 +284,7 @@ Public Class LMS020F030
             '１．参照モードの場合、元の画面へ戻る
             '------------------------------------------------------------
             If m_InsMode = False Then
-                ' Reference mode closes as CANCELED without validating or writing to the record.
+                ' Reference mode closes as CANCEL without validating or writing to the record.
                 fret = frmBase.Enum_FormReturn.CANCEL
                 MyBase.EndProc()
                 Exit Sub

@@ -70,7 +70,7 @@ Public Class LMS080F020
             de = New DictionaryEntry
             de.Key = Name
             de.Value = Nothing
-            ' fret holds FROM_BTN1_CLICK only when EndProc ran. Closing the form any other way
+            ' fret holds OK only when EndProc ran. Closing the form any other way
             ' passes the enum's default value.
             If pFrm IsNot Nothing Then pFrm.backForm(False, fret, de) '呼び出し元に戻る
         Catch ex As Exception

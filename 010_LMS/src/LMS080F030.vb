@@ -46,7 +46,7 @@ Public Class LMS080F030
             ' value.
             ret.Key = Me.Name '子画面を識別するキーをセット
             ret.Value = Nothing
-            ' fret is FRM_RET_OK only when EndProc ran first. Otherwise it keeps the enum's
+            ' fret is OK only when EndProc ran first. Otherwise it keeps the enum's
             ' default.
             If pFrm IsNot Nothing Then pFrm.backForm(False, fret, ret) 'メニューから開いた場合は呼出し元なし
         Catch ex As Exception
