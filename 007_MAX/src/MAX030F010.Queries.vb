@@ -216,7 +216,7 @@ Partial Public Class MAX030F010
     "	HAVING COUNT(MTI_HSP.HSP_HISTORY_NO) > 1) AS TMP ", True)
 
                     ' The same -1 value is used for the flags in cases 7 and 8. These flags are
-                    ' bound as BigInt, unlike the Decimal FIXED_CD parameters.
+                    ' bound as INTEGER, unlike the STRING FIXED_CD parameters.
                     db.setParamDa("@HSP_CHANCE_DISEASE_FLG", clsDB.Enum_dbType.INTEGER)
                     db.setValDa("@HSP_CHANCE_DISEASE_FLG", -1)
 

@@ -1172,7 +1172,7 @@ Public Class MAX030R020
                             "				MTM_HSP_CNL.FIXED_CD = @FIXED_CD " & _
                             "	{0}", _
                             True)
-                    ' @FIXED_CD is bound as CHAR with the value 1 in all four SUB queries. Only
+                    ' @FIXED_CD is bound as STRING with the value 1 in all four SUB queries. Only
                     ' stays whose joined code row carries that fixed code come through.
                     db.setParamDa("@FIXED_CD", XCM.clsDB.Enum_dbType.STRING)
                     db.setValDa("@FIXED_CD", 1)
@@ -2248,7 +2248,7 @@ Public Class MAX030R020
             db.setVal("@PATIENT_NM", sPATIENT_NM)
             db.setVal("@DEPT_CD", sDEPT_CD)
             db.setVal("@DOCTOR_CD", sDOCTOR_CD)
-            ' sEND_DT is text bound to a DATETIME parameter. It is an empty string when the source
+            ' sEND_DT is text bound to a DATE parameter. It is an empty string when the source
             ' END_DT was NULL.
             db.setVal("@END_DT", sEND_DT)
             db.setVal("@CODE", sCODE)

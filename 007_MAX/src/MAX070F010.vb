@@ -696,7 +696,7 @@ Public Partial Class MAX070F010
                     '除外患者番号のパラメータを設定する
                     If (Not chkArr Is Nothing) Then
                         ' Names and order must match the placeholders generated above, with one
-                        ' CHAR parameter per excluded patient.
+                        ' STRING parameter per excluded patient.
                         For wCnt As Integer = 0 To chkArr.Count - 1
                             uDb.setParam("@EXCL_PATIENT_NO" & wCnt.ToString, XCM.clsDB.Enum_dbType.STRING)
                             uDb.setVal("@EXCL_PATIENT_NO" & wCnt.ToString, chkArr(wCnt).ToString)

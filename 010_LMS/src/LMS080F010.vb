@@ -699,7 +699,7 @@ Public Class LMS080F010
 
                     End Select
 
-                    ' Any result other than ExecQuerySucceed ends here, but UpdProc still reloads
+                    ' Any result other than one written row ends here, but UpdProc still reloads
                     ' and refilters the grid afterwards.
                     If syoriKbn <> 1 Then
                         Exit Sub
