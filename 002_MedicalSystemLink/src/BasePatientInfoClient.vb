@@ -10,8 +10,8 @@ Imports XCM.clsSysMst
 ''' </summary>
 ''' <remarks>
 ''' <para>作成情報：2010/10/20</para>
-''' <para>更新情報：2012/4/5 ODBC設定方法変更に伴う修正　[VSTS12543]対応</para>
-''' <para>　　　　：2012/07/24 ODBC設定方法変更に伴う修正　[VSTS22324]対応</para>
+''' <para>更新情報：2012/4/5 ODBC設定方法変更に伴う修正</para>
+''' <para>　　　　：2012/07/24 ODBC設定方法変更に伴う修正</para>
 ''' </remarks>
 Public MustInherit Class BasePatientInfoClient
     Implements IDisposable
@@ -103,8 +103,8 @@ Public MustInherit Class BasePatientInfoClient
     ''' <returns></returns>
     ''' <remarks>
     ''' <para>作成情報：2010/10/20</para>
-    ''' <para>更新情報：2012/4/5 ODBC設定方法変更に伴う修正　[VSTS12543]対応</para>
-    ''' <para>　　　　：2012/07/24 ODBC設定方法変更に伴う修正　[VSTS22324]対応</para>
+    ''' <para>更新情報：2012/4/5 ODBC設定方法変更に伴う修正</para>
+    ''' <para>　　　　：2012/07/24 ODBC設定方法変更に伴う修正</para>
     ''' </remarks>
     Private Function getXMLurl() As datODBCConfig
         '2012/04/05 ODBC設定方法変更に伴う修正　変更　START

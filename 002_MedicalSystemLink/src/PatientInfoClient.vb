@@ -24,9 +24,7 @@ Public Class PatientInfoClient
     ''' <para>更新情報：</para>
     ''' </remarks>
     Public Function getPatientInfo(ByVal strPATIENT_NO As String, ByRef datBasicInfo As XCM.datXTI_BASICINFO_InsRec) As Boolean
-        '2012/04/10 原因[11008]対応
         logEx(logLevel.logDBG, Me.GetType.Assembly.GetName.Name, Me.GetType.Name, System.Reflection.MethodBase.GetCurrentMethod.Name, "医事システム連携", "患者基本情報取得メソッド", "患者基本情報取得 Start")
-        '2012/04/10 原因[11008]対応
 
         Dim dateConvWork As Date = New Date()
         Try

@@ -4,7 +4,7 @@ Option Explicit On
 ''' ODBCConfig用クラス
 ''' </summary>
 ''' <remarks>
-''' <para>作成情報：2012/07/24 ODBC設定方法変更に伴う修正　[VSTS22324]対応</para>
+''' <para>作成情報：2012/07/24 ODBC設定方法変更に伴う修正</para>
 ''' </remarks>
 Public Class datODBCConfig
 

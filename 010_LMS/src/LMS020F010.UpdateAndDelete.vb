@@ -63,7 +63,7 @@ Partial Public Class LMS020F010
                     ' an existing item inserts a new row instead of renaming the old one.
                     clsDB.setVal("@MNGITEM_CD", txt004LMS020F010.Text)
                     'SQL文を実行し、結果をデータリーダーに格納する
-                    iRet = clsDB.execQuery(GetType(datLMS020F010_Rec), arrLTM_MNGITEM, True) 'ADD 20151120 #3065
+                    iRet = clsDB.execQuery(GetType(datLMS020F010_Rec), arrLTM_MNGITEM, True)
 
                     Select Case iRet
                         Case 0

@@ -18,10 +18,8 @@ Public Class LMS070F010
     Private cliLTM_MNGITEM As clsLTM_MNGITEM = New clsLTM_MNGITEM
     '2013/09/04 画面レイアウト修正 Start
     Private cliGridStyle As clsGridStyle
-    'mod start 2015/01/09 CQ12070
     Private cmbMngData As DataTable = New DataTable()
     Private cmbLendData As DataTable = New DataTable()
-    'mod end 2015/01/09 CQ12070
     Private comboSorce As DataTable = New DataTable()
     '2013/09/04 画面レイアウト修正 End
     '2013/10/16 項目変更時の変更前の値退避 Start
@@ -126,10 +124,8 @@ Public Class LMS070F010
             Me.cliLTM_MNGITEM = Nothing
             '2013/09/04 画面レイアウト修正 Start
             Me.cliGridStyle = Nothing
-            'mod start 2015/01/09 CQ12070
             Me.cmbMngData = Nothing
             Me.cmbLendData = Nothing
-            'mod end 2015/01/09 CQ12070
             Me.comboSorce = Nothing
             '2013/09/04 画面レイアウト修正 End
 
@@ -853,9 +849,7 @@ Public Class LMS070F010
 
         Try
             With cmbMngData
-                'mod start 2015/01/09 CQ12070
                 drwCmb = .Select("MNGITEM_CD='" & cliCom.getDtItmValue(Me.cmb003LMS070F010.Text) & "'")
-                'mod end 2015/01/09 CQ12070
             End With
 
             '2013/11/06 項目クリア記述修正 Start
@@ -894,13 +888,11 @@ Public Class LMS070F010
 
 
         Try
-            'mod start 2015/01/09 CQ12070
             With getCmbLendCon()
                 ' Both lending selects return an empty MNGITEM_CD, so this filter keeps every row.
                 ' The database is read again on each call.
                 drwCmb = .Select("MNGITEM_CD=''")
             End With
-            'mod end 2015/01/09 CQ12070
 
             '2013/11/06 項目クリア記述修正 Start
             Me.comboSorce.Rows.Clear()
@@ -1115,7 +1107,6 @@ Public Class LMS070F010
         End Try
     End Sub
 
-    'mod start 2015/01/14 CQ12070
     ''' <summary>
     ''' 区分コードデータ取得(管理物)
     ''' </summary>
@@ -1168,7 +1159,6 @@ Public Class LMS070F010
 
         Return dtbCombo
     End Function
-    'mod end 2015/01/14 CQ12070
 
     ''' <summary>
     ''' データの有無チェック
