@@ -171,8 +171,8 @@ Public MustInherit Class BasePatientInfoClient
             retConfig = New datODBCConfig
             '機関別ODBCドライバー名の取得
             If String.IsNullOrWhiteSpace(ODBCDriver) Then
-                ' Only the driver name is required here. UID and PWD may stay Nothing when their
-                ' keys are absent.
+                ' Only the driver name is required here. UID and PWD may be absent; they are
+                ' then set as empty strings below.
                 Dim message As String = String.Format(CST_NO_ODBC_DRIVER, config.FilePath)
                 Throw New Exception(message)
             End If
