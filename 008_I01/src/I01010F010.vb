@@ -213,8 +213,8 @@ Public Class I01010F010
                     ' compares it as a number, e.g. 10 after 9. The IN list comes from
                     ' getLendSerialJkn and is spliced in as text.
                     .setSQLDa("SELECT PATIENT_NO,MNGITEM_CD,SERIAL_NO,患者番号,CONVERT(INT, [履歴通番]) AS 履歴通番,選択区分,診療科コード,区分,カルテ番号,状態,貸出先診療科コード,貸出先医師,目的コード,貸出先区分,貸出先コード,入出庫日,入庫場所,削除区分,更新者ID,作成日,作成時間,更新日,更新時間,退院日,入外区分,H_選択区分,H_診療科,H_状態,H_目的,H_貸出先医師,H_貸出先診療科,H_貸出先,H_入外区分,H_更新者 FROM KARTE_HST_ALL WHERE PATIENT_NO =@PATIENTNO AND MNGITEM_CD =@MNGITEM_CD AND SERIAL_NO IN(#JKNSERIAL_NO#) AND 削除区分<>'1' ORDER BY PATIENT_NO, MNGITEM_CD, SERIAL_NO, 履歴通番 DESC".Replace("#JKNSERIAL_NO#", strJknserialNo), False)
-                    .setParamDa("@PATIENTNO", 5)
-                    .setParamDa("@MNGITEM_CD", 5)
+                    .setParamDa("@PATIENTNO", XCM.clsDB.Enum_dbType.STRING)
+                    .setParamDa("@MNGITEM_CD", XCM.clsDB.Enum_dbType.STRING)
 
                     .setValDa("@PATIENTNO", pValuePkjid)
                     .setValDa("@MNGITEM_CD", pValueMngcd)
@@ -283,10 +283,10 @@ Public Class I01010F010
                             ' Related items must also match MNGITEMTEXT1 and BYOREKI_NO of the
                             ' current item, not only the DIV1 group.
                             .setSQLDa("SELECT SERIAL_NO FROM LTI_MNGITEMINFO WHERE PATIENT_NO =@PATIENTNO AND MNGITEM_CD =@MNGITEM_CD AND DIV1_CD IN(#JKNSERIAL_NO#) AND MNGITEMTEXT1 =@MNGITEMTEXT1 AND BYOREKI_NO =@BYOREKI_NO ORDER BY SERIAL_NO".Replace("#JKNSERIAL_NO#", strdivcd1text), False)
-                            .setParamDa("@PATIENTNO", 5)
-                            .setParamDa("@MNGITEM_CD", 5)
-                            .setParamDa("@MNGITEMTEXT1", 5)
-                            .setParamDa("@BYOREKI_NO", 5)
+                            .setParamDa("@PATIENTNO", XCM.clsDB.Enum_dbType.STRING)
+                            .setParamDa("@MNGITEM_CD", XCM.clsDB.Enum_dbType.STRING)
+                            .setParamDa("@MNGITEMTEXT1", XCM.clsDB.Enum_dbType.STRING)
+                            .setParamDa("@BYOREKI_NO", XCM.clsDB.Enum_dbType.STRING)
 
                             .setValDa("@PATIENTNO", pValuePkjid)
                             .setValDa("@MNGITEM_CD", pValueMngcd)
