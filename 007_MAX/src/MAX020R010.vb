@@ -409,7 +409,7 @@ Public Class MAX020R010
                     With db
                         ' @HOST_NM is bound here because setSQL skips its shared parameter block
                         ' for the count query.
-                        .setParamDa("@HOST_NM", 5)
+                        .setParamDa("@HOST_NM", clsDB.Enum_dbType.STRING)
 
                         .setValDa("@HOST_NM", clsConst.CST_HOST_NM)
 
@@ -608,7 +608,7 @@ Public Class MAX020R010
 
                     ' Only this statement contains @HSP_FLG, so the parameter is added in this
                     ' branch alone. Its name must match the placeholder in the ON clause above.
-                    db.setParam("@HSP_FLG", 0)
+                    db.setParam("@HSP_FLG", clsDB.Enum_dbType.INTEGER)
                     ' Only MTI_CH rows whose HSP_FLG equals -1 count toward the admission.
                     db.setVal("@HSP_FLG", -1)
 
@@ -672,7 +672,7 @@ Public Class MAX020R010
 
                     ' Only the MAIN_DPM_FLG statement contains @MAIN_DPM_FLG, so the parameter is
                     ' bound here and not in the shared block below.
-                    db.setParam("@MAIN_DPM_FLG", 0)
+                    db.setParam("@MAIN_DPM_FLG", clsDB.Enum_dbType.INTEGER)
                     db.setVal("@MAIN_DPM_FLG", -1)
 
                 ' This check has the same shape again, tested on MTI_CH.OUT_HSP_FLG. Zero or
@@ -734,7 +734,7 @@ Public Class MAX020R010
                                    "					AND TMP.HSP_HISTORY_NO	= MTI_HSP.HSP_HISTORY_NO", Nothing)
 
                     ' @OUT_HSP_FLG is bound only for the statement that uses it.
-                    db.setParam("@OUT_HSP_FLG", 0)
+                    db.setParam("@OUT_HSP_FLG", clsDB.Enum_dbType.INTEGER)
                     db.setVal("@OUT_HSP_FLG", -1)
 
                 ' The LEFT JOIN to MTM_DEPT with IS NULL on the master key lists two kinds of
@@ -1267,7 +1267,7 @@ Public Class MAX020R010
                                    "					AND TMP.HSP_HISTORY_NO	= MTI_HSP.HSP_HISTORY_NO", Nothing)
 
                     ' @HSP_CHANCE_DISEASE_FLG is bound only for the statement that uses it.
-                    db.setParam("@HSP_CHANCE_DISEASE_FLG", 0)
+                    db.setParam("@HSP_CHANCE_DISEASE_FLG", clsDB.Enum_dbType.INTEGER)
                     db.setVal("@HSP_CHANCE_DISEASE_FLG", -1)
 
                 ' This uses the same MTI_DISEASE count, tested on DISEASE_MED_RES_FLG1. Keeping
@@ -1330,7 +1330,7 @@ Public Class MAX020R010
                                    "					AND TMP.HSP_HISTORY_NO	= MTI_HSP.HSP_HISTORY_NO", Nothing)
 
                     ' @DISEASE_MED_RES_FLG1 is bound only for the statement that uses it.
-                    db.setParam("@DISEASE_MED_RES_FLG1", 0)
+                    db.setParam("@DISEASE_MED_RES_FLG1", clsDB.Enum_dbType.INTEGER)
                     db.setVal("@DISEASE_MED_RES_FLG1", -1)
 
                 ' This uses the same MTI_DISEASE count, tested on DISEASE_MED_RES_FLG2. The {0}
@@ -1393,7 +1393,7 @@ Public Class MAX020R010
                                    "					AND TMP.HSP_HISTORY_NO	= MTI_HSP.HSP_HISTORY_NO", Nothing)
 
                     ' @DISEASE_MED_RES_FLG2 is bound only for the statement that uses it.
-                    db.setParam("@DISEASE_MED_RES_FLG2", 0)
+                    db.setParam("@DISEASE_MED_RES_FLG2", clsDB.Enum_dbType.INTEGER)
                     db.setVal("@DISEASE_MED_RES_FLG2", -1)
 
                 ' The count covers only this host's rows, so rows that other hosts leave in the
@@ -1424,9 +1424,9 @@ Public Class MAX020R010
 
 
                 ' @HOST_NM uses type code 5 here and in GetPrtDatCnt, so change the two together.
-                db.setParam("@HOST_NM", 5)
-                db.setParam("@LASTUPDUSER_CD", 5)
-                db.setParam("@LASTUPD_DT", 2)
+                db.setParam("@HOST_NM", clsDB.Enum_dbType.STRING)
+                db.setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.STRING)
+                db.setParam("@LASTUPD_DT", clsDB.Enum_dbType.DATE)
 
                 ' GetPrtDatCnt filters on clsConst.CST_HOST_NM as well. If the two values
                 ' differed, the rows inserted here would not be counted, and the report would stop

@@ -65,7 +65,7 @@ Partial Public Class MAX020R020
                     ' The flag is compared with -1, so only ward rows with MAIN_WARD_FLG = -1
                     ' count as the main ward. Each parameter is registered with setParam before
                     ' its value is set.
-                    db.setParam("@MAIN_WARD_FLG", 0)
+                    db.setParam("@MAIN_WARD_FLG", XCM.clsDB.Enum_dbType.INTEGER)
                     db.setVal("@MAIN_WARD_FLG", -1)
 
                 ' ISNULL maps NULL to 0 before the comparison, so NULL, zero and negative stays
@@ -83,7 +83,7 @@ Partial Public Class MAX020R020
                     setSubSql(db, " INSERT INTO 	MTW_CHK_OBJECT(   HOST_NM ,PATIENT_NO ,HSP_HISTORY_NO ,CH_NO ,PATIENT_NM ,BYOREKI_NO ,CODE ,DEPT_CD ,DOCTOR_CD ,END_DT ,RECORD_MNGSTATUS_CD ,REG_PERSON_CD ,LASTUPDUSER_CD ,LASTUPD_DT) 	SELECT @HOST_NM	,MTI_CH.PATIENT_NO 	,MTI_CH.HSP_HISTORY_NO 	,MTI_CH.CH_NO 	,XTI_BASICINFO.PATIENT_NM 	,MTI_CH.BYOREKI_NO 	,MTI_CH.DOCTOR_CD 	,MTI_CH.DEPT_CD 	,MTI_CH.DOCTOR_CD 	,MTI_CH.END_DT 	,NULL 	,MTI_CH.REG_PERSON_CD ,@LASTUPDUSER_CD,@LASTUPD_DT	FROM 		MTI_CH 			INNER JOIN MTI_HSP 			ON 				MTI_CH.PATIENT_NO = MTI_HSP.PATIENT_NO 				AND MTI_CH.HSP_HISTORY_NO = MTI_HSP.HSP_HISTORY_NO 			INNER JOIN XTI_BASICINFO 			ON 				MTI_CH.PATIENT_NO = XTI_BASICINFO.PATIENT_NO 			LEFT JOIN 				(SELECT 					PATIENT_NO, HSP_HISTORY_NO, CH_NO, DOCTOR_CD 				 FROM 					MTI_DOCTOR 				WHERE 					MAIN_DOCTOR_FLG =  @MAIN_DOCTOR_FLG				) AS MTI_DOCTOR 			ON 				MTI_CH.PATIENT_NO = MTI_DOCTOR.PATIENT_NO 				AND MTI_CH.HSP_HISTORY_NO = MTI_DOCTOR.HSP_HISTORY_NO 				AND MTI_CH.CH_NO = MTI_DOCTOR.CH_NO 	 WHERE 		( MTI_DOCTOR.DOCTOR_CD IS NULL OR MTI_CH.DOCTOR_CD IS NULL )  {0}", Nothing)
                     ' As with the ward, only doctor rows with MAIN_DOCTOR_FLG = -1 count as the
                     ' main doctor.
-                    db.setParam("@MAIN_DOCTOR_FLG", 0)
+                    db.setParam("@MAIN_DOCTOR_FLG", XCM.clsDB.Enum_dbType.INTEGER)
                     db.setVal("@MAIN_DOCTOR_FLG", -1)
 
                 Case 8
@@ -185,14 +185,14 @@ Partial Public Class MAX020R020
                     '病名情報 - 死亡に関する病因病名グループコードがNULL
                     setSubSql(db, " INSERT INTO 	MTW_CHK_OBJECT(   HOST_NM ,PATIENT_NO ,HSP_HISTORY_NO ,CH_NO ,PATIENT_NM ,BYOREKI_NO ,CODE ,DEPT_CD ,DOCTOR_CD ,END_DT ,RECORD_MNGSTATUS_CD ,REG_PERSON_CD ,LASTUPDUSER_CD ,LASTUPD_DT) 	SELECT DISTINCT @HOST_NM, 		MTI_CH.PATIENT_NO, 		MTI_CH.HSP_HISTORY_NO, 		MTI_CH.CH_NO, 		XTI_BASICINFO.PATIENT_NM, 		MTI_CH.BYOREKI_NO, 		NULL, 		MTI_CH.DEPT_CD, 		MTI_CH.DOCTOR_CD, 		MTI_CH.END_DT, 		NULL, 		MTI_CH.REG_PERSON_CD, @LASTUPDUSER_CD, @LASTUPD_DT	FROM 		MTI_CH 			INNER JOIN 				MTI_HSP 			ON 				MTI_CH.PATIENT_NO = MTI_HSP.PATIENT_NO 				AND 				MTI_CH.HSP_HISTORY_NO = MTI_HSP.HSP_HISTORY_NO 			INNER JOIN 				XTI_BASICINFO 			ON 				MTI_CH.PATIENT_NO = XTI_BASICINFO.PATIENT_NO 			INNER JOIN 				MTI_DISEASE 			ON 				MTI_CH.PATIENT_NO = MTI_DISEASE.PATIENT_NO 				AND 				MTI_CH.HSP_HISTORY_NO = MTI_DISEASE.HSP_HISTORY_NO 				AND 				MTI_CH.CH_NO = MTI_DISEASE.CH_NO 	 WHERE 		MTI_DISEASE.DEATH_DISEASE_FLG = @DEATH_DISEASE_FLG		AND 		MTI_DISEASE.DEATH_GRP_CD IS NULL  {0}", "MTI_DISEASE")
                     ' The value -1 is what selects rows whose death flag is set.
-                    db.setParam("@DEATH_DISEASE_FLG", 0)
+                    db.setParam("@DEATH_DISEASE_FLG", XCM.clsDB.Enum_dbType.INTEGER)
                     db.setVal("@DEATH_DISEASE_FLG", -1)
 
                 ' Only rows with DEATH_CAUSE_FLG = -1 are checked, by the same rule as check 33.
                 Case 34
                     '病名情報 - 死亡に関する一般の死因グループコードがNULL
                     setSubSql(db, " INSERT INTO 	MTW_CHK_OBJECT(   HOST_NM ,PATIENT_NO ,HSP_HISTORY_NO ,CH_NO ,PATIENT_NM ,BYOREKI_NO ,CODE ,DEPT_CD ,DOCTOR_CD ,END_DT ,RECORD_MNGSTATUS_CD ,REG_PERSON_CD ,LASTUPDUSER_CD ,LASTUPD_DT) 	SELECT DISTINCT @HOST_NM, 		MTI_CH.PATIENT_NO, 		MTI_CH.HSP_HISTORY_NO, 		MTI_CH.CH_NO, 		XTI_BASICINFO.PATIENT_NM, 		MTI_CH.BYOREKI_NO, 		NULL, 		MTI_CH.DEPT_CD, 		MTI_CH.DOCTOR_CD, 		MTI_CH.END_DT, 		NULL, 		MTI_CH.REG_PERSON_CD, @LASTUPDUSER_CD, @LASTUPD_DT	FROM 		MTI_CH 			INNER JOIN 				MTI_HSP 			ON 				MTI_CH.PATIENT_NO = MTI_HSP.PATIENT_NO 				AND 				MTI_CH.HSP_HISTORY_NO = MTI_HSP.HSP_HISTORY_NO 			INNER JOIN 				XTI_BASICINFO 			ON 				MTI_CH.PATIENT_NO = XTI_BASICINFO.PATIENT_NO 			INNER JOIN 				MTI_DISEASE 			ON 				MTI_CH.PATIENT_NO = MTI_DISEASE.PATIENT_NO 				AND 				MTI_CH.HSP_HISTORY_NO = MTI_DISEASE.HSP_HISTORY_NO 				AND 				MTI_CH.CH_NO = MTI_DISEASE.CH_NO 	 WHERE 		MTI_DISEASE.DEATH_CAUSE_FLG = @DEATH_CAUSE_FLG		AND 		MTI_DISEASE.CAUSE_DEATH_GRP_CD IS NULL  {0}", "MTI_DISEASE")
-                    db.setParam("@DEATH_CAUSE_FLG", 0)
+                    db.setParam("@DEATH_CAUSE_FLG", XCM.clsDB.Enum_dbType.INTEGER)
                     db.setVal("@DEATH_CAUSE_FLG", -1)
 
                 ' Unlike the disease checks, the surgery, care and guidance checks apply no ICD
@@ -359,19 +359,19 @@ Partial Public Class MAX020R020
                     setSubSql(db, " INSERT INTO 	MTW_CHK_OBJECT(   HOST_NM ,PATIENT_NO ,HSP_HISTORY_NO ,CH_NO ,PATIENT_NM ,BYOREKI_NO ,CODE ,DEPT_CD ,DOCTOR_CD ,END_DT ,RECORD_MNGSTATUS_CD ,REG_PERSON_CD ,LASTUPDUSER_CD ,LASTUPD_DT) 	SELECT DISTINCT @HOST_NM, 		MTI_CH.PATIENT_NO, 		MTI_CH.HSP_HISTORY_NO, 		MTI_CH.CH_NO, 		XTI_BASICINFO.PATIENT_NM, 		MTI_CH.BYOREKI_NO, 		MTI_CH.INTRODUCED_CD, 		MTI_CH.DEPT_CD, 		MTI_CH.DOCTOR_CD, 		MTI_CH.END_DT, 		NULL, 		MTI_CH.REG_PERSON_CD, @LASTUPDUSER_CD, @LASTUPD_DT	FROM 		MTI_CH 			INNER JOIN 				MTI_HSP 			ON 				MTI_CH.PATIENT_NO = MTI_HSP.PATIENT_NO 				AND 				MTI_CH.HSP_HISTORY_NO = MTI_HSP.HSP_HISTORY_NO 			INNER JOIN 				XTI_BASICINFO 			ON 				MTI_CH.PATIENT_NO = XTI_BASICINFO.PATIENT_NO 			LEFT JOIN 				MTM_HSP_CNL 			ON 				MTI_CH.START_CNL_CD = MTM_HSP_CNL.HSP_CNL_CD 	 WHERE 		MTM_HSP_CNL.FIXED_CD3 = @FIXED_CD3		AND 		MTI_CH.INTRODUCED_CD IS NULL  {0}", Nothing)
                     ' The same name and value are registered anew in each of checks 90 to 95,
                     ' since each call builds a single statement.
-                    db.setParam("@FIXED_CD3", 5)
+                    db.setParam("@FIXED_CD3", XCM.clsDB.Enum_dbType.STRING)
                     db.setVal("@FIXED_CD3", 5)
 
                 Case 91
                     '診療予約 - 紹介元施設名（テキスト）がない
                     setSubSql(db, " INSERT INTO 	MTW_CHK_OBJECT(   HOST_NM ,PATIENT_NO ,HSP_HISTORY_NO ,CH_NO ,PATIENT_NM ,BYOREKI_NO ,CODE ,DEPT_CD ,DOCTOR_CD ,END_DT ,RECORD_MNGSTATUS_CD ,REG_PERSON_CD ,LASTUPDUSER_CD ,LASTUPD_DT) 	SELECT DISTINCT @HOST_NM, 		MTI_CH.PATIENT_NO, 		MTI_CH.HSP_HISTORY_NO, 		MTI_CH.CH_NO, 		XTI_BASICINFO.PATIENT_NM, 		MTI_CH.BYOREKI_NO, 		MTI_CH.INTRODUCED_NM, 		MTI_CH.DEPT_CD, 		MTI_CH.DOCTOR_CD, 		MTI_CH.END_DT, 		NULL, 		MTI_CH.REG_PERSON_CD, @LASTUPDUSER_CD, @LASTUPD_DT	FROM 		MTI_CH 			INNER JOIN 				MTI_HSP 			ON 				MTI_CH.PATIENT_NO = MTI_HSP.PATIENT_NO 				AND 				MTI_CH.HSP_HISTORY_NO = MTI_HSP.HSP_HISTORY_NO 			INNER JOIN 				XTI_BASICINFO 			ON 				MTI_CH.PATIENT_NO = XTI_BASICINFO.PATIENT_NO 			LEFT JOIN 				MTM_HSP_CNL 			ON 				MTI_CH.START_CNL_CD = MTM_HSP_CNL.HSP_CNL_CD 	 WHERE 		MTM_HSP_CNL.FIXED_CD3 = @FIXED_CD3		AND 		MTI_CH.INTRODUCED_NM IS NULL  {0}", Nothing)
-                    db.setParam("@FIXED_CD3", 5)
+                    db.setParam("@FIXED_CD3", XCM.clsDB.Enum_dbType.STRING)
                     db.setVal("@FIXED_CD3", 5)
 
                 Case 92
                     '診療予約 - 紹介元医師名（テキスト）がない
                     setSubSql(db, " INSERT INTO 	MTW_CHK_OBJECT(   HOST_NM ,PATIENT_NO ,HSP_HISTORY_NO ,CH_NO ,PATIENT_NM ,BYOREKI_NO ,CODE ,DEPT_CD ,DOCTOR_CD ,END_DT ,RECORD_MNGSTATUS_CD ,REG_PERSON_CD ,LASTUPDUSER_CD ,LASTUPD_DT) 	SELECT DISTINCT @HOST_NM, 		MTI_CH.PATIENT_NO, 		MTI_CH.HSP_HISTORY_NO, 		MTI_CH.CH_NO, 		XTI_BASICINFO.PATIENT_NM, 		MTI_CH.BYOREKI_NO, 		MTI_CH.INTRODUCED_DOCTOR_NM, 		MTI_CH.DEPT_CD, 		MTI_CH.DOCTOR_CD, 		MTI_CH.END_DT, 		NULL, 		MTI_CH.REG_PERSON_CD, @LASTUPDUSER_CD, @LASTUPD_DT	FROM 		MTI_CH 			INNER JOIN 				MTI_HSP 			ON 				MTI_CH.PATIENT_NO = MTI_HSP.PATIENT_NO 				AND 				MTI_CH.HSP_HISTORY_NO = MTI_HSP.HSP_HISTORY_NO 			INNER JOIN 				XTI_BASICINFO 			ON 				MTI_CH.PATIENT_NO = XTI_BASICINFO.PATIENT_NO 			LEFT JOIN 				MTM_HSP_CNL 			ON 				MTI_CH.START_CNL_CD = MTM_HSP_CNL.HSP_CNL_CD 	 WHERE 		MTM_HSP_CNL.FIXED_CD3 = @FIXED_CD3		AND 		MTI_CH.INTRODUCED_DOCTOR_NM IS NULL  {0}", Nothing)
-                    db.setParam("@FIXED_CD3", 5)
+                    db.setParam("@FIXED_CD3", XCM.clsDB.Enum_dbType.STRING)
                     db.setVal("@FIXED_CD3", 5)
 
                 ' Checks 93 to 95 read the discharge route (END_CNL_CD against MTM_OUT_HSP_CNL)
@@ -381,19 +381,19 @@ Partial Public Class MAX020R020
                 Case 93
                     '診療予約 - 逆紹介先施設がない
                     setSubSql(db, " INSERT INTO 	MTW_CHK_OBJECT(   HOST_NM ,PATIENT_NO ,HSP_HISTORY_NO ,CH_NO ,PATIENT_NM ,BYOREKI_NO ,CODE ,DEPT_CD ,DOCTOR_CD ,END_DT ,RECORD_MNGSTATUS_CD ,REG_PERSON_CD ,LASTUPDUSER_CD ,LASTUPD_DT) 	SELECT DISTINCT @HOST_NM, 		MTI_CH.PATIENT_NO, 		MTI_CH.HSP_HISTORY_NO, 		MTI_CH.CH_NO, 		XTI_BASICINFO.PATIENT_NM, 		MTI_CH.BYOREKI_NO, 		MTI_CH.REFERENCE_CD, 		MTI_CH.DEPT_CD, 		MTI_CH.DOCTOR_CD, 		MTI_CH.END_DT, 		NULL, 		MTI_CH.REG_PERSON_CD, @LASTUPDUSER_CD, @LASTUPD_DT	FROM 		MTI_CH 			INNER JOIN 				MTI_HSP 			ON 				MTI_CH.PATIENT_NO = MTI_HSP.PATIENT_NO 				AND 				MTI_CH.HSP_HISTORY_NO = MTI_HSP.HSP_HISTORY_NO 			INNER JOIN 				XTI_BASICINFO 			ON 				MTI_CH.PATIENT_NO = XTI_BASICINFO.PATIENT_NO 			LEFT JOIN 				MTM_OUT_HSP_CNL 			ON 				MTI_CH.END_CNL_CD = MTM_OUT_HSP_CNL.OUT_HSP_CNL_CD 	 WHERE 		MTM_OUT_HSP_CNL.FIXED_CD3 = @FIXED_CD3		AND 		MTI_CH.REFERENCE_CD IS NULL  {0}", Nothing)
-                    db.setParam("@FIXED_CD3", 5)
+                    db.setParam("@FIXED_CD3", XCM.clsDB.Enum_dbType.STRING)
                     db.setVal("@FIXED_CD3", 5)
 
                 Case 94
                     '診療予約 - 逆紹介先施設名（テキスト）がない
                     setSubSql(db, " INSERT INTO 	MTW_CHK_OBJECT(   HOST_NM ,PATIENT_NO ,HSP_HISTORY_NO ,CH_NO ,PATIENT_NM ,BYOREKI_NO ,CODE ,DEPT_CD ,DOCTOR_CD ,END_DT ,RECORD_MNGSTATUS_CD ,REG_PERSON_CD ,LASTUPDUSER_CD ,LASTUPD_DT) 	SELECT DISTINCT @HOST_NM, 		MTI_CH.PATIENT_NO, 		MTI_CH.HSP_HISTORY_NO, 		MTI_CH.CH_NO, 		XTI_BASICINFO.PATIENT_NM, 		MTI_CH.BYOREKI_NO, 		MTI_CH.REFERENCE_NM, 		MTI_CH.DEPT_CD, 		MTI_CH.DOCTOR_CD, 		MTI_CH.END_DT, 		NULL, 		MTI_CH.REG_PERSON_CD, @LASTUPDUSER_CD, @LASTUPD_DT	FROM 		MTI_CH 			INNER JOIN 				MTI_HSP 			ON 				MTI_CH.PATIENT_NO = MTI_HSP.PATIENT_NO 				AND 				MTI_CH.HSP_HISTORY_NO = MTI_HSP.HSP_HISTORY_NO 			INNER JOIN 				XTI_BASICINFO 			ON 				MTI_CH.PATIENT_NO = XTI_BASICINFO.PATIENT_NO 			LEFT JOIN 				MTM_OUT_HSP_CNL 			ON 				MTI_CH.END_CNL_CD = MTM_OUT_HSP_CNL.OUT_HSP_CNL_CD 	 WHERE 		MTM_OUT_HSP_CNL.FIXED_CD3 = @FIXED_CD3		AND 		MTI_CH.REFERENCE_NM IS NULL  {0}", Nothing)
-                    db.setParam("@FIXED_CD3", 5)
+                    db.setParam("@FIXED_CD3", XCM.clsDB.Enum_dbType.STRING)
                     db.setVal("@FIXED_CD3", 5)
 
                 Case 95
                     '診療予約 - 逆紹介先医師名（テキスト）がない
                     setSubSql(db, " INSERT INTO 	MTW_CHK_OBJECT(   HOST_NM ,PATIENT_NO ,HSP_HISTORY_NO ,CH_NO ,PATIENT_NM ,BYOREKI_NO ,CODE ,DEPT_CD ,DOCTOR_CD ,END_DT ,RECORD_MNGSTATUS_CD ,REG_PERSON_CD ,LASTUPDUSER_CD ,LASTUPD_DT) 	SELECT DISTINCT @HOST_NM, 		MTI_CH.PATIENT_NO, 		MTI_CH.HSP_HISTORY_NO, 		MTI_CH.CH_NO, 		XTI_BASICINFO.PATIENT_NM, 		MTI_CH.BYOREKI_NO, 		MTI_CH.REFERENCE_DOCTOR_NM, 		MTI_CH.DEPT_CD, 		MTI_CH.DOCTOR_CD, 		MTI_CH.END_DT, 		NULL, 		MTI_CH.REG_PERSON_CD, @LASTUPDUSER_CD, @LASTUPD_DT	FROM 		MTI_CH 			INNER JOIN 				MTI_HSP 			ON 				MTI_CH.PATIENT_NO = MTI_HSP.PATIENT_NO 				AND 				MTI_CH.HSP_HISTORY_NO = MTI_HSP.HSP_HISTORY_NO 			INNER JOIN 				XTI_BASICINFO 			ON 				MTI_CH.PATIENT_NO = XTI_BASICINFO.PATIENT_NO 			LEFT JOIN 				MTM_OUT_HSP_CNL 			ON 				MTI_CH.END_CNL_CD = MTM_OUT_HSP_CNL.OUT_HSP_CNL_CD 	 WHERE 		MTM_OUT_HSP_CNL.FIXED_CD3 = @FIXED_CD3		AND 		MTI_CH.REFERENCE_DOCTOR_NM IS NULL  {0}", Nothing)
-                    db.setParam("@FIXED_CD3", 5)
+                    db.setParam("@FIXED_CD3", XCM.clsDB.Enum_dbType.STRING)
                     db.setVal("@FIXED_CD3", 5)
 
                 ' The count is of rows, not cases: a case failing both check 8 and check 11 adds
@@ -416,9 +416,9 @@ Partial Public Class MAX020R020
             ' registers no @HOST_NM for the count query.
             If prcId <> 100 Then
                 'パラメタの設定
-                db.setParam("@HOST_NM", 5)
-                db.setParam("@LASTUPDUSER_CD", 5)
-                db.setParam("@LASTUPD_DT", 2)
+                db.setParam("@HOST_NM", XCM.clsDB.Enum_dbType.STRING)
+                db.setParam("@LASTUPDUSER_CD", XCM.clsDB.Enum_dbType.STRING)
+                db.setParam("@LASTUPD_DT", XCM.clsDB.Enum_dbType.DATE)
 
                 ' HOST_NM is stamped on every inserted row. The count in check 100 filters on it,
                 ' so each host counts only its own rows.

@@ -294,7 +294,7 @@ Partial Public Class MAX020R020
                 setSQL(db, Nothing, Enum_SQLID.SQLID_SEL_MTW_CHK_CH_OBJECT)
 
                 'Output
-                db.setParamDa("@HOST_NM", 5)
+                db.setParamDa("@HOST_NM", clsDB.Enum_dbType.STRING)
                 ' This limits the count to rows tagged with this workstation's host name. Rows
                 ' prepared by other workstations are never counted.
                 db.setValDa("@HOST_NM", clsConst.CST_HOST_NM)

@@ -237,7 +237,7 @@ Public Class MAX020R030
                 setSQL(db, Nothing, Enum_SQLID.SQLID_SEL_MTW_CHK_HSP_OBJECT)
                 ' Uses the Da calls to match setSQLDa in setSQL. The parameter is declared here
                 ' because setSQL does not declare it for the count query.
-                db.setParamDa("@HOST_NM", 5)
+                db.setParamDa("@HOST_NM", XCM.clsDB.Enum_dbType.STRING)
                 ' This is the same host name used by the delete and the insert, so only this
                 ' machine's rows are counted.
                 db.setValDa("@HOST_NM", XCM.clsConst.CST_HOST_NM)
@@ -573,11 +573,11 @@ Public Class MAX020R030
                     Me.pCliSearch.setDbParam(db, Me.pTblCd)
                     ' These five parameters appear in all three statements, so they are declared
                     ' whatever the unit.
-                    db.setParam("@HOST_NM", 5)
-                    db.setParam("@LASTUPDUSER_CD", 5)
-                    db.setParam("@LASTUPD_DT", 2)
-                    db.setParam("@FIXED_CD", 5)
-                    db.setParam("@MAIN_DPM_FLG", 5)
+                    db.setParam("@HOST_NM", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@LASTUPDUSER_CD", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@LASTUPD_DT", XCM.clsDB.Enum_dbType.DATE)
+                    db.setParam("@FIXED_CD", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@MAIN_DPM_FLG", XCM.clsDB.Enum_dbType.STRING)
 
                     ' パラメータ設定（検索以外）
                     db.setVal("@HOST_NM", XCM.clsConst.CST_HOST_NM)

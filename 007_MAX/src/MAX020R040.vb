@@ -205,7 +205,7 @@ Public Class MAX020R040
                 ' is bound here, not inside setSQL.
                 Me.setSQL(db, Nothing, Enum_SQLID.SQLID_SEL_MTW_CHK_CH_OBJECT)
                 '開発ガイド上、共通変数は指定されないためパラメータでセットする
-                db.setParamDa("@HOST_NM", 5)
+                db.setParamDa("@HOST_NM", XCM.clsDB.Enum_dbType.STRING)
                 db.setValDa("@HOST_NM", clsConst.CST_HOST_NM)
                 db.execQueryDa(dt)
                 ' COUNT(*) yields a single row, so only the first row is read. With no rows the
@@ -396,10 +396,10 @@ Public Class MAX020R040
                     ' db.
                     db.setSQL(sql, False)
                     pCliSearch.setDbParam(db, pTblCd)
-                    db.setParam("@HOST_NM", 5)
-                    db.setParam("@LASTUPDUSER_CD", 5)
-                    db.setParam("@LASTUPD_DT", 2)
-                    db.setParam("@FIXED_CD", 5)
+                    db.setParam("@HOST_NM", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@LASTUPDUSER_CD", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@LASTUPD_DT", XCM.clsDB.Enum_dbType.DATE)
+                    db.setParam("@FIXED_CD", XCM.clsDB.Enum_dbType.STRING)
                     db.setVal("@HOST_NM", clsConst.CST_HOST_NM)
                     db.setVal("@LASTUPDUSER_CD", clsSysMst.getLoginId)
                     ' The update timestamp is the client's local clock at the time the statement

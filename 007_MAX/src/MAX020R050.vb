@@ -316,7 +316,7 @@ Public Class MAX020R050
                 setSQL(db, Nothing, Enum_SQLID.SQLID_SEL_MTW_CHK_DEATH_OBJECT)
                 ' Only the host is filtered; the count covers whichever check filled the table in
                 ' this run.
-                db.setParamDa("@HOST_NM", 5)
+                db.setParamDa("@HOST_NM", XCM.clsDB.Enum_dbType.STRING)
                 db.setValDa("@HOST_NM", XCM.clsConst.CST_HOST_NM)
 
                 db.execQueryDa(dt)
@@ -480,7 +480,7 @@ Public Class MAX020R050
                             "		TMP2.PATIENT_NO IS NULL ")
                     ' @FIXED_CD_EX is set per case because only the cases that filter a master's
                     ' FIXED_CD inside TMP2 use it.
-                    db.setParam("@FIXED_CD_EX", 5)
+                    db.setParam("@FIXED_CD_EX", XCM.clsDB.Enum_dbType.STRING)
                     db.setVal("@FIXED_CD_EX", 1)
 
                 ' This INSERT has no column list, so the six selected values rely on the table's
@@ -528,7 +528,7 @@ Public Class MAX020R050
                             "	TMP.PATIENT_NO = TMP2.PATIENT_NO" &
                             "	WHERE " &
                             "		TMP2.PATIENT_NO IS NULL ")
-                    db.setParam("@FIXED_CD_EX", 5)
+                    db.setParam("@FIXED_CD_EX", XCM.clsDB.Enum_dbType.STRING)
                     db.setVal("@FIXED_CD_EX", 1)
 
                 ' The IS NULL test is on DEATH_DT rather than PATIENT_NO, so a patient is listed
@@ -579,7 +579,7 @@ Public Class MAX020R050
                             "	TMP.PATIENT_NO = TMP2.PATIENT_NO" &
                             "	WHERE " &
                             "		TMP2.DEATH_DT IS NULL ")
-                    db.setParam("@FIXED_CD_EX", 5)
+                    db.setParam("@FIXED_CD_EX", XCM.clsDB.Enum_dbType.STRING)
                     db.setVal("@FIXED_CD_EX", 1)
 
                 ' Same shape as the date check, testing DEATH_TIME: a missing death row and an
@@ -627,7 +627,7 @@ Public Class MAX020R050
                             "	TMP.PATIENT_NO = TMP2.PATIENT_NO" &
                             "	WHERE " &
                             "		TMP2.DEATH_TIME IS NULL ")
-                    db.setParam("@FIXED_CD_EX", 5)
+                    db.setParam("@FIXED_CD_EX", XCM.clsDB.Enum_dbType.STRING)
                     db.setVal("@FIXED_CD_EX", 1)
 
                 ' The test is on the master MTM_DEATH_DIV rather than on the column, so three
@@ -681,7 +681,7 @@ Public Class MAX020R050
                             "			TMP2.DEATH_DIV = MTM_DEATH_DIV.DEATH_DIV_CD " &
                             "	WHERE " &
                             "		MTM_DEATH_DIV.DEATH_DIV_CD IS NULL ")
-                    db.setParam("@FIXED_CD_EX", 5)
+                    db.setParam("@FIXED_CD_EX", XCM.clsDB.Enum_dbType.STRING)
                     db.setVal("@FIXED_CD_EX", 1)
 
 
@@ -730,7 +730,7 @@ Public Class MAX020R050
                             "	TMP.PATIENT_NO = TMP2.PATIENT_NO" &
                             "	WHERE " &
                             "		TMP2.AUTOPSY_CHK IS NULL ")
-                    db.setParam("@FIXED_CD_EX", 5)
+                    db.setParam("@FIXED_CD_EX", XCM.clsDB.Enum_dbType.STRING)
                     db.setVal("@FIXED_CD_EX", 1)
 
                 ' The flag test sits in the ON clause, not the WHERE, so every chart in TMP
@@ -787,8 +787,8 @@ Public Class MAX020R050
                             "		MTI_DISEASE.PATIENT_NO IS NULL ")
                     ' Both flags are compared with -1; a disease row with either flag at -1 counts
                     ' as a cause-of-death entry for its chart. This case uses no @FIXED_CD_EX.
-                    db.setParam("@DEATH_DISEASE_FLG", 5)
-                    db.setParam("@DEATH_CAUSE_FLG", 5)
+                    db.setParam("@DEATH_DISEASE_FLG", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@DEATH_CAUSE_FLG", XCM.clsDB.Enum_dbType.STRING)
                     db.setVal("@DEATH_DISEASE_FLG", -1)
                     db.setVal("@DEATH_CAUSE_FLG", -1)
 
@@ -843,8 +843,8 @@ Public Class MAX020R050
                             "		TMP2.AUTOPSY_NO IS NULL ")
                     ' Both values are compared with master or death-row codes inside TMP2; the
                     ' autopsy check must equal 1 for a row to be tested for a missing number.
-                    db.setParam("@FIXED_CD_EX", 5)
-                    db.setParam("@AUTOPSY_CHK", 5)
+                    db.setParam("@FIXED_CD_EX", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@AUTOPSY_CHK", XCM.clsDB.Enum_dbType.STRING)
                     db.setVal("@FIXED_CD_EX", 1)
                     db.setVal("@AUTOPSY_CHK", 1)
 
@@ -872,12 +872,12 @@ Public Class MAX020R050
             '全ての出力に共通引数セット
             If prcId.Equals(Enum_SQLID.SQLID_SEL_MTW_CHK_DEATH_OBJECT) = False Then
                 '引数に共通引数セット
-                db.setParam("@HOST_NM", 5)
-                db.setParam("@LASTUPDUSER_CD", 5)
-                db.setParam("@LASTUPD_DT", 2)
+                db.setParam("@HOST_NM", XCM.clsDB.Enum_dbType.STRING)
+                db.setParam("@LASTUPDUSER_CD", XCM.clsDB.Enum_dbType.STRING)
+                db.setParam("@LASTUPD_DT", XCM.clsDB.Enum_dbType.DATE)
                 ' @FIXED_CD feeds the outcome filter inside every INSERT's TMP subquery, which is
                 ' why it is set once here rather than per case.
-                db.setParam("@FIXED_CD", 5)
+                db.setParam("@FIXED_CD", XCM.clsDB.Enum_dbType.STRING)
                 '共通引数へ値のセット
                 db.setVal("@HOST_NM", XCM.clsConst.CST_HOST_NM)
                 db.setVal("@LASTUPDUSER_CD", XCM.clsSysMst.getLoginId())

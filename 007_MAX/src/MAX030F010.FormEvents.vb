@@ -450,8 +450,8 @@ Partial Public Class MAX030F010
                     ' The SQL is set again before each lookup, and the parameters are set after
                     ' it.
                     setSQL(db, Nothing, Enum_SQLID.SQLID_MTI_HSP_CHK1)
-                    db.setParamDa("@PATIENT_NO", 5)
-                    db.setParamDa("@HSP_HISTORY_NO", 0)
+                    db.setParamDa("@PATIENT_NO", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParamDa("@HSP_HISTORY_NO", XCM.clsDB.Enum_dbType.INTEGER)
                     db.setValDa("@PATIENT_NO", strPatient_no)
                     db.setValDa("@HSP_HISTORY_NO", iHsp_history_no, False)
                     db.execQueryDa(dtDB2)

@@ -78,9 +78,9 @@ Partial Public Class MAX030F010
                         tbData_w.Clear()
                         ' MAIN 取得
                         setSQL(dbControle, Nothing, 27)
-                        dbControle.setParamDa("@PATIENT_NO", 5)
-                        dbControle.setParamDa("@HSP_HISTORY_NO", 0)
-                        dbControle.setParamDa("@CH_NO", 0)
+                        dbControle.setParamDa("@PATIENT_NO", XCM.clsDB.Enum_dbType.STRING)
+                        dbControle.setParamDa("@HSP_HISTORY_NO", XCM.clsDB.Enum_dbType.INTEGER)
+                        dbControle.setParamDa("@CH_NO", XCM.clsDB.Enum_dbType.INTEGER)
                         dbControle.setValDa("@PATIENT_NO", strPatientNo)
                         dbControle.setValDa("@HSP_HISTORY_NO", iHspHistoryNo, False)
                         ' CH_NO must be numeric here, or CInt throws and the whole check fails.
@@ -203,9 +203,9 @@ Partial Public Class MAX030F010
                         tbData_w.Clear()
                         ' MAIN 取得
                         setSQL(dbControle, Nothing, 27)
-                        dbControle.setParamDa("@PATIENT_NO", 5)
-                        dbControle.setParamDa("@HSP_HISTORY_NO", 0)
-                        dbControle.setParamDa("@CH_NO", 0)
+                        dbControle.setParamDa("@PATIENT_NO", XCM.clsDB.Enum_dbType.STRING)
+                        dbControle.setParamDa("@HSP_HISTORY_NO", XCM.clsDB.Enum_dbType.INTEGER)
+                        dbControle.setParamDa("@CH_NO", XCM.clsDB.Enum_dbType.INTEGER)
                         dbControle.setValDa("@PATIENT_NO", strPatientNo)
                         dbControle.setValDa("@HSP_HISTORY_NO", iHspHistoryNo, False)
                         dbControle.setValDa("@CH_NO", CInt(strChNo), False)

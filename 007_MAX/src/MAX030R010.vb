@@ -244,7 +244,7 @@ Public Class MAX030R010
                 Call setSQL(db, , Enum_SQLID.SQLID_SEL_MTW_CHK_HSP_OBJECT)
                 ' Counts only this workstation's rows, the same HOST_NM key used when the rows
                 ' were inserted.
-                db.setParamDa("@HOST_NM", 5)
+                db.setParamDa("@HOST_NM", XCM.clsDB.Enum_dbType.STRING)
                 db.setValDa("@HOST_NM", clsConst.CST_HOST_NM)
                 db.execQueryDa(dt)
                 For Each row As DataRow In dt.Rows
@@ -325,8 +325,8 @@ Public Class MAX030R010
                 ' the Exit For below, only the nearest earlier stay is compared, even when its
                 ' discharge date is empty.
                 Call setSQL(db, , Enum_SQLID.SQLID_MTI_HSP_CHK1)
-                db.setParamDa("@PATIENT_NO", 5)
-                db.setParamDa("@HSP_HISTORY_NO", 0)
+                db.setParamDa("@PATIENT_NO", XCM.clsDB.Enum_dbType.STRING)
+                db.setParamDa("@HSP_HISTORY_NO", XCM.clsDB.Enum_dbType.INTEGER)
                 db.setValDa("@PATIENT_NO", sPATIENT_NO)
                 db.setValDa("@HSP_HISTORY_NO", iHSP_HISTORY_NO, False)
                 db.execQueryDa(dt2)
@@ -405,8 +405,8 @@ Public Class MAX030R010
                 ' first row is the very next stay. An overlapping pair is flagged on the
                 ' earlier stay here, and on the later stay by CHK1.
                 Call setSQL(db, , Enum_SQLID.SQLID_MTI_HSP_CHK2)
-                db.setParamDa("@PATIENT_NO", 5)
-                db.setParamDa("@HSP_HISTORY_NO", 0)
+                db.setParamDa("@PATIENT_NO", XCM.clsDB.Enum_dbType.STRING)
+                db.setParamDa("@HSP_HISTORY_NO", XCM.clsDB.Enum_dbType.INTEGER)
                 db.setValDa("@PATIENT_NO", sPATIENT_NO)
                 db.setValDa("@HSP_HISTORY_NO", iHSP_HISTORY_NO, False)
                 db.execQueryDa(dt2)
@@ -489,9 +489,9 @@ Public Class MAX030R010
                 ' order. Rows whose START_CNL_CD maps to the @FIXED_CD value are left out, so
                 ' the rows on either side of them are compared directly.
                 Call setSQL(db, , Enum_SQLID.SQLID_MTI_HSP_CHK7_SUB2)
-                db.setParamDa("@PATIENT_NO", 5)
-                db.setParamDa("@HSP_HISTORY_NO", 0)
-                db.setParamDa("@FIXED_CD", 5)
+                db.setParamDa("@PATIENT_NO", XCM.clsDB.Enum_dbType.STRING)
+                db.setParamDa("@HSP_HISTORY_NO", XCM.clsDB.Enum_dbType.INTEGER)
+                db.setParamDa("@FIXED_CD", XCM.clsDB.Enum_dbType.STRING)
                 db.setValDa("@PATIENT_NO", sPATIENT_NO)
                 db.setValDa("@HSP_HISTORY_NO", iHSP_HISTORY_NO, False)
                 db.setValDa("@FIXED_CD", 9)
@@ -702,11 +702,11 @@ Public Class MAX030R010
                                         "	HAVING " & _
                                         "		COUNT(*) > 1 " _
                                         , True)
-                    db.setParam("@HOST_NM", 5)
-                    db.setParam("@FIXED_CD_A", 5)
-                    db.setParam("@FIXED_CD_B", 5)
-                    db.setParam("@LASTUPDUSER_CD", 5)
-                    db.setParam("@LASTUPD_DT", 2)
+                    db.setParam("@HOST_NM", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@FIXED_CD_A", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@FIXED_CD_B", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@LASTUPDUSER_CD", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@LASTUPD_DT", XCM.clsDB.Enum_dbType.DATE)
                     db.setVal("@HOST_NM", clsConst.CST_HOST_NM)
                     db.setVal("@FIXED_CD_A", 3)
                     db.setVal("@FIXED_CD_B", 9)
@@ -762,10 +762,10 @@ Public Class MAX030R010
                                         "	HAVING " & _
                                         "		COUNT(*) > 1 " _
                                         , True)
-                    db.setParam("@HOST_NM", 5)
-                    db.setParam("@HSP_CHANCE_DISEASE_FLG", 0)
-                    db.setParam("@LASTUPDUSER_CD", 5)
-                    db.setParam("@LASTUPD_DT", 2)
+                    db.setParam("@HOST_NM", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@HSP_CHANCE_DISEASE_FLG", XCM.clsDB.Enum_dbType.INTEGER)
+                    db.setParam("@LASTUPDUSER_CD", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@LASTUPD_DT", XCM.clsDB.Enum_dbType.DATE)
                     db.setVal("@HOST_NM", clsConst.CST_HOST_NM)
                     db.setVal("@HSP_CHANCE_DISEASE_FLG", -1)
                     db.setVal("@LASTUPDUSER_CD", clsSysMst.getLoginId)
@@ -817,10 +817,10 @@ Public Class MAX030R010
                                         "	HAVING " & _
                                         "		COUNT(*) > 1 " _
                                         , True)
-                    db.setParam("@HOST_NM", 5)
-                    db.setParam("@DISEASE_MED_RES_FLG1", 0)
-                    db.setParam("@LASTUPDUSER_CD", 5)
-                    db.setParam("@LASTUPD_DT", 2)
+                    db.setParam("@HOST_NM", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@DISEASE_MED_RES_FLG1", XCM.clsDB.Enum_dbType.INTEGER)
+                    db.setParam("@LASTUPDUSER_CD", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@LASTUPD_DT", XCM.clsDB.Enum_dbType.DATE)
                     db.setVal("@HOST_NM", clsConst.CST_HOST_NM)
                     db.setVal("@DISEASE_MED_RES_FLG1", -1)
                     db.setVal("@LASTUPDUSER_CD", clsSysMst.getLoginId)
@@ -872,10 +872,10 @@ Public Class MAX030R010
                                         "	HAVING " & _
                                         "		COUNT(*) > 1 " _
                                         , True)
-                    db.setParam("@HOST_NM", 5)
-                    db.setParam("@DISEASE_MED_RES_FLG2", 0)
-                    db.setParam("@LASTUPDUSER_CD", 5)
-                    db.setParam("@LASTUPD_DT", 2)
+                    db.setParam("@HOST_NM", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@DISEASE_MED_RES_FLG2", XCM.clsDB.Enum_dbType.INTEGER)
+                    db.setParam("@LASTUPDUSER_CD", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@LASTUPD_DT", XCM.clsDB.Enum_dbType.DATE)
                     db.setVal("@HOST_NM", clsConst.CST_HOST_NM)
                     db.setVal("@DISEASE_MED_RES_FLG2", -1)
                     db.setVal("@LASTUPDUSER_CD", clsSysMst.getLoginId)
@@ -952,10 +952,10 @@ Public Class MAX030R010
                                            "				AND " & _
                                            "				MTI_HSP.OUT_HSP_DT <> MTI_DEATH.DEATH_DT " & _
                                            "	{0}", True)
-                    db.setParam("@HOST_NM", 5)
-                    db.setParam("@FIXED_CD", 5)
-                    db.setParam("@LASTUPDUSER_CD", 5)
-                    db.setParam("@LASTUPD_DT", 2)
+                    db.setParam("@HOST_NM", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@FIXED_CD", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@LASTUPDUSER_CD", XCM.clsDB.Enum_dbType.STRING)
+                    db.setParam("@LASTUPD_DT", XCM.clsDB.Enum_dbType.DATE)
                     db.setVal("@HOST_NM", clsConst.CST_HOST_NM)
                     db.setVal("@FIXED_CD", 3)
                     db.setVal("@LASTUPDUSER_CD", clsSysMst.getLoginId)
@@ -1081,19 +1081,19 @@ Public Class MAX030R010
             ' RECORD_MNGSTATUS_CD and REG_PERSON_CD.
             Call setSQL(db, , Enum_SQLID.SQLID_INS_MTW_CHK_HSP_OBJECT)
 
-            db.setParam("@HOST_NM", 5)
-            db.setParam("@PATIENT_NO", 5)
-            db.setParam("@HSP_HISTORY_NO", 0)
-            db.setParam("@BYOREKI_NO", 5)
-            db.setParam("@PATIENT_NM", 5)
-            db.setParam("@DEPT_CD", 5)
-            db.setParam("@DOCTOR_CD", 5)
-            db.setParam("@OUT_HSP_DT", 2)
-            db.setParam("@CODE", 5)
-            db.setParam("@RECORD_MNGSTATUS_CD", 5)
-            db.setParam("@REG_PERSON_CD", 5)
-            db.setParam("@LASTUPDUSER_CD", 5)
-            db.setParam("@LASTUPD_DT", 2)
+            db.setParam("@HOST_NM", XCM.clsDB.Enum_dbType.STRING)
+            db.setParam("@PATIENT_NO", XCM.clsDB.Enum_dbType.STRING)
+            db.setParam("@HSP_HISTORY_NO", XCM.clsDB.Enum_dbType.INTEGER)
+            db.setParam("@BYOREKI_NO", XCM.clsDB.Enum_dbType.STRING)
+            db.setParam("@PATIENT_NM", XCM.clsDB.Enum_dbType.STRING)
+            db.setParam("@DEPT_CD", XCM.clsDB.Enum_dbType.STRING)
+            db.setParam("@DOCTOR_CD", XCM.clsDB.Enum_dbType.STRING)
+            db.setParam("@OUT_HSP_DT", XCM.clsDB.Enum_dbType.DATE)
+            db.setParam("@CODE", XCM.clsDB.Enum_dbType.STRING)
+            db.setParam("@RECORD_MNGSTATUS_CD", XCM.clsDB.Enum_dbType.STRING)
+            db.setParam("@REG_PERSON_CD", XCM.clsDB.Enum_dbType.STRING)
+            db.setParam("@LASTUPDUSER_CD", XCM.clsDB.Enum_dbType.STRING)
+            db.setParam("@LASTUPD_DT", XCM.clsDB.Enum_dbType.DATE)
             db.setVal("@HOST_NM", clsConst.CST_HOST_NM)                                     'PC名設定
             db.setVal("@PATIENT_NO", sPATIENT_NO)
             db.setVal("@HSP_HISTORY_NO", iHSP_HISTORY_NO, False)
