@@ -455,8 +455,8 @@ Public Class LMS040F010
                     cliDB.setSQL("SELECT MNGITEM_CD,KEEPLCT_CD,KEEPLCT_NM,KEEPLCT_RNM,DSPORDER,FIXED_CD1,FIXED_CD2 FROM LTM_MNGITEMKEEPLCT WITH(UPDLOCK,ROWLOCK,NOWAIT) " & _
                     " WHERE MNGITEM_CD=@MNGITEM_CD AND KEEPLCT_CD=@KEEPLCT_CD")
 
-                    cliDB.setParam("@MNGITEM_CD", 5)
-                    cliDB.setParam("@KEEPLCT_CD", 5)
+                    cliDB.setParam("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
+                    cliDB.setParam("@KEEPLCT_CD", clsDB.Enum_dbType.STRING)
 
                     cliDB.setVal("@MNGITEM_CD", Me.cmb002LMS040F010.Text)
                     cliDB.setVal("@KEEPLCT_CD", Me.txt005LMS040F010.Text)
@@ -482,15 +482,15 @@ Public Class LMS040F010
 
                     ' Parameters are declared for whichever statement was chosen above. UPDATE
                     ' uses all nine, with the two key codes only in its WHERE clause.
-                    cliDB.setParam("@MNGITEM_CD", 5)
-                    cliDB.setParam("@KEEPLCT_CD", 5)
-                    cliDB.setParam("@KEEPLCT_NM", 5)
-                    cliDB.setParam("@KEEPLCT_RNM", 5)
-                    cliDB.setParam("@DSPORDER", 3)
-                    cliDB.setParam("@FIXED_CD1", 5)
-                    cliDB.setParam("@FIXED_CD2", 5)
-                    cliDB.setParam("@LASTUPDUSER_CD", 5)
-                    cliDB.setParam("@LASTUPD_DT", 2)
+                    cliDB.setParam("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
+                    cliDB.setParam("@KEEPLCT_CD", clsDB.Enum_dbType.STRING)
+                    cliDB.setParam("@KEEPLCT_NM", clsDB.Enum_dbType.STRING)
+                    cliDB.setParam("@KEEPLCT_RNM", clsDB.Enum_dbType.STRING)
+                    cliDB.setParam("@DSPORDER", clsDB.Enum_dbType.NUMBER)
+                    cliDB.setParam("@FIXED_CD1", clsDB.Enum_dbType.STRING)
+                    cliDB.setParam("@FIXED_CD2", clsDB.Enum_dbType.STRING)
+                    cliDB.setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.STRING)
+                    cliDB.setParam("@LASTUPD_DT", clsDB.Enum_dbType.DATE)
 
                     ''Insert、Update共通項目
                     cliDB.setVal("@MNGITEM_CD", Me.cmb002LMS040F010.Text)
@@ -599,8 +599,8 @@ Public Class LMS040F010
                     ' DELETE　実行
                     cliDB.setSQL("DELETE FROM LTM_MNGITEMKEEPLCT WHERE MNGITEM_CD=@MNGITEM_CD AND KEEPLCT_CD=@KEEPLCT_CD")
 
-                    cliDB.setParam("@MNGITEM_CD", 5)
-                    cliDB.setParam("@KEEPLCT_CD", 5)
+                    cliDB.setParam("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
+                    cliDB.setParam("@KEEPLCT_CD", clsDB.Enum_dbType.STRING)
 
                     cliDB.setVal("@MNGITEM_CD", cmb002LMS040F010.Text)
                     cliDB.setVal("@KEEPLCT_CD", txt005LMS040F010.Text)

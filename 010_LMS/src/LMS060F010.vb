@@ -297,7 +297,7 @@ Public Class LMS060F010
                     ' WITH(UPDLOCK,ROWLOCK,NOWAIT) locks the looked-up row until the connection's
                     ' work ends, and NOWAIT makes a conflicting lock fail at once with an error
                     ' instead of waiting. The error reaches the outer Catch and is rethrown.
-                    .setParam("@LCT_CD", 5)
+                    .setParam("@LCT_CD", XCM.clsDB.Enum_dbType.STRING)
                     '---パラメータ設定---
                     .setVal("@LCT_CD", Me.txt002LMS060F010.Text)
                     Select Case .execQuery(GetType(datLMS060F010_Rec), aryList, True)
@@ -322,12 +322,12 @@ Public Class LMS060F010
                     End Select
                     ' The chosen INSERT or UPDATE uses all six parameters, and @LCT_CD is bound
                     ' again to the same code used for the lookup.
-                    .setParam("@LCT_CD", 5)
-                    .setParam("@LCT_NM", 5)
-                    .setParam("@LCT_RNM", 5)
-                    .setParam("@DSPORDER", 3)
-                    .setParam("@LASTUPDUSER_CD", 5)
-                    .setParam("@LASTUPD_DT", 2)
+                    .setParam("@LCT_CD", XCM.clsDB.Enum_dbType.STRING)
+                    .setParam("@LCT_NM", XCM.clsDB.Enum_dbType.STRING)
+                    .setParam("@LCT_RNM", XCM.clsDB.Enum_dbType.STRING)
+                    .setParam("@DSPORDER", XCM.clsDB.Enum_dbType.NUMBER)
+                    .setParam("@LASTUPDUSER_CD", XCM.clsDB.Enum_dbType.STRING)
+                    .setParam("@LASTUPD_DT", XCM.clsDB.Enum_dbType.DATE)
                     '---パラメータ設定---
                     .setVal("@LCT_CD", Me.txt002LMS060F010.Text)
                     .setVal("@LCT_NM", Me.txt004LMS060F010.Text)
@@ -440,14 +440,14 @@ Public Class LMS060F010
                     .ctlTran(0, False)
                     '----DELETE分----
                     .setSQL("DELETE FROM LTM_MNGITEMLCT WHERE LCT_CD=@LCT_CD", False)
-                    .setParam("@LCT_CD", 5)
+                    .setParam("@LCT_CD", XCM.clsDB.Enum_dbType.STRING)
                     .setVal("@LCT_CD", Me.txt002LMS060F010.Text)
                     '-----DELETE分実行 -----
                     db_ret = .execNonQuery(False)
 
                     '----DELETE分----
                     .setSQL("DELETE FROM LTM_LENDAIM_LCT WHERE LCT_CD=@LCT_CD", False)
-                    .setParam("@LCT_CD", 5)
+                    .setParam("@LCT_CD", XCM.clsDB.Enum_dbType.STRING)
                     .setVal("@LCT_CD", Me.txt002LMS060F010.Text)
                     '-----DELETE分実行 -----
                     db_ret = .execNonQuery(False)

@@ -580,9 +580,9 @@ Public Class LMS070F010
                     '同一キーデータ存在チェック
                     '貸出コンボマスタ
                     db.setSQL("SELECT MNGITEM_CD,DIV_CD,CMB_CD,CMBCNT_NM,CMBCNT_RNM,DSPORDER FROM LTM_LENDCMB WITH(UPDLOCK,ROWLOCK,NOWAIT)  WHERE MNGITEM_CD=@MNGITEM_CD AND DIV_CD=@DIV_CD AND CMB_CD=@CMB_CD", False)
-                    db.setParam("@MNGITEM_CD", 5)
-                    db.setParam("@DIV_CD", 5)
-                    db.setParam("@CMB_CD", 5)
+                    db.setParam("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
+                    db.setParam("@DIV_CD", clsDB.Enum_dbType.STRING)
+                    db.setParam("@CMB_CD", clsDB.Enum_dbType.STRING)
                     If rdo002LMS070F010.Checked Then
                         db.setVal("@MNGITEM_CD", cmb003LMS070F010.Text)
                     Else
@@ -604,14 +604,14 @@ Public Class LMS070F010
                         Case Else
                             Exit Sub
                     End Select
-                    db.setParam("@MNGITEM_CD", 5)
-                    db.setParam("@DIV_CD", 5)
-                    db.setParam("@CMB_CD", 5)
-                    db.setParam("@CMBCNT_NM", 5)
-                    db.setParam("@CMBCNT_RNM", 5)
-                    db.setParam("@DSPORDER", 3)
-                    db.setParam("@LASTUPDUSER_CD", 5)
-                    db.setParam("@LASTUPD_DT", 2)
+                    db.setParam("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
+                    db.setParam("@DIV_CD", clsDB.Enum_dbType.STRING)
+                    db.setParam("@CMB_CD", clsDB.Enum_dbType.STRING)
+                    db.setParam("@CMBCNT_NM", clsDB.Enum_dbType.STRING)
+                    db.setParam("@CMBCNT_RNM", clsDB.Enum_dbType.STRING)
+                    db.setParam("@DSPORDER", clsDB.Enum_dbType.NUMBER)
+                    db.setParam("@LASTUPDUSER_CD", clsDB.Enum_dbType.STRING)
+                    db.setParam("@LASTUPD_DT", clsDB.Enum_dbType.DATE)
                     If rdo002LMS070F010.Checked Then
                         db.setVal("@MNGITEM_CD", cmb003LMS070F010.Text)
                     Else
@@ -711,9 +711,9 @@ Public Class LMS070F010
                     'End 2013/12/10 コミット・ロールバック適正化
 
                     db.setSQL("DELETE FROM LTM_LENDCMB WHERE MNGITEM_CD=@MNGITEM_CD AND DIV_CD=@DIV_CD AND CMB_CD=@CMB_CD", False)
-                    db.setParam("@MNGITEM_CD", 5)
-                    db.setParam("@DIV_CD", 5)
-                    db.setParam("@CMB_CD", 5)
+                    db.setParam("@MNGITEM_CD", clsDB.Enum_dbType.STRING)
+                    db.setParam("@DIV_CD", clsDB.Enum_dbType.STRING)
+                    db.setParam("@CMB_CD", clsDB.Enum_dbType.STRING)
                     ' The delete uses the item box text directly; in lending mode delInput_rdoSel
                     ' has put "XX" there, which matches the key written on save.
                     db.setVal("@MNGITEM_CD", cmb003LMS070F010.Text)

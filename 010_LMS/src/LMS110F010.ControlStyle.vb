@@ -490,7 +490,7 @@ Partial Public Class LMS110F010
 
                                     '物理削除
                                     .setSQL(" DELETE FROM LTM_MNGITEM_DEFINITION WHERE MNGITEM_CD=@MNGITEM_CD", False)
-                                    .setParam("@MNGITEM_CD", 5)
+                                    .setParam("@MNGITEM_CD", XCM.clsDB.Enum_dbType.STRING)
                                     ' The key is cmb002's Text, not its SelectedValue. If no row
                                     ' carries that code, the DELETE affects zero rows and raises
                                     ' no error.
