@@ -31,8 +31,8 @@ Public Class LMS130F010
         Try
             clsMngLct = New XSP.clsLTM_MNGITEMLCT
             clsCombo = New XSP.clsComboCom
-            Using oraDB As New XCM.clsDB(XCM.clsSysMst.ctlConfigData, False)
-                cmb002LMS130F010.DataSource = clsCombo.getCombo(oraDB, XSP.clsComboCom.Enum_ComboType.ComboType_LendAim)
+            Using db As New XCM.clsDB(XCM.clsSysMst.ctlConfigData, False)
+                cmb002LMS130F010.DataSource = clsCombo.getCombo(db, XSP.clsComboCom.Enum_ComboType.ComboType_LendAim)
                 cmb002LMS130F010.setDropDownWidth()
                 cmb005LMS130F010.DataSource = clsMngLct.getAll_MngLct
                 cmb005LMS130F010.setDropDownWidth()
