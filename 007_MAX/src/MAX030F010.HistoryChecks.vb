@@ -30,7 +30,7 @@ Partial Public Class MAX030F010
         Try
             Using db As New clsDB(clsSysMst.ctlConfigData, False)
 
-                setSQL(db, Nothing, 2)
+                setSQL(db, Nothing, Enum_SQLID.SQLID_MTI_HSP_BASE)
                 db.execQueryDa(dtMain)
                 For Each r_MAIN As DataRow In dtMain.Rows
                     '読込チェック用
@@ -50,7 +50,7 @@ Partial Public Class MAX030F010
                     dtDb.Clear()
                     ' The table was cleared just above, so the rows below belong only to the
                     ' current record.
-                    setSQL(db, Nothing, 4)
+                    setSQL(db, Nothing, Enum_SQLID.SQLID_MTI_HSP_CHK2)
                     db.setParamDa("@PATIENT_NO", clsDB.Enum_dbType.STRING)
                     db.setParamDa("@HSP_HISTORY_NO", clsDB.Enum_dbType.INTEGER)
                     db.setValDa("@PATIENT_NO", PATIENT_NO)
@@ -119,7 +119,7 @@ Partial Public Class MAX030F010
         Try
             Using db As New clsDB(clsSysMst.ctlConfigData, False)
 
-                setSQL(db, Nothing, 9)
+                setSQL(db, Nothing, Enum_SQLID.SQLID_MTI_HSP_CHK7_SUB1)
                 db.execQueryDa(dtMain)
                 For Each r_MAIN As DataRow In dtMain.Rows
                     '読込チェック用
@@ -135,7 +135,7 @@ Partial Public Class MAX030F010
                     sst001frmBase.Refresh()
                     'データ取得
                     dtDb.Clear()
-                    setSQL(db, Nothing, 10)
+                    setSQL(db, Nothing, Enum_SQLID.SQLID_MTI_HSP_CHK7_SUB2)
                     db.setParamDa("@PATIENT_NO", clsDB.Enum_dbType.STRING)
                     db.setParamDa("@HSP_HISTORY_NO", clsDB.Enum_dbType.INTEGER)
                     db.setParamDa("@FIXED_CD", clsDB.Enum_dbType.STRING)
@@ -238,7 +238,7 @@ Partial Public Class MAX030F010
         Try
             Using db As New clsDB(clsSysMst.ctlConfigData, False)
 
-                setSQL(db, Nothing, 14)
+                setSQL(db, Nothing, Enum_SQLID.SQLID_MTI_CH_CHK1_SUB1)
                 db.execQueryDa(dtMain)
                 For Each r_MAIN As DataRow In dtMain.Rows
                     '読込チェック用
@@ -255,7 +255,7 @@ Partial Public Class MAX030F010
                     sst001frmBase.Refresh()
                     'データ取得
                     dtDb.Clear()
-                    setSQL(db, Nothing, 15)
+                    setSQL(db, Nothing, Enum_SQLID.SQLID_MTI_CH_CHK1_SUB2)
                     db.setParamDa("@PATIENT_NO", clsDB.Enum_dbType.STRING)
                     db.setParamDa("@HSP_HISTORY_NO", clsDB.Enum_dbType.INTEGER)
                     db.setParamDa("@CH_NO", clsDB.Enum_dbType.INTEGER)
@@ -347,7 +347,7 @@ Partial Public Class MAX030F010
         Try
             Using db As New clsDB(clsSysMst.ctlConfigData, False)
 
-                setSQL(db, Nothing, 16)
+                setSQL(db, Nothing, Enum_SQLID.SQLID_MTI_CH_CHK2_SUB1)
                 db.execQueryDa(dtMain)
                 For Each r_MAIN As DataRow In dtMain.Rows
                     '読込チェック用
@@ -364,7 +364,7 @@ Partial Public Class MAX030F010
                     sst001frmBase.Refresh()
                     'データ取得
                     dtDb.Clear()
-                    setSQL(db, Nothing, 17)
+                    setSQL(db, Nothing, Enum_SQLID.SQLID_MTI_CH_CHK2_SUB2)
                     db.setParamDa("@PATIENT_NO", clsDB.Enum_dbType.STRING)
                     db.setParamDa("@HSP_HISTORY_NO", clsDB.Enum_dbType.INTEGER)
                     db.setParamDa("@CH_NO", clsDB.Enum_dbType.INTEGER)
@@ -457,7 +457,7 @@ Partial Public Class MAX030F010
 
         Try
             Using db As New clsDB(clsSysMst.ctlConfigData, False)
-                setSQL(db, Nothing, 35)
+                setSQL(db, Nothing, Enum_SQLID.SQLID_GET_BASE)
                 db.execQueryDa(dtMain)
                 For Each r_MAIN As DataRow In dtMain.Rows
                     '読込チェック用
@@ -475,7 +475,7 @@ Partial Public Class MAX030F010
                     If Not String.IsNullOrEmpty(CH_NO) Then
                         'データ取得
                         dtDb.Clear()
-                        setSQL(db, Nothing, 23)
+                        setSQL(db, Nothing, Enum_SQLID.SQLID_MTI_OPE_CHK3_CHK4)
                         db.setParamDa("@PATIENT_NO", clsDB.Enum_dbType.STRING)
                         db.setParamDa("@HSP_HISTORY_NO", clsDB.Enum_dbType.INTEGER)
                         db.setParamDa("@CH_NO", clsDB.Enum_dbType.INTEGER)
@@ -571,7 +571,7 @@ Partial Public Class MAX030F010
             Using db As New clsDB(clsSysMst.ctlConfigData, False)
                 ' Uses the same SQL numbers, 35 and then 23, as the pre-operative check, so both
                 ' checks walk the same records.
-                setSQL(db, Nothing, 35)
+                setSQL(db, Nothing, Enum_SQLID.SQLID_GET_BASE)
                 db.execQueryDa(dtMain)
                 For Each r_MAIN As DataRow In dtMain.Rows
                     '読込チェック用
@@ -589,7 +589,7 @@ Partial Public Class MAX030F010
                     If Not String.IsNullOrEmpty(CH_NO) Then
                         'データ取得
                         dtDb.Clear()
-                        setSQL(db, Nothing, 23)
+                        setSQL(db, Nothing, Enum_SQLID.SQLID_MTI_OPE_CHK3_CHK4)
                         db.setParamDa("@PATIENT_NO", clsDB.Enum_dbType.STRING)
                         db.setParamDa("@HSP_HISTORY_NO", clsDB.Enum_dbType.INTEGER)
                         db.setParamDa("@CH_NO", clsDB.Enum_dbType.INTEGER)

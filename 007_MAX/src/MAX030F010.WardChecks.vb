@@ -41,7 +41,7 @@ Partial Public Class MAX030F010
             Using dbControle As New XCM.clsDB(XCM.clsSysMst.ctlConfigData, False)
 
                 ' HSP_HISTORY 1行(レコード)取得
-                setSQL(dbControle, Nothing, 35)
+                setSQL(dbControle, Nothing, Enum_SQLID.SQLID_GET_BASE)
                 dbControle.execQueryDa(tbData1)
 
                 '==================================================================
@@ -77,7 +77,7 @@ Partial Public Class MAX030F010
                         ' previous stay must be cleared before the next query fills it.
                         tbData_w.Clear()
                         ' MAIN 取得
-                        setSQL(dbControle, Nothing, 27)
+                        setSQL(dbControle, Nothing, Enum_SQLID.SQLID_MTI_WARD_CHK3_CHK5)
                         dbControle.setParamDa("@PATIENT_NO", XCM.clsDB.Enum_dbType.STRING)
                         dbControle.setParamDa("@HSP_HISTORY_NO", XCM.clsDB.Enum_dbType.INTEGER)
                         dbControle.setParamDa("@CH_NO", XCM.clsDB.Enum_dbType.INTEGER)
@@ -164,7 +164,7 @@ Partial Public Class MAX030F010
             Using dbControle As New XCM.clsDB(XCM.clsSysMst.ctlConfigData, False)
 
                 ' HSP_HISTORY 1行(レコード)取得
-                setSQL(dbControle, Nothing, 35)
+                setSQL(dbControle, Nothing, Enum_SQLID.SQLID_GET_BASE)
                 dbControle.execQueryDa(tbData1)
 
                 '==================================================================
@@ -202,7 +202,7 @@ Partial Public Class MAX030F010
 
                         tbData_w.Clear()
                         ' MAIN 取得
-                        setSQL(dbControle, Nothing, 27)
+                        setSQL(dbControle, Nothing, Enum_SQLID.SQLID_MTI_WARD_CHK3_CHK5)
                         dbControle.setParamDa("@PATIENT_NO", XCM.clsDB.Enum_dbType.STRING)
                         dbControle.setParamDa("@HSP_HISTORY_NO", XCM.clsDB.Enum_dbType.INTEGER)
                         dbControle.setParamDa("@CH_NO", XCM.clsDB.Enum_dbType.INTEGER)
