@@ -71,7 +71,7 @@ Public Class LMS000F020
                         Return False
                     ' Only the first matching row counts, and the flag is ON only when its text
                     ' equals "-1".
-                    Case dts(0).Item("MNGITEM_COM_FLG").ToString = CStr(-1) '共通フラグがＯＮの場合
+                    Case dts(0).Item("MNGITEM_COM_FLG").ToString = "-1" '共通フラグがＯＮの場合
                         Return True
                     Case Else
                         Return False

@@ -452,7 +452,7 @@ Partial Public Class LMS020F010
             ' A null or empty result always passes. The error is raised only when fixed code "1"
             ' is selected and the lookup returns at least one row.
             If Not dtChk Is Nothing AndAlso dtChk.Rows.Count > 0 Then
-                If cmb099LMS020F010.Text = CStr(1) Then
+                If cmb099LMS020F010.Text = "1" Then
                     addErrList("E0034", cmb099LMS020F010.Name, lbl098LMS020F010.Text, New String() {"この固定コードは複数", Nothing})
                 End If
 

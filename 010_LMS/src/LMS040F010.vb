@@ -398,7 +398,7 @@ Public Class LMS040F010
             ' Any row returned for this item and location code, combined with the value 1, is
             ' reported as a duplicate fixed code 1.
             If dt IsNot Nothing AndAlso dt.Rows.Count > 0 Then
-                If cmb014LMS040F010.Text = CStr(1) Then
+                If cmb014LMS040F010.Text = "1" Then
                     addErrList("E0034", cmb014LMS040F010.Name, lbl013LMS040F010.Text, New String() {"この固定コードは複数", Nothing})
                 End If
             End If
@@ -408,7 +408,7 @@ Public Class LMS040F010
             ' The selected value is part of this lookup. A row returned while the value is 1 or 2
             ' is reported as a duplicate.
             If dt IsNot Nothing AndAlso dt.Rows.Count > 0 Then
-                If cmb020LMS040F010.Text = CStr(1) OrElse cmb020LMS040F010.Text = CStr(2) Then
+                If cmb020LMS040F010.Text = "1" OrElse cmb020LMS040F010.Text = "2" Then
                     addErrList("E0034", cmb020LMS040F010.Name, lbl019LMS040F010.Text, New String() {"この固定コードは複数", Nothing})
                 End If
             End If

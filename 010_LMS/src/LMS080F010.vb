@@ -435,7 +435,7 @@ Public Class LMS080F010
             Select Case cmb019LMS080F010.Text
                 Case "1"
                     '固定コードに1が選択され、すでに入力された区分コードで他に固定値１を1にしているものがないかチェック
-                    If cmb014LMS080F010.Text = CStr(1) Then
+                    If cmb014LMS080F010.Text = "1" Then
 
                         cliLTM_DIV1 = New clsLTM_DIV1
                         Try
@@ -459,7 +459,7 @@ Public Class LMS080F010
 
                 Case "2"
 
-                    If cmb014LMS080F010.Text = CStr(1) Then
+                    If cmb014LMS080F010.Text = "1" Then
                         cliLTM_DIV2 = New clsLTM_DIV2
                         Try
 
