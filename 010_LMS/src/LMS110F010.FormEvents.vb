@@ -79,28 +79,28 @@ Partial Public Class LMS110F010
                 cmb103LMS110F010.setDropDownWidth()
                 ' Values are bound as strings, so the default must be the string "0". Setting it
                 ' before DataSource has no effect.
-                cmb103LMS110F010.SelectedValue = CStr(0)
+                cmb103LMS110F010.SelectedValue = "0"
 
                 cmb107LMS110F010.DisplayMember = "CHK_CD"
                 cmb107LMS110F010.DisplayMemberEx = "CHK_NM"
                 cmb107LMS110F010.ValueMember = "CHK_CD"
                 cmb107LMS110F010.DataSource = getOnYseNo(False)
                 cmb107LMS110F010.setDropDownWidth()
-                cmb107LMS110F010.SelectedValue = CStr(0)
+                cmb107LMS110F010.SelectedValue = "0"
 
                 cmb111LMS110F010.DisplayMember = "CHK_CD"
                 cmb111LMS110F010.DisplayMemberEx = "CHK_NM"
                 cmb111LMS110F010.ValueMember = "CHK_CD"
                 cmb111LMS110F010.DataSource = getOnYseNo(False)
                 cmb111LMS110F010.setDropDownWidth()
-                cmb111LMS110F010.SelectedValue = CStr(0)
+                cmb111LMS110F010.SelectedValue = "0"
 
                 cmb115LMS110F010.DisplayMember = "CHK_CD"
                 cmb115LMS110F010.DisplayMemberEx = "CHK_NM"
                 cmb115LMS110F010.ValueMember = "CHK_CD"
                 cmb115LMS110F010.DataSource = getOnYseNo(False)
                 cmb115LMS110F010.setDropDownWidth()
-                cmb115LMS110F010.SelectedValue = CStr(0)
+                cmb115LMS110F010.SelectedValue = "0"
 
                 cmb122LMS110F010.DisplayMember = "DATE_CD"
                 cmb122LMS110F010.DisplayMemberEx = "DATE_NM"
@@ -466,7 +466,7 @@ Partial Public Class LMS110F010
             ' while the table's row order matches the order of the combo items. The label is shown
             ' as required when FIXED_CD1 is "2", or when FIXED_CD2 is anything other than "1".
             ' Otherwise it goes back to black.
-            If dtWork.Rows(cmb134LMS110F010.SelectedIndex).Item("FIXED_CD1").ToString = CStr(2) OrElse dtWork.Rows(cmb134LMS110F010.SelectedIndex).Item("FIXED_CD2").ToString <> CStr(1) Then
+            If dtWork.Rows(cmb134LMS110F010.SelectedIndex).Item("FIXED_CD1").ToString = "2" OrElse dtWork.Rows(cmb134LMS110F010.SelectedIndex).Item("FIXED_CD2").ToString <> "1" Then
                 lbl119LMS110F010.ForeColor = XCM.clsConst.CST_REQUIRED_COLOR
             Else
                 lbl119LMS110F010.ForeColor = Color.Black
@@ -475,7 +475,7 @@ Partial Public Class LMS110F010
             ' A FIXED_CD3 of "3" forces the rdo121 option on and blanks the date combo. This
             ' happens on every status change, and nothing here restores the earlier choice
             ' afterwards.
-            If dtWork.Rows(cmb134LMS110F010.SelectedIndex).Item("FIXED_CD3").ToString = CStr(3) Then
+            If dtWork.Rows(cmb134LMS110F010.SelectedIndex).Item("FIXED_CD3").ToString = "3" Then
                 rdo121LMS110F010.Checked = True
                 cmb122LMS110F010.Text = Nothing
             End If

@@ -33,15 +33,15 @@ Partial Public Class LMS110F010
             ' matched against "0", "1" and "2", and any other value falls through to Return
             ' Nothing.
             Select Case Me.getDispItem_Div2Flg()
-                Case CStr(0)
+                Case "0"
                     ' DIV2TEXT_FLG picks the control: 0 is the combo cmb036, 1 the text box
                     ' txt038, and 2 the date control dte039.
                     Select Case dr("DIV2TEXT_FLG").ToString
-                        Case CStr(0)
+                        Case "0"
                             Return cmb036LMS110F010.Text
-                        Case CStr(1)
+                        Case "1"
                             Return txt038LMS110F010.Text
-                        Case CStr(2)
+                        Case "2"
                             If rdo142LMS110F010.Checked Then
                                 ' With Option Strict Off the Integer 0 becomes the string "0".
                                 ' While rdo142 is checked this returns "0" and never reads the
@@ -54,14 +54,14 @@ Partial Public Class LMS110F010
                                 Return dte039LMS110F010.DateValue.ToString("yyyy/MM/dd")
                             End If
                     End Select
-                Case CStr(1)
+                Case "1"
                     ' In this branch, flags 0 and 2 both read cmb041. Flag 1 returns "0".
                     Select Case dr("DIV2TEXT_FLG").ToString
-                        Case CStr(0)
+                        Case "0"
                             Return cmb041LMS110F010.Text
-                        Case CStr(1)
+                        Case "1"
                             Return 0
-                        Case CStr(2)
+                        Case "2"
                             Return cmb041LMS110F010.Text
                     End Select
                 Case Else
@@ -113,9 +113,9 @@ Partial Public Class LMS110F010
             End If
 
             Select Case Me.getDispItem_ByorekiFlg()
-                Case CStr(0)
+                Case "0"
                     Return txt047LMS110F010.Text
-                Case CStr(1)
+                Case "1"
                     ' While rdo048 is checked this returns "0" in place of the typed number.
                     Return 0
                 Case Else
@@ -163,7 +163,7 @@ Partial Public Class LMS110F010
             End If
 
             Select Case Me.getDispItem_Date1Flg()
-                Case CStr(0)
+                Case "0"
                     ' rdo054 takes precedence over the date. While it is checked the result is "0"
                     ' whatever dte053 holds.
                     If rdo054LMS110F010.Checked Then
@@ -173,7 +173,7 @@ Partial Public Class LMS110F010
                         ' getDispItem_Div2.
                         Return dte053LMS110F010.Text
                     End If
-                Case CStr(1)
+                Case "1"
                     ' When rdo055 is checked the value comes from cmb056 instead of the date
                     ' control.
                     Return cmb056LMS110F010.Text
@@ -222,7 +222,7 @@ Partial Public Class LMS110F010
             End If
 
             Select Case Me.getDispItem_Date2Flg()
-                Case CStr(0)
+                Case "0"
                     ' rdo063 takes precedence over the date. While it is checked the result is "0"
                     ' whatever dte062 holds.
                     If rdo063LMS110F010.Checked Then
@@ -230,7 +230,7 @@ Partial Public Class LMS110F010
                     Else
                         Return dte062LMS110F010.Text
                     End If
-                Case CStr(1)
+                Case "1"
                     ' When rdo064 is checked the value comes from cmb065 instead of the date
                     ' control.
                     Return cmb065LMS110F010.Text
@@ -280,9 +280,9 @@ Partial Public Class LMS110F010
             End If
 
             Select Case Me.getDispItem_Cmb1Flg()
-                Case CStr(0)
+                Case "0"
                     Return cmb071LMS110F010.Text
-                Case CStr(1)
+                Case "1"
                     Return cmb074LMS110F010.Text
                 Case Else
             End Select
@@ -330,9 +330,9 @@ Partial Public Class LMS110F010
             End If
 
             Select Case Me.getDispItem_Cmb2Flg()
-                Case CStr(0)
+                Case "0"
                     Return cmb080LMS110F010.Text
-                Case CStr(1)
+                Case "1"
                     Return cmb083LMS110F010.Text
                 Case Else
             End Select
@@ -378,7 +378,7 @@ Partial Public Class LMS110F010
             End If
 
             Select Case Me.getDispItem_Text1Flg()
-                Case CStr(0)
+                Case "0"
                     Return txt095LMS110F010.Text
                 Case Else
             End Select
@@ -423,7 +423,7 @@ Partial Public Class LMS110F010
             End If
 
             Select Case Me.getDispItem_Text2Flg()
-                Case CStr(0)
+                Case "0"
                     Return txt099LMS110F010.Text
                 Case Else
             End Select
@@ -470,10 +470,10 @@ Partial Public Class LMS110F010
             End If
 
             Select Case Me.getDispItem_Check1Flg()
-                Case CStr(0)
+                Case "0"
                     ' A selected value of "0" gives 0. Any other selected value gives -1, which is
                     ' the value CInt(True) has in VB.
-                    Return If(cmb103LMS110F010.SelectedValue = CStr(0),
+                    Return If(cmb103LMS110F010.SelectedValue = "0",
                         0,
                         -1)
                 Case Else
@@ -520,8 +520,8 @@ Partial Public Class LMS110F010
             End If
 
             Select Case Me.getDispItem_Check2Flg()
-                Case CStr(0)
-                    Return If(cmb107LMS110F010.SelectedValue = CStr(0),
+                Case "0"
+                    Return If(cmb107LMS110F010.SelectedValue = "0",
                         0,
                         -1)
                 Case Else
@@ -566,8 +566,8 @@ Partial Public Class LMS110F010
             End If
 
             Select Case Me.getDispItem_Check3Flg()
-                Case CStr(0)
-                    Return If(cmb111LMS110F010.SelectedValue = CStr(0),
+                Case "0"
+                    Return If(cmb111LMS110F010.SelectedValue = "0",
                         0,
                         -1)
                 Case Else
@@ -612,8 +612,8 @@ Partial Public Class LMS110F010
             End If
 
             Select Case Me.getDispItem_Check4Flg()
-                Case CStr(0)
-                    Return If(cmb115LMS110F010.SelectedValue = CStr(0),
+                Case "0"
+                    Return If(cmb115LMS110F010.SelectedValue = "0",
                         0,
                         -1)
                 Case Else
@@ -658,7 +658,7 @@ Partial Public Class LMS110F010
             End If
 
             Select Case Me.getDispItem_Text3Flg()
-                Case CStr(0)
+                Case "0"
                     Return txt118LMS110F010.Text
                 Case Else
             End Select
@@ -701,14 +701,14 @@ Partial Public Class LMS110F010
         Try
             ' The doctor item is read only when DOCTORDSP_FLG is exactly "0". Any other value,
             ' including DBNull, returns Nothing.
-            If Not (dr("DOCTORDSP_FLG").ToString = CStr(0)) Then
+            If Not (dr("DOCTORDSP_FLG").ToString = "0") Then
                 Return Nothing
             End If
 
             Select Case Me.getDispItem_DoctorFlg()
-                Case CStr(0)
+                Case "0"
                     Return cmb089LMS110F010.Text
-                Case CStr(1)
+                Case "1"
                     ' While rdo091 is checked this returns "0" in place of the combo text.
                     Return 0
                 Case Else
@@ -753,9 +753,9 @@ Partial Public Class LMS110F010
             ' No title check here. A value is always returned, and while grp120 is hidden the flag
             ' is 0, so it comes from cmb122.
             Select Case Me.getDispItem_FirstReceivingFlg()
-                Case CStr(0)
+                Case "0"
                     Return cmb122LMS110F010.Text
-                Case CStr(1)
+                Case "1"
                     Return cmb125LMS110F010.Text
                 Case Else
             End Select
@@ -796,7 +796,7 @@ Partial Public Class LMS110F010
 
         Try
             Select Case Me.getDispItem_RecipientFlg()
-                Case CStr(0)
+                Case "0"
                     Return cmb130LMS110F010.Text
                 Case Else
             End Select

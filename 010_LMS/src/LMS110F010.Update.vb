@@ -230,7 +230,7 @@ Partial Public Class LMS110F010
                                 If chk014LMS110F010.Checked Then
                                     ' Checked maps to -1 and unchecked to 0, the same VB
                                     ' True/False values that ChkData compares against with
-                                    ' CStr(-1).
+                                    ' "-1".
                                     .setVal("@COPYSTOP_FLG", -1, False)
                                 Else
                                     .setVal("@COPYSTOP_FLG", 0, False)
@@ -355,16 +355,16 @@ Partial Public Class LMS110F010
                         ' it, so an untitled field may stay empty.
                         If Not String.IsNullOrEmpty(.Item("DIV1TITLE").ToString) Then
                             If String.IsNullOrEmpty(getDispItem_Div1) Then
-                                If getDispItem_Div1Flg() = CStr(0) Then
+                                If getDispItem_Div1Flg() = "0" Then
                                     sCheck = .Item("DIV1TEXT_FLG").ToString
                                     ' DIV1TEXT_FLG chooses which direct-input control gets the
                                     ' error: 0 the combo, 1 the text box, 2 the date. Any other
                                     ' value adds no error, so an empty Div1 passes.
-                                    If sCheck = CStr(0) Then
+                                    If sCheck = "0" Then
                                         addErrList("E0001", cmb025LMS110F010.Name, lbl022LMS110F010.Text, Nothing)
-                                    ElseIf sCheck = CStr(1) Then
+                                    ElseIf sCheck = "1" Then
                                         addErrList("E0001", txt027LMS110F010.Name, lbl022LMS110F010.Text, Nothing)
-                                    ElseIf sCheck = CStr(2) Then
+                                    ElseIf sCheck = "2" Then
                                         addErrList("E0001", dte028LMS110F010.Name, lbl022LMS110F010.Text, Nothing)
 
                                     End If
@@ -379,13 +379,13 @@ Partial Public Class LMS110F010
                         End If
                         If Not String.IsNullOrEmpty(.Item("DIV2TITLE").ToString) Then
                             If String.IsNullOrEmpty(getDispItem_Div2) Then
-                                If getDispItem_Div2Flg() = CStr(0) Then
+                                If getDispItem_Div2Flg() = "0" Then
                                     sCheck = .Item("DIV2TEXT_FLG").ToString
-                                    If sCheck = CStr(0) Then
+                                    If sCheck = "0" Then
                                         addErrList("E0001", cmb036LMS110F010.Name, lbl033LMS110F010.Text, Nothing)
-                                    ElseIf sCheck = CStr(1) Then
+                                    ElseIf sCheck = "1" Then
                                         addErrList("E0001", txt038LMS110F010.Name, lbl033LMS110F010.Text, Nothing)
-                                    ElseIf sCheck = CStr(2) Then
+                                    ElseIf sCheck = "2" Then
                                         addErrList("E0001", dte039LMS110F010.Name, lbl033LMS110F010.Text, Nothing)
                                     End If
                                 Else
@@ -398,18 +398,18 @@ Partial Public Class LMS110F010
                                 ' This tests the Div1 flag, not a Byoreki flag. The field is
                                 ' demanded only when BYOREKINONEED_FLG is -1 and Div1 uses direct
                                 ' input; with a nonzero Div1 flag, no error is raised at all.
-                                If getDispItem_Div1Flg() = CStr(0) Then
+                                If getDispItem_Div1Flg() = "0" Then
                                     '区分使用の場合、病歴は必須としない
-                                    If .Item("BYOREKINONEED_FLG").ToString = CStr(-1) Then addErrList("E0001", txt047LMS110F010.Name, lbl044LMS110F010.Text, Nothing)
+                                    If .Item("BYOREKINONEED_FLG").ToString = "-1" Then addErrList("E0001", txt047LMS110F010.Name, lbl044LMS110F010.Text, Nothing)
                                 End If
                             End If
                         End If
                         If Not String.IsNullOrEmpty(.Item("DATE1TITLE").ToString) Then
                             If String.IsNullOrEmpty(getDispItem_Date1) Then
-                                If getDispItem_Date1Flg() = CStr(0) Then
+                                If getDispItem_Date1Flg() = "0" Then
                                     ' The direct date is required only when DATE1NEED_FLG is -1.
                                     ' The link combo is required whenever the flag is not "0".
-                                    If .Item("DATE1NEED_FLG").ToString = CStr(-1) Then addErrList("E0001", dte053LMS110F010.Name, lbl050LMS110F010.Text, Nothing)
+                                    If .Item("DATE1NEED_FLG").ToString = "-1" Then addErrList("E0001", dte053LMS110F010.Name, lbl050LMS110F010.Text, Nothing)
                                 Else
                                     addErrList("E0001", cmb056LMS110F010.Name, CST_DISPNM_IMP + lbl050LMS110F010.Text, Nothing)
                                 End If
@@ -417,8 +417,8 @@ Partial Public Class LMS110F010
                         End If
                         If Not String.IsNullOrEmpty(.Item("DATE2TITLE").ToString) Then
                             If String.IsNullOrEmpty(getDispItem_Date2) Then
-                                If getDispItem_Date2Flg() = CStr(0) Then
-                                    If .Item("DATE2NEED_FLG").ToString = CStr(-1) Then addErrList("E0001", dte062LMS110F010.Name, lbl059LMS110F010.Text, Nothing)
+                                If getDispItem_Date2Flg() = "0" Then
+                                    If .Item("DATE2NEED_FLG").ToString = "-1" Then addErrList("E0001", dte062LMS110F010.Name, lbl059LMS110F010.Text, Nothing)
                                 Else
                                     addErrList("E0001", cmb065LMS110F010.Name, CST_DISPNM_IMP + lbl059LMS110F010.Text, Nothing)
                                 End If
@@ -428,7 +428,7 @@ Partial Public Class LMS110F010
                             If String.IsNullOrEmpty(getDispItem_Cmb1) Then
                                 ' The direct combo value is never required here; only the link
                                 ' combo is checked, when its flag is not "0".
-                                If getDispItem_Cmb1Flg() = CStr(0) Then
+                                If getDispItem_Cmb1Flg() = "0" Then
                                 Else
                                     addErrList("E0001", cmb074LMS110F010.Name, CST_DISPNM_IMP + lbl068LMS110F010.Text, Nothing)
                                 End If
@@ -436,7 +436,7 @@ Partial Public Class LMS110F010
                         End If
                         If Not String.IsNullOrEmpty(.Item("MNGITEMCMB2TITLE").ToString) Then
                             If String.IsNullOrEmpty(getDispItem_Cmb2) Then
-                                If getDispItem_Cmb2Flg() = CStr(0) Then
+                                If getDispItem_Cmb2Flg() = "0" Then
                                 Else
                                     addErrList("E0001", cmb083LMS110F010.Name, CST_DISPNM_IMP + lbl077LMS110F010.Text, Nothing)
                                 End If
@@ -450,7 +450,7 @@ Partial Public Class LMS110F010
                             If lbl119LMS110F010.ForeColor = XCM.clsConst.CST_REQUIRED_COLOR Then
                                 addErrList("E0001", cmb122LMS110F010.Name, lbl119LMS110F010.Text, Nothing)
                             Else
-                                If getDispItem_FirstReceivingFlg() = CStr(0) Then
+                                If getDispItem_FirstReceivingFlg() = "0" Then
                                 Else
                                     addErrList("E0001", cmb125LMS110F010.Name, CST_DISPNM_IMP + lbl119LMS110F010.Text, Nothing)
                                 End If
@@ -463,7 +463,7 @@ Partial Public Class LMS110F010
                             ' DataTable. When that row's FIXED_CD3 is "3", validation itself
                             ' changes the screen: rdo121 is checked and cmb122 is cleared, and
                             ' these values are then saved.
-                            If CType(cmb134LMS110F010.DataSource, DataTable).Rows(cmb134LMS110F010.SelectedIndex).Item("FIXED_CD3").ToString() = CStr(3) Then
+                            If CType(cmb134LMS110F010.DataSource, DataTable).Rows(cmb134LMS110F010.SelectedIndex).Item("FIXED_CD3").ToString() = "3" Then
                                 rdo121LMS110F010.Checked = True
                                 cmb122LMS110F010.Text = Nothing
                             End If
