@@ -47,7 +47,7 @@ Public Class MAX020R030
             pCliSearch = Nothing
             ' After Dispose the pattern is "0", which matches no case in exeReportPre, so a later
             ' exeReport returns False.
-            pPattern = CStr(0)
+            pPattern = "0"
         End If
     End Sub
     ' このコードは、破棄可能なパターンを正しく実装できるように Visual Basic によって追加されました。

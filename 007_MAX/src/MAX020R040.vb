@@ -56,7 +56,7 @@ Public Class MAX020R040
             pTitle = Nothing
             pCondition = Nothing
             pCliSearch = Nothing
-            pPattern = CStr(0)
+            pPattern = "0"
         End If
     End Sub
     ''' <summary>リソースの開放</summary>
