@@ -233,7 +233,7 @@ Public Class clsMenuButton
             ' which ImageLayout.None draws at the top left.
             button.Padding = New Padding(60, 0, 0, 0)
             ' Only "1" shows the button; any other value, including Nothing, hides it.
-            button.Visible = CBool(IIf(visibleFlg = "1", True, False))
+            button.Visible = (visibleFlg = "1")
             button.Font = New System.Drawing.Font("ＭＳ ゴシック", 22.0!)
             If bmpidx <> XCM.clsBmp.Enum_BmpType.BMP_NONE Then
                 button.BackgroundImage = cliBmp.getBmp(bmpidx)
