@@ -373,8 +373,8 @@ Partial Public Class PRINELIN010F030
                     Else
                         .setVal("@REMARKS", nul)
                     End If
-                    ' date1 is never assigned, so a hidden date field gets the default Date value
-                    ' instead of NULL.
+                    ' date1 is never assigned; clsDB.setVal writes an unset Date as NULL, so a hidden
+                    ' date field is stored as NULL.
                     If Not cliLTI_MNGINFO Is Nothing AndAlso cliLTI_MNGINFO.DATE1TITLE <> "" Then
                         .setVal("@DATE1", dat.DATE1)
                     Else
