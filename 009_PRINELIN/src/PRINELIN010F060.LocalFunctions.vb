@@ -109,8 +109,8 @@ Partial Public Class PRINELIN010F060
 
         log(clsSysMst.logLevel.logDBG, "setSqlParam", "SQLのパラメタセット START")
 
-        ' A Date declared as Nothing holds the Date default value, not a null reference. What
-        ' setVal stores for it is decided inside setVal.
+        ' A Date declared as Nothing holds the Date default value, not a null reference.
+        ' clsDB.setVal writes that value as NULL.
         Dim dtNull As Date = Nothing
         Dim strNull As String = Nothing
 

@@ -769,10 +769,10 @@ Public Class PRINELIN010F080
                     Case Enum_SqlParamIndex.sqlUpdLendInfo, Enum_SqlParamIndex.sqlUpdLendInfo_HenkyakuTorikesi
                         '返却日
                         .setParam("@BACK_DT", 2)
-                        ' Only the return-cancel update passes NullDate True. It writes
-                        ' DateTime.MinValue with the third setVal argument True, next to the NULLs
-                        ' that UPDATE puts into the return clerk and returner columns. The normal
-                        ' update writes the date control's value instead.
+                        ' Only the return-cancel update passes NullDate True. The third setVal
+                        ' argument True writes BACK_DT as NULL, next to the NULLs that UPDATE puts
+                        ' into the return clerk and returner columns. The normal update writes the
+                        ' date control's value instead.
                         If NullDate Then
                             .setVal("@BACK_DT", System.DateTime.MinValue, True)
                         Else

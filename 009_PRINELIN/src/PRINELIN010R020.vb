@@ -1109,7 +1109,7 @@ Public NotInheritable Class PRINELIN010R020
                                         End If
                                     Case Else
                                         ' Text fields are bound with ToString, so a null
-                                        ' column is stored as an empty string, not as a null.
+                                        ' column gives an empty string, which setVal writes as NULL.
                                         .setVal(strParm(intcnt), pRow(0)(strItem(intcnt)).ToString)
                                 End Select
                         End Select

@@ -1117,8 +1117,8 @@ Public NotInheritable Class PRINELIN020R010
                                             .setVal(strParm_Mnginfo(i), "** ***")
                                         End If
 
-                                    ' Remaining columns are bound as text. DBNull becomes an empty
-                                    ' string here, not null.
+                                    ' Remaining columns are bound as text. DBNull gives an empty
+                                    ' string, which setVal writes as NULL.
                                     Case Else
                                         If daRow_Mng(0).Item(strItem_Mnginfo(i)) Is Nothing Then
                                         Else
@@ -1186,8 +1186,8 @@ Public NotInheritable Class PRINELIN020R010
                                 .setParam(strParm_Lendinfo(inn), 5)            'パラメータ設定
                                 .setVal(strParm_Lendinfo(inn), clsSysMst.getLoginId())            'ログインID
 
-                            ' As in the management block, DBNull becomes an empty string here
-                            ' rather than null.
+                            ' As in the management block, DBNull gives an empty string, which
+                            ' setVal writes as NULL.
                             Case Else
                                 .setParam(strParm_Lendinfo(inn), 5)
                                 If daRow_Lend(0).Item(strItem_Lendinfo(inn)) Is Nothing Then
