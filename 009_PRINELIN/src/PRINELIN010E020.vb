@@ -205,7 +205,7 @@ Partial Public NotInheritable Class PRINELIN010E020
         Dim strFormat As String = Nothing
 
         Dim i As Integer = 0
-        Dim intRowCount As Integer = 0
+        Dim intColIndex As Integer = 0
         Dim patientNo As String = Nothing
         Dim mngItemCd As String = Nothing
         Dim serialNo As Integer = 0
@@ -414,10 +414,10 @@ Partial Public NotInheritable Class PRINELIN010E020
                     ' several records share the key, only the first is used.
                     If drMngItem.Length > 0 Then
 
-                        ' Despite its name, intRowCount is the column index within the output row.
-                        ' It advances for every name, including the title names that write
-                        ' nothing, so each position stays aligned with strItm.
-                        intRowCount = 0
+                        ' intColIndex is the column within the output row. It advances for every
+                        ' name, including the title names that write nothing, so each position
+                        ' stays aligned with strItm.
+                        intColIndex = 0
 
                         For Each sITEMNM In strItm
                             If sITEMNM = "VOLUMEKEY_PARENT" Then
@@ -431,12 +431,12 @@ Partial Public NotInheritable Class PRINELIN010E020
                                     If cliMngItemInfo.chkMngItem_Children(patientNo, mngItemCd, _
                                                                           CType(drMngItem(0).Item("SERIAL_NO").ToString, Integer)) = True Then
 
-                                        ExcelData(i, intRowCount) = ctlEnvData.getEnv(XCM.datEnv.Enum_ENV.ENV_KAISOU_ZUI_ARI)
+                                        ExcelData(i, intColIndex) = ctlEnvData.getEnv(XCM.datEnv.Enum_ENV.ENV_KAISOU_ZUI_ARI)
                                     Else
-                                        ExcelData(i, intRowCount) = ""
+                                        ExcelData(i, intColIndex) = ""
                                     End If
                                 Else
-                                    ExcelData(i, intRowCount) = ctlEnvData.getEnv(XCM.datEnv.Enum_ENV.ENV_KAISOU_ZUI_NASI)
+                                    ExcelData(i, intColIndex) = ctlEnvData.getEnv(XCM.datEnv.Enum_ENV.ENV_KAISOU_ZUI_NASI)
                                 End If
 
                             ElseIf sITEMNM = "PATIENT_NM" Then
@@ -444,15 +444,15 @@ Partial Public NotInheritable Class PRINELIN010E020
                                 ' numbers and all other fields are still written. The name uses a
                                 ' full-width mask and the kana name a half-width one.
                                 If blnNamePut = True Then
-                                    ExcelData(i, intRowCount) = drMngItem(0)(strItm(intRowCount)).ToString()
+                                    ExcelData(i, intColIndex) = drMngItem(0)(strItm(intColIndex)).ToString()
                                 Else
-                                    ExcelData(i, intRowCount) = "＊＊　＊＊＊"
+                                    ExcelData(i, intColIndex) = "＊＊　＊＊＊"
                                 End If
                             ElseIf sITEMNM = "PATIENT_KNM" Then
                                 If blnNamePut = True Then
-                                    ExcelData(i, intRowCount) = drMngItem(0)(strItm(intRowCount)).ToString()
+                                    ExcelData(i, intColIndex) = drMngItem(0)(strItm(intColIndex)).ToString()
                                 Else
-                                    ExcelData(i, intRowCount) = "** ***"
+                                    ExcelData(i, intColIndex) = "** ***"
                                 End If
                             ElseIf sITEMNM = "BIRTH_DT" OrElse _
                                     sITEMNM = "DATE1" OrElse _
@@ -464,45 +464,45 @@ Partial Public NotInheritable Class PRINELIN010E020
                                 ' A date column is filled only when the value is non-empty and
                                 ' parses as a date; otherwise the cell stays empty. The "/" in the
                                 ' format is replaced by the current culture's date separator.
-                                If Not String.IsNullOrEmpty(drMngItem(0)(strItm(intRowCount)).ToString) AndAlso _
-                                        IsDate(drMngItem(0)(strItm(intRowCount))) = True Then
+                                If Not String.IsNullOrEmpty(drMngItem(0)(strItm(intColIndex)).ToString) AndAlso _
+                                        IsDate(drMngItem(0)(strItm(intColIndex))) = True Then
 
-                                    ExcelData(i, intRowCount) = CDate(drMngItem(0)(strItm(intRowCount))).ToString("yyyy/MM/dd")
+                                    ExcelData(i, intColIndex) = CDate(drMngItem(0)(strItm(intColIndex))).ToString("yyyy/MM/dd")
                                 End If
 
                                 'Developer Add Start 2017/02/15
                             ElseIf sITEMNM = "MNGITEM_CD" Then
                                 ' The set ignores repeated codes, so its Count is the number of
                                 ' distinct management item codes across the output rows.
-                                hsMngItemCd.Add(drMngItem(0)(strItm(intRowCount)).ToString)
+                                hsMngItemCd.Add(drMngItem(0)(strItm(intColIndex)).ToString)
 
-                                ExcelData(i, intRowCount) = drMngItem(0)(strItm(intRowCount)).ToString
+                                ExcelData(i, intColIndex) = drMngItem(0)(strItm(intColIndex)).ToString
                                 'Developer Add End 2017/02/15
 
                             ElseIf sITEMNM = "DIV1TITLE" Then
                                 ' Title fields feed the parameter sheet instead of the row, so
                                 ' their columns stay empty on the data sheet. Each matched row
                                 ' overwrites them, so the last row processed wins.
-                                strDiv1Title = drMngItem(0)(strItm(intRowCount)).ToString
+                                strDiv1Title = drMngItem(0)(strItm(intColIndex)).ToString
                             ElseIf sITEMNM = "DIV1TITLE_RNM" Then
-                                strDiv1TitleRnm = drMngItem(0)(strItm(intRowCount)).ToString
+                                strDiv1TitleRnm = drMngItem(0)(strItm(intColIndex)).ToString
                             ElseIf sITEMNM = "DIV2TITLE" Then
-                                strDiv2Title = drMngItem(0)(strItm(intRowCount)).ToString
+                                strDiv2Title = drMngItem(0)(strItm(intColIndex)).ToString
                             ElseIf sITEMNM = "DIV2TITLE_RNM" Then
-                                strDiv2TitleRnm = drMngItem(0)(strItm(intRowCount)).ToString
+                                strDiv2TitleRnm = drMngItem(0)(strItm(intColIndex)).ToString
                             ElseIf sITEMNM = "DATE1TITLE" Then
-                                strDate1Title = drMngItem(0)(strItm(intRowCount)).ToString
+                                strDate1Title = drMngItem(0)(strItm(intColIndex)).ToString
                             ElseIf sITEMNM = "DATE1TITLE_RNM" Then
-                                strDate1TitleRnm = drMngItem(0)(strItm(intRowCount)).ToString
+                                strDate1TitleRnm = drMngItem(0)(strItm(intColIndex)).ToString
                             ElseIf sITEMNM = "DATE2TITLE" Then
-                                strDate2Title = drMngItem(0)(strItm(intRowCount)).ToString
+                                strDate2Title = drMngItem(0)(strItm(intColIndex)).ToString
                             ElseIf sITEMNM = "DATE2TITLE_RNM" Then
-                                strDate2TitleRnm = drMngItem(0)(strItm(intRowCount)).ToString
+                                strDate2TitleRnm = drMngItem(0)(strItm(intColIndex)).ToString
 
                             Else
-                                ExcelData(i, intRowCount) = drMngItem(0)(strItm(intRowCount)).ToString
+                                ExcelData(i, intColIndex) = drMngItem(0)(strItm(intColIndex)).ToString
                             End If
-                            intRowCount = intRowCount + 1
+                            intColIndex = intColIndex + 1
                         Next
                     Else
                         Continue For
