@@ -47,10 +47,10 @@ Partial Public Class PRINELIN010F030
 
         log(XCM.clsSysMst.logLevel.logDBG, "chkData", "画面チェック START")
 
-        ' Set when date item 1 has a title, whether or not it is required. pValueCheckBunData,
-        ' despite its name, tracks date item 2 the same way.
-        Dim pValueCheckMainData As Boolean = False '分冊元 初期値
-        Dim pValueCheckBunData As Boolean = False '分冊先 初期値
+        ' Each is set when its date item (1 or 2) has a title, whether or not the item is
+        ' required.
+        Dim pValueCheckDate1 As Boolean = False '日付項目① 初期値
+        Dim pValueCheckDate2 As Boolean = False '日付項目② 初期値
 
         Dim cliLTM_MNGITEMMNGSTATUS_Kbn As datLTM_MNGITEMMNGSTATUS_Kbn = Nothing
 
@@ -80,7 +80,7 @@ Partial Public Class PRINELIN010F030
 
                 ' Set from the title alone, so the later date comparison includes this date even
                 ' when it is optional.
-                pValueCheckMainData = True
+                pValueCheckDate1 = True
 
             End If
             If Not cliLTI_MNGINFO Is Nothing _
@@ -96,7 +96,7 @@ Partial Public Class PRINELIN010F030
                     End If
                 End If
 
-                pValueCheckBunData = True
+                pValueCheckDate2 = True
 
             End If
 
@@ -172,28 +172,28 @@ Partial Public Class PRINELIN010F030
                 Return False
             End If
 
-            ' Always True. The comparisons below therefore reduce to testing pValueCheckMainData
-            ' and pValueCheckBunData.
+            ' Always True. The comparisons below therefore reduce to testing pValueCheckDate1
+            ' and pValueCheckDate2.
             Dim pValueEachFlg As Boolean '各flg
             pValueEachFlg = True
 
             '5.項目比較チェック
             '分冊元と分冊先の日付項目を比較する
-            If pValueEachFlg = (pValueCheckMainData = True AndAlso pValueCheckBunData = True) Then
+            If pValueEachFlg = (pValueCheckDate1 = True AndAlso pValueCheckDate2 = True) Then
                 If dte011PRINELIN010F030.DateValue.Equals(dte050PRINELIN010F030.DateValue) AndAlso dte020PRINELIN010F030.DateValue.Equals(dte059PRINELIN010F030.DateValue) Then
                     'エラーメッセージ出力
                     Call showMsg("E0002", New String() {"分冊元と分冊先で" & lbl010PRINELIN010F030.Text & "と" & lbl019PRINELIN010F030.Text & "が同一となる", Nothing})
                     Return False
                 End If
 
-            ElseIf pValueEachFlg = pValueCheckMainData Then
+            ElseIf pValueEachFlg = pValueCheckDate1 Then
                 If dte011PRINELIN010F030.DateValue.Equals(dte050PRINELIN010F030.DateValue) Then
                     'エラーメッセージ出力
                     Call showMsg("E0002", New String() {"分冊元と分冊先で" & lbl010PRINELIN010F030.Text & "が同一となる", Nothing})
                     Return False
                 End If
 
-            ElseIf pValueEachFlg = pValueCheckBunData Then
+            ElseIf pValueEachFlg = pValueCheckDate2 Then
                 If dte020PRINELIN010F030.DateValue.Equals(dte059PRINELIN010F030.DateValue) Then
                     'エラーメッセージ出力
                     Call showMsg("E0002", New String() {"分冊元と分冊先で" & lbl019PRINELIN010F030.Text & "が同一となる", Nothing})
@@ -252,8 +252,8 @@ Partial Public Class PRINELIN010F030
         Catch ex As Exception
             Throw
         Finally
-            pValueCheckMainData = Nothing
-            pValueCheckBunData = Nothing
+            pValueCheckDate1 = Nothing
+            pValueCheckDate2 = Nothing
 
             cliLTM_MNGITEMMNGSTATUS_Kbn = Nothing
 
