@@ -986,7 +986,7 @@ Public NotInheritable Class PRINELIN010R020
         clsSysMst.logEx(clsSysMst.logLevel.logDBG, "PRINELIN", Me.GetType.Name, "setParm", "貸出管理", "貸出一覧（Report）", "MDB登録パラメータセット START")
 
         Dim intcnt As Integer
-        Dim DateValue As String = Nothing
+        Dim strNull As String = Nothing
         Dim NowDateValue As DateTime
 
         Dim dtDateTemp As DateTime
@@ -1024,10 +1024,10 @@ Public NotInheritable Class PRINELIN010R020
                                     .setVal(strParm(intcnt), pMeiNo)
                                 Else
                                     ' DBNull.ToString gives "", so both null and empty values
-                                    ' are bound as DateValue. DateValue is never assigned, so
-                                    ' that value is Nothing.
+                                    ' are bound as strNull, which is never assigned, so
+                                    ' setVal writes NULL.
                                     If String.IsNullOrEmpty(pRow(0)(strItem(intcnt)).ToString) Then
-                                        .setVal(strParm(intcnt), DateValue)
+                                        .setVal(strParm(intcnt), strNull)
                                     Else
                                         ' CInt throws on non-numeric text, which also affects
                                         ' the check items MNGITEMCHK1 to 4.
@@ -1049,7 +1049,7 @@ Public NotInheritable Class PRINELIN010R020
                                     ' Type code 2 is used for every date parameter.
                                     .setParam(strParm(intcnt), 2)
                                     If String.IsNullOrEmpty(pRow(0)(strItem(intcnt)).ToString) Then      ' 最終日付が設定なし の時
-                                        .setVal(strParm(intcnt), DateValue)
+                                        .setVal(strParm(intcnt), strNull)
                                     Else
                                         ' The value is formatted as yyyy/MM/dd and parsed
                                         ' back, which drops the time of day. A value that has
@@ -1079,7 +1079,7 @@ Public NotInheritable Class PRINELIN010R020
                                             If pel = True Then
                                                 .setVal(strParm(intcnt), clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.VOLUMEKEY_PARENT))
                                             Else
-                                                .setVal(strParm(intcnt), DateValue)
+                                                .setVal(strParm(intcnt), strNull)
                                             End If
                                         Else
                                             .setVal(strParm(intcnt), clsSysMst.ctlEnvData.getEnv(datEnv.Enum_ENV.VOLUMEKEY_CHILD))
@@ -1119,7 +1119,7 @@ Public NotInheritable Class PRINELIN010R020
         Catch ex As Exception
             Throw
         Finally
-            DateValue = Nothing
+            strNull = Nothing
             NowDateValue = Nothing
         End Try
 
