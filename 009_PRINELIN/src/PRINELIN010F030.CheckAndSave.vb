@@ -714,13 +714,13 @@ Partial Public Class PRINELIN010F030
                 db.execQuery(GetType(datPRINELIN010F030_MngInfo_Lock), arMainData, True)
 
                 ' A missing source row means it was deleted elsewhere. The key is reported back
-                ' with flag 1 and the form closes, and this method still returns False so exeFunc
+                ' with PG_EXE_DELETE and the form closes, and this method still returns False so exeFunc
                 ' stops.
                 If arMainData.Count > 0 Then
                     updKbn = True
                 Else
                     '貸出ステータス　非表示にＤＢ　変更
-                    cliPRINELIN010_FLG.pExeFlg = CStr(1)
+                    cliPRINELIN010_FLG.pExeFlg = clsPRINELIN010_FLG.PG_EXE_DELETE
                     cliPRINELIN010 = New clsPRINELIN010
 
                     cliPRINELIN010.PATIENT_NO = pValuePkjid

@@ -100,10 +100,10 @@ Partial Public Class PRINELIN010F050
             Else
                 showMsg("E0003", New String() {"分冊元情報が存在しない", "分冊", Nothing})
 
-                ' Looks for the first entry already flagged with pExeFlg "1". Rows found below are
+                ' Looks for the first entry already flagged PG_EXE_DELETE. Rows found below are
                 ' appended to that entry instead of adding a second flagged one.
                 For i As Integer = 0 To retArData.Count - 1
-                    If CStr(1) = CType(retArData(i), clsPRINELIN010_FLG).pExeFlg Then
+                    If clsPRINELIN010_FLG.PG_EXE_DELETE = CType(retArData(i), clsPRINELIN010_FLG).pExeFlg Then
                         index = i
                         Exit For
                     End If
@@ -138,7 +138,7 @@ Partial Public Class PRINELIN010F050
                     Next
                 Else
                     clsPRINELIN010_FLGwork = New clsPRINELIN010_FLG
-                    clsPRINELIN010_FLGwork.pExeFlg = CStr(1)
+                    clsPRINELIN010_FLGwork.pExeFlg = clsPRINELIN010_FLG.PG_EXE_DELETE
                     For i As Integer = 0 To dgv013PRINELIN010F050.Rows.Count - 1
                         clsPRINELIN010_Work = New clsPRINELIN010
                         With CType(dgv013PRINELIN010F050.DataSource, DataTable).Rows(i)

@@ -61,11 +61,11 @@ Partial Public Class PRINELIN010F060
             'データ存在チェック
             If Not cliLTI_MNGITEMINFO.chkMngItemFind(pValuePatientNo, pValueMngInfo, pValueSerialNo) Then
                 ' The record was deleted on another terminal. The form still ends with enmFormOK
-                ' and returns pExeFlg "1" with the patient number, item code and serial number, so
+                ' and returns PG_EXE_DELETE with the patient number, item code and serial number, so
                 ' the owner can act on the vanished record. The cancel flag is set as well.
                 showMsg("E0003", {"他端末で管理物情報が削除されている", "表示", Nothing})
                 'アラートは上げるが、戻り値はない
-                objPRINELIN010Flg.pExeFlg = CStr(1)
+                objPRINELIN010Flg.pExeFlg = clsPRINELIN010_FLG.PG_EXE_DELETE
                 objPRINELIN010.PATIENT_NO = pValuePatientNo
                 objPRINELIN010.MNGITEM_CD = pValueMngInfo
                 objPRINELIN010.SERIAL_NO = pValueSerialNo

@@ -176,7 +176,7 @@ Public Class PRINELIN010F080
                                , "表示" _
                                , "診療科一覧を再度開き直して、処理を行ってください。" _
                                })
-                retBoolData.pExeFlg = CStr(1)
+                retBoolData.pExeFlg = clsPRINELIN010_FLG.PG_EXE_DELETE
 
                 retData.PATIENT_NO = pValuePkjId
                 retData.MNGITEM_CD = pValueMngItemCd
@@ -1302,10 +1302,10 @@ Public Class PRINELIN010F080
                 retArData.Add(retBoolData.Copy)                 'コピーした配列を追加
                 flag = True
             Else
-                ' A missing item is reported as in Load, with pExeFlg 1, and the form closes.
+                ' A missing item is reported as in Load, with PG_EXE_DELETE, and the form closes.
                 Call showMsg("E0003", New String() {"管理物が存在しない", "返却取消", "診療科一覧を再度開き直して、処理を行ってください。"})
 
-                retBoolData.pExeFlg = CStr(1)
+                retBoolData.pExeFlg = clsPRINELIN010_FLG.PG_EXE_DELETE
 
                 retData.PATIENT_NO = pValuePkjId
                 retData.MNGITEM_CD = pValueMngItemCd
