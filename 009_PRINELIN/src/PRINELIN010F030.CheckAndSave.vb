@@ -216,7 +216,7 @@ Partial Public Class PRINELIN010F030
             AndAlso Not cliLTM_MNGITEMMNGSTATUS_Kbn.FIXED_CD1 = CStr(2) Then
                 '表示されていた状況が貸出中で、選択された管理状況が貸出中でない場合はチェックする
                 '分冊元貸出中の場合、管理状況変更不可
-                If Not cliLTI_LENDINFO.getLend_BackDtNull(pValuePkjid, pValueMngcd, CInt(pValueSerialno)) Is Nothing Then
+                If Not cliLTI_LENDINFO.getLend_BackDtNull(pValuePatientNo, pValueMngcd, CInt(pValueSerialno)) Is Nothing Then
                     Call showMsg("E0003", New String() {"貸出中のため", "管理状況の変更は", Nothing})
                     Return False
                 End If
@@ -723,7 +723,7 @@ Partial Public Class PRINELIN010F030
                     cliPRINELIN010_FLG.pExeFlg = clsPRINELIN010_FLG.PG_EXE_DELETE
                     cliPRINELIN010 = New clsPRINELIN010
 
-                    cliPRINELIN010.PATIENT_NO = pValuePkjid
+                    cliPRINELIN010.PATIENT_NO = pValuePatientNo
                     cliPRINELIN010.MNGITEM_CD = pValueMngcd
                     cliPRINELIN010.SERIAL_NO = CInt(pValueSerialno)
 

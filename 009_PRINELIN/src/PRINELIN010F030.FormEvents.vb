@@ -41,7 +41,7 @@ Partial Public Class PRINELIN010F030
         InitializeComponent()
 
         ' InitializeComponent() 呼び出しの後で、初期化を追加します。
-        Me.pValuePkjid = pPantientNo
+        Me.pValuePatientNo = pPantientNo
         Me.pValueMngcd = pMngItem
         ' The Integer serial number is stored in a String field by implicit conversion, for
         ' example 12 becomes "12".
@@ -236,7 +236,7 @@ Partial Public Class PRINELIN010F030
             datMainMngInfo = Nothing
             datBunMngInfo = Nothing
             Shown_Status_Data = Nothing
-            pValuePkjid = Nothing
+            pValuePatientNo = Nothing
             pValueMngcd = Nothing
             pValueSerialno = Nothing
             CST_HISSU_COLOR = Nothing

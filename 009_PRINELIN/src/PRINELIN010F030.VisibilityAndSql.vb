@@ -289,7 +289,7 @@ Partial Public Class PRINELIN010F030
                 'keyにセット
                 .setParam("@PATIENT_NO", 5)
                 .setParam("@MNGITEM_CD", 5)
-                .setVal("@PATIENT_NO", pValuePkjid)
+                .setVal("@PATIENT_NO", pValuePatientNo)
                 .setVal("@MNGITEM_CD", pValueMngcd)
 
                 ' The max-serial select filters only on patient and item, so it gets no

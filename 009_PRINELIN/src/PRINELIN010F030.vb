@@ -94,12 +94,12 @@ Partial Public Class PRINELIN010F030
 
     Private Shown_Status_Data As datLTM_MNGITEMMNGSTATUS_Kbn
 
-    '考古資料情報
-    Private pValuePkjid As String                                           '地区ID
+    '管理物情報
+    Private pValuePatientNo As String                                       '患者番号
     ''' <summary>
-    ''' Read together with the district ID above and the serial number below.
+    ''' Read together with the patient number above and the serial number below.
     ''' </summary>
-    Private pValueMngcd As String                                           '遺物情報管理コード
+    Private pValueMngcd As String                                           '管理物コード
     Private pValueSerialno As String                                        '通し番号
 
     '色

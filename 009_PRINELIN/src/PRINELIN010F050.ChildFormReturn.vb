@@ -332,7 +332,7 @@ Partial Public Class PRINELIN010F050
 
                         ' The chosen patient number replaces the one received from the previous
                         ' screen before the screen is repainted.
-                        pValuePkjid = CType(de.Value, XCM.datXTI_BASICINFO_OneRec).PATIENT_NO
+                        pValuePatientNo = CType(de.Value, XCM.datXTI_BASICINFO_OneRec).PATIENT_NO
                         Me.repaint()
                         dgv013PRINELIN010F050.Focus()
                         dgv013PRINELIN010F050.Select()

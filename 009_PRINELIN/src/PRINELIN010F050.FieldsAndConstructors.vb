@@ -64,7 +64,7 @@ Partial Public Class PRINELIN010F050
         InitializeComponent()
 
         ' InitializeComponent() 呼び出しの後で初期化を追加します。
-        Me.pValuePkjid = pPantientNo
+        Me.pValuePatientNo = pPantientNo
         ' The caller-chosen mode is stored before the form is shown, so load-time code can read
         ' it. InitializeComponent runs first, so the controls already exist when this is set.
         Me.pValueMode = eMode
@@ -76,7 +76,7 @@ Partial Public Class PRINELIN010F050
         InitializeComponent()
 
         ' InitializeComponent() 呼び出しの後で初期化を追加します。
-        Me.pValuePkjid = pPantientNo
+        Me.pValuePatientNo = pPantientNo
         ' Kept in the same order as the two-argument overload, so both constructors leave the form
         ' in the same state apart from the focus code.
         Me.pValueMode = emode

@@ -48,9 +48,9 @@ Partial Public Class PRINELIN010F050
 
         ' この呼び出しはデザイナーで必要です。
         InitializeComponent()
-        ' The first constructor argument is stored as pValuePkjid. A non-empty value takes the
+        ' The first constructor argument is stored as pValuePatientNo. A non-empty value takes the
         ' update path in Load, and Shown then does not open XSP170F010.
-        pValuePkjid = pPantientNo
+        pValuePatientNo = pPantientNo
         pValueMode = eMode
         pValueMngItemCd = pMngitem
         pValueSerialNo = pSerial
@@ -66,7 +66,7 @@ Partial Public Class PRINELIN010F050
         ' この呼び出しはデザイナーで必要です。
         InitializeComponent()
         ' Empty here makes Load call setStartStatus(True) and makes Shown open XSP170F010.
-        pValuePkjid = String.Empty
+        pValuePatientNo = String.Empty
         pValueMode = Enum_PRINELIN010F050_Mode.eSansyou
 
     End Sub
@@ -118,7 +118,7 @@ Partial Public Class PRINELIN010F050
 
             '■起動状態設定
             ' --- 更新、新規 --- 排他制御保持情報設定（更新時）
-            If String.IsNullOrEmpty(pValuePkjid) Then
+            If String.IsNullOrEmpty(pValuePatientNo) Then
                 ' --- 新規
                 If setStartStatus(True) = False Then
                     'Closeメッセージ表示後閉じる
@@ -136,7 +136,7 @@ Partial Public Class PRINELIN010F050
                 End If
             Else
                 ' --- 更新 --- 排他制御保持情報設定（更新時）
-                If setStartStatus(pValuePkjid) = False Then
+                If setStartStatus(pValuePatientNo) = False Then
 
                     '通常フォームClose時、最後に前の画面に戻るためsetCancelFlgをTrueにする
                     mFrm.setCancelFlg(True)
@@ -410,9 +410,9 @@ Partial Public Class PRINELIN010F050
             '画面表示（中）フラグOFF
             pShowMode = False
 
-            ' Only when pValuePkjid is Nothing or empty, which is always the case for the
+            ' Only when pValuePatientNo is Nothing or empty, which is always the case for the
             ' parameterless constructor.
-            If String.IsNullOrEmpty(pValuePkjid) Then
+            If String.IsNullOrEmpty(pValuePatientNo) Then
                 exeShownXSP170F010()
             End If
 
@@ -545,7 +545,7 @@ Partial Public Class PRINELIN010F050
             ' Cleared only after backForm has used it, so the owner is not called again from
             ' this form.
             mFrm = Nothing
-            pValuePkjid = Nothing
+            pValuePatientNo = Nothing
             cliLNM_BASICINFO = Nothing
             cliXTM_GENDER = Nothing
             cliPRINELIN_CALENDER = Nothing

@@ -126,7 +126,7 @@ Partial Public Class PRINELIN010F050
                         End With
                         ' Collects the rows whose parent volume key equals pSerialNo for the
                         ' current patient and item code.
-                        If pPATIENTNO_Fm = pValuePkjid AndAlso pMngItemCd_Fm = pMngItemCd AndAlso pVolumeParentFm = pSerialNo Then
+                        If pPATIENTNO_Fm = pValuePatientNo AndAlso pMngItemCd_Fm = pMngItemCd AndAlso pVolumeParentFm = pSerialNo Then
                             ' Only the copy is kept in the list, because the work object is
                             ' disposed a few lines below.
                             CType(retArData(index), clsPRINELIN010_FLG).pArMngItem.Add(clsPRINELIN010_Work.Copy())
@@ -150,7 +150,7 @@ Partial Public Class PRINELIN010F050
                             clsPRINELIN010_Work.MNGITEM_CD = CStr(.Item("MNGITEM_CD"))
                             clsPRINELIN010_Work.SERIAL_NO = CInt(.Item("SERIAL_NO"))
                         End With
-                        If pPATIENTNO_Fm = pValuePkjid AndAlso pMngItemCd_Fm = pMngItemCd AndAlso pVolumeParentFm = pSerialNo Then
+                        If pPATIENTNO_Fm = pValuePatientNo AndAlso pMngItemCd_Fm = pMngItemCd AndAlso pVolumeParentFm = pSerialNo Then
                             clsPRINELIN010_FLGwork.pArMngItem.Add(clsPRINELIN010_Work.Copy())
                         End If
                         If Not clsPRINELIN010_Work Is Nothing Then
@@ -383,7 +383,7 @@ Partial Public Class PRINELIN010F050
                         .setParam("@MNGITEM_CD", 5)
                         .setParam("@SERIAL_NO", 0)
 
-                        .setVal("@PATIENTNO", pValuePkjid)
+                        .setVal("@PATIENTNO", pValuePatientNo)
                         .setVal("@MNGITEM_CD", pMngInfoCd)
                         .setVal("@SERIAL_NO", pSerialNo, False)
 
@@ -438,7 +438,7 @@ Partial Public Class PRINELIN010F050
                         ' Every query in this branch gets @PATIENTNO, including indexes not named
                         ' above.
                         .setParamDa("@PATIENTNO", 5)
-                        .setValDa("@PATIENTNO", pValuePkjid)
+                        .setValDa("@PATIENTNO", pValuePatientNo)
                 End Select
             End With
         Catch ex As Exception

@@ -330,7 +330,7 @@ Partial Public Class PRINELIN010F050
 
                 ' SERIAL_NO text is compared with an Integer, so it is converted to a number
                 ' first: "5" and "05" both match 5.
-                If pValuePkjid = data.Item("PATIENT_NO").ToString _
+                If pValuePatientNo = data.Item("PATIENT_NO").ToString _
                     AndAlso pValueMngItemCd = data.Item("MNGITEM_CD").ToString _
                     AndAlso pValueSerialNo = data.Item("SERIAL_NO").ToString Then
                     ' The first matching row wins and the loop stops. If nothing matches, the

@@ -433,7 +433,7 @@ Partial Public Class PRINELIN010F050
             dgv017PRINELIN010F050.AutoGenerateColumns = False
 
             '患者基本情報を取得
-            datPRINELIN_BASICINFO = cliLNM_BASICINFO.getPatientOneRec(pValuePkjid)
+            datPRINELIN_BASICINFO = cliLNM_BASICINFO.getPatientOneRec(pValuePatientNo)
             '分割表示ボタンの見出し設定
             If pValueMode = Enum_PRINELIN010F050_Mode.eBunsatu Then
                 ' Button 012 appears only in eBunsatu mode and is hidden in every other mode.
@@ -484,7 +484,7 @@ Partial Public Class PRINELIN010F050
             '管理物情報取得（新規作成時は親のGUID取得）
             bdata = Nothing
             ' bdata is disposed in Finally, so the item grid is bound to a copy of it.
-            bdata = getMnginfoPatient(pValuePkjid)
+            bdata = getMnginfoPatient(pValuePatientNo)
             If bdata Is Nothing OrElse bdata.Rows.Count() <= 0 Then
                 '取得データが存在しない場合
                 btn012PRINELIN010F050.Enabled = False
@@ -502,7 +502,7 @@ Partial Public Class PRINELIN010F050
             End If
             '貸し出し・返却を取得
             retDt = Nothing
-            retDt = getLendinfoPatient(pValuePkjid)
+            retDt = getLendinfoPatient(pValuePatientNo)
 
             If retDt Is Nothing OrElse retDt.Rows.Count() <= 0 Then
             Else

@@ -233,9 +233,9 @@ Partial Public Class PRINELIN010F050
     Private mFrm As XCM.frmBase
 
     ''' <summary>
-    ''' パラメータ（分冊IDセット)
+    ''' パラメータ（患者番号)
     ''' </summary>
-    Private pValuePkjid As String
+    Private pValuePatientNo As String
 
     ''' <summary>
     ''' パラメータ（フォームモード)

@@ -32,7 +32,7 @@ Partial Public Class PRINELIN010F070
     Private fPRINELIN010F080 As PRINELIN010F080   '子画面
     Private fXSP070F010 As XSP070F010
     Private daKasiDai As DataTable = Nothing
-    Private pValuePkjid As String = Nothing
+    Private pValuePatientNo As String = Nothing
     Private pValueMngcd As String = Nothing
     Private pValueSerialno As String = Nothing
     Private pValueMode As Enum_PRINELIN010F070_Shown
@@ -62,7 +62,7 @@ Partial Public Class PRINELIN010F070
         '初期化
         InitializeComponent()
 
-        Me.pValuePkjid = pPantientNo
+        Me.pValuePatientNo = pPantientNo
         Me.pValueMngcd = pMngItem
         Me.pValueSerialno = CStr(pSerialNo)
         Me.datPRINELIN_BASICINFO = pPRINELIN_BASIC
@@ -100,7 +100,7 @@ Partial Public Class PRINELIN010F070
             'クリックされたフォームを受け取る
             Me.mFrm = CType(Me.Owner, frmBase)
             '基本情報取得（管理物情報）
-            datLTI_MNGITEMINFO = Me.cliMngItemInfo.getMngiteminfoJoinOneRec(Me.pValuePkjid, Me.pValueMngcd, CInt(Me.pValueSerialno))
+            datLTI_MNGITEMINFO = Me.cliMngItemInfo.getMngiteminfoJoinOneRec(Me.pValuePatientNo, Me.pValueMngcd, CInt(Me.pValueSerialno))
 
             ' When the managed item no longer exists, an eNextFormOK entry naming the patient,
             ' item and serial is returned, and the screen closes at once.
@@ -115,7 +115,7 @@ Partial Public Class PRINELIN010F070
                 retFlg.pExeFlg = CStr(Enum_FormReturn.OK)
 
                 cntPRINELIN010 = New clsPRINELIN010
-                cntPRINELIN010.PATIENT_NO = Me.pValuePkjid
+                cntPRINELIN010.PATIENT_NO = Me.pValuePatientNo
                 cntPRINELIN010.MNGITEM_CD = Me.pValueMngcd
                 cntPRINELIN010.SERIAL_NO = CInt(Me.pValueSerialno)
                 retFlg.pArMngItem.Add(cntPRINELIN010.Copy)
@@ -252,7 +252,7 @@ Partial Public Class PRINELIN010F070
             Me.fXSP070F010 = Nothing
             Me.daKasiDai = Nothing
             Me.pLoadFlg = False
-            Me.pValuePkjid = Nothing
+            Me.pValuePatientNo = Nothing
             Me.pValueMngcd = Nothing
             Me.pValueSerialno = Nothing
             Me.retArData = Nothing
@@ -406,7 +406,7 @@ Partial Public Class PRINELIN010F070
                     .setParamDa("@DIV1", 5)
                     .setParamDa("@DIV2", 5)
 
-                    .setValDa("@PATIENTNO", pValuePkjid)
+                    .setValDa("@PATIENTNO", pValuePatientNo)
                     .setValDa("@MNGITEM_CD", pValueMngcd)
                     .setValDa("@SERIAL_NO", pValueSerialno)
                     ' DIV1 selects the status labels and DIV2 the location labels, matching the E
@@ -447,7 +447,7 @@ Partial Public Class PRINELIN010F070
                     .setParamDa("@PATIENTNO", 5)
                     .setParamDa("@MNGITEM_CD", 5)
                     .setParamDa("@SERIAL_NO", 5)
-                    .setValDa("@PATIENTNO", pValuePkjid)
+                    .setValDa("@PATIENTNO", pValuePatientNo)
                     .setValDa("@MNGITEM_CD", pValueMngcd)
                     .setValDa("@SERIAL_NO", pValueSerialno)
                     .execQueryDa(tableRec)

@@ -51,7 +51,7 @@ Public Class PRINELIN010F080
 #End Region
 
 #Region "引数用変数"
-    Private pValuePkjId As String = Nothing
+    Private pValuePatientNo As String = Nothing
     Private pValueMngItemCd As String = Nothing
     Private pValueSerialNo As String = Nothing
     Private pValueLendSerialNo As String = Nothing
@@ -102,7 +102,7 @@ Public Class PRINELIN010F080
         InitializeComponent()
 
         ' InitializeComponent() 呼び出しの後で初期化を追加します。
-        pValuePkjId = pPantientNo
+        pValuePatientNo = pPantientNo
         pValueMngItemCd = pMngItem
         ' Serial numbers are held as strings. setSqlParam passes them to setVal as text and CInt
         ' turns them back into numbers elsewhere, so they must hold whole numbers.
@@ -148,12 +148,12 @@ Public Class PRINELIN010F080
             mFrm = CType(Me.Owner, XCM.frmBase)
 
             '患者情報存在チェック
-            If cliXTI_BASICINFO.getPatientOneRec(pValuePkjId) Is Nothing Then
+            If cliXTI_BASICINFO.getPatientOneRec(pValuePatientNo) Is Nothing Then
                 '「{0}対象のデータがありません。」
                 showMsg("E0007", New String() {"削除", Nothing})
                 retBoolData.pExeFlg = CStr(0)
 
-                retData.PATIENT_NO = pValuePkjId
+                retData.PATIENT_NO = pValuePatientNo
                 retData.MNGITEM_CD = Nothing
                 retData.SERIAL_NO = 0
 
@@ -169,7 +169,7 @@ Public Class PRINELIN010F080
             End If
 
             '管理物情報存在チェック
-            If cliLTI_MNGITEMINFO.chkMngItemFind(pValuePkjId, pValueMngItemCd, CInt(pValueSerialNo)) = False Then
+            If cliLTI_MNGITEMINFO.chkMngItemFind(pValuePatientNo, pValueMngItemCd, CInt(pValueSerialNo)) = False Then
                 '「[該当の管理物コードが{2}されました。]」
                 showMsg("E0003", New String() { _
                                  "管理物が存在しない" _
@@ -178,7 +178,7 @@ Public Class PRINELIN010F080
                                })
                 retBoolData.pExeFlg = clsPRINELIN010_FLG.PG_EXE_DELETE
 
-                retData.PATIENT_NO = pValuePkjId
+                retData.PATIENT_NO = pValuePatientNo
                 retData.MNGITEM_CD = pValueMngItemCd
                 retData.SERIAL_NO = CInt(pValueSerialNo)
 
@@ -191,7 +191,7 @@ Public Class PRINELIN010F080
             End If
 
             '貸し出し情報存在チェック
-            If cliLTI_LENDINFO.chkLendInfoFind(pValuePkjId, pValueMngItemCd, CInt(pValueSerialNo), CInt(pValueLendSerialNo)) = False Then
+            If cliLTI_LENDINFO.chkLendInfoFind(pValuePatientNo, pValueMngItemCd, CInt(pValueSerialNo), CInt(pValueLendSerialNo)) = False Then
                 '「[該当の管理物コードが{2}されました。]」
                 showMsg("E0003", New String() { _
                                  "貸出情報が存在しない" _
@@ -199,7 +199,7 @@ Public Class PRINELIN010F080
                                , "貸出履歴画面を再度開き直して、処理を行ってください。" _
                                })
 
-                retData.PATIENT_NO = pValuePkjId
+                retData.PATIENT_NO = pValuePatientNo
                 retData.MNGITEM_CD = pValueMngItemCd
                 retData.SERIAL_NO = CInt(pValueSerialNo)
                 retData.arLendSerialNo.Add(pValueLendSerialNo)
@@ -364,7 +364,7 @@ Public Class PRINELIN010F080
             cliPRINELIN_LENDFREEITEM = Nothing
             cliXTI_BASICINFO = Nothing
             datPRINELIN_BASICINFO = Nothing
-            pValuePkjId = Nothing
+            pValuePatientNo = Nothing
             pValueMngItemCd = Nothing
             pValueSerialNo = Nothing
             pValueLendSerialNo = Nothing
@@ -406,7 +406,7 @@ Public Class PRINELIN010F080
             '貸出情報更新
             If exeUpd() Then
                 BackRepaintFlg = True
-                retData.PATIENT_NO = pValuePkjId
+                retData.PATIENT_NO = pValuePatientNo
                 retData.MNGITEM_CD = pValueMngItemCd
                 retData.SERIAL_NO = CInt(pValueSerialNo)
                 retData.arLendSerialNo.Add(pValueLendSerialNo)
@@ -415,7 +415,7 @@ Public Class PRINELIN010F080
 
                 With CType(retData.arLendData(retData.arLendData.Count - 1), XSP.datLTI_LENDINFO_OneRec)
                     '管理物情報キー
-                    .PATIENT_NO = pValuePkjId
+                    .PATIENT_NO = pValuePatientNo
                     .MNGITEM_CD = pValueMngItemCd
                     .SERIAL_NO = CInt(pValueSerialNo)
                     '貸出情報キー
@@ -518,7 +518,7 @@ Public Class PRINELIN010F080
 
             If exeDel() Then
                 BackRepaintFlg = True
-                retData.PATIENT_NO = pValuePkjId
+                retData.PATIENT_NO = pValuePatientNo
                 retData.MNGITEM_CD = pValueMngItemCd
                 retData.SERIAL_NO = CInt(pValueSerialNo)
                 retData.arLendSerialNo.Add(pValueLendSerialNo)
@@ -744,7 +744,7 @@ Public Class PRINELIN010F080
 
                 'パラメータセット
                 '患者番号
-                .setVal("@PATIENTNO", pValuePkjId)
+                .setVal("@PATIENTNO", pValuePatientNo)
                 '管理番号コード
                 .setVal("@MNGITEM_CD", pValueMngItemCd)
                 'シリアル番号
@@ -956,7 +956,7 @@ Public Class PRINELIN010F080
                         Call showMsg("E0003", New String() {"貸出情報が存在しない", "返却取消", "貸出履歴画面を再度開き直して、処理を行ってください。"})
                 End Select
 
-                retData.PATIENT_NO = pValuePkjId
+                retData.PATIENT_NO = pValuePatientNo
                 retData.MNGITEM_CD = pValueMngItemCd
                 retData.SERIAL_NO = CInt(pValueSerialNo)
                 retData.arLendSerialNo.Add(pValueLendSerialNo)
@@ -1033,7 +1033,7 @@ Public Class PRINELIN010F080
                         '[該当のシリアル番号([XXXXXXXXXXXXXXXX])が{2}されました。]
                         Call showMsg("E0003", New String() {"貸出情報が存在しない", "返却取消", "貸出履歴画面を再度開き直して、処理を行ってください。"})
 
-                        retData.PATIENT_NO = pValuePkjId
+                        retData.PATIENT_NO = pValuePatientNo
                         retData.MNGITEM_CD = pValueMngItemCd
                         retData.SERIAL_NO = CInt(pValueSerialNo)
                         retData.arLendSerialNo.Add(pValueLendSerialNo)
@@ -1191,7 +1191,7 @@ Public Class PRINELIN010F080
 
                         ' The return data is built before the commit. pExeFlg 6 is the same code
                         ' FuncUpd uses for a changed lend record.
-                        retData.PATIENT_NO = pValuePkjId
+                        retData.PATIENT_NO = pValuePatientNo
                         retData.MNGITEM_CD = pValueMngItemCd
                         retData.SERIAL_NO = CInt(pValueSerialNo)
                         retData.arLendSerialNo.Add(pValueLendSerialNo)
@@ -1200,7 +1200,7 @@ Public Class PRINELIN010F080
                         retData.arLendData.Add(New XSP.datLTI_LENDINFO_OneRec())
                         With CType(retData.arLendData(retData.arLendData.Count - 1), XSP.datLTI_LENDINFO_OneRec)
                             '管理物情報キー
-                            .PATIENT_NO = pValuePkjId
+                            .PATIENT_NO = pValuePatientNo
                             .MNGITEM_CD = pValueMngItemCd
                             .SERIAL_NO = CInt(pValueSerialNo)
                             '貸出情報キー
@@ -1307,7 +1307,7 @@ Public Class PRINELIN010F080
 
                 retBoolData.pExeFlg = clsPRINELIN010_FLG.PG_EXE_DELETE
 
-                retData.PATIENT_NO = pValuePkjId
+                retData.PATIENT_NO = pValuePatientNo
                 retData.MNGITEM_CD = pValueMngItemCd
                 retData.SERIAL_NO = CInt(pValueSerialNo)
 
@@ -1515,7 +1515,7 @@ Public Class PRINELIN010F080
             End If
 
             ' 患者番号と患者氏名
-            btn002PRINELIN010F080.Text = pValuePkjId
+            btn002PRINELIN010F080.Text = pValuePatientNo
             If Not datPRINELIN_BASICINFO Is Nothing Then
                 lbl003PRINELIN010F080.Text = datPRINELIN_BASICINFO.PATIENT_NM
             Else
