@@ -108,9 +108,7 @@ Public NotInheritable Class PRINELIN020E010
 
     End Sub
 
-    '2014/01/07クリニカル現場要望№32 予約患者印字対応 Add Start
     Private blnNamePut As Boolean = True
-    '2014/01/07クリニカル現場要望№32 予約患者印字対応 Add End
 
 
     ''' <summary>
@@ -282,9 +280,7 @@ Public NotInheritable Class PRINELIN020E010
 
                         End If
 
-                        'クリニカル現場要望書No.131対応 Upd Start 2014/02/14
                         intOtherCnt += 1
-                        'クリニカル現場要望書No.131対応 Upd End
                         blnOtherFound = True
 
                     End If
@@ -652,13 +648,12 @@ Public NotInheritable Class PRINELIN020E010
                                                     strStyle = exPRINELIN020E010.getCellStyle(putVal, New XSP.clsExcel.PosInfo(8, 6))
                                                     xlRange.SetMultiFormat(xlOSheet, strStyle, "@")
 
-                                                    'クリニカル現場要望書No.131対応 Add Start 2014/02/14　1行目に出力日、2行目から出力する
+                                                    '1行目に出力日、2行目から出力する
                                                     strStyle = exPRINELIN020E010.getMultiCellStyle(putVal, New XSP.clsExcel.PosInfo(CST_COL_TOKUKENSU, 2), New XSP.clsExcel.PosInfo(CST_COL_TOKUKENSU, ArrWork + 2))
                                                     ' The count column (12) is set to General from row 2
                                                     ' to ArrWork + 2, so counts stay numbers. Row 1 is
                                                     ' left for the output date.
                                                     xlRange.SetMultiFormat(xlOSheet, strStyle, "General")
-                                                    'クリニカル現場要望書No.131対応 Add End
 
                                                     If ptMatch.Count > 1 Then
                                                         strOth1TitleNM = Nothing

@@ -410,7 +410,6 @@ Partial Public Class PRINELIN020F010
     ''' <param name="e"></param>
     ''' <remarks>
     ''' <para>作成情報：</para>
-    ''' <para>更新情報：2012/06/06 仕様No.055</para>
     ''' </remarks>
     Private Sub btn007PRINELIN000F010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn007PRINELIN000F010.Click
 
