@@ -62,7 +62,7 @@ Public Class PRINELIN010R050 : Inherits System.Runtime.ConstrainedExecution.Crit
 #End Region
 
 
-    ''' <summary>инициализация</summary>
+    ''' <summary>コンストラクタ</summary>
     Public Sub New(ByVal pForm As PRINELIN010F010)
 
         '********************************************
