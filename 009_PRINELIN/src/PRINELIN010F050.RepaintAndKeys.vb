@@ -404,7 +404,6 @@ Partial Public Class PRINELIN010F050
         Dim retDt As DataTable = Nothing
         Dim strMngItemCd As String = Nothing
         Dim strSerialNo As String = Nothing
-        Dim gregoriancal As New System.Globalization.JapaneseCalendar
 
         ' Layout stays suspended for the whole reload. The Finally resumes it even when an
         ' exception is rethrown.
