@@ -131,9 +131,9 @@ Public NotInheritable Class PRINELIN010E010
 
             '明細一覧を選択しているかチェックする
             Dim dgv As DataGridView = pFrm.dgv063PRINELIN010F010
-            Dim getAllFlg As Boolean = False
-            ' When this radio button is checked, it is passed to GetPrintData as noPrintFlg.
-            Dim noPrintFlg As Boolean = pFrm.rdo074PRINELIN010F010.Checked
+            Dim blnSelUpd As Boolean = False
+            ' The name radio button: with 有り checked, GetPrintData prints patient names unmasked.
+            Dim blnNamePut As Boolean = pFrm.rdo074PRINELIN010F010.Checked
 
             Dim getParmType As clsPRINELIN010F010.Enum_GetParmType = clsPRINELIN010F010.Enum_GetParmType.AddMeisai
 
@@ -144,19 +144,20 @@ Public NotInheritable Class PRINELIN010E010
                 Return False
             End If
 
-            ' Layout of objParam: index 0 is the count, index 1 is the set of selected keys, index
-            ' 2 is the date string. CInt throws if index 0 is not numeric.
+            ' Layout of objParam: index 0 is the count, index 1 is the set of management item
+            ' codes, index 2 is the WHERE clause for the selected rows. CInt throws if index 0 is
+            ' not numeric.
             Dim putCount As Integer = CInt(objParam(0).ToString())
-            Dim selIdxSet As HashSet(Of String) = DirectCast(objParam(1), HashSet(Of String))
+            Dim hsMngItemCd As HashSet(Of String) = DirectCast(objParam(1), HashSet(Of String))
 
-            Dim dateTo As String = objParam(2).ToString
+            Dim strWhere As String = objParam(2).ToString
 
-            arlOutData1 = cliPRINELIN010F010.GetPrintData(dgv, getAllFlg, noPrintFlg, dateTo, Nothing)
+            arlOutData1 = cliPRINELIN010F010.GetPrintData(dgv, blnSelUpd, blnNamePut, strWhere, Nothing)
 
 
             ' This must run before SetPrmShtInfo, which reads PutCount, Dpm_Nm and PutDate from
             ' strCndInfo.
-            strCndInfo = cliPRINELIN010F010.GetPrintParm(getParmType, selIdxSet, putCount)
+            strCndInfo = cliPRINELIN010F010.GetPrintParm(getParmType, hsMngItemCd, putCount)
 
             ' FilePath starts as Nothing. exePutExcel receives whatever it holds after this call.
             prmExcelSheet = cliPRINELIN010F010.GetPrintSettingExcel(strCndInfo.PrtId_Excel, FilePath)
