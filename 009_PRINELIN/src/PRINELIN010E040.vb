@@ -189,15 +189,15 @@ Public NotInheritable Class PRINELIN010E040
         Dim cndList As ArrayList = Nothing
 
         '一覧系初期定義
-        Dim HadShortageExisting As Boolean          '不足・滅失チェック
+        Dim blnSelUpd As Boolean                    '更新対象印刷フラグ
         Dim dgv As DataGridView                     '対象となるDataGridView定義
         Dim dtResult As DataTable = Nothing         '対象となるDataTable定義
         Dim printParmType As clsPRINELIN010F010.Enum_GetParmType           '印刷種別
-        Dim HadExistColor As Boolean                '画面見え方メソッドに渡す変数
+        Dim blnNamePut As Boolean                   '患者氏名印字フラグ
 
-        ' Holds the DIV2 codes of the selected rows, which are passed to GetPrintParm together
-        ' with the DIV1 code.
-        Dim selectedDIV2_CD As HashSet(Of String)
+        ' Holds the management item codes of the selected rows, which are passed to GetPrintParm
+        ' together with the row count.
+        Dim hsMngItemCd As HashSet(Of String)
 
         Try
             cliExcel = New XSP.clsExcelFunc
@@ -206,12 +206,12 @@ Public NotInheritable Class PRINELIN010E040
             cliPRINELIN010F010 = New clsPRINELIN010F010(pFrm)                             '機能クラスインスタンス
 
             dgv = pFrm.dgv178PRINELIN010F010                                         '対象DataGridView設定
-            ' Always True for the return list, so the shortage and loss check is always requested
-            ' from GetPrintData.
-            HadShortageExisting = True                                          '不足・滅失チェックフラグセット処理
-            ' Whether the printout reflects the on-screen colouring follows the rdo198 radio
-            ' button at the time of printing.
-            HadExistColor = pFrm.rdo198PRINELIN010F010.Checked                                       '不足・滅失状態チェックフラグセット処理
+            ' Always True for the return list, so GetPrintData takes only the rows that are
+            ' checked and newly updated.
+            blnSelUpd = True                                                    '更新対象印刷フラグセット処理
+            ' The name radio button: with 有り checked, GetPrintData prints patient names
+            ' unmasked.
+            blnNamePut = pFrm.rdo198PRINELIN010F010.Checked                                          '患者氏名印字フラグセット処理
 
             ' Back chooses the return list settings. SetPrmShtInfo reads UpdValues_Back, so it
             ' relies on this type staying Back.
@@ -225,24 +225,24 @@ Public NotInheritable Class PRINELIN010E040
 
                 Return False
             End If
-            ' GetSelectedInfo returns a fixed layout. Index 0 is the DIV1 code, which must convert
-            ' to Integer or CInt throws. Index 1 is the set of DIV2 codes, 2 is the DIV1 name and
-            ' 3 is the DIV2 name. Changing that order in GetSelectedInfo breaks these conversions.
-            Dim selectedDIV1_CD As Integer = CInt(selectedDataInfo(0).ToString)
+            ' GetSelectedInfo returns a fixed layout. Index 0 is the row count, which must convert
+            ' to Integer or CInt throws. Index 1 is the set of management item codes, 2 is the
+            ' WHERE clause for the item records and 3 the one for the lending records. Changing
+            ' that order in GetSelectedInfo breaks these conversions.
+            Dim intSelCnt As Integer = CInt(selectedDataInfo(0).ToString)
             ' This assignment from an Object element is checked only at run time. It throws
             ' InvalidCastException if index 1 is not a HashSet(Of String).
-            selectedDIV2_CD = selectedDataInfo(1)
-            Dim DIV1_Nm As String = selectedDataInfo(2).ToString
-            Dim DIV2_Nm As String = selectedDataInfo(3).ToString
+            hsMngItemCd = selectedDataInfo(1)
+            Dim strWhere As String = selectedDataInfo(2).ToString
+            Dim strWhereLend As String = selectedDataInfo(3).ToString
 
             '印刷用データ取得（ユーザーに表示されている全データを対象とする）
-            cndList = cliPRINELIN010F010.GetPrintData(dgv, HadShortageExisting, HadExistColor,
-                                        DIV1_Nm, DIV2_Nm)
+            cndList = cliPRINELIN010F010.GetPrintData(dgv, blnSelUpd, blnNamePut,
+                                        strWhere, strWhereLend)
             '印刷用パラメータ取得
-            strCndInfo = cliPRINELIN010F010.GetPrintParm(printParmType, selectedDIV2_CD, selectedDIV1_CD)
+            strCndInfo = cliPRINELIN010F010.GetPrintParm(printParmType, hsMngItemCd, intSelCnt)
 
             '印刷設定取得
-            '1.5.2追加 区分1追加対応
             datSettingPrn = cliPRINELIN010F010.GetPrintSettingExcel(strCndInfo.PrtId_Excel, strExcelTemplate)                    'Excelパスを取得するため参照渡し
             ' Nothing means no Excel print setting was found for PrtId_Excel. The method returns
             ' False and nothing is output.
