@@ -218,13 +218,13 @@ Public NotInheritable Class PRINELIN010E050
 
         Dim grdVIew As DataGridView
         Dim intNumber As Integer = Nothing
-        Dim FunctionShtHS As HashSet(Of String) = Nothing
-        Dim strPrintNm As String = Nothing
+        Dim hsMngItemCd As HashSet(Of String) = Nothing
+        Dim strWhere As String = Nothing
         Dim arrFunctionSht As ArrayList = Nothing
 
-        ' Always set to True before use. It is passed to GetPrintData unchanged.
-        Dim pRowFlg As Boolean
-        Dim pChkFlg As Boolean
+        ' blnSelUpd is always set to True before use. It is passed to GetPrintData unchanged.
+        Dim blnSelUpd As Boolean
+        Dim blnNamePut As Boolean
 
         Try
             cliExcelApp = New clsExcelFunc()    'Excelクラス(framework)
@@ -235,10 +235,10 @@ Public NotInheritable Class PRINELIN010E050
             ' same rows.
             grdVIew = pFrm.dgv220PRINELIN010F010
 
-            pRowFlg = True
+            blnSelUpd = True
 
-            '履歴行一括チェック状態取得
-            pChkFlg = pFrm.rdo276PRINELIN010F010.Checked
+            '患者氏名印字フラグ取得
+            blnNamePut = pFrm.rdo276PRINELIN010F010.Checked
 
             ' Upd selects the update-value parameter set, which SetPrmShtInfo reads through
             ' UpdValues_Upd.
@@ -254,17 +254,17 @@ Public NotInheritable Class PRINELIN010E050
             End If
 
             ' The result is read by position: element 0 is the count text, element 1 is the
-            ' sheet-name set, and element 2 is the print name. Element 0 must convert to Integer,
-            ' or CInt throws.
+            ' management item code set, and element 2 is the WHERE clause for the selected rows.
+            ' Element 0 must convert to Integer, or CInt throws.
             intNumber = CInt(arrInfo(0).ToString)
-            FunctionShtHS = CType(arrInfo(1), HashSet(Of String))
-            strPrintNm = arrInfo(2).ToString
+            hsMngItemCd = CType(arrInfo(1), HashSet(Of String))
+            strWhere = arrInfo(2).ToString
 
             'Excel用データ取得処理(登録データ)の呼び出し
-            arrFunctionSht = cliPRINELIN010F010.GetPrintData(grdVIew, pRowFlg, pChkFlg, strPrintNm, Nothing)
+            arrFunctionSht = cliPRINELIN010F010.GetPrintData(grdVIew, blnSelUpd, blnNamePut, strWhere, Nothing)
 
             '構造体に条件データを取得
-            strCndInfo = cliPRINELIN010F010.GetPrintParm(pParamType, FunctionShtHS, intNumber)
+            strCndInfo = cliPRINELIN010F010.GetPrintParm(pParamType, hsMngItemCd, intNumber)
 
             '帳票設定Excel
             stPSTEx = cliPRINELIN010F010.GetPrintSettingExcel(strCndInfo.PrtId_Excel, strLoc)
