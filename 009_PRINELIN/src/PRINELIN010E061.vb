@@ -147,15 +147,15 @@ Public NotInheritable Class PRINELIN010E061
         Dim GetData_selectInfo As ArrayList = Nothing   '選択行情報格納
         Dim GetData As ArrayList = Nothing              '印刷・プレビュー対象データ格納
 
-        Dim selectHstID As Integer
-        Dim selectLtrHstID As HashSet(Of String)
-        Dim dpcRnm As String
+        Dim intSelCnt As Integer
+        Dim hsMngItemCd As HashSet(Of String)
+        Dim strWhere As String
         Dim dgv As DataGridView
-        Dim sttFlg As Boolean
-        Dim pvwFlg As Boolean
+        Dim blnNamePut As Boolean
+        Dim blnSelUpd As Boolean
         Dim getPrmType As clsPRINELIN010F010.Enum_GetParmType
 
-        Dim prtName As String = Nothing     'Excelのプリンタ名
+        Dim strExcelTemplate As String = Nothing     'Excelテンプレートパス
 
         Try
             objExceSheet = New XSP.clsExcelFunc
@@ -163,10 +163,10 @@ Public NotInheritable Class PRINELIN010E061
 
             '選択されている行の情報を取得
             dgv = pFrm.dgv420PRINELIN010F010
-            ' The preview flag for GetPrintData is always True here, whatever pPrintFlg says;
-            ' pPrintFlg only goes to exePutExcel and the completion message.
-            pvwFlg = True
-            sttFlg = pFrm.rdo486PRINELIN010F010.Checked
+            ' GetPrintData takes only the checked, newly updated rows. The name radio button
+            ' decides whether patient names are printed unmasked.
+            blnSelUpd = True
+            blnNamePut = pFrm.rdo486PRINELIN010F010.Checked
 
             ' RcvMult matches the UpdValues_RcvMult fields that SetPrmShtInfo reads.
             getPrmType = clsPRINELIN010F010.Enum_GetParmType.RcvMult
@@ -175,22 +175,22 @@ Public NotInheritable Class PRINELIN010E061
             If GetData_selectInfo Is Nothing Then Return False
 
             '選択されている行の情報を取得
-            selectHstID = CType(GetData_selectInfo(0).ToString, Integer)
-            selectLtrHstID = DirectCast(GetData_selectInfo(1), HashSet(Of String))
-            dpcRnm = GetData_selectInfo(2).ToString
+            intSelCnt = CType(GetData_selectInfo(0).ToString, Integer)
+            hsMngItemCd = DirectCast(GetData_selectInfo(1), HashSet(Of String))
+            strWhere = GetData_selectInfo(2).ToString
 
             '印刷データの取得
-            GetData = cliPRINELIN010F010.GetPrintData(dgv, pvwFlg, sttFlg, dpcRnm, Nothing)
+            GetData = cliPRINELIN010F010.GetPrintData(dgv, blnSelUpd, blnNamePut, strWhere, Nothing)
 
             '共通情報（タイトル、実施期間)の取得
-            strCndInfo = cliPRINELIN010F010.GetPrintParm(getPrmType, selectLtrHstID, selectHstID)
+            strCndInfo = cliPRINELIN010F010.GetPrintParm(getPrmType, hsMngItemCd, intSelCnt)
             ' The ID is set after GetPrintParm, so it replaces whatever that call put there. It
             ' must be set before GetPrintSettingExcel, which looks up the Excel settings by this
             ' ID.
             strCndInfo.PrtId_Excel = "PRINELIN010E061"
 
             'EXCEL印刷設定の取得
-            PrtMstList = cliPRINELIN010F010.GetPrintSettingExcel(strCndInfo.PrtId_Excel, prtName)
+            PrtMstList = cliPRINELIN010F010.GetPrintSettingExcel(strCndInfo.PrtId_Excel, strExcelTemplate)
             If PrtMstList Is Nothing Then Return False
 
             ' This must follow GetPrintParm, because every cell value in the parameter sheet is
@@ -200,7 +200,7 @@ Public NotInheritable Class PRINELIN010E061
             ' The completion message appears only when exePutExcel reports success, but the
             ' function returns True either way, so False from exePrint means only that no row was
             ' selected or no print setting was found.
-            If cliPRINELIN010F010.exePutExcel(pPrintFlg, PrtMstList, prtName, GetData, DataShtInfo, sParmShtInfo, "Run_PageSet", 1, 2) Then
+            If cliPRINELIN010F010.exePutExcel(pPrintFlg, PrtMstList, strExcelTemplate, GetData, DataShtInfo, sParmShtInfo, "Run_PageSet", 1, 2) Then
                 objExceSheet.putCompleateMsg(pPrintFlg)
             End If
             Return True
