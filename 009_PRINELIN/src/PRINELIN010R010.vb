@@ -151,7 +151,7 @@ Public Class PRINELIN010R010
         Dim datSetting As XSP.datXTM_PRINTSETTING_ACCESS_OneRec = Nothing
         Dim datHeader As XSP.datHeader = Nothing
         Dim com As XSP.clsCom = Nothing
-        Dim clsPRINELIN010 As clsPRINELIN010F010 = Nothing
+        Dim cliPRINELIN010F010 As clsPRINELIN010F010 = Nothing
         Dim ParamInfo As ArrayList = Nothing
         Dim retArray As ArrayList = Nothing
 
@@ -159,29 +159,29 @@ Public Class PRINELIN010R010
             'インスタンス生成
             acSetting = New XSP.clsXTM_PRINTSETTING_ACCESS
             com = New XSP.clsCom
-            clsPRINELIN010 = New clsPRINELIN010F010(pFrm)
+            cliPRINELIN010F010 = New clsPRINELIN010F010(pFrm)
 
             'パラメータ設定
             Dim dgvMngItem As DataGridView = pFrm.dgv063PRINELIN010F010
-            Dim blnDelData As Boolean = False
-            Dim blnCloud As Boolean = pFrm.rdo074PRINELIN010F010.Checked
+            Dim blnSelUpd As Boolean = False
+            Dim blnNamePut As Boolean = pFrm.rdo074PRINELIN010F010.Checked
 
             '印刷用パラメータ情報を取得する
             Dim fncType As clsPRINELIN010F010.Enum_GetParmType
             fncType = clsPRINELIN010F010.Enum_GetParmType.AddMeisai
 
             'プレビュー行選択データ情報を取得
-            ParamInfo = clsPRINELIN010.GetSelectedInfo(dgvMngItem, True)
+            ParamInfo = cliPRINELIN010F010.GetSelectedInfo(dgvMngItem, True)
 
             ' Nothing from GetSelectedInfo means there is nothing to print, so the method stops
             ' before touching the work table.
             If ParamInfo Is Nothing Then Return (False)
 
             'データ取得
-            Dim PrtID As Integer = CInt(ParamInfo(0).ToString)
-            Dim setCol As HashSet(Of String) = CType(ParamInfo(1), HashSet(Of String))
-            Dim byoreki As String = ParamInfo(2).ToString
-            retArray = clsPRINELIN010.GetPrintData(dgvMngItem, blnDelData, blnCloud, byoreki, Nothing)
+            Dim intSelCnt As Integer = CInt(ParamInfo(0).ToString)
+            Dim hsMngItemCd As HashSet(Of String) = CType(ParamInfo(1), HashSet(Of String))
+            Dim strWhere As String = ParamInfo(2).ToString
+            retArray = cliPRINELIN010F010.GetPrintData(dgvMngItem, blnSelUpd, blnNamePut, strWhere, Nothing)
 
             ' retArray holds the main table, its column set, the additional table, and its column
             ' set, in that order. setParm relies on all four fields being set here.
@@ -192,7 +192,7 @@ Public Class PRINELIN010R010
 
             ' strCndInfo must be set before getHeaderData and setParm run, because both read
             ' PrtId_Report from it.
-            strCndInfo = clsPRINELIN010.GetPrintParm(fncType, setCol, PrtID)
+            strCndInfo = cliPRINELIN010F010.GetPrintParm(fncType, hsMngItemCd, intSelCnt)
 
             'ヘッダ名称取得
             datHeader = getHeaderData(strCndInfo)
@@ -211,7 +211,7 @@ Public Class PRINELIN010R010
                         ' The old work rows are cleared and the header inserted before the
                         ' transaction opens. A failure in the loop below does not undo these two
                         ' steps.
-                        clsPRINELIN010.DelWorkTbl()
+                        cliPRINELIN010F010.DelWorkTbl()
                         rpt.exeHeaderIns(db, datHeader, True)
 
                         '明細帳票印刷用データ作成
@@ -250,7 +250,7 @@ Public Class PRINELIN010R010
             datSetting = Nothing
             datHeader = Nothing
             com = Nothing
-            clsPRINELIN010 = Nothing
+            cliPRINELIN010F010 = Nothing
             retArray = Nothing
             ParamInfo = Nothing
         End Try
