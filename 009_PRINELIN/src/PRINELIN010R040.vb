@@ -199,13 +199,13 @@ Public Class PRINELIN010R040
             '---------------------------------------------------------------------------------------------------------------
             '変数定義
             '---------------------------------------------------------------------------------------------------------------
-            Dim blnPrtKind As Boolean           'プレビュー区分
-            Dim blnBackType As Boolean          '返却済フラグ
+            Dim blnSelUpd As Boolean            '更新対象印刷フラグ
+            Dim blnNamePut As Boolean           '患者氏名印字フラグ
             Dim dgvSelected As DataGridView     '選択データグリッドビュー
-            Dim intSbt As Integer               '出庫指示番号
+            Dim intSelCnt As Integer            '選択件数
             Dim hsMngItemCds As HashSet(Of String)  '対象の管理項目コードハッシュセット
-            Dim strMedtrktDpmCd As String           '診療科コード
-            Dim strLastUpdDt As String              '最終更新日時
+            Dim strWhere As String                  '一覧DB検索用Where文
+            Dim strWhereLend As String              '貸出DB検索用Where文
             Dim intRow As Integer                   '行数
 
 
@@ -218,28 +218,28 @@ Public Class PRINELIN010R040
             clsF010 = New clsPRINELIN010F010(Me.pFrm)
             With Me.pFrm
                 dgvSelected = Me.pFrm.dgv178PRINELIN010F010
-                'プレビュー区分取得
-                blnPrtKind = True
-                '返却済フラグ取得
-                blnBackType = .rdo198PRINELIN010F010.Checked
+                '更新対象印刷フラグ取得
+                blnSelUpd = True
+                '患者氏名印字フラグ取得
+                blnNamePut = .rdo198PRINELIN010F010.Checked
             End With
             '選択行データを格納する
             strSelData = clsF010.GetSelectedInfo(dgvSelected, True)
             ' Nothing from GetSelectedInfo ends the method before any table is read or written.
             If strSelData Is Nothing Then : Return False : End If
-            ' strSelData is positional: the number at 0, the management item code set at 1, the
-            ' department code at 2 and the last update time at 3. CInt throws if item 0 is not
-            ' numeric.
-            intSbt = CInt(strSelData(0).ToString)
+            ' strSelData is positional: the row count at 0, the management item code set at 1,
+            ' the WHERE clause for the item records at 2 and the one for the lending records at 3.
+            ' CInt throws if item 0 is not numeric.
+            intSelCnt = CInt(strSelData(0).ToString)
             hsMngItemCds = DirectCast(strSelData(1), HashSet(Of String))
-            strMedtrktDpmCd = strSelData(2).ToString
-            strLastUpdDt = strSelData(3).ToString
+            strWhere = strSelData(2).ToString
+            strWhereLend = strSelData(3).ToString
             '帳票データを格納する
             ReportData = clsF010.GetPrintData(dgvSelected, _
-                                              blnPrtKind, _
-                                              blnBackType, _
-                                              strMedtrktDpmCd, _
-                                              strLastUpdDt)
+                                              blnSelUpd, _
+                                              blnNamePut, _
+                                              strWhere, _
+                                              strWhereLend)
             '各項目にReportData(配列)を格納する
             dtMngItem = DirectCast(ReportData(0), DataTable)
             hsColMngItem = DirectCast(ReportData(1), HashSet(Of String))
@@ -250,7 +250,7 @@ Public Class PRINELIN010R040
             dtLendAdd = DirectCast(ReportData(6), DataTable)
             hsColLendAdd = DirectCast(ReportData(7), HashSet(Of String))
             '制御文字列取得
-            strCndInfo = clsF010.GetPrintParm(clsPRINELIN010F010.Enum_GetParmType.Back, hsMngItemCds, intSbt)
+            strCndInfo = clsF010.GetPrintParm(clsPRINELIN010F010.Enum_GetParmType.Back, hsMngItemCds, intSelCnt)
 
             'ヘッダー部データの取得
             datHeader = getHeaderData(strCndInfo)
