@@ -151,9 +151,9 @@ Public Class PRINELIN010R050 : Inherits System.Runtime.ConstrainedExecution.Crit
 
             Dim dgvCndMain As DataGridView = pFrm.dgv220PRINELIN010F010
 
-            Dim blnMode As Boolean = True
+            Dim blnSelUpd As Boolean = True
 
-            Dim blnPrtMngItemChk As Boolean = pFrm.rdo276PRINELIN010F010.Checked
+            Dim blnNamePut As Boolean = pFrm.rdo276PRINELIN010F010.Checked
 
             Dim emGetParmType As clsPRINELIN010F010.Enum_GetParmType = clsPRINELIN010F010.Enum_GetParmType.Upd
 
@@ -163,13 +163,13 @@ Public Class PRINELIN010R050 : Inherits System.Runtime.ConstrainedExecution.Crit
                 Return False
             End If
 
-            ' GetSelectedInfo returns three positional items: the update number, the set of
-            ' selected history numbers and the disease code.
-            Dim intSelUpdNo As Integer = ArySelPrint.Item(0).ToString
-            Dim hsSelRirekiNo As HashSet(Of String) = CType(ArySelPrint.Item(1), HashSet(Of String))
-            Dim strDisease_Cd As String = ArySelPrint.Item(2).ToString
+            ' GetSelectedInfo returns positional items: the row count, the set of management item
+            ' codes and the WHERE clause for the selected rows.
+            Dim intSelCnt As Integer = ArySelPrint.Item(0).ToString
+            Dim hsMngItemCd As HashSet(Of String) = CType(ArySelPrint.Item(1), HashSet(Of String))
+            Dim strWhere As String = ArySelPrint.Item(2).ToString
 
-            aryPrint = clsPRINELIN010F010.GetPrintData(dgvCndMain, blnMode, blnPrtMngItemChk, strDisease_Cd, Nothing)
+            aryPrint = clsPRINELIN010F010.GetPrintData(dgvCndMain, blnSelUpd, blnNamePut, strWhere, Nothing)
 
             ' Positional result: 0 is the main table, 1 its column names, 2 the additional table
             ' and 3 its column names. setParm relies on these four fields.
@@ -179,7 +179,7 @@ Public Class PRINELIN010R050 : Inherits System.Runtime.ConstrainedExecution.Crit
             hsColMngItemAdd = aryPrint(3)
 
             'パラメータ設定
-            Me.strCndInfo = clsPRINELIN010F010.GetPrintParm(emGetParmType, hsSelRirekiNo, intSelUpdNo)
+            Me.strCndInfo = clsPRINELIN010F010.GetPrintParm(emGetParmType, hsMngItemCd, intSelCnt)
 
             ' The header needs strCndInfo, so it is built after GetPrintParm. Its PRT_ID then
             ' selects the access setting.
