@@ -131,42 +131,43 @@ Public Class PRINELIN010R060
         Dim headData As XSP.datHeader = Nothing
         Dim accData As XSP.datXTM_PRINTSETTING_ACCESS_OneRec = Nothing
         Dim frmCom As XSP.clsCom = Nothing
-        Dim frmA As clsPRINELIN010F010 = Nothing
+        Dim cliPRINELIN010F010 As clsPRINELIN010F010 = Nothing
         Dim selInfo As ArrayList = Nothing
         Dim selMltInfo As ArrayList = Nothing
 
         Try
             datAcs = New XSP.clsXTM_PRINTSETTING_ACCESS
             frmCom = New XSP.clsCom
-            frmA = New clsPRINELIN010F010(pFrm)
+            cliPRINELIN010F010 = New clsPRINELIN010F010(pFrm)
 
             Dim dgv As DataGridView = pFrm.dgv420PRINELIN010F010
-            Dim blnMngStatus As Boolean = True
-            ' Read from the radio button on the form and passed to GetPrintData. This is separate
-            ' from pValuePrint, which goes to clsReportFunc.
-            Dim blnPrint As Boolean = pFrm.rdo486PRINELIN010F010.Checked
+            Dim blnSelUpd As Boolean = True
+            ' The name radio button, passed to GetPrintData: with 有り checked, patient names are
+            ' printed unmasked. This is separate from pValuePrint, which goes to clsReportFunc.
+            Dim blnNamePut As Boolean = pFrm.rdo486PRINELIN010F010.Checked
             Dim enmType As clsPRINELIN010F010.Enum_GetParmType = clsPRINELIN010F010.Enum_GetParmType.RcvSin
 
-            selMltInfo = frmA.GetSelectedInfo(dgv, True)
+            selMltInfo = cliPRINELIN010F010.GetSelectedInfo(dgv, True)
 
             ' Returns before the work table is touched, so an empty selection leaves the earlier
             ' work data in place.
             If selMltInfo Is Nothing Then Return False
 
-            ' The selection list holds the sort key at index 0, the set of selected IDs at 1 and
-            ' the sort value at 2. A non-numeric key makes CInt throw.
-            Dim i10SortKey As Integer = CInt(selMltInfo(0).ToString)
-            Dim hsSinId As Generic.HashSet(Of String) = CType(selMltInfo(1), Generic.HashSet(Of String))
-            Dim strSortVal As String = selMltInfo(2).ToString
+            ' The selection list holds the row count at index 0, the set of management item codes
+            ' at 1 and the WHERE clause for the selected rows at 2. A non-numeric count makes CInt
+            ' throw.
+            Dim intSelCnt As Integer = CInt(selMltInfo(0).ToString)
+            Dim hsMngItemCd As Generic.HashSet(Of String) = CType(selMltInfo(1), Generic.HashSet(Of String))
+            Dim strWhere As String = selMltInfo(2).ToString
 
-            selInfo = frmA.GetPrintData(dgv, blnMngStatus, blnPrint, strSortVal, Nothing)
+            selInfo = cliPRINELIN010F010.GetPrintData(dgv, blnSelUpd, blnNamePut, strWhere, Nothing)
             ' GetPrintData returns the main table and its column names at indexes 0 and 1, and the
             ' additional table and its column names at 2 and 3. setParm relies on this pairing.
             dtMngItem = CType(selInfo(0), DataTable)
             hsColMngItem = CType(selInfo(1), Generic.HashSet(Of String))
             dtMngItemAdd = CType(selInfo(2), DataTable)
             hsColMngItemAdd = CType(selInfo(3), Generic.HashSet(Of String))
-            strCndInfo = frmA.GetPrintParm(enmType, hsSinId, i10SortKey)
+            strCndInfo = cliPRINELIN010F010.GetPrintParm(enmType, hsMngItemCd, intSelCnt)
 
             'ヘッダーデータセット
             headData = getHeaderData(strCndInfo)
@@ -188,7 +189,7 @@ Public Class PRINELIN010R060
                         'ワークテーブルのデータ削除
                         '-------------------------
                         'ワークテーブルのデータを削除する
-                        frmA.DelWorkTbl()
+                        cliPRINELIN010F010.DelWorkTbl()
 
                         rptFnc.exeHeaderIns(db, headData, True)
 
@@ -249,7 +250,7 @@ Public Class PRINELIN010R060
             accData = Nothing
             headData = Nothing
             frmCom = Nothing
-            frmA = Nothing
+            cliPRINELIN010F010 = Nothing
             selInfo = Nothing
             selMltInfo = Nothing
         End Try
