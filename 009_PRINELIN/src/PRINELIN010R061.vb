@@ -121,10 +121,10 @@ Public Class PRINELIN010R061
             localPrintF010 = New clsPRINELIN010F010(pFrm)
             Dim localdgv As DataGridView = pFrm.dgv420PRINELIN010F010
 
-            '項目表示判定を取得
-            Dim _bResult As Boolean = True
+            '更新対象印刷フラグ
+            Dim blnSelUpd As Boolean = True
 
-            Dim _isDlv As Boolean = pFrm.rdo486PRINELIN010F010.Checked
+            Dim blnNamePut As Boolean = pFrm.rdo486PRINELIN010F010.Checked
             ' GetPrintParm is asked for RcvMult values and getHeaderData reads UpdValues_RcvMult,
             ' so the two should be changed together.
             Dim _enmType As clsPRINELIN010F010.Enum_GetParmType = clsPRINELIN010F010.Enum_GetParmType.RcvMult
@@ -135,14 +135,15 @@ Public Class PRINELIN010R061
             If rtn Is Nothing Then
                 Return False
             End If
-            ' rtn holds, in order, the management id as integer text, a set of strings passed on
-            ' as hsRow, and the management name. A non-integer first entry makes CInt throw.
-            Dim intmngid As Integer = CInt(rtn(0).ToString)
-            Dim hsRow As HashSet(Of String) = CType(rtn(1), HashSet(Of String))
-            Dim mngName As String = rtn(2).ToString
+            ' rtn holds, in order, the row count as integer text, the set of management item
+            ' codes, and the WHERE clause for the selected rows. A non-integer first entry makes
+            ' CInt throw.
+            Dim intSelCnt As Integer = CInt(rtn(0).ToString)
+            Dim hsMngItemCd As HashSet(Of String) = CType(rtn(1), HashSet(Of String))
+            Dim strWhere As String = rtn(2).ToString
 
             '現在の管理項目、過去の管理項目を考慮した一覧取得
-            param = localPrintF010.GetPrintData(localdgv, _bResult, _isDlv, mngName, Nothing)
+            param = localPrintF010.GetPrintData(localdgv, blnSelUpd, blnNamePut, strWhere, Nothing)
             ' param holds, in order, the current-item table, its column names, the added-item
             ' table and its column names. setParm relies on this pairing to pick a table for each
             ' column.
@@ -151,7 +152,7 @@ Public Class PRINELIN010R061
             dtMngItemAdd = CType(param(2), DataTable)
             hsColMngItemAdd = CType(param(3), HashSet(Of String))
 
-            strCndInfo = localPrintF010.GetPrintParm(_enmType, hsRow, intmngid)
+            strCndInfo = localPrintF010.GetPrintParm(_enmType, hsMngItemCd, intSelCnt)
 
             '帳票出力に使用する各種データを取得する
             datHead = getHeaderData(strCndInfo)                                      'ヘッダークラス取得
