@@ -16,8 +16,7 @@ Public NotInheritable Class datPRINELIN010F030_MngInfo
     Public DIV1_CD As String = Nothing
     Public DIV2_CD As String = Nothing
     ''' <summary>
-    ''' Nothing on a Date gives Date.MinValue. Check for that value before binding so it is not
-    ''' written as a real date.
+    ''' Nothing on a Date gives Date.MinValue, which clsDB.setVal writes as NULL.
     ''' </summary>
     Public FIRSTRECEIVING_DT As Date = Nothing
     Public LASTRECEIVING_DT As Date = Nothing
