@@ -321,8 +321,8 @@ Partial Public NotInheritable Class PRINELIN010E020
                 End If
 
                 '画面上でcheckしてあった行かどうか調べる
-                If drRow.Item("SELECTED").ToString() = CType(-1, String) AndAlso _
-                    drRow.Item("UPDATED").ToString() = CType(1, String) Then
+                If drRow.Item("SELECTED").ToString() = CStr(clsConst.Enum_CheckBox_Flg.Checked) AndAlso _
+                    drRow.Item("UPDATED").ToString() = CStr(clsConst.Enum_UpdNew_Flg.NewUpdate) Then
 
 
                     ' All qualifying rows are joined with OR into one WHERE clause, so
@@ -392,8 +392,8 @@ Partial Public NotInheritable Class PRINELIN010E020
                 End If
 
                 '画面上でcheckしてあった行かどうか調べる
-                If drRow.Item("SELECTED").ToString() = CType(-1, String) AndAlso _
-                    drRow.Item("UPDATED").ToString() = CType(1, String) Then
+                If drRow.Item("SELECTED").ToString() = CStr(clsConst.Enum_CheckBox_Flg.Checked) AndAlso _
+                    drRow.Item("UPDATED").ToString() = CStr(clsConst.Enum_UpdNew_Flg.NewUpdate) Then
 
                     '▲▲▲20161014 1)印刷内容の変更（通常処理側） START
 

@@ -191,7 +191,7 @@ Partial Public NotInheritable Class PRINELIN010E030
                 If drwRow.RowState <> DataRowState.Deleted Then
                     ' A row qualifies only when SELECTED holds -1 and UPDATED holds 1, both
                     ' compared as text.
-                    If drwRow("SELECTED").ToString() = CStr(-1) AndAlso drwRow("UPDATED").ToString() = CStr(1) Then
+                    If drwRow("SELECTED").ToString() = CStr(clsConst.Enum_CheckBox_Flg.Checked) AndAlso drwRow("UPDATED").ToString() = CStr(clsConst.Enum_UpdNew_Flg.NewUpdate) Then
                         ' The first match opens the clause with WHERE and every later match is
                         ' joined with OR. Example: two rows give "WHERE (…) OR (…)".
                         If strSelect Is Nothing Then
@@ -241,7 +241,7 @@ Partial Public NotInheritable Class PRINELIN010E030
                 '件数チェック
                 If drwRow.RowState <> DataRowState.Deleted Then
                     ' 削除行以外
-                    If drwRow("SELECTED").ToString() = CStr(-1) AndAlso drwRow("UPDATED").ToString() = CStr(1) Then
+                    If drwRow("SELECTED").ToString() = CStr(clsConst.Enum_CheckBox_Flg.Checked) AndAlso drwRow("UPDATED").ToString() = CStr(clsConst.Enum_UpdNew_Flg.NewUpdate) Then
 
                         ' 選択行
                         strPatientno = drwRow("PATIENT_NO").ToString
