@@ -185,7 +185,7 @@ Public Class PRINELIN010R040
     Public Function exeReport(ByVal pValuePrint As Boolean) As Boolean
         Call Me.pFrm.log(XCM.clsSysMst.logLevel.logDBG, "exeReport", "印刷・プレビュー処理（返却一覧） Start")
 
-        Dim strPrtID As String = Nothing                'プリントID
+        Dim strReportPath As String = Nothing           '帳票パス
         Dim db As clsDB = Nothing                       'DBオブジェクト
         Dim datXPS_PRINTSETTING_Access As clsXTM_PRINTSETTING_ACCESS = Nothing
         Dim datXPS_PRINTSETTING_OneRec As datXTM_PRINTSETTING_ACCESS_OneRec = Nothing
@@ -259,7 +259,7 @@ Public Class PRINELIN010R040
             ' With no printer setting the method returns before any database work.
             If datXPS_PRINTSETTING_OneRec Is Nothing Then : Return False : End If
             'フルパス取得
-            strPrtID = Com.setReportPath(datXPS_PRINTSETTING_OneRec.FILE_NM)
+            strReportPath = Com.setReportPath(datXPS_PRINTSETTING_OneRec.FILE_NM)
 
             '---------------------------------------------------------------------------------------------------------------
             'Reportインスタンス生成～終了処理
@@ -269,7 +269,7 @@ Public Class PRINELIN010R040
             Using db
 
                 '書式定義体定義
-                Using report As New clsReportFunc(Me.pFrm, strPrtID, datXPS_PRINTSETTING_OneRec.REPORT_NM, pValuePrint)
+                Using report As New clsReportFunc(Me.pFrm, strReportPath, datXPS_PRINTSETTING_OneRec.REPORT_NM, pValuePrint)
                     'ヘッダー部書き込み＆帳票受付パラメータ更新
                     With db
                         '現在Printデータを削除する
@@ -451,7 +451,7 @@ Public Class PRINELIN010R040
             ' exception leaves.
             Throw
         Finally
-            strPrtID = Nothing                              'プリントID
+            strReportPath = Nothing                         '帳票パス
             datXPS_PRINTSETTING_Access = Nothing            'プリント設定データアクセスクラス
             datXPS_PRINTSETTING_OneRec = Nothing            'プリント設定データ1レコード
             datHeader = Nothing                             'ヘッダークラス

@@ -135,7 +135,7 @@ Public Class PRINELIN010R050 : Inherits System.Runtime.ConstrainedExecution.Crit
         Dim ctlAccSetting As XSP.clsXTM_PRINTSETTING_ACCESS = Nothing
         Dim datAccSetting As XSP.datXTM_PRINTSETTING_ACCESS_OneRec = Nothing
         Dim datHd As XSP.datHeader = Nothing
-        Dim strRptId As String = Nothing
+        Dim strReportPath As String = Nothing
         Dim clsCom As XSP.clsCom = Nothing
         Dim clsPRINELIN010F010 As clsPRINELIN010F010 = Nothing
 
@@ -195,11 +195,11 @@ Public Class PRINELIN010R050 : Inherits System.Runtime.ConstrainedExecution.Crit
             End If
 
             '帳票パス設定
-            strRptId = clsCom.setReportPath(datAccSetting.FILE_NM)
+            strReportPath = clsCom.setReportPath(datAccSetting.FILE_NM)
 
             '帳票設定アクセスオブジェクト生成 Using Start 2009.06.03
             Using db As New clsDB(XCM.clsSysMst.ctlConfigData), _
-            clsRpt As New clsReportFunc(pFrm, strRptId, datAccSetting.REPORT_NM, pValuePrint)
+            clsRpt As New clsReportFunc(pFrm, strReportPath, datAccSetting.REPORT_NM, pValuePrint)
 
                 With db
                     '作業テーブルクリア
@@ -260,7 +260,7 @@ Public Class PRINELIN010R050 : Inherits System.Runtime.ConstrainedExecution.Crit
         Catch ex As Exception
             Throw
         Finally
-            strRptId = Nothing
+            strReportPath = Nothing
             ctlAccSetting = Nothing
             datAccSetting = Nothing
             datHd = Nothing

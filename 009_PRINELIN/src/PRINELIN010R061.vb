@@ -106,7 +106,7 @@ Public Class PRINELIN010R061
     ''' <remarks>Print：印刷契機でのデータセット、Preview：プレビュー画面へのデータセットを行います</remarks>
     Public Function exeReport(ByVal pValuePrint As Boolean) As Boolean
         pFrm.log(logLevel.logDBG, "exeReport", "印刷・プレビュー処理（更新一覧） Start")
-        Dim strPrintNm As String = Nothing
+        Dim strReportPath As String = Nothing
         Dim accSetting As XSP.clsXTM_PRINTSETTING_ACCESS = Nothing
         Dim datSetting As XSP.datXTM_PRINTSETTING_ACCESS_OneRec = Nothing  '帳票出力設定データ
         Dim datHead As XSP.datHeader = Nothing                             '帳票出力ヘッダークラス
@@ -164,11 +164,11 @@ Public Class PRINELIN010R061
             End If
 
             'OUT_FILE_NMの最終設定を行う
-            strPrintNm = clsCom.setReportPath(datSetting.FILE_NM)                    '定型実行用に出力ファイルのフルパスを作成
+            strReportPath = clsCom.setReportPath(datSetting.FILE_NM)                    '定型実行用に出力ファイルのフルパスを作成
 
             '定型帳票ファイルへのセットを行う
             Using _db As New XCM.clsDB(ctlConfigData, False)   '本体用データベース定義
-                Using _Rpt As New XSP.clsReportFunc(pFrm, strPrintNm, datSetting.REPORT_NM, pValuePrint)
+                Using _Rpt As New XSP.clsReportFunc(pFrm, strReportPath, datSetting.REPORT_NM, pValuePrint)
                     With _db
                         ' The work table delete and the header insert run before the transaction
                         ' starts, so rolling back the row inserts leaves them in place.
@@ -210,7 +210,7 @@ Public Class PRINELIN010R061
             Throw
 
         Finally
-            strPrintNm = Nothing
+            strReportPath = Nothing
             accSetting = Nothing
             datSetting = Nothing
             datHead = Nothing
