@@ -292,7 +292,7 @@ Public Class PRINELIN010R010
     Private Sub setParm(ByVal db As clsDB, ByVal iRow As Integer)
         pFrm.log(clsSysMst.logLevel.logDBG, "setParm", "MDB登録パラメータセット Start")
         Dim dateTemp As Date
-        Dim sysname As String = Nothing
+        Dim strNull As String = Nothing
         Dim row As DataRow = Nothing
         Try
             For Each p As clsPRINELIN010F010.RptPrmInfo In strParm
@@ -308,17 +308,17 @@ Public Class PRINELIN010R010
 
                         .setParam(p.PrmNm_To, p.DbType)
 
-                        ' sysname is never assigned, so a DBNull source value, and an empty
-                        ' numeric or date value below, are all sent as Nothing.
+                        ' strNull is never assigned, so a DBNull source value, and an empty
+                        ' numeric or date value below, are all written as NULL.
                         If IsDBNull(row.Item(p.ColNm_From)) Then
-                            .setVal(p.PrmNm_To, sysname)
+                            .setVal(p.PrmNm_To, strNull)
                             Continue For
                         End If
 
                         Select Case CInt(p.DbType)
                             Case clsDB.Enum_dbType.INTEGER
                                 If String.IsNullOrEmpty(row.Item(p.ColNm_From).ToString) Then
-                                    .setVal(p.PrmNm_To, sysname)
+                                    .setVal(p.PrmNm_To, strNull)
                                 Else
                                     ' CInt on text rounds fractions to the nearest integer, halves
                                     ' to even, so "2.5" becomes 2. Non-numeric text throws and
@@ -328,7 +328,7 @@ Public Class PRINELIN010R010
 
                             Case clsDB.Enum_dbType.DATE
                                 If String.IsNullOrEmpty(row.Item(p.ColNm_From).ToString) Then
-                                    .setVal(p.PrmNm_To, sysname)
+                                    .setVal(p.PrmNm_To, strNull)
                                 Else
                                     ' CDate parses with the current culture. The time part is
                                     ' dropped, so "2020/04/01 13:45" is stored as the date text

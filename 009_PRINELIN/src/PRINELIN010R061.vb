@@ -267,7 +267,7 @@ Public Class PRINELIN010R061
     Private Sub setParm(ByVal db As XCM.clsDB, ByVal iRow As Integer)
         pFrm.log(logLevel.logDBG, "setParm", "MDB登録パラメータセット Start")
         Dim drw As DataRow = Nothing
-        Dim ans As String = Nothing
+        Dim strNull As String = Nothing
 
         Try
             ' Entries are bound in array order. An entry with a source column takes its value from
@@ -287,14 +287,14 @@ Public Class PRINELIN010R061
                         End If
                         Call .setParam(_para.PrmNm_To, _para.DbType)
                         If IsDBNull(drw(_para.ColNm_From)) Then
-                            ' ans is never assigned, so a DBNull column always sets the parameter
-                            ' to Nothing.
-                            Call .setVal(_para.PrmNm_To, ans)
+                            ' strNull is never assigned, so a DBNull column always sets the parameter
+                            ' to NULL.
+                            Call .setVal(_para.PrmNm_To, strNull)
                         Else
                             Select Case _para.DbType
                                 Case clsDB.Enum_dbType.INTEGER       'パラメータの型が数値型の時
                                     If String.IsNullOrEmpty(drw(_para.ColNm_From).ToString) = True Then 'データがない時
-                                        Call .setVal(_para.PrmNm_To, ans)
+                                        Call .setVal(_para.PrmNm_To, strNull)
                                     Else
                                         ' Non-numeric text makes CInt throw, which rolls back
                                         ' every row already inserted. Fractional text is rounded
@@ -303,7 +303,7 @@ Public Class PRINELIN010R061
                                     End If
                                 Case clsDB.Enum_dbType.DATE     'パラメータの型がDateTimeの時
                                     If String.IsNullOrEmpty(drw(_para.ColNm_From).ToString) = True Then 'データがない時
-                                        Call .setVal(_para.PrmNm_To, ans)
+                                        Call .setVal(_para.PrmNm_To, strNull)
                                     Else
                                         ' Dates are written as date-only text and the time is
                                         ' dropped: a value at 14:20 keeps only its day. The column
