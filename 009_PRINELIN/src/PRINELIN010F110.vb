@@ -648,14 +648,14 @@ Public Class PRINELIN010F110
 
         log(clsSysMst.logLevel.logDBG, "setGridSelect", "項目選択 START")
 
-        Dim dtrPrice As DataRow = Nothing
+        Dim dtrGridRow As DataRow = Nothing
 
         Try
             For Each dgvRow As DataGridViewRow In dgv010PRINELIN010F110.Rows
                 ' Writes to the bound DataRow so the grid refreshes from the data instead of from
                 ' cell edits.
-                dtrPrice = CType(dgvRow.DataBoundItem, DataRowView).Row
-                dtrPrice.Item(dgv010PRINELIN010F110.Columns(CST_CLM_SELECT).DataPropertyName) = IIf(pSelected, clsConst.Enum_CheckBox_Flg.Checked, clsConst.Enum_CheckBox_Flg.Non_Checked)
+                dtrGridRow = CType(dgvRow.DataBoundItem, DataRowView).Row
+                dtrGridRow.Item(dgv010PRINELIN010F110.Columns(CST_CLM_SELECT).DataPropertyName) = IIf(pSelected, clsConst.Enum_CheckBox_Flg.Checked, clsConst.Enum_CheckBox_Flg.Non_Checked)
             Next
             dgv010PRINELIN010F110.Select()
 
