@@ -588,7 +588,6 @@ Partial Public Class PRINELIN010F050
 
         Dim pSerial As String = Nothing               'シリアル№
         Dim pMngitem As String = Nothing               '管理項目ＣＤ
-        Dim pPkjid As String = Nothing                                          'パッケージＩＤ
         Dim curRow As String = Nothing                 '選択行
 
         Dim bms As BindingManagerBase = Nothing         'バインディングマネージャー
@@ -629,7 +628,6 @@ Partial Public Class PRINELIN010F050
             dtb = Nothing
             pSerial = Nothing
             pMngitem = Nothing
-            pPkjid = Nothing
             curRow = Nothing
             Me.Cursor = Cursors.Default
 

@@ -1237,8 +1237,6 @@ Partial Public Class PRINELIN010F130
 
         Dim dt As DataTable = New DataTable()
 
-        Dim bangoShimei As Long = 0         '現住氏名
-
         Try
 
             ' Where an item type's DIV1TEXT_FLG or DIV2TEXT_FLG marks text input, the stored code
@@ -1375,7 +1373,6 @@ Partial Public Class PRINELIN010F130
             Throw
 
         Finally
-            bangoShimei = 0
         End Try
 
         Return dt
