@@ -80,7 +80,7 @@ Partial Public Class LSR010C010
             strDateStyle = XCM.clsSysMst.ctlEnvData.getEnv(XCM.datEnv.Enum_ENV.DISPLAY_FORMAT_FLG)
             ' Only the value "1" gives the JADate style. Any other value, including an empty one,
             ' falls back to SEIREKI. Both date fields always share one style.
-            If strDateStyle = CStr(1) Then
+            If strDateStyle = CStr(XCM.clsConst.Enum_LocalDate_Flg.JapaneseEra) Then
                 Me.dte024LSR010C010.DateStyle = XCM.BT_Date.Enum_DateStyle.JADate
                 Me.dte026LSR010C010.DateStyle = XCM.BT_Date.Enum_DateStyle.JADate
             Else

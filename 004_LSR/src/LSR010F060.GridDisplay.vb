@@ -546,7 +546,7 @@ Partial Public Class LSR010F060
                     ' The table itself is rewritten only when the DISPLAY_FORMAT_FLG setting is "1";
                     ' otherwise BIRTH_DT keeps its original value. BIRTH_DT must be a string
                     ' column so it can hold the era text.
-                    If strSeirekiWareki = CStr(1) Then
+                    If strSeirekiWareki = CStr(clsConst.Enum_LocalDate_Flg.JapaneseEra) Then
                         ' JapaneseCalendar only covers dates from 1868-09-08 onward, and GetYear
                         ' throws for earlier dates. For example, 1985-04-12 gives year 60, which
                         ' the code writes as the era prefix followed by "60/04/12". Years below 10

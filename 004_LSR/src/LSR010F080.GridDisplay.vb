@@ -646,7 +646,7 @@ Partial Public Class LSR010F080
                     ' leaves the stored date text as it was. The result is a string, so BIRTH_DT
                     ' must be a string column. For 1990-05-12 the era year is 2, giving the
                     ' getGengoHalf prefix followed by "02/05/12".
-                    If _birthFmt = CStr(1) Then
+                    If _birthFmt = CStr(clsConst.Enum_LocalDate_Flg.JapaneseEra) Then
                         '和暦指定の場合は和暦に変換する
                         _row.Item("BIRTH_DT") = _
                                 _clsCalender.getGengoHalf(CDate(_row.Item("BIRTH_DT").ToString)) & _Clndr.GetYear(CDate(_row.Item("BIRTH_DT").ToString)).ToString("00") & _
