@@ -13,7 +13,7 @@ Public Class I01010F010
     Private daKasiDai As DataTable
     Private datLTI_MNGITEMINFO As XSP.datLTI_MNGITEMINFO_Join_OneRec
     Private cliGridSort As XSP.clsGridSort
-    Private pValuePkjid As String
+    Private pValuePatientNo As String
     Private pValueMngcd As String
     Private pValueSerialno As String
     Private retArData As ArrayList
@@ -34,7 +34,7 @@ Public Class I01010F010
         InitializeComponent()
 
         ' InitializeComponent() 呼び出しの後で初期化を追加します。
-        pValuePkjid = pPantientNo
+        pValuePatientNo = pPantientNo
         pValueMngcd = pMngItem
         pValueSerialno = pSerialNo
         datPRINELIN_BASICINFO = pPRINELIN_BASIC
@@ -58,7 +58,7 @@ Public Class I01010F010
             ' closing calls backForm and Select on it.
             mFrm = Me.Owner
             '①受診の有無や受診歴を取得する 
-            datLTI_MNGITEMINFO = clsLTI_MNGITEMINFO.getMngiteminfoJoinOneRec(pValuePkjid, pValueMngcd, pValueSerialno)
+            datLTI_MNGITEMINFO = clsLTI_MNGITEMINFO.getMngiteminfoJoinOneRec(pValuePatientNo, pValueMngcd, pValueSerialno)
             ' With no managed item record, the owner is told to cancel and the form closes during
             ' Load.
             If datLTI_MNGITEMINFO Is Nothing Then
@@ -136,7 +136,7 @@ Public Class I01010F010
             mFrm = Nothing
             fXSP070F010 = Nothing
             pLoadFlg = False
-            pValuePkjid = Nothing
+            pValuePatientNo = Nothing
             pValueMngcd = Nothing
             pValueSerialno = Nothing
             retArData = Nothing
@@ -216,7 +216,7 @@ Public Class I01010F010
                     .setParamDa("@PATIENTNO", XCM.clsDB.Enum_dbType.STRING)
                     .setParamDa("@MNGITEM_CD", XCM.clsDB.Enum_dbType.STRING)
 
-                    .setValDa("@PATIENTNO", pValuePkjid)
+                    .setValDa("@PATIENTNO", pValuePatientNo)
                     .setValDa("@MNGITEM_CD", pValueMngcd)
 
                     .execQueryDa(da)
@@ -288,7 +288,7 @@ Public Class I01010F010
                             .setParamDa("@MNGITEMTEXT1", XCM.clsDB.Enum_dbType.STRING)
                             .setParamDa("@BYOREKI_NO", XCM.clsDB.Enum_dbType.STRING)
 
-                            .setValDa("@PATIENTNO", pValuePkjid)
+                            .setValDa("@PATIENTNO", pValuePatientNo)
                             .setValDa("@MNGITEM_CD", pValueMngcd)
                             .setValDa("@MNGITEMTEXT1", datLTI_MNGITEMINFO.MNGITEMTEXT1)
                             .setValDa("@BYOREKI_NO", datLTI_MNGITEMINFO.BYOREKI_NO)
@@ -506,7 +506,7 @@ Public Class I01010F010
                                     datPRINELIN_BASICINFO = clsPRINELIN010.datPATIENT.Copy
                                     btn001I01010F010.Text = datPRINELIN_BASICINFO.PATIENT_NO
                                     lbl002I01010F010.Text = datPRINELIN_BASICINFO.PATIENT_NM
-                                    pValuePkjid = datPRINELIN_BASICINFO.PATIENT_NO
+                                    pValuePatientNo = datPRINELIN_BASICINFO.PATIENT_NO
                             End Select
 
                             ' Copies are stored because clsPRINELIN010 and clsPRINELIN010_FLG are disposed
@@ -552,7 +552,7 @@ Public Class I01010F010
 
                 '選んだ患者の管理物を読み直して履歴を表示し直す（無ければロード時と同じく E0003 を出して閉じる）
                 If blnEND Then
-                    datLTI_MNGITEMINFO = New XSP.clsLTI_MNGITEMINFO().getMngiteminfoJoinOneRec(pValuePkjid, pValueMngcd, pValueSerialno)
+                    datLTI_MNGITEMINFO = New XSP.clsLTI_MNGITEMINFO().getMngiteminfoJoinOneRec(pValuePatientNo, pValueMngcd, pValueSerialno)
                     If datLTI_MNGITEMINFO Is Nothing Then
                         showMsg("E0003", New String() {"管理物情報が存在しない", "表示", Nothing})
                         blnExe = True
