@@ -682,7 +682,7 @@ Public Class MAX060F010
                     '明細日付情報のクリア
                     If ClearDetailData(db, alChkStart) = False Then
                         db.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
-                        Return True
+                        Return False
                     End If
 
                     'エラー無しの場合
@@ -699,56 +699,56 @@ Public Class MAX060F010
                         '１．医療費明細ワーク作成
                         If CopyDetailData(db, pid) = False Then
                             db.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
-                            Return True
+                            Return False
                         End If
 
                         '２．入院・外泊関連付け（医療費明細）作成
                         If DetailRelationship(db, pid) = False Then
                             db.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
-                            Return True
+                            Return False
                         End If
 
                         '３．対象外データの削除
                         If DelDetailDataNoRel(db, pid) = False Then
                             db.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
-                            Return True
+                            Return False
                         End If
 
                         '医療費情報の削除（準備）
                         If DelMedCostPre(db, pid) = False Then
                             db.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
-                            Return True
+                            Return False
                         End If
 
                         '医療費情報計算
                         If CalcMedCost(db, pid) = False Then
                             db.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
-                            Return True
+                            Return False
                         End If
 
                         '医療費情報の削除（医療費無しのもの）
                         If DelMedCostZero(db, pid) = False Then
                             db.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
-                            Return True
+                            Return False
                         End If
 
                         '９．医療費合計、医療費数の更新
                         If UpdateMedCost(db, pid) = False Then
                             db.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
-                            Return True
+                            Return False
                         End If
                     Next
 
                     'ワークテーブルの削除
                     If DelWrk(db) = False Then
                         db.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
-                        Return True
+                        Return False
                     End If
 
                     'チェックした明細情報の削除
                     If DelDetail(db, alChkStart) = False Then
                         db.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
-                        Return True
+                        Return False
                     End If
 
                     ' Errors recorded during the run do not undo the committed changes; they are
