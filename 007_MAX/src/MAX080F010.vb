@@ -282,9 +282,11 @@ Public Class MAX080F010
 
     End Function
 
-    Private Sub UpdData()
+    Private Function UpdData() As Boolean
 
         Call log(logLevel.logDBG, "UpdData", "データ更新処理 Start")
+
+        UpdData = False
         Try
 
             Using db As New XCM.clsDB(ctlConfigData, False)
@@ -300,9 +302,10 @@ Public Class MAX080F010
 
                     If Not Del_NEW_PATIENT_NO(db, msk006MAX080F010.Text) Then
                         ' A False result stops before any update runs. Rolling back here undoes
-                        ' whatever deletes have already run, so nothing is committed.
+                        ' whatever deletes have already run, so nothing is committed and UpdData
+                        ' returns False.
                         db.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
-                        Exit Sub
+                        Exit Function
                     End If
 
                     '========新患者番号への更新====================================
@@ -311,12 +314,13 @@ Public Class MAX080F010
                         ' Rolling back here also undoes every delete from the step before, so the
                         ' new number's old rows come back.
                         db.ctlTran(clsDB.Enum_TranCtl.tranRollBack, False)
-                        Exit Sub
+                        Exit Function
                     End If
 
 
                     'トランザクション終了
                     db.ctlTran(clsDB.Enum_TranCtl.tranCom, False)
+                    UpdData = True
 
                 Catch ex As Exception
 
@@ -341,7 +345,7 @@ Public Class MAX080F010
         Finally
         End Try
 
-    End Sub
+    End Function
 
     ''' <summary>
     ''' Deletes every row whose PATIENT_NO equals patNo (the new number), one table at a time, on
@@ -1344,17 +1348,18 @@ Public Class MAX080F010
 
                         Case 1
 
-                            ' UpdData commits or rolls back on its own. An exception raised inside
-                            ' it is passed up from here, and ClearInput and the completion message
-                            ' are skipped.
-                            UpdData()
+                            ' UpdData commits or rolls back on its own. When it rolls back it
+                            ' returns False, and an exception raised inside it is passed up from
+                            ' here; either way ClearInput and the completion message are skipped.
+                            If UpdData() Then
 
-                            ' Cleared after the update so the fields do not keep the number that
-                            ' was just moved away.
-                            ClearInput()
+                                ' Cleared after the update so the fields do not keep the number that
+                                ' was just moved away.
+                                ClearInput()
 
-                            '完了メッセージ
-                            Me.showMsg("I0006", New String() {"患者番号変更", Nothing})
+                                '完了メッセージ
+                                Me.showMsg("I0006", New String() {"患者番号変更", Nothing})
+                            End If
 
                     End Select
 
