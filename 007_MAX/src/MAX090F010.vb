@@ -2081,7 +2081,7 @@ Public Class MAX090F010
 
             rc = SetUpdParamChgPatNo(db, patNoOld, patNoNew)
             If rc = -1 Then
-                Return rc
+                Return False
             End If
 
             ' Basic info rows of other patients that point at the source through
@@ -2093,7 +2093,7 @@ Public Class MAX090F010
 
             rc = SetUpdParamChgPatNo(db, patNoOld, patNoNew)
             If rc = -1 Then
-                Return rc
+                Return False
             End If
 
             ' Child records whose CHD_PATIENT_NO is the source are repointed to the target. These
@@ -2105,7 +2105,7 @@ Public Class MAX090F010
 
             rc = SetUpdParamChgPatNo(db, patNoOld, patNoNew)
             If rc = -1 Then
-                Return rc
+                Return False
             End If
 
 
