@@ -339,9 +339,11 @@ Public Class MAX090F010
     ''' データ更新処理
     ''' </summary>
     ''' <remarks></remarks>
-    Private Sub UpdData()
+    Private Function UpdData() As Boolean
 
         log(clsSysMst.logLevel.logDBG, "UpdData", "データ更新処理 Start")
+
+        UpdData = False
 
         Dim rc As Integer = -1
         Try
@@ -358,16 +360,16 @@ Public Class MAX090F010
 
                     '（事前処理）入退院歴番号を更新する
                     If Not Upd_HSP_HISTORY_NO_PRE(db) Then
-                        ' Every failed step rolls back the whole transaction and leaves the sub.
+                        ' Every failed step rolls back the whole transaction and returns False.
                         ' No partial merge is committed.
                         db.ctlTran(clsDB.Enum_TranCtl.tranRollBack)
-                        Exit Sub
+                        Exit Function
                     End If
 
                     '統合先の基本情報が存在しない場合、統合元の基本情報で更新する
                     If Not Upd_NEW_XTI_BASICINFO(db) Then
                         db.ctlTran(clsDB.Enum_TranCtl.tranRollBack)
-                        Exit Sub
+                        Exit Function
                     End If
 
                     '統合元の患者情報の基本情報を削除する
@@ -375,19 +377,19 @@ Public Class MAX090F010
                         ' Reached when the source has no XTI_BASICINFO row, because
                         ' Del_XTI_BASICINFO needs at least one deleted row.
                         db.ctlTran(clsDB.Enum_TranCtl.tranRollBack)
-                        Exit Sub
+                        Exit Function
                     End If
 
                     '統合元の患者情報の基本情報に患者単位の貸出物を削除する
                     If Not Del_MTI_LENDITM(db) Then
                         db.ctlTran(clsDB.Enum_TranCtl.tranRollBack)
-                        Exit Sub
+                        Exit Function
                     End If
 
                     '統合元の患者情報の基本情報に患者単位の貸出を削除する
                     If Not Del_MTI_LEND(db) Then
                         db.ctlTran(clsDB.Enum_TranCtl.tranRollBack)
-                        Exit Sub
+                        Exit Function
                     End If
 
                     '統合元患者番号を統合先患者番号に置き換える
@@ -395,7 +397,7 @@ Public Class MAX090F010
                         ' Upd_PATNO has already rewritten PATIENT_NO in the MTI_ tables when it
                         ' fails late. The rollback also undoes those rows.
                         db.ctlTran(clsDB.Enum_TranCtl.tranRollBack)
-                        Exit Sub
+                        Exit Function
                     End If
 
                     '統合元患者の医療費明細連番を更新する
@@ -403,13 +405,13 @@ Public Class MAX090F010
                         ' Reached when reading or moving a cost detail row returns -1. Rows moved
                         ' earlier are undone by this rollback.
                         db.ctlTran(clsDB.Enum_TranCtl.tranRollBack)
-                        Exit Sub
+                        Exit Function
                     End If
 
                     '入退院歴番号を更新する
                     If Not Upd_NEW_HSP_HISTORY_NO(db, msk006MAX090F010.Text) Then
                         db.ctlTran(clsDB.Enum_TranCtl.tranRollBack)
-                        Exit Sub
+                        Exit Function
                     End If
 
                     '統合元の患者単位の貸出物を削除する
@@ -417,23 +419,24 @@ Public Class MAX090F010
                         ' This second pair of deletes uses the source number after all its rows
                         ' were moved to the target. Zero deleted rows is accepted; only -1 fails.
                         db.ctlTran(clsDB.Enum_TranCtl.tranRollBack)
-                        Exit Sub
+                        Exit Function
                     End If
 
                     '統合元の患者単位の貸出を削除する
                     If Not Del_MTI_LEND(db) Then
                         db.ctlTran(clsDB.Enum_TranCtl.tranRollBack)
-                        Exit Sub
+                        Exit Function
                     End If
 
                     '貸出管理の管理物情報、貸出情報の統合をする
                     If Not Upd_LTI_LEND(db) Then
                         db.ctlTran(clsDB.Enum_TranCtl.tranRollBack)
-                        Exit Sub
+                        Exit Function
                     End If
 
                     ' Commits only after all ten steps return True.
                     db.ctlTran(clsDB.Enum_TranCtl.tranCom)
+                    UpdData = True
 
                 Catch ex As Exception
                     Throw
@@ -447,7 +450,7 @@ Public Class MAX090F010
             Throw
         End Try
 
-    End Sub
+    End Function
 
     ''' <summary>
     ''' （事前処理）入退院歴番号を更新する
@@ -2523,10 +2526,11 @@ END_PROC:
                             showMsg("E0019", New String() {"患者番号統合", Nothing})
                         Case 1
                             '統合処理
-                            UpdData()
-                            ClearInput()
-                            '登録成功
-                            showMsg("I0006", New String() {"患者番号統合", Nothing})
+                            If UpdData() Then
+                                ClearInput()
+                                '登録成功
+                                showMsg("I0006", New String() {"患者番号統合", Nothing})
+                            End If
                         Case Else
                     End Select
 

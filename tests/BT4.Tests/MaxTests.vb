@@ -519,6 +519,23 @@ Public Class MaxTests
     End Sub
 
     <Fact>
+    Public Sub Max090_KeepsTheInputsAndShowsNoCompletion_WhenTheSourceIsGoneByTheMerge()
+        insPatient("90", "試験　九十郎")
+        insPatient("91", "試験　九十一郎")
+        Dim frm As MAX.MAX090F010 = show(New MAX.MAX090F010)
+        txtSet(frm, "msk002MAX090F010", PT & "90")
+        txtSet(frm, "msk006MAX090F010", PT & "91")
+        click(frm, "btn005MAX000F010", DialogResult.No)                        '氏名が出たところで一度やめる
+        exec("DELETE FROM XTI_BASICINFO WHERE PATIENT_NO = '" & PT & "90'")    'その間に他の端末で統合元が消える
+
+        Dim texts As List(Of String) = click(frm, "btn005MAX000F010", DialogResult.Yes)
+
+        Assert.DoesNotContain(texts, Function(t) t.StartsWith("患者番号統合処理が終了しました。"))
+        Assert.Equal(PT & "90", txt(frm, "msk002MAX090F010"))
+        Assert.Equal(PT & "91", txt(frm, "msk006MAX090F010"))
+    End Sub
+
+    <Fact>
     Public Sub Max100_ReplacesTheStaffCode_OnlyInAdmissionsWithinTheDates()
         insPatient("12", "試験　十二郎")
         insStay("12", 1, "2097-07-01", "2097-07-05", "9712")
