@@ -203,6 +203,7 @@ Public Class PRINELIN010F080
                 retData.MNGITEM_CD = pValueMngItemCd
                 retData.SERIAL_NO = CInt(pValueSerialNo)
                 retData.arLendSerialNo.Add(pValueLendSerialNo)
+                retBoolData.pArMngItem.Add(retData.Copy)
                 retBoolData.pExeFlg = CStr(2)
 
                 retArData.Add(retBoolData.Copy)
@@ -1038,6 +1039,7 @@ Public Class PRINELIN010F080
                         retData.SERIAL_NO = CInt(pValueSerialNo)
                         retData.arLendSerialNo.Add(pValueLendSerialNo)
 
+                        retBoolData.pArMngItem.Add(retData.Copy)
                         retBoolData.pExeFlg = CStr(2)
 
                         retArData.Add(retBoolData.Copy)

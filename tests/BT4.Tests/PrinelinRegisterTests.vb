@@ -133,6 +133,46 @@ Partial Public Class PrinelinTests
         Assert.Empty(query("SELECT * FROM LTI_MNGITEMINFO WHERE PATIENT_NO = '" & PT1 & "'"))
     End Sub
 
+    ''' <summary>貸出情報（F080）：開く時や返却取消の時に別の端末で貸出が消えていても、消えた貸出を管理物のキーとともに呼出し元へ返す</summary>
+    <Fact>
+    Public Sub Detail_F080VanishedLending_ReturnsItemAndLendSerialToCaller()
+        addItem(PT1, 1)
+        addLend(PT1, 1, 1, "EQ0000071", Today.AddDays(-20), Today.AddDays(-13))
+        addLend(PT1, 1, 2, "EQ0000072", Today.AddDays(-5), Today.AddDays(2))
+        exec("UPDATE LTI_LENDINFO SET BACK_DT = ISSUE_DT + 3 WHERE PATIENT_NO = '" & PT1 & "'")
+        exec("UPDATE LTI_MNGITEMINFO SET MNGSTATUS_CD = '01' WHERE PATIENT_NO = '" & PT1 & "'")
+        Dim frm As PRINELIN.PRINELIN010F010 = show(New PRINELIN.PRINELIN010F010)
+        enter(frm, "msk058PRINELIN010F010", PT1)
+        Dim list As DataGridView = ctl(Of DataGridView)(frm, "dgv386PRINELIN010F010")
+        clickCell(list, list.Columns("c01386PRINELIN010F010").Index, 0)
+        Dim f060 As PRINELIN.PRINELIN010F060 = opening(Of PRINELIN.PRINELIN010F060)(frm)
+        Dim f070 As PRINELIN.PRINELIN010F070 = child(Of PRINELIN.PRINELIN010F070)(f060, "btn006PRINELIN000F010")
+        Dim hist As DataGridView = ctl(Of DataGridView)(f070, "dgv004PRINELIN010F070")
+
+        ' 一覧に出した後、別の端末で貸出 2 が消えた：貸出情報は開かずに閉じる
+        exec("DELETE FROM LTI_LENDINFO WHERE PATIENT_NO = '" & PT1 & "' AND LENDSERIAL_NO = 2")
+        Using w As New MsgBoxWatcher()
+            clickCell(hist, 0, rowOf(hist, "LENDSERIAL_NO", "2"))
+            Application.DoEvents()
+        End Using
+        ' 貸出 1 を開いた後、別の端末で貸出がすべて消えた：返却取消はできずに閉じ、貸出履歴も閉じる
+        clickCell(hist, 0, rowOf(hist, "LENDSERIAL_NO", "1"))
+        Dim f080 As PRINELIN.PRINELIN010F080 = opening(Of PRINELIN.PRINELIN010F080)(f070)
+        exec("DELETE FROM LTI_LENDINFO WHERE PATIENT_NO = '" & PT1 & "'")
+        Using w As New MsgBoxWatcher(DialogResult.Yes)
+            ctl(Of Button)(f080, "btn004PRINELIN000F010").PerformClick()
+            Application.DoEvents()
+            Assert.True(w.Saw("貸出情報が存在しない"), String.Join("|", w.Texts))
+        End Using
+        Assert.True(f070.IsDisposed)
+
+        ' 明細情報が受け取った「貸出が消えた」（2）には、管理物と消えた貸出 2・1 が入っている
+        Dim ret As ArrayList = CType(GetType(PRINELIN.PRINELIN010F060).GetField("retArData", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f060), ArrayList)
+        Dim gone As PRINELIN.clsPRINELIN010 = ret.Cast(Of PRINELIN.clsPRINELIN010_FLG)().Single(Function(f) f.pExeFlg = "2").pArMngItem.Cast(Of PRINELIN.clsPRINELIN010)().Single()
+        Assert.Equal(PT1 & " Q91 1", gone.PATIENT_NO & " " & gone.MNGITEM_CD & " " & gone.SERIAL_NO)
+        Assert.Equal({"2", "1"}, gone.arLendSerialNo.Cast(Of Object)().Select(Function(n) n.ToString).ToArray())
+    End Sub
+
     <Fact>
     Public Sub ItemList_F050_ListsChartsAndLendings_OpensDetail()
         addItem(PT1, 1)
